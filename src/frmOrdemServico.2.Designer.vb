@@ -1,0 +1,50 @@
+Partial Class frmOrdemServico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tsp_Barra_Inferior As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Private WithEvents dtgResultado As System.Windows.Forms.DataGridView
+    Friend WithEvents imglistStatus As System.Windows.Forms.ImageList
+    Friend WithEvents ToolStripDropDownButton2 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripDropDownButton3 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents AgendarExecuçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOrigemSolicitacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuConsumidor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamante As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolServCheckAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolServCheckNone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EnviarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsdCancelamento As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents tspCancelamentoOS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbConsultar As System.Windows.Forms.ToolStripDropDownButton
+	Friend WithEvents MovtoDeVeículosEColaboradoresToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents tsdConclusao As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents Gbx_Criterio_Pesquisa As System.Windows.Forms.GroupBox
+    Friend WithEvents txtCriterios As System.Windows.Forms.TextBox
+    Friend WithEvents mnuReclamacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacaoCheckAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacaoCheckNone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tpEncaminhamento As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripDropDownButton4 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents tbAtender As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents DesalocarPlantãoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InformaçõesToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents AlocarPlantãoToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents DanosElétricosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InfoRecebtoDeEquipPelaAssistênciaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AnáliseDePerturbaçãoNoPeríodoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EnvioDeEquipParaAvaliaçãoToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents LaudoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuAfericaoMedidor As ToolStripMenuItem
+    Friend WithEvents DetalhesDaOSToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NívelDeTensãoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuLaudoNivelTensao As ToolStripMenuItem
+    Friend WithEvents mnuComunicacaoNivelTensao As ToolStripMenuItem
+    Friend WithEvents tsbRequisitar As ToolStripDropDownButton
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents ctMenuReclamacaoAtualizarInformacoes As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmOrdemServico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tsp_Barra_Inferior_Tsdd_Operacao As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents Gbx_Filtro_Data As System.Windows.Forms.GroupBox
+    Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents rbDataConclusao As System.Windows.Forms.RadioButton
+    Friend WithEvents rbDataSolicitacao As System.Windows.Forms.RadioButton
+    Friend WithEvents chkFiltrarData As System.Windows.Forms.CheckBox
+    Friend WithEvents MotivoIndeferimentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Pnl_Principal As System.Windows.Forms.Panel
+    Friend WithEvents Tsp_Filtros As System.Windows.Forms.ToolStrip
+    Friend WithEvents Tsp_Filtros_Tsb_Todas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tss_Separator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tsp_Filtros_Tsb_Em_Aberta As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tsb_Agendadas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tss_Separator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tsp_Filtros_Tss_Separator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tsp_Filtros_Tsb_Sem_Operacao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tsb_Com_Operacao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tss_Separator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tsp_Filtros_Tsb_Sem_Alocacao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tsb_Com_Alocacao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tss_Separator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tsp_Filtros_Tsb_Concluidas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tsb_Reprovadas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tsb_Canceladas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tss_Separator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Pnl_Filtros As System.Windows.Forms.Panel
+    Friend WithEvents Pnl_Setores As System.Windows.Forms.Panel
+    Friend WithEvents Tsp_Setores As System.Windows.Forms.ToolStrip
+    Friend WithEvents Pnl_Pesquisa As System.Windows.Forms.Panel
+    Friend WithEvents Btn_Fechar As System.Windows.Forms.Button
+    Friend WithEvents Btn_Ajuda As System.Windows.Forms.Button
+    Friend WithEvents Btn_Limpar As System.Windows.Forms.Button
+    Friend WithEvents Btn_Pesquisar As System.Windows.Forms.Button
+    Friend WithEvents Tsp_Filtros_Tsb_Ordem_Servico As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Filtros_Tsb_Reclamacoes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tsp_Setores_Tst_Qtde As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents Tsp_Setores_Tsl_Qtde As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnImprimirCorte As System.Windows.Forms.Button
+    Friend WithEvents btnTodos As System.Windows.Forms.Button
+    Friend WithEvents lblAtualizando As System.Windows.Forms.Label
+    Friend WithEvents btnImprimir As System.Windows.Forms.Button
+    Friend WithEvents cmbFiltro As System.Windows.Forms.ComboBox
+    Friend WithEvents grpFiltroCombo As System.Windows.Forms.GroupBox
+    Friend WithEvents VincularODIODDToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VistoriaAUnidadeConsumidoraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

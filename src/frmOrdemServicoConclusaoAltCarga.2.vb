@@ -1,0 +1,146 @@
+Imports Modulos
+Imports MelreLia.modPrincipal
+
+Partial Public Class frmOrdemServicoConclusaoAltCarga
+    Inherits System.Windows.Forms.Form
+
+
+    Private Sub frmOrdemServicoConclusao_Load(sender As Object, e As EventArgs)
+
+        'Efetuar carga de tabelas estáticas
+        classPrincipal.CarregaTabelaComboBox(cmbDisjuntor, "disjuntor", "id", "descricao", "`ativo` = 1", "descricao", "ASC", classPrincipal.strBD_Medicao, False)
+        classPrincipal.CarregaTabelaComboBox(cmbTipoPadraoMedicao, "tipo_padrao_medicao", "id", "descricao", "`ativo` = 1", "descricao", "ASC", classPrincipal.strBD_Medicao, False)
+        classPrincipal.CarregaTabelaComboBox(cmbTensaoUC, "tensao", "id", "tensao", "", "tensao", "ASC", Nothing, False)
+
+        ' Combos are filled first, then the order identified by protocolo and sub_protocolo is
+        ' loaded.
+        LocalizarOS(protocolo, sub_protocolo)
+
+        ' The conclusion date starts at the value BuscaUltimaDesalocacaoOS returns for this order.
+        dtpConclusao.Value = modPrincipal.BuscaUltimaDesalocacaoOS(protocolo, CStr(sub_protocolo))
+
+    End Sub
+
+    Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
+
+        Call Me.Close()
+
+    End Sub
+
+    ''' <summary>
+    ''' Checks run in a fixed order, and each later one runs only while liberadoConcluir is still
+    ''' True. The user sees only the first failing message, and ConcluirOs runs only if every check
+    ''' passes.
+    ''' </summary>
+    Private Sub btConcluir_Click(sender As Object, e As EventArgs) Handles btConcluir.Click
+
+        Dim intResposta As DialogResult
+        Dim liberadoConcluir As Boolean
+        Dim medidor_atual As Long
+        Dim medidor_validador As String
+
+        intResposta = MessageBox.Show("Tem certeza que deseja concluir esta Ordem de Serviço com a data de " & dtpConclusao.Value.ToString("dd/MM/yyyy : HH:mm:ss"), "Confirmação de Importação", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+
+        If intResposta = DialogResult.No Then
+
+            Exit Sub
+
+        End If
+
+        liberadoConcluir = True
+
+        medidor_atual = classPrincipal.GetValorCampoTabela("id_medidor", "uc", "`id` = " & IdNumerico(txtCodigoVar.Text), 0, True, "")
+        medidor_validador = ""
+
+        'Verificando a correspondência entre o padrão de ligação do medidor com a quantidade de fases da unidade consumidora
+        If ValidaFasesLigacao(txtDescricao_Tipo_Fase.Text, IIf(chkFaseA.Checked, "A", "") & IIf(chkFaseB.Checked, "B", "") & IIf(chkFaseC.Checked, "C", "")) Then
+            liberadoConcluir = MsgBox("As fases de ligação estão incompatíveis com o tipo de medidor!" & Chr(13) & Chr(10) & "Tem certeza que deseja concluir mesmo assim?", vbYesNo + vbDefaultButton2, classPrincipal.strTituloMensagem) = vbYes
+        End If
+
+        If chkTrocaMedidor.Checked And liberadoConcluir Then
+            ' A blank code or "0" both count as no meter chosen.
+            If txtCodigoMedidor.Text.Trim = "" Or txtCodigoMedidor.Text.Trim = "0" Then
+                MsgBox("Por favor, selecione o medidor instalado!", vbExclamation, classPrincipal.strTituloMensagem)
+                txtCodigoMedidor.Select()
+                liberadoConcluir = False
+            ElseIf txtCodigoMedidor.Text = medidor_atual Then
+                MsgBox("O medidor informado é o mesmo medidor já instalado nesta unidade consumidora!" & Chr(13) & Chr(10) & "Você precisa informar outro medidor ou desmarcar a opção medidor trocado!", vbExclamation, classPrincipal.strTituloMensagem)
+                txtCodigoMedidor.Select()
+                liberadoConcluir = False
+            ElseIf txtCodigoMedidor.Text.Trim <> "" Or txtCodigoMedidor.Text.Trim <> "0" Then
+                ' Searches for any other consumer unit already holding this meter. A non-blank zlc
+                ' means the meter is taken.
+                medidor_validador = classPrincipal.GetValorCampoTabela("zlc", "uc", "`id` <> " + IdNumerico(txtCodigoVar.Text) + " AND `id_medidor` = " & IdNumerico(txtCodigoMedidor.Text), "", True, "")
+                If medidor_validador.Trim <> "" Then
+                    MsgBox("O medidor informado pertecente a unidade consumidora " & medidor_validador.Substring(1, 3) & "." & medidor_validador.Substring(4, 2) & "." & medidor_validador.Substring(6, 6) & "!" & Chr(13) & Chr(10) & "Informe outro medidor!", vbExclamation, classPrincipal.strTituloMensagem)
+                    liberadoConcluir = False
+                End If
+            ElseIf txtMedidorLeitura.Text = "" Then
+                MsgBox("Por favor, informe a leitura do medidor!", vbExclamation, classPrincipal.strTituloMensagem)
+                txtMedidorLeitura.Select()
+                liberadoConcluir = False
+            ElseIf txtUltimaLeitura.Text = "" Then
+                MsgBox("Por favor, informe a leitura do medidor retirado!", vbExclamation, classPrincipal.strTituloMensagem)
+                txtUltimaLeitura.Select()
+                liberadoConcluir = False
+            End If
+        End If
+
+        ' The service line code is required only when chkRetiradaRamal is checked.
+        If chkRetiradaRamal.Checked And liberadoConcluir Then
+            If txtCodigoRamal.Text = "" Then
+                MsgBox("Por favor, informe o ramal instalado!", vbExclamation, classPrincipal.strTituloMensagem)
+                txtCodigoRamal.Select()
+                liberadoConcluir = False
+            End If
+        End If
+
+        ' Phase is checked before voltage, and the list is opened so the user can pick at once.
+        If cmbFaseUC.Text = "" And liberadoConcluir Then
+            MsgBox("Por favor, selecione a fase da unidade consumidora!", vbExclamation, classPrincipal.strTituloMensagem)
+            cmbFaseUC.Select()
+            cmbFaseUC.DroppedDown = True
+            liberadoConcluir = False
+        ElseIf cmbTensaoUC.Text = "" And liberadoConcluir Then
+            MsgBox("Por favor, selecione a tensão da unidade consumidora!", vbExclamation, classPrincipal.strTituloMensagem)
+            cmbTensaoUC.Select()
+            cmbTensaoUC.DroppedDown = True
+            liberadoConcluir = False
+        End If
+
+        If liberadoConcluir Then
+            Call ConcluirOs(True, "")
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Parses to Long with invariant culture and prints it back, so only an integer reaches the SQL
+    ''' text, e.g. " 0042 " gives "42". Empty, non-numeric or out-of-range text throws instead of
+    ''' returning.
+    ''' </summary>
+    Private Function IdNumerico(valor As String) As String
+        Return Long.Parse(valor.Trim(), System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Sub btReprovar_Click(sender As Object, e As EventArgs) Handles btReprovar.Click
+
+        Dim motivo As String
+
+        motivo = ""
+
+        ' Defaults to No. A blank reply, including Cancel on the InputBox, does not close the
+        ' order.
+        If MsgBox("Deseja concluir com Reprovação?", vbYesNo + vbQuestion + vbDefaultButton2) = vbYes Then
+            motivo = InputBox("Por favor, digite o motivo da reprovação:", "Motivo da Reprovação")
+            If motivo.Trim = "" Then
+                MsgBox("O motivo da reprovação não pode ficar em branco!", vbExclamation, classPrincipal.strTituloMensagem)
+            Else
+                ' The reason is passed as typed, without trimming.
+                Call ConcluirOs(False, motivo)
+            End If
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,25 @@
+Imports MelreLia.clsBuscar, ADODB, MelreLia.clsRecordset, Funcoes
+
+Partial Public Class frmTestes
+    Inherits System.Windows.Forms.Form
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+        ' Only exactly "S" selects the external printer; any other or unset value uses the
+        ' internal routine.
+        If Utilizar_fatwin = "S" Then
+            If Modulos.classPrincipal.intIdEmpresa = 204 Then
+                GeraFaturaGrupoB_Pritavex(1, 1745, "10/2013", Me, -1, "")
+            Else
+
+                Call modImpressaoFatwin.ImprimirFaturaGrupoB(1, 1745, "10/2013", Me, 0, "")
+            End If
+        Else
+            ' This routine takes the period as yyyyMM, not MM/yyyy.
+            Call ImprimirFaturaGrupoB(20, "201206", False)
+        End If
+
+    End Sub
+
+
+End Class
