@@ -187,16 +187,15 @@ Partial Public Class frmPrincipal
                     ' A RecordCount of -1, which ADO returns when the cursor cannot report a
                     ' count, also counts as nothing pending.
                     If rsNotificar.RecordCount > 0 Then
-                        ' This form is read through Name and Visible whenever pending cases exist,
-                        ' so it must already hold a form by the first tick that finds rows.
-                        If ifrmNotificacao.Name = "frmNotificacaoOuvidoria" Then
+                        ' Before the first notification the field is Nothing, and a new one is shown.
+                        If ifrmNotificacao IsNot Nothing AndAlso ifrmNotificacao.Name = "frmNotificacaoOuvidoria" Then
                             ifrmNotificacao.BringToFront()
                         Else
                             notificar = True
                         End If
                         ' A hidden notification form leads to a new one even when its name matched
                         ' above. In that case, BringToFront has already run on the old form.
-                        If Not ifrmNotificacao.Visible Then
+                        If ifrmNotificacao Is Nothing OrElse Not ifrmNotificacao.Visible Then
                             notificar = True
                         End If
                     End If

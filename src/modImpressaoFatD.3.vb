@@ -284,14 +284,6 @@ Partial Module modImpressaoFatD
     End Function
 
     ''' <summary>
-    ''' Makes a value fit inside a single-quoted MySQL literal. Backslashes are doubled because
-    ''' MySQL treats them as escapes by default.
-    ''' </summary>
-    Private Function EscaparTextoSql(ByVal astrValor As String) As String
-        Return Replace(Replace(astrValor, "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' Replaces the unit's consumos row with one rebuilt from its last 12 bills. If there are no
     ''' bills, the row is deleted and not recreated.
     ''' </summary>

@@ -490,11 +490,4 @@ Partial Module modImpressaoFatwin
 
     End Sub
 
-    ' Protege um valor texto para uso entre aspas simples no MySQL
-    Private Function TextoSql(ByVal astrValor As String) As String
-        ' O'Neil becomes O''Neil and a\b becomes a\\b. The backslash is doubled because MySQL
-        ' treats it as an escape inside quoted strings by default.
-        Return Replace(Replace(astrValor, "\", "\\"), "'", "''")
-    End Function
-
 End Module

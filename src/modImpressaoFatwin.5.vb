@@ -1,6 +1,6 @@
 Imports Modulos
 
-Module modImpressaoFatwin
+Partial Module modImpressaoFatwin
     Public nomeMaquina As String
     ''' <summary>
     ''' Output fields written by BuscaCodItem. They are valid only until the next call. RefCodServ
@@ -9,7 +9,6 @@ Module modImpressaoFatwin
     Public codserv As String
     Public VlrCodServ As String
     Public RefCodServ As String
-    Private gstrEmpresa_Modelo2 As Object
 
 #Region "Rotinas Internas (Private)"
     Private Sub VerificaCriaTempItemFatura(ByVal adblNumNf As Double, ByVal astrMesAno As String, ByVal astrTipoNf As String)
@@ -19,7 +18,7 @@ Module modImpressaoFatwin
         strSQL = strSQL & "SELECT * "
         strSQL = strSQL & "  FROM " & classPrincipal.strBD_FatWin & ".`temp_item_fatura` "
         strSQL = strSQL & " WHERE `temp_item_fatura`.`numnf`  = " & adblNumNf
-        strSQL = strSQL & "   AND `temp_item_fatura`.`mesano` = " & TextoSQL(astrMesAno) & " "
+        strSQL = strSQL & "   AND `temp_item_fatura`.`mesano` = " & TextoSQLEntreAspas(astrMesAno) & " "
         strSQL = strSQL & " LIMIT 0, 1"
         classMySQL.Consultar(strSQL, rst)
         With rst
@@ -29,16 +28,16 @@ Module modImpressaoFatwin
                 ' Only the exact value "nf" uses criaitensfatura. Any other type uses
                 ' criaitensfaturatrans.
                 If astrTipoNf = "nf" Then
-                    strSQL = "CALL " & classPrincipal.strBD_FatWin & ".criaitensfatura(" & CStr(adblNumNf) & "," & TextoSQL(astrMesAno) & ")"
+                    strSQL = "CALL " & classPrincipal.strBD_FatWin & ".criaitensfatura(" & CStr(adblNumNf) & "," & TextoSQLEntreAspas(astrMesAno) & ")"
                 Else
-                    strSQL = "CALL " & classPrincipal.strBD_FatWin & ".criaitensfaturatrans(" & CStr(adblNumNf) & "," & TextoSQL(astrMesAno) & ")"
+                    strSQL = "CALL " & classPrincipal.strBD_FatWin & ".criaitensfaturatrans(" & CStr(adblNumNf) & "," & TextoSQLEntreAspas(astrMesAno) & ")"
                 End If
                 classMySQL.Executar(strSQL)
             End If
             .Close()
         End With
     End Sub
-    Private Function TextoSQL(ByVal valor As String) As String
+    Private Function TextoSQLEntreAspas(ByVal valor As String) As String
         ' Backslashes are doubled because MySQL treats them as escapes inside string literals.
         ' Otherwise a trailing backslash would swallow the closing quote. For example, O'Neil
         ' becomes 'O''Neil'.
@@ -54,7 +53,7 @@ Module modImpressaoFatwin
 
         strSql = "SELECT `valor` "
         strSql = strSql & "FROM " & classPrincipal.strBD_FatWin & ".`configuracoes` "
-        strSql = strSql & "WHERE `nome` = " & TextoSQL(par) & " "
+        strSql = strSql & "WHERE `nome` = " & TextoSQLEntreAspas(par) & " "
         ' "-1" is returned for a failed query, a missing name and duplicate names alike. A setting
         ' whose stored value is "-1" cannot be told apart from these cases.
         If classMySQL.Consultar(strSql, rst) Then
@@ -88,7 +87,7 @@ Module modImpressaoFatwin
             ' that is not six digits fails in the Long conversion.
             strSQL = strSQL & "   AND `fatura`.`mesano_ref` = " & CType((Right(astrMesAno, 4) & Left(astrMesAno, 2)), Long) & " "
         Else
-            strSQL = strSQL & "   AND `fatura`.`mesano` = " & TextoSQL(astrMesAno) & " "
+            strSQL = strSQL & "   AND `fatura`.`mesano` = " & TextoSQLEntreAspas(astrMesAno) & " "
         End If
         If aintTipo = 1 Then
             strSQL = strSQL & "   AND (`fatura`.`itensimp` is null or `fatura`.`itensimp` ='') "
@@ -205,7 +204,7 @@ Module modImpressaoFatwin
                     If gstrEmpresa_Modelo2 = "S" Then
                         strSQL = strSQL & "   AND mesano_ref = " & CType((Right(astrMesAno, 4) & Left(astrMesAno, 2)), Long) & " "
                     Else
-                        strSQL = strSQL & "   AND mesano = " & TextoSQL(astrMesAno) & " "
+                        strSQL = strSQL & "   AND mesano = " & TextoSQLEntreAspas(astrMesAno) & " "
                     End If
                     classMySQL.Executar(strSQL)
                 End If
@@ -262,7 +261,7 @@ Module modImpressaoFatwin
 
         sTexto = "SELECT descri "
         sTexto = sTexto & "FROM " & classPrincipal.strBD_FatWin & ".codigos "
-        sTexto = sTexto & "WHERE num=" & TextoSQL(astrCod)
+        sTexto = sTexto & "WHERE num=" & TextoSQLEntreAspas(astrCod)
         classMySQL.Consultar(sTexto, rst)
         With rst
             If .RecordCount > 0 Then
@@ -294,7 +293,7 @@ Module modImpressaoFatwin
         ' Only rows for this machine are renumbered, ordered by bank and then by the two
         ' four-character halves of rota. Changing this order changes which records end up in each
         ' half.
-        strSQL = "SELECT * FROM " & classPrincipal.strBD_FatWin & ".temp_fatura WHERE TRIM(nomemaquina) = " & TextoSQL(Trim(nomeMaquina)) & " ORDER BY banco_fatur, LEFT(rota,4) ASC, RIGHT(rota,4) ASC"
+        strSQL = "SELECT * FROM " & classPrincipal.strBD_FatWin & ".temp_fatura WHERE TRIM(nomemaquina) = " & TextoSQLEntreAspas(Trim(nomeMaquina)) & " ORDER BY banco_fatur, LEFT(rota,4) ASC, RIGHT(rota,4) ASC"
         classMySQL.Consultar(strSQL, rst)
 
         If rst.RecordCount > 0 Then
@@ -313,7 +312,7 @@ Module modImpressaoFatwin
                 If lngcont = lngMeio Then lngAtual = 2
                 strSQL = "UPDATE " & classPrincipal.strBD_FatWin & ".temp_fatura SET " & "  ordimp = " & lngAtual & _
                 " WHERE numnf = " & rst.Fields("numnf").Value & " " & _
-                " AND mesano =  " & TextoSQL(Convert.ToString(rst.Fields("mesano").Value))
+                " AND mesano =  " & TextoSQLEntreAspas(Convert.ToString(rst.Fields("mesano").Value))
 
                 classMySQL.Executar(strSQL)
                 lngcont = lngcont + 1

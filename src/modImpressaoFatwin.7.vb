@@ -121,7 +121,7 @@ Partial Module modImpressaoFatwin
                 Case 204
                     ' The mode is 2 when a criterion is given, otherwise 1 for barcode printing,
                     ' otherwise 0.
-                    modImpressaoFatwin.GeraFaturaGrupoB_Pritavex(tipoImpressao, numero_nf.Replace(".", ""), mesano, pFormOrigem, IIf(pCriterio.Trim <> "", 2, IIf(ImpCodBarras, 1, 0)), pCriterio)
+                    modImpressaoFatD.GeraFaturaGrupoB_Pritavex(tipoImpressao, numero_nf.Replace(".", ""), mesano, pFormOrigem, IIf(pCriterio.Trim <> "", 2, IIf(ImpCodBarras, 1, 0)), pCriterio)
 
                 Case Else
                     modImpressaoFatwin.ImprimirFaturaGrupoB(tipoImpressao, numero_nf.Replace(".", ""), mesano, pFormOrigem, IIf(pCriterio.Trim <> "", 2, IIf(ImpCodBarras, 1, 0)), pCriterio)

@@ -11,14 +11,14 @@ Module modPesquisa
     ''' filter list, the entries line up by position, so adding a column means adding it at the same
     ''' index in all three.
     ''' </summary>
-    Private p6_uc_colunas As Object = New String(,) {{"Código", "D"}, {"ZLC", "E"}, {"Nome", "E"}, {"Sequência", "D"}, {"Rota", "D"}, {"Grupo", "D"}, {"Cpf/Cnpj", "D"}}
-    Private p7_uc_colunasLista As Object = New String() {"`id`", "zlc", "`nome`", "`sequencia`", "`rota`", "`grupo`", "`cpf_cnpj`"}
+    Friend p6_uc_colunas As Object = New String(,) {{"Código", "D"}, {"ZLC", "E"}, {"Nome", "E"}, {"Sequência", "D"}, {"Rota", "D"}, {"Grupo", "D"}, {"Cpf/Cnpj", "D"}}
+    Friend p7_uc_colunasLista As Object = New String() {"`id`", "zlc", "`nome`", "`sequencia`", "`rota`", "`grupo`", "`cpf_cnpj`"}
     ''' <summary>
     ''' This is the same array object as the display list, not a copy, so changing an element
     ''' through either name changes both. The same holds for the UC-with-meter, encaminhamento and
     ''' setor filter lists.
     ''' </summary>
-    Private p8_uc_colunasFiltro As Object = p7_uc_colunasLista
+    Friend p8_uc_colunasFiltro As Object = p7_uc_colunasLista
     Private p6_uc_medidor_colunas As Object = New String(,) {{"Código", "D"}, {"ZLC", "E"}, {"Nome", "E"}, {"Sequência", "D"}, {"Rota", "D"}, {"Grupo", "D"}, {"N.º Medidor", "E"}, {"Fase", "C"}}
     ''' <summary>
     ''' The key is qualified as `uc`.`id` because medidor also has an `id` column in this join, and

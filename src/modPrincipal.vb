@@ -192,7 +192,7 @@ Module modPrincipal
 
     Public Function getUltimoDiaMes(ByVal mes As Integer, ByVal ano As Integer) As Integer
         Dim data As Date = DateSerial(ano, mes + 1, 1)
-        getUltimoDiaMes = Day(DateSerial(Year(data), Month(data), Day(data) - 1))
+        getUltimoDiaMes = DateAndTime.Day(DateSerial(Year(data), Month(data), DateAndTime.Day(data) - 1))
     End Function
 
     Function BuscarDadosEmpresa(ByVal astrParametro As String) As String

@@ -1,0 +1,4 @@
+CREATE TABLE IF NOT EXISTS `configuracoes` (
+  `nome` VARCHAR(100) NOT NULL PRIMARY KEY,
+  `valor` TEXT NULL
+);

@@ -1,0 +1,6 @@
+CREATE TABLE IF NOT EXISTS `feriado` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `data` DATE NOT NULL,
+  `descricao` VARCHAR(100) NULL,
+  UNIQUE KEY `data` (`data`)
+);

@@ -1,0 +1,6 @@
+' Placeholder: part O writes this screen.
+Namespace Global.Apoio.UI
+    Public Class frmCadastroUsuarios
+        Inherits System.Windows.Forms.Form
+    End Class
+End Namespace

@@ -1,0 +1,6 @@
+' Placeholder: part O writes this screen.
+Namespace Global.Cadastro.UI
+    Public Class frmCadastroMedidorMotivo
+        Inherits System.Windows.Forms.Form
+    End Class
+End Namespace

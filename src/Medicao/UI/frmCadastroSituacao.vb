@@ -1,0 +1,8 @@
+' Placeholder: part P writes this screen.
+Namespace Global.Medicao.UI
+    Public Class frmCadastroSituacao
+        Inherits System.Windows.Forms.Form
+        Public Sub New(ByVal pBancoMedicao As String)
+        End Sub
+    End Class
+End Namespace

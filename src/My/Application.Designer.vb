@@ -1,0 +1,19 @@
+Namespace My
+
+    ''' <summary>
+    ''' O programa começa no login, que abre frmPrincipal, e termina quando todas as telas se fecham:
+    ''' assim o login fecha depois que a tela principal abre, e "Trocar usuário" volta ao login.
+    ''' </summary>
+    Partial Friend Class MyApplication
+
+        Public Sub New()
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterAllFormsClose
+        End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.MelreLia.frmLogin
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,4 @@
+' Placeholder: part D writes this screen.
+Public Class frmAtendimentoComercialRegistroEntrega
+    Inherits System.Windows.Forms.Form
+End Class

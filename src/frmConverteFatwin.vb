@@ -1,0 +1,4 @@
+' Placeholder: part F writes this screen.
+Public Class frmConverteFatwin
+    Inherits System.Windows.Forms.Form
+End Class

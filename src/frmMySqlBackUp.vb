@@ -1,0 +1,4 @@
+' Placeholder: part N writes this screen.
+Public Class frmMySqlBackUp
+    Inherits System.Windows.Forms.Form
+End Class

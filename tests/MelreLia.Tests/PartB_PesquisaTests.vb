@@ -1,0 +1,34 @@
+Imports Xunit
+
+Public Class PartB_PesquisaTests
+
+    ''' <summary>Formulário de origem: recebe, pelo nome, a linha escolhida na pesquisa.</summary>
+    Public Class FormOrigem
+        Inherits System.Windows.Forms.Form
+        Public IdRecebido As Integer
+        Public Sub LocalizarVeiculo(ByVal pIdVeiculo As Integer)
+            IdRecebido = pIdVeiculo
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub PesquisarVeiculo_ListaSoOsAtivosEDevolveOEscolhido()
+        Assert.True(Modulos.classMySQL.Executar("REPLACE INTO `" & Modulos.classPrincipal.strBD_Veiculos & "`.`veiculo` (`id`, `descricao`, `placa`, `ativo`) " &
+                                                "VALUES (9001, 'PARTB ATIVO', 'PTB0001', 1), (9002, 'PARTB INATIVO', 'PTB0002', 0)", False, False))
+        Dim frmOrigem As New FormOrigem
+        frmOrigem.Show()
+        MelreLia.modPesquisa.PesquisarVeiculo(frmOrigem, "LocalizarVeiculo", "`ativo` = 1")
+        Dim frmPesquisa = frmOrigem.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples)().Single()
+
+        frmPesquisa.txtCriterios.Text = "partb"
+        frmPesquisa.btPesquisar.PerformClick()
+        Assert.Equal(1, frmPesquisa.dtgResultado.RowCount)
+        Assert.Equal("PTB0001", frmPesquisa.dtgResultado.Rows(0).Cells(2).Value)
+
+        frmPesquisa.RetornarResultado()
+        Assert.Equal(9001, frmOrigem.IdRecebido)
+        Assert.True(frmPesquisa.IsDisposed)
+        frmOrigem.Close()
+    End Sub
+
+End Class
