@@ -304,7 +304,7 @@ Module modPrincipal
 #End Region
 
 
-    Public Sub SomenteInteger(ByRef pKeyAscii As Char)
+    Public Sub SomenteInteger(ByRef pKeyAscii As Char, Optional ByVal pControle As Object = Nothing, Optional ByVal pNegativo As Boolean = False)
         If Asc(pKeyAscii) < 48 Or Asc(pKeyAscii) > 57 Then
             If Not Asc(pKeyAscii) = 8 Then
                 pKeyAscii = Chr(0)
