@@ -118,6 +118,7 @@ Public Module ComboBoxExtensions
     ''' Returns -1 when nothing is selected or the item is not clsItemData, so a real code of -1
     ''' looks the same.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function GetItem(ByVal combo As ComboBox) As Long
 
         Dim item As clsItemData

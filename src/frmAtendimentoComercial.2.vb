@@ -41,7 +41,7 @@ Partial Public Class frmAtendimentoComercial
     Dim p9RetornarResultado As Boolean = True
     Dim p10GroupBy As String = ""
 
-    Dim pAtendimentoTelefonico As String = "" 'Eu nao tenho certeza de que essa variável ainda conste em algum lugar do sistema
+    Friend pAtendimentoTelefonico As String = "" 'Eu nao tenho certeza de que essa variável ainda conste em algum lugar do sistema
 
     ''' <summary>
     ''' The database names are read when the form is built, so a later change to them does not reach

@@ -197,9 +197,9 @@ Partial Public Class frmAtendimentoFatura
                             descricao = "GERADA 2ª VIA DA FATURA " & fatura & " - " & mes_ano_fat & " EM " & Format(GetDataHoraMySQL(), "dd/MM/yyyy") & " " & Format(GetDataHoraMySQL(), "HH:mm:ss") & ", SOLICITANTE: " & txtSolicitante.Text
                             If MsgBox("Deseja cobrar a segunda via?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensagem do Sistema") = MsgBoxResult.Yes Then
                                 If banco_dados_faturamento <> "" And banco_dados_faturamento <> "fatwin" Then
-                                    CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
+                                    modImpressaoFatD.CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
                                 Else
-                                    CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
+                                    modImpressaoFatwin.CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
                                 End If
                             End If
                         End If
@@ -254,9 +254,9 @@ Partial Public Class frmAtendimentoFatura
                                 descricao = "GERADA 2ª VIA DA FATURA " & fatura & " - " & mes_ano_fat & " EM " & Format(GetDataHoraMySQL(), "dd/MM/yyyy") & " " & Format(GetDataHoraMySQL(), "HH:mm:ss") & ", SOLICITANTE: " & txtSolicitante.Text
                                 If MsgBox("Deseja cobrar a segunda via?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensagem do Sistema") = MsgBoxResult.Yes Then
                                     If banco_dados_faturamento <> "" And banco_dados_faturamento <> "fatwin" Then
-                                        CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
+                                        modImpressaoFatD.CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
                                     Else
-                                        CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
+                                        modImpressaoFatwin.CobraSegundaVia(fatura.Replace(".", ""), mes_ano, zlc, grupo, tipo_fase, id_consumidor, id_uc, descricao, unid_id, mes_ano_fat)
                                     End If
                                 End If
                             End If

@@ -48,7 +48,7 @@ Partial Public Class frmAtendimentoFatura
                         ' Dots are stripped before printing, so "12.345" becomes "12345". Type 1
                         ' prints a duplicate and type 2 (used by the statement menus) prints a
                         ' statement.
-                        ImprimirFaturas(1, fatura.Replace(".", ""), mesano, grupo, Me, reservaJudice, "", mesanofat)
+                        modImpressaoFatwin.ImprimirFaturas(1, fatura.Replace(".", ""), mesano, grupo, Me, reservaJudice, "", mesanofat)
                     End If
 
                     FormAguarde.Close()
@@ -90,7 +90,7 @@ Partial Public Class frmAtendimentoFatura
                 Next
 
                 If banco_dados_faturamento = "cl_cockpit" Or banco_dados_faturamento = "fatwin" Then
-                    ImprimirFaturaBarra(faturamesano, Me, grupo, zlc)
+                    modImpressaoFatwin.ImprimirFaturaBarra(faturamesano, Me, grupo, zlc)
                 End If
             Else
 
@@ -101,7 +101,7 @@ Partial Public Class frmAtendimentoFatura
                     If banco_dados_faturamento = "cl_cockpit" Or banco_dados_faturamento = "fatwin" Then
                         Dim vFaturaMesano(0) As String
                         vFaturaMesano(0) = item.SubItems(colAbertoFatura.Index).Text.Replace(".", "") + item.SubItems(colAbertoMesAno.Index).Text
-                        ImprimirFaturaBarra(vFaturaMesano, Me, grupo, zlc)
+                        modImpressaoFatwin.ImprimirFaturaBarra(vFaturaMesano, Me, grupo, zlc)
                     End If
                 Next
             End If
@@ -121,7 +121,7 @@ Partial Public Class frmAtendimentoFatura
                     ' The reserve rows are also read with the open-list column indexes, so both
                     ' ListViews must share the same column layout.
                     vFaturaMesano(0) = item.SubItems(colAbertoFatura.Index).Text.Replace(".", "") + item.SubItems(colAbertoMesAno.Index).Text
-                    ImprimirFaturaBarra(vFaturaMesano, Me, grupo, zlc)
+                    modImpressaoFatwin.ImprimirFaturaBarra(vFaturaMesano, Me, grupo, zlc)
                 End If
             Next
         Else
@@ -137,7 +137,7 @@ Partial Public Class frmAtendimentoFatura
             Dim FormAguarde As New Apoio.UI.frmAguarde
             FormAguarde.Show(Me)
             If banco_dados_faturamento = "cl_cockpit" Or banco_dados_faturamento = "fatwin" Then
-                ImprimirFaturas(2, fatura.Replace(".", ""), mesano, grupo, Me, False, "", mesanofat)
+                modImpressaoFatwin.ImprimirFaturas(2, fatura.Replace(".", ""), mesano, grupo, Me, False, "", mesanofat)
             End If
             FormAguarde.Close()
         Else
@@ -153,7 +153,7 @@ Partial Public Class frmAtendimentoFatura
             Dim FormAguarde As New Apoio.UI.frmAguarde
             FormAguarde.Show(Me)
             If banco_dados_faturamento = "cl_cockpit" Or banco_dados_faturamento = "fatwin" Then
-                ImprimirFaturas(2, fatura.Replace(".", ""), mesano, grupo, Me, False, "", mesanofat)
+                modImpressaoFatwin.ImprimirFaturas(2, fatura.Replace(".", ""), mesano, grupo, Me, False, "", mesanofat)
             End If
             FormAguarde.Close()
         Else
@@ -415,7 +415,7 @@ Partial Public Class frmAtendimentoFatura
                             ' opens and concludes the service order.
                             If MsgBox("Deseja cobrar a segunda via?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensagem do Sistema") = MsgBoxResult.Yes Then
                                 If banco_dados_faturamento = "cl_cockpit" Or banco_dados_faturamento = "fatwin" Then
-                                    CobraSegundaVia(fatura.Replace(".", ""), mesano, zlc, grupo, tipo_fase, id_consumidor, id_uc, strHistorico, unid_id, mesanofat)
+                                    modImpressaoFatwin.CobraSegundaVia(fatura.Replace(".", ""), mesano, zlc, grupo, tipo_fase, id_consumidor, id_uc, strHistorico, unid_id, mesanofat)
                                 End If
                             End If
                         End If
@@ -429,7 +429,7 @@ Partial Public Class frmAtendimentoFatura
                     If banco_dados_faturamento = "cl_cockpit" Or banco_dados_faturamento = "fatwin" Then
                         ' This path prints with the group from the selected row. The other-unit
                         ' path prints with the form-level grupo instead.
-                        ImprimirFaturas(1, fatura.Replace(".", ""), mesano, grupoFatura, Me, reservaJudice, "", mesanofat)
+                        modImpressaoFatwin.ImprimirFaturas(1, fatura.Replace(".", ""), mesano, grupoFatura, Me, reservaJudice, "", mesanofat)
                     End If
 
                     FormAguarde.Close()

@@ -5,6 +5,13 @@ Imports Modulos.classPrincipal
 Partial Public Class frmOrdemServicoConclusaoNovaLigacao
     Inherits System.Windows.Forms.Form
 
+    Public Sub New(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer)
+        InitializeComponent()
+
+        protocolo = pProtocolo
+        sub_protocolo = pSubProtocolo
+    End Sub
+
     Private Sub CarregaComboTensao()
 
         Dim sql As String = ""
@@ -229,5 +236,12 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
             ' localizar próxima ZLC
             LocalizarProximaZLC()
         End If
+    End Sub
+
+    Private Sub LocalizarProximaZLC()
+        ' Próxima conta livre na zona e livro informados
+        Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT IFNULL(MAX(CAST(`conta` AS UNSIGNED)), 0) + 1 AS `proxima` FROM `" & strBD_FatWin & "`.`uc_faturamento` WHERE `zona` = ? AND `livro` = ?", txtZona.Text, txtLivro.Text)
+
+        txtConta.Text = Format(CLng(rst.Fields("proxima").Value), "000000")
     End Sub
 End Class

@@ -717,7 +717,7 @@ Public Class frmOrdemServicoConclusaoSuspensaoInadimplemcia
     End Sub
 
     Private Sub txtMedidorLeitura_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtMedidorLeitura.KeyPress
-        If Not Char.IsDigit(e.KeyChar) And Not e.KeyChar = ControlChars.Back And e.KeyChar = ControlChars.Space Then
+        If Not Char.IsDigit(e.KeyChar) And Not e.KeyChar = ControlChars.Back And e.KeyChar = " "c Then
             e.Handled = True
         End If
     End Sub

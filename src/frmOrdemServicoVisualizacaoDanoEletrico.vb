@@ -105,4 +105,10 @@ Partial Public Class frmOrdemServicoVisualizacaoDanoEletrico
     ''' Until assigned, this String is Nothing, not an empty string.
     ''' </summary>
     Dim pArquivoTemp As String
+
+    Public Sub New(ByVal pProtocolo As Int64, ByVal pSubProtocolo As Integer)
+        InitializeComponent()
+        os_id = pProtocolo
+        os_id_sub = pSubProtocolo
+    End Sub
 End Class

@@ -375,4 +375,32 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pCaminhoCsv)
     End Sub
 
+    ''' <summary>
+    ''' Shows the rows of one model of the working table (414, or 1 for the ANEEL model), in report
+    ''' order. The ordem column is read by the double-click detail.
+    ''' </summary>
+    Private Sub CarregaDataGridView(ByVal pIdModelo As Integer)
+        dwgResultado.DataSource = classPrincipal.Convert_Record_Set_To_DataTable(classMySQL.ExecutarParametros("SELECT `ordem`, `descricao`, `artigo`, `padrao`, `quantidade`, `prazo_medio`, `quantidade_maior`, `valor` FROM `tmp_relatorio_atendimento` WHERE `id_modelo` = ? ORDER BY `ordem`", pIdModelo))
+    End Sub
+
+    ''' <summary>
+    ''' Names the months that still hold reimbursements not sent (enviado = 0), or returns "" when
+    ''' there are none. Before the table is first created the query fails quietly and gives "".
+    ''' </summary>
+    Private Function BuscaRessarcimentosNaoEnviados() As String
+        Dim rst As New ADODB.Recordset
+        Dim strMeses As String = ""
+
+        If classMySQL.Consultar("SELECT DISTINCT `anomes` FROM `anexoiii_ressarcimento` WHERE `enviado` = 0 ORDER BY `anomes`", rst, False, False) Then
+            Do While Not rst.EOF
+                strMeses &= If(strMeses <> "", ", ", "") & Strings.Right(rst.Fields("anomes").Value.ToString, 2) & "/" & Strings.Left(rst.Fields("anomes").Value.ToString, 4)
+                rst.MoveNext()
+            Loop
+            rst.Close()
+        End If
+
+        If strMeses = "" Then Return ""
+        Return "Existem ressarcimentos não enviados no(s) mês(es): " & strMeses & "."
+    End Function
+
 End Class

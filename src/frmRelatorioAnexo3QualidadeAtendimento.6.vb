@@ -342,4 +342,76 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         MsgBox("Arquivo CSV gerado com sucesso!", MsgBoxStyle.Information, classPrincipal.pstrSistema)
     End Sub
 
+    ''' <summary>
+    ''' Starts a new workbook with the IASC header row, names the file and asks for the folder. Both
+    ''' IASC routines write from row 1 and save to pCaminhoCsv
+    ''' and pNomeArquivo.
+    ''' </summary>
+    Private Sub CriaCabecalhoCsvIASC()
+        exc_arq = New ExcelFile
+        exc_arq.Worksheets.Add("Plan1")
+
+        exc_arq.Worksheets("Plan1").Cells(0, 0).Value = "Código Empresa"
+        exc_arq.Worksheets("Plan1").Cells(0, 1).Value = "Ano"
+        exc_arq.Worksheets("Plan1").Cells(0, 2).Value = "Mes"
+        exc_arq.Worksheets("Plan1").Cells(0, 3).Value = "Municipio"
+        exc_arq.Worksheets("Plan1").Cells(0, 4).Value = "IBGE"
+        exc_arq.Worksheets("Plan1").Cells(0, 5).Value = "Intervalo"
+        exc_arq.Worksheets("Plan1").Cells(0, 6).Value = "Quantidade"
+        exc_arq.Worksheets("Plan1").Cells(0, 7).Value = "Prazo Médio"
+        exc_arq.Worksheets("Plan1").Cells(0, 8).Value = "Quantidade Fora do Prazo"
+        exc_arq.Worksheets("Plan1").Cells(0, 9).Value = "Valor"
+
+        ' The period goes into the name only when chk_IASC is checked; otherwise the server time
+        ' names the file.
+        If chk_IASC.Checked Then
+            pNomeArquivo = "IASC-ANEXOIII_" & Format(dtp_IASC_MesAno_Ini.Value.Date, "yyyyMM") & "_" & Format(dtp_IASC_MesAno_Fim.Value.Date, "yyyyMM") & ".csv"
+        Else
+            pNomeArquivo = "IASC-ANEXOIII_" & Format(classPrincipal.GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"
+        End If
+
+        sfd.ShowDialog()
+        pCaminhoCsv = sfd.SelectedPath
+    End Sub
+
+    ''' <summary>
+    ''' Without the IASC period, writes the month of dtpMesAno as the grid shows it: one CSV row per
+    ''' line of the chosen model, in report order. Pesquisar must have totalled the month first.
+    ''' </summary>
+    Private Sub IASC_VELHO()
+        Dim lostrCodigo As String = classPrincipal.GetConfig("aneel.codigo_distribuidora", "0000", "", "")
+        Dim lostrNomeCidade As String = classPrincipal.GetValorCampoTabela("cidade", "empresa", "id_empresa = " & classPrincipal.intIdEmpresa, "", True, "").ToString.ToUpper
+        Dim lostrCodigoCidade As String = classPrincipal.GetValorCampoTabela("cod_cidade", "empresa", "id_empresa = " & classPrincipal.intIdEmpresa, "", True, "")
+        Dim rsLinhas As ADODB.Recordset
+
+        If IsNumeric(lostrCodigo) Then lostrCodigo = Convert.ToInt64(lostrCodigo).ToString
+
+        CriaCabecalhoCsvIASC()
+        pintLinha = 1
+
+        rsLinhas = classMySQL.ExecutarParametros("SELECT `ordem`, `quantidade`, `prazo_medio`, `quantidade_maior`, `valor` FROM `tmp_relatorio_atendimento` WHERE `id_modelo` = ? ORDER BY `ordem`", IIf(chkModAneel.Checked, 1, 414))
+        Do While Not rsLinhas.EOF
+            With exc_arq.Worksheets("Plan1")
+                .Cells(pintLinha, 0).Value = lostrCodigo
+                .Cells(pintLinha, 1).Value = dtpMesAno.Value.Year
+                .Cells(pintLinha, 2).Value = dtpMesAno.Value.Month
+                .Cells(pintLinha, 3).Value = lostrNomeCidade
+                .Cells(pintLinha, 4).Value = lostrCodigoCidade
+                .Cells(pintLinha, 5).Value = rsLinhas.Fields("ordem").Value
+                .Cells(pintLinha, 6).Value = IIf(IsDBNull(rsLinhas.Fields("quantidade").Value), 0, rsLinhas.Fields("quantidade").Value)
+                .Cells(pintLinha, 7).Value = Format(IIf(IsDBNull(rsLinhas.Fields("prazo_medio").Value), 0, rsLinhas.Fields("prazo_medio").Value), "#,##0.00")
+                .Cells(pintLinha, 8).Value = IIf(IsDBNull(rsLinhas.Fields("quantidade_maior").Value), 0, rsLinhas.Fields("quantidade_maior").Value)
+                .Cells(pintLinha, 9).Value = Format(IIf(IsDBNull(rsLinhas.Fields("valor").Value), 0, rsLinhas.Fields("valor").Value), "#,##0.00")
+            End With
+            pintLinha += 1
+            rsLinhas.MoveNext()
+        Loop
+        rsLinhas.Close()
+
+        exc_arq.SaveCsv(pCaminhoCsv & "\" & pNomeArquivo, CsvType.SemicolonDelimited)
+        File.WriteAllText(pCaminhoCsv & "\" & pNomeArquivo, File.ReadAllText(pCaminhoCsv & "\" & pNomeArquivo), System.Text.Encoding.UTF8)
+
+        MsgBox("Arquivo CSV gerado com sucesso!", MsgBoxStyle.Information, classPrincipal.pstrSistema)
+    End Sub
+
 End Class

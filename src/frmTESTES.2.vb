@@ -16,7 +16,7 @@ Partial Public Class frmTestes
             End If
         Else
             ' This routine takes the period as yyyyMM, not MM/yyyy.
-            Call ImprimirFaturaGrupoB(20, "201206", False)
+            Call modImpressaoFatD.ImprimirFaturaGrupoB(0, 20, "201206", Me)
         End If
 
     End Sub

@@ -20,7 +20,7 @@ Partial Public Class frmTestes
         ' invoice is printed through the Else branch.
         If Utilizar_fatwin = "S" Then
         Else
-            ImprimirFaturaGrupoB(20, "201206", False)
+            modImpressaoFatD.ImprimirFaturaGrupoB(0, 20, "201206", Me)
         End If
     End Sub
 

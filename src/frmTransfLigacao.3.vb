@@ -442,4 +442,108 @@ Partial Public Class frmTransfLigacao
         Relatorio.UI.modImpressao.ImprimirTranseferenciaTitularidade(txtProtocolo.Text, Me)
     End Sub
 
+    Private Sub CarregaComboConjunto()
+        Dim rst As New ADODB.Recordset
+
+        cmbConjunto.Items.Clear()
+        If classMySQL.Consultar("SELECT `codigo` FROM `conjunto` ORDER BY `codigo`", rst, True, True) Then
+            Do While Not rst.EOF
+                cmbConjunto.Items.Add(rst.Fields("codigo").Value.ToString)
+                rst.MoveNext()
+            Loop
+        End If
+    End Sub
+
+    Private Sub CarregaComboTensao()
+        Dim rst As New ADODB.Recordset
+
+        cmbTensao.Items.Clear()
+        If classMySQL.Consultar("SELECT `tensao` FROM `tensao` ORDER BY `tensao`", rst, True, True) Then
+            Do While Not rst.EOF
+                cmbTensao.Items.Add(rst.Fields("tensao").Value.ToString)
+                rst.MoveNext()
+            Loop
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Fills the delivery address from logra_rua, as LocalizarEndereco does for the unit's address.
+    ''' </summary>
+    Sub LocalizarEnderecoEntrega(pId As Integer)
+        Dim RS As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT * FROM `logra_rua` WHERE `id` = ?", pId)
+
+        If Not RS.EOF Then
+            txtCodigoEnderecoEntrega.Text = pId
+            txtEnderecoEntrega.Text = RS.Fields("descricao").Value.ToString
+            txtCepEntrega.Text = RS.Fields("cep").Value.ToString
+            txtBairroEntrega.Text = RS.Fields("descricao_bairro").Value.ToString
+            txtDistritoEntrega.Text = RS.Fields("descricao_distrito").Value.ToString
+            txtMunicipioEntrega.Text = RS.Fields("descricao_municipio").Value.ToString
+            txtUFentrega.Text = RS.Fields("descricao_uf").Value.ToString
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the current holder's units that have debts, with the same rule as
+    ''' GetDividaAtivaConsumidor: open and overdue, or paid back by a returned or legal charge.
+    ''' </summary>
+    Private Sub LocalizarUCsComDivida()
+        Dim RS As ADODB.Recordset
+        Dim item As ListViewItem
+        Dim dblTotal As Double = 0
+
+        lvDivida.Items.Clear()
+        RS = classMySQL.ExecutarParametros("SELECT `uc`.`id`, `uc`.`zlc`, `uc`.`rota`, `uc`.`sequencia`, `uc`.`id_classe`, `uc`.`situacao`, `uc`.`endereco`, COUNT(*) `qtde`, SUM(`nf`.`valortot`) `total` " &
+                                           "FROM `uc` INNER JOIN `" & classPrincipal.strBD_FatWin & "`.`nf` ON `nf`.`unid_id` = `uc`.`unid_id_fatwin` AND `nf`.`cons_id` = `uc`.`id_consumidor` " &
+                                           "WHERE `uc`.`id_consumidor` = ? AND ((`nf`.`flgst` = '' AND `nf`.`datavenc` < CURDATE()) OR (`nf`.`flgst` IN ('R', 'J') AND `nf`.`datapag` <> '0000-00-00')) " &
+                                           "GROUP BY `uc`.`id` ORDER BY `uc`.`id`", txtCodConsAtual.Text)
+        Do While Not RS.EOF
+            item = lvDivida.Items.Add(RS.Fields("id").Value.ToString)
+            item.SubItems.Add(RS.Fields("zlc").Value.ToString)
+            item.SubItems.Add(RS.Fields("rota").Value.ToString)
+            item.SubItems.Add(RS.Fields("sequencia").Value.ToString)
+            item.SubItems.Add(RS.Fields("id_classe").Value.ToString)
+            item.SubItems.Add(RS.Fields("situacao").Value.ToString)
+            item.SubItems.Add(RS.Fields("endereco").Value.ToString)
+            item.SubItems.Add(RS.Fields("qtde").Value.ToString)
+            item.SubItems.Add(Format(RS.Fields("total").Value, "#,##0.00"))
+            dblTotal += RS.Fields("total").Value
+            RS.MoveNext()
+        Loop
+        txtQtdeDivida.Text = lvDivida.Items.Count
+        txtValorDivida.Text = Format(dblTotal, "#,##0.00")
+    End Sub
+
+    ''' <summary>
+    ''' Passes the unit to the new holder under this protocol: opens and concludes the service order,
+    ''' keeps the former holder in its history, audits the uc row before and after the change and
+    ''' records the transfer in uc_transf, where Pesquisar finds it.
+    ''' </summary>
+    Private Sub Salvar()
+        Dim subProtocolo As Integer
+
+        If Not IsNumeric(txtCodUC.Text) Or Not IsNumeric(txtCodConsNovo.Text) Then
+            MsgBox("Informe a unidade consumidora e o novo titular!", vbExclamation)
+            Exit Sub
+        End If
+        If MsgBox("Deseja salvar os dados?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
+
+        InserirRegistro(protocolo, codigoClassificacaoComercial, "F", 0, 0, "", 0, "", 0, "", "")
+        subProtocolo = AbrirOS(protocolo, txtCodConsNovo.Text, codigoClassificacaoComercial, txtNomeConsNovo.Text, txtMotivo.Text, txtCodUC.Text, "", 0, "", 0, "", 0, 0, usuario.id_posto_atendimento, usuario.ds_posto_atendimento, "")
+        GravarHistoricoOs("Titular anterior: " & txtCodConsAtual.Text & " - " & txtNomeConsAtual.Text & "  " & txtMotivo.Text, txtCodUC.Text, txtCodConsNovo.Text, 0, protocolo, subProtocolo, "0")
+        SalvarAuditoria("uc", txtCodUC.Text, "O", protocolo, subProtocolo, codigoClassificacaoComercial, "")
+
+        classMySQL.ExecutarParametros("UPDATE `uc` SET `id_consumidor` = ?, `nome` = ?, `cpf_cnpj` = ?, `rg` = ?, `telefone` = ?, `fax` = ?, `celular` = ?, `dia_vencimento` = ?, `id_banco` = ?, " &
+                                      "`id_endereco_entrega` = ?, `endereco_entrega` = ?, `numero_entrega` = ?, `complemento_entrega` = ?, `bairro_entrega` = ?, `distrito_entrega` = ?, `cidade_entrega` = ?, `uf_entrega` = ?, `cep_entrega` = ? WHERE `id` = ?",
+                                      txtCodConsNovo.Text, txtNomeConsNovo.Text, txtCPFConsNovo.Text, txtRgConsNovo.Text, txtTelefone.Text, txtFax.Text, txtCelular.Text, cmbDiaVencimento.Text, Val(Strings.Left(cmbBanco.Text, 5)),
+                                      Val(txtCodigoEnderecoEntrega.Text), txtEnderecoEntrega.Text, txtNumeroEntrega.Text, txtComplementoEntrega.Text, txtBairroEntrega.Text, txtDistritoEntrega.Text, txtMunicipioEntrega.Text, txtUFentrega.Text, txtCepEntrega.Text, txtCodUC.Text)
+        classMySQL.ExecutarParametros("INSERT INTO `uc_transf` (`protocolo`, `id_uc`, `nome`, `id_consumidor`, `tipo_reg`) VALUES (?, ?, ?, ?, 'D')",
+                                      protocolo, txtCodUC.Text, txtNomeConsNovo.Text, txtCodConsNovo.Text)
+
+        SalvarAuditoria("uc", txtCodUC.Text, "U", protocolo, subProtocolo, codigoClassificacaoComercial, "")
+        ConcluirOS(protocolo, "Concluída", "Aprovada", subProtocolo)
+        txtProtocolo.Text = protocolo
+        MsgBox("Transferência de titularidade salva!", vbInformation)
+    End Sub
+
 End Class

@@ -1125,4 +1125,54 @@ Module modFatwin
     End Function
 
 
+    ''' <summary>
+    ''' Fills the combo with the due days of `dia_vencimento`, as plain numbers, since the screens
+    ''' write the chosen text into uc.dia_vencimento unquoted.
+    ''' </summary>
+    Public Sub CarregaVencimento(ByVal cmb As ComboBox, ByVal pSelecionarPrimeiro As Boolean)
+        Dim rst As New ADODB.Recordset
+
+        cmb.Items.Clear()
+        If classMySQL.Consultar("SELECT `dia` FROM `dia_vencimento` ORDER BY `dia`", rst, True, True) Then
+            Do While Not rst.EOF
+                cmb.Items.Add(rst.Fields("dia").Value.ToString)
+                rst.MoveNext()
+            Loop
+        End If
+        cmb.SelectedIndex = IIf(pSelecionarPrimeiro And cmb.Items.Count > 0, 0, -1)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the combo with the consumer classes as "0007 - Descrição", the form the screens look
+    ''' them up by.
+    ''' </summary>
+    Public Sub CarregaComboClasse(ByVal cmb As ComboBox, ByVal pSelecionarPrimeiro As Boolean)
+        Dim rst As New ADODB.Recordset
+
+        cmb.Items.Clear()
+        If classMySQL.Consultar("SELECT `id`, `descricao` FROM `classe` ORDER BY `id`", rst, True, True) Then
+            Do While Not rst.EOF
+                cmb.Items.Add(Format(rst.Fields("id").Value, "0000") & " - " & rst.Fields("descricao").Value.ToString)
+                rst.MoveNext()
+            Loop
+        End If
+        cmb.SelectedIndex = IIf(pSelecionarPrimeiro And cmb.Items.Count > 0, 0, -1)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the combo with the banks. Mode "C" shows the code too, as "00033 - Descrição", the form
+    ''' the screens look them up by; any other mode shows the description alone.
+    ''' </summary>
+    Public Sub CarregaBanco(ByVal cmb As ComboBox, ByVal pModo As String)
+        Dim rst As New ADODB.Recordset
+
+        cmb.Items.Clear()
+        If classMySQL.Consultar("SELECT `id`, `descricao` FROM `" & classPrincipal.strBD_MelreLia & "`.`banco` ORDER BY `descricao`", rst, True, True) Then
+            Do While Not rst.EOF
+                cmb.Items.Add(IIf(pModo = "C", Format(rst.Fields("id").Value, "00000") & " - ", "") & rst.Fields("descricao").Value.ToString)
+                rst.MoveNext()
+            Loop
+        End If
+    End Sub
+
 End Module

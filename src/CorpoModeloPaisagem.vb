@@ -1,0 +1,3 @@
+Public Class CorpoModeloPaisagem
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

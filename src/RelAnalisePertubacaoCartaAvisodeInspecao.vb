@@ -1,0 +1,3 @@
+Public Class RelAnalisePertubacaoCartaAvisodeInspecao
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -1,0 +1,3 @@
+Public Class RelAnalisePertubacaoCartaImprocedencia
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -1,0 +1,3 @@
+Public Class RelAnalisePertubacaoCartaInstrucoesConsumidor
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -1,0 +1,3 @@
+Public Class RelAnalisePertubacaoCartaLaudoTecnico
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -1,0 +1,3 @@
+Public Class RelTermoAdesaoRecebimentoDocumentoMeioEletronico
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -1,0 +1,3 @@
+Public Class RelTermoLGPD
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -1,0 +1,3 @@
+Public Class RelUCsCortadas
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -1,0 +1,6 @@
+' Placeholder: part G writes this screen.
+Public Class frmOrdemServicoConsMovto
+    Inherits System.Windows.Forms.Form
+    Public Sub New(ByVal pProtocolo As Long, ByVal pSubProtocolo As Integer)
+    End Sub
+End Class

@@ -1,0 +1,6 @@
+' Placeholder: part H writes this screen.
+Public Class frmReclamacaoConclusao
+    Inherits System.Windows.Forms.Form
+    Public Sub New(ByVal pProtocolo As Long, ByVal pSubProtocolo As Integer)
+    End Sub
+End Class
