@@ -9,6 +9,130 @@ Partial Public Class frmOrdemServicoConclusao
     Return Replace(Replace(valor, "\", "\\"), "'", "''")
   End Function
 
+  Public Sub New(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer, ByVal pSeccs As String)
+    InitializeComponent()
+
+    protocolo = pProtocolo
+    sub_protocolo = pSubProtocolo
+    sSeccs = pSeccs
+  End Sub
+
+  Private Sub frmOrdemServicoConclusao_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    LocalizarOS(protocolo, sub_protocolo)
+    ListarHistorico()
+    dtpConclusao.Value = BuscaUltimaDesalocacaoOS(protocolo, sub_protocolo)
+
+    ' OS vinculadas: as da lista de protocolos do seccionador (sSeccs, ex. "( '1', '2' )") com a
+    ' mesma classificação, ainda não concluídas. As colunas 1 e 3 levam protocolo e sub-protocolo.
+    lvOS.Items.Clear()
+    For Each id As String In Replace(Replace(Replace(sSeccs & "", "(", ""), ")", ""), "'", "").Split(",")
+      If id.Trim <> "" Then
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `id`, `id_sub`, `descr_class_comercial` FROM `os` WHERE `id` = ? AND `id_class_comercial` = ? AND `status` <> 'Concluída'", id.Trim, txtCodigoComercial.Text)
+        Do While Not rs.EOF
+          With lvOS.Items.Add(rs.Fields("id").Value.ToString)
+            .SubItems.Add(rs.Fields("id").Value.ToString)
+            .SubItems.Add(rs.Fields("descr_class_comercial").Value.ToString)
+            .SubItems.Add(rs.Fields("id_sub").Value.ToString)
+          End With
+          rs.MoveNext()
+        Loop
+      End If
+    Next
+    bConcluirTodos = lvOS.Items.Count > 1
+    conclui_agrupamento = Not classMySQL.ExecutarParametros("SELECT `id` FROM `ordem_servico_agrupamento` WHERE `protocolo_mae` = ? AND `sub_mae` = ?", protocolo, sub_protocolo).EOF
+  End Sub
+
+  Private Sub btFechar_Click(sender As System.Object, e As System.EventArgs) Handles btFechar.Click
+    Me.Close()
+  End Sub
+
+  ''' <summary>
+  ''' Preenche o cabeçalho com a OS pId-pIdSub; sem linha, os campos ficam como estão.
+  ''' </summary>
+  Private Sub LocalizarOS(ByVal pId As String, ByVal pIdSub As Integer)
+    Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `data`, `id_class_comercial`, `descr_class_comercial`, `solicitante`, `descricao_motivo`, `prazo`, `ti`, `id_uc`, `id_reclamante`, `nome`, `historico` FROM `os` WHERE `id` = ? AND `id_sub` = ?", pId, pIdSub)
+
+    If Not rs.EOF Then
+      txtCodigo.Text = pId
+      txtSubCodigo.Text = pIdSub
+      txtDataSolicitacao.Text = Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm:ss")
+      txtCodigoComercial.Text = rs.Fields("id_class_comercial").Value & ""
+      txtDescrCodComercial.Text = rs.Fields("descr_class_comercial").Value.ToString
+      txtNomeSolicitante.Text = rs.Fields("solicitante").Value.ToString
+      txtMotivo.Text = rs.Fields("descricao_motivo").Value.ToString
+      If Not IsDBNull(rs.Fields("id_uc").Value) Then
+        lblVar.Text = "Código UC:"
+        txtCodigoVar.Text = rs.Fields("id_uc").Value
+      Else
+        lblVar.Text = "Cód Recl.:"
+        txtCodigoVar.Text = rs.Fields("id_reclamante").Value.ToString
+      End If
+      txtDescricaoVar.Text = rs.Fields("nome").Value.ToString
+      txtTI.Text = rs.Fields("ti").Value.ToString
+      txtPrazo.Text = rs.Fields("prazo").Value & ""
+      txtHistorico.Text = rs.Fields("historico").Value.ToString
+      If Val(txtPrazo.Text) > 0 Then
+        txtDataVencto.Text = Format(CDate(rs.Fields("data").Value).AddDays(Val(txtPrazo.Text)), "dd/MM/yyyy")
+      Else
+        txtDataVencto.Text = "<Sem prazo>"
+      End If
+    End If
+  End Sub
+
+  Private Sub ListarHistorico()
+    Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `data`, `historico` FROM `os_historico` WHERE `id_atendimento` = ? ORDER BY `data` DESC", txtCodigo.Text)
+
+    lvHistorico.Items.Clear()
+    Do While Not rs.EOF
+      With lvHistorico.Items.Add(Format(rs.Fields("data").Value, "dd/MM/yyyy"))
+        .SubItems.Add(Format(rs.Fields("data").Value, "HH:mm:ss"))
+        .SubItems.Add(rs.Fields("historico").Value.ToString)
+      End With
+      rs.MoveNext()
+    Loop
+  End Sub
+
+  ''' <summary>
+  ''' Conclui a OS protocolo-sub_protocolo na data de dtpConclusao, aprovada ou reprovada, e grava o
+  ''' histórico e a linha de os_conclusao. Pública: frmOrdemServicoConclusaoMotivoReprovacao a chama
+  ''' pelo nome.
+  ''' </summary>
+  Public Sub ConcluirOs(ByVal aprovada As Boolean)
+    Dim strData As String = Format(dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss")
+    Dim strStatusSub As String = IIf(aprovada, "Aprovada", "Reprovada")
+
+    classMySQL.ExecutarParametros("UPDATE `os` SET `data_conclusao` = ?, `data_reprovacao` = IF(? = 'Reprovada', `data_conclusao`, `data_reprovacao`), `status` = 'Concluída', `status_sub` = ? WHERE `id` = ? AND `id_sub` = ?",
+                                  strData, strStatusSub, strStatusSub, protocolo, sub_protocolo)
+
+    Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `id_uc`, `id_consumidor`, `id_reclamante`, `uc_nova_ligacao` FROM `os` WHERE `id` = ? AND `id_sub` = ?", protocolo, sub_protocolo)
+    Dim uc As Integer = Val(rs.Fields("id_uc").Value & "")
+    Dim consumidor As Integer = Val(rs.Fields("id_consumidor").Value & "")
+    Dim reclamante As Integer = Val(rs.Fields("id_reclamante").Value & "")
+    Dim nova_ligacao As String = Val(rs.Fields("uc_nova_ligacao").Value & "")
+
+    classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": CONCLUÍDA " & IIf(aprovada, "C/ APROVAÇÃO", "C/ REPROVAÇÃO"), uc, consumidor, reclamante, protocolo, sub_protocolo, nova_ligacao)
+    If txtOBS.Text.Length > 0 Then
+      classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": " & txtOBS.Text, uc, consumidor, reclamante, protocolo, sub_protocolo, nova_ligacao)
+    End If
+
+    classMySQL.ExecutarParametros("INSERT INTO `os_conclusao` (`id`, `id_sub`, `data`, `id_class_comercial`, `descr_class_comercial`, `historico`, `justificativa`, `procedente`, `data_hora_usuario`, `medidor_lacre_caixa`, `medidor_lacre`, `medidor_outros_lacres`, `id_usuario`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                                  protocolo, sub_protocolo, strData, txtCodigoComercial.Text, txtDescrCodComercial.Text, txtOBS.Text, txtJustificativa.Text, IIf(aprovada, 1, 0), strData, txtLacreCaixa.Text, txtLacreMedidor.Text, txtLacreOutros.Text, classPrincipal.usuario.id)
+  End Sub
+
+  ''' <summary>
+  ''' Grava a origem, o tipo, a causa e o detalhe (DEC/FEC) e o motivo da manobra informados, que
+  ''' frmExportacaoManobras lê de os_conclusao_dec_fec e os_motivo_causas.
+  ''' </summary>
+  Private Sub sConcluiManobra(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer)
+    If TxtCodigoOrigem.Text <> "" Then
+      classMySQL.ExecutarParametros("INSERT INTO `os_conclusao_dec_fec` (`protocolo`, `sub_protocolo`, `id_dec_fec_origem`, `nome_dec_fec_origem`, `id_dec_fec_tipo`, `nome_dec_fec_tipo`, `id_dec_fec_causa`, `nome_dec_fec_causa`, `id_dec_fec_detalhe`, `nome_dec_fec_detalhe`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                                    pProtocolo, pSubProtocolo, TxtCodigoOrigem.Text, TxtDescricaoOrigem.Text, IIf(TxtCodigoTipo.Text = "", Nothing, TxtCodigoTipo.Text), TxtDescricaoTipo.Text, IIf(TxtCodigoCausa.Text = "", Nothing, TxtCodigoCausa.Text), TxtDescricaoCausa.Text, IIf(TxtCodigoDetalhe.Text = "", Nothing, TxtCodigoDetalhe.Text), TxtDescricaoDetalhe.Text)
+    End If
+    If TxtCodigoMotivoCausas.Text <> "" Then
+      classMySQL.ExecutarParametros("INSERT INTO `os_motivo_causas` (`protocolo`, `sub_protocolo`, `id_motivo`, `descricao_motivo`) VALUES (?, ?, ?, ?)", pProtocolo, pSubProtocolo, TxtCodigoMotivoCausas.Text, TxtDescricaoMotivoCausas.Text)
+    End If
+  End Sub
+
 #Region "Concluir"
   Private Sub btConcluir_Click(sender As System.Object, e As System.EventArgs) Handles btConcluir.Click
 

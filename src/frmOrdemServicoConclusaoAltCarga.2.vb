@@ -5,7 +5,90 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub frmOrdemServicoConclusao_Load(sender As Object, e As EventArgs)
+    Public Sub New(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer)
+        InitializeComponent()
+
+        protocolo = pProtocolo
+        sub_protocolo = pSubProtocolo
+    End Sub
+
+    ''' <summary>
+    ''' Preenche o cabeçalho com a OS pId-pIdSub, o tipo de fase do medidor instalado na UC e o ramal
+    ''' da UC; sem linha, os campos ficam como estão.
+    ''' </summary>
+    Private Sub LocalizarOS(ByVal pId As String, ByVal pIdSub As Integer)
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `os`.`data`, `os`.`id_class_comercial`, `os`.`descr_class_comercial`, `os`.`solicitante`, `os`.`descricao_motivo`, `os`.`prazo`, `os`.`ti`, `os`.`id_uc`, `os`.`id_reclamante`, `os`.`nome`, `os`.`historico`, `uc`.`id_ramal`, " &
+                                                                  "(SELECT `descricao_tipo_fase` FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `medidor`.`id` = `uc`.`id_medidor`) AS `descricao_tipo_fase` " &
+                                                                  "FROM `os` LEFT JOIN `uc` ON `uc`.`id` = `os`.`id_uc` WHERE `os`.`id` = ? AND `os`.`id_sub` = ?", pId, pIdSub)
+
+        If Not rs.EOF Then
+            txtCodigo.Text = pId
+            txtSubCodigo.Text = pIdSub
+            txtDataSolicitacao.Text = Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm:ss")
+            txtCodigoComercial.Text = rs.Fields("id_class_comercial").Value & ""
+            txtDescrCodComercial.Text = rs.Fields("descr_class_comercial").Value.ToString
+            txtNomeSolicitante.Text = rs.Fields("solicitante").Value.ToString
+            txtMotivo.Text = rs.Fields("descricao_motivo").Value.ToString
+            If Not IsDBNull(rs.Fields("id_uc").Value) Then
+                lblVar.Text = "Código UC:"
+                txtCodigoVar.Text = rs.Fields("id_uc").Value
+            Else
+                lblVar.Text = "Cód Recl.:"
+                txtCodigoVar.Text = rs.Fields("id_reclamante").Value.ToString
+            End If
+            txtDescricaoVar.Text = rs.Fields("nome").Value.ToString
+            txtTI.Text = rs.Fields("ti").Value.ToString
+            txtPrazo.Text = rs.Fields("prazo").Value & ""
+            txtHistorico.Text = rs.Fields("historico").Value.ToString
+            If Val(txtPrazo.Text) > 0 Then
+                txtDataVencto.Text = Format(CDate(rs.Fields("data").Value).AddDays(Val(txtPrazo.Text)), "dd/MM/yyyy")
+            Else
+                txtDataVencto.Text = "<Sem prazo>"
+            End If
+            txtDescricao_Tipo_Fase.Text = rs.Fields("descricao_tipo_fase").Value.ToString
+            If Val(rs.Fields("id_ramal").Value & "") > 0 Then LocalizarRamal(rs.Fields("id_ramal").Value)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Conclui a OS na data de dtpConclusao. Reprovada, grava o motivo em os_reprovacao; aprovada,
+    ''' grava na UC a fase, as fases de ligação e, quando marcados, o novo medidor e o novo ramal.
+    ''' </summary>
+    Private Sub ConcluirOs(ByVal aprovada As Boolean, ByVal motivo As String)
+        Dim strData As String = Format(dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss")
+        Dim strStatusSub As String = IIf(aprovada, "Aprovada", "Reprovada")
+
+        classMySQL.ExecutarParametros("UPDATE `os` SET `data_conclusao` = ?, `data_reprovacao` = IF(? = 'Reprovada', `data_conclusao`, `data_reprovacao`), `status` = 'Concluída', `status_sub` = ? WHERE `id` = ? AND `id_sub` = ?",
+                                      strData, strStatusSub, strStatusSub, protocolo, sub_protocolo)
+        If Not aprovada Then
+            classMySQL.ExecutarParametros("INSERT INTO `os_reprovacao` (`protocolo`, `sub_protocolo`, `motivo`, `data_hora`, `data_hora_usuario`, `id_usuario`) VALUES (?, ?, ?, ?, ?, ?)", protocolo, sub_protocolo, motivo, strData, strData, classPrincipal.usuario.id)
+        End If
+
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `id_uc`, `id_consumidor`, `id_reclamante`, `uc_nova_ligacao` FROM `os` WHERE `id` = ? AND `id_sub` = ?", protocolo, sub_protocolo)
+        Dim uc As Integer = Val(rs.Fields("id_uc").Value & "")
+        Dim consumidor As Integer = Val(rs.Fields("id_consumidor").Value & "")
+        Dim reclamante As Integer = Val(rs.Fields("id_reclamante").Value & "")
+        Dim nova_ligacao As String = Val(rs.Fields("uc_nova_ligacao").Value & "")
+
+        classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": CONCLUÍDA " & IIf(aprovada, "C/ APROVAÇÃO", "C/ REPROVAÇÃO: " & motivo), uc, consumidor, reclamante, protocolo, sub_protocolo, nova_ligacao)
+        If txtOBS.Text.Length > 0 Then
+            classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": " & txtOBS.Text, uc, consumidor, reclamante, protocolo, sub_protocolo, nova_ligacao)
+        End If
+
+        classMySQL.ExecutarParametros("INSERT INTO `os_conclusao` (`id`, `id_sub`, `data`, `id_class_comercial`, `descr_class_comercial`, `historico`, `justificativa`, `procedente`, `data_hora_usuario`, `medidor_lacre_caixa`, `medidor_lacre`, `medidor_outros_lacres`, `id_usuario`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                                      protocolo, sub_protocolo, strData, txtCodigoComercial.Text, txtDescrCodComercial.Text, txtOBS.Text, txtJustificativa.Text, IIf(aprovada, 1, 0), strData, txtLacreCaixa.Text, txtLacreMedidor.Text, txtOutrosLacres.Text, classPrincipal.usuario.id)
+
+        If aprovada And uc > 0 Then
+            ' tipo_fase da UC é M, B ou T (Monofásico, Bifásico, Trifásico)
+            classMySQL.ExecutarParametros("UPDATE `uc` SET `tipo_fase` = ?, `fase_ligacao` = ? WHERE `id` = ?", Strings.Left(cmbFaseUC.Text, 1), IIf(chkFaseA.Checked, "A", "") & IIf(chkFaseB.Checked, "B", "") & IIf(chkFaseC.Checked, "C", "") & IIf(chkFaseN.Checked, "N", ""), uc)
+            If chkTrocaMedidor.Checked Then classMySQL.ExecutarParametros("UPDATE `uc` SET `id_medidor` = ? WHERE `id` = ?", txtCodigoMedidor.Text, uc)
+            If chkRetiradaRamal.Checked Then classMySQL.ExecutarParametros("UPDATE `uc` SET `id_ramal` = ? WHERE `id` = ?", txtCodigoRamal.Text, uc)
+        End If
+
+        Me.Close()
+    End Sub
+
+    Private Sub frmOrdemServicoConclusao_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'Efetuar carga de tabelas estáticas
         classPrincipal.CarregaTabelaComboBox(cmbDisjuntor, "disjuntor", "id", "descricao", "`ativo` = 1", "descricao", "ASC", classPrincipal.strBD_Medicao, False)

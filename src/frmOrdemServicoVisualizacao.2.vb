@@ -54,6 +54,48 @@ Partial Public Class frmOrdemServicoVisualizacao
         Me.LocalizarSolicitacao()
     End Sub
 
+    ''' <summary>
+    ''' Preenche a tela com a OS os_id-os_id_sub e o seu histórico, e guarda a UC, o consumidor e se a
+    ''' UC é de nova ligação, que as impressões usam.
+    ''' </summary>
+    Private Sub LocalizarSolicitacao()
+        Dim rs As ADODB.Recordset = Modulos.classMySQL.ExecutarParametros("SELECT * FROM `os` WHERE `id` = ? AND `id_sub` = ?", os_id, os_id_sub)
+
+        If Not rs.EOF Then
+            txtProtocolo.Text = os_id
+            txtSubProtocolo.Text = os_id_sub
+            txtDescrSolicitacao.Text = rs.Fields("id_class_comercial").Value & " - " & rs.Fields("descr_class_comercial").Value.ToString
+            txtMotivo.Text = rs.Fields("descricao_motivo").Value.ToString
+            txtHistorico.Text = rs.Fields("historico").Value.ToString
+            txtPrazo.Text = rs.Fields("prazo").Value.ToString
+            txtSolicitante.Text = rs.Fields("solicitante").Value.ToString
+            txtStatus.Text = rs.Fields("status").Value.ToString & IIf(IsDBNull(rs.Fields("status_sub").Value), "", " " & rs.Fields("status_sub").Value.ToString)
+            id_uc = Val(rs.Fields("id_uc").Value & "")
+            id_consumidor = Val(rs.Fields("id_consumidor").Value & "")
+            uc_nova_ligacao = Val(rs.Fields("uc_nova_ligacao").Value & "") = 1
+            ' Sem consumidor, a OS é de um reclamante
+            rbConsumidor.Checked = id_consumidor > 0
+            rbReclamante.Checked = id_consumidor = 0
+            txtCodigoReclamante.Text = IIf(id_consumidor > 0, id_consumidor, rs.Fields("id_reclamante").Value & "")
+            txtNomeReclamante.Text = rs.Fields("nome").Value.ToString
+            For Each par As Object() In New Object()() {New Object() {txtDataSolicitacao, "data"}, New Object() {txtDataAgendamento, "data_agendamento"}, New Object() {txtDataAlocacao, "data_atend_alocacao"},
+                                                         New Object() {txtDataChegada, "data_atend_chegada"}, New Object() {txtLocalizacao, "data_atend_localizacao"}, New Object() {txtDesalocacao, "data_atend_desalocacao"},
+                                                         New Object() {txtConclusao, "data_conclusao"}, New Object() {txtCancelamento, "data_cancelamento"}, New Object() {txtReprovacao, "data_reprovacao"}}
+                CType(par(0), TextBox).Text = IIf(IsDBNull(rs.Fields(par(1)).Value), "", Format(rs.Fields(par(1)).Value, "dd/MM/yyyy HH:mm:ss"))
+            Next
+        End If
+
+        rs = Modulos.classMySQL.ExecutarParametros("SELECT `data`, `historico` FROM `os_historico` WHERE `id_atendimento` = ? ORDER BY `data` DESC", os_id)
+        lvHistorico.Items.Clear()
+        Do Until rs.EOF
+            With lvHistorico.Items.Add(Format(rs.Fields("data").Value, "dd/MM/yyyy"))
+                .SubItems.Add(Format(rs.Fields("data").Value, "HH:mm:ss"))
+                .SubItems.Add(rs.Fields("historico").Value.ToString)
+            End With
+            rs.MoveNext()
+        Loop
+    End Sub
+
     Private Sub LocalizarMovtoVeiculo()
 
         Dim Sql As String = ""
