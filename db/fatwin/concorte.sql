@@ -1,0 +1,26 @@
+-- Invoices in the suspension (corte) process.
+CREATE TABLE IF NOT EXISTS `concorte` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `unid_id` BIGINT NULL DEFAULT 0,
+  `cons_id` BIGINT NULL DEFAULT 0,
+  `zona` VARCHAR(150) NULL,
+  `livro` VARCHAR(150) NULL,
+  `conta` VARCHAR(150) NULL,
+  `mesano` VARCHAR(150) NULL,
+  `numnf` BIGINT NULL DEFAULT 0,
+  `regnum` BIGINT NULL DEFAULT 0,
+  `valor` DECIMAL(14,2) NULL DEFAULT 0,
+  `datavenc` DATETIME NULL,
+  `dataprazo` DATETIME NULL,
+  `datareav` DATETIME NULL,
+  `prazoreav` VARCHAR(150) NULL,
+  `sit` VARCHAR(150) NULL,
+  `datapag` DATETIME NULL,
+  `codigo` VARCHAR(150) NULL,
+  `data_referencia` DATETIME NULL,
+  `data_referencia_faturamento` DATETIME NULL,
+  `id_parcela` BIGINT NULL DEFAULT 0,
+  `numero_parcela` BIGINT NULL DEFAULT 0,
+  `dt_cadastro` DATETIME NULL,
+  PRIMARY KEY (`id`)
+);

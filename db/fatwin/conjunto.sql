@@ -1,0 +1,7 @@
+-- Electrical sets (conjuntos) of the billing database.
+CREATE TABLE IF NOT EXISTS `conjunto` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `codigo` VARCHAR(150) NULL,
+  `descricao` VARCHAR(150) NULL,
+  PRIMARY KEY (`id`)
+);

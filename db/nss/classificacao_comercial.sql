@@ -1,0 +1,15 @@
+-- Commercial classification of attendances and service orders (codes such as 3001, 300201).
+CREATE TABLE IF NOT EXISTS `classificacao_comercial` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `descricao` VARCHAR(150) NULL,
+  `prazo_urbano` BIGINT NULL DEFAULT 0,
+  `prazo_rural` BIGINT NULL DEFAULT 0,
+  `prazo_uteis` BIGINT NULL DEFAULT 0,
+  `unidade` BIGINT NULL DEFAULT 0,
+  `id_setor` BIGINT NULL DEFAULT 0,
+  `ds_setor` VARCHAR(150) NULL,
+  `anexoi` VARCHAR(150) NULL,
+  `calc_der_fer` VARCHAR(150) NULL,
+  `ouvidoria` VARCHAR(150) NULL,
+  PRIMARY KEY (`id`)
+);

@@ -1,0 +1,12 @@
+-- Addresses: districts.
+CREATE TABLE IF NOT EXISTS `logra_distrito` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `descricao` VARCHAR(150) NULL,
+  `id_municipio` BIGINT NULL DEFAULT 0,
+  `descricao_municipio` VARCHAR(150) NULL,
+  `descricao_uf` VARCHAR(150) NULL,
+  `id_fatwin` BIGINT NULL DEFAULT 0,
+  `id_usuario` BIGINT NULL DEFAULT 0,
+  `data_hora_usuario` DATETIME NULL,
+  PRIMARY KEY (`id`)
+);

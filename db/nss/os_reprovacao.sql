@@ -1,0 +1,11 @@
+-- Service order reprovals.
+CREATE TABLE IF NOT EXISTS `os_reprovacao` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `protocolo` BIGINT NULL DEFAULT 0,
+  `sub_protocolo` BIGINT NULL DEFAULT 0,
+  `motivo` TEXT NULL,
+  `data_hora` DATETIME NULL,
+  `id_usuario` BIGINT NULL DEFAULT 0,
+  `data_hora_usuario` DATETIME NULL,
+  PRIMARY KEY (`id`)
+);

@@ -1,0 +1,12 @@
+-- Staff (colaboradores) who execute service orders.
+CREATE TABLE IF NOT EXISTS `colaborador` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `nome` VARCHAR(150) NULL,
+  `cargo` VARCHAR(150) NULL,
+  `email` VARCHAR(150) NULL,
+  `telefone` VARCHAR(150) NULL,
+  `situacao` VARCHAR(150) NULL,
+  `id_usuario` BIGINT NULL DEFAULT 0,
+  `data_hora_usuario` DATETIME NULL,
+  PRIMARY KEY (`id`)
+);
