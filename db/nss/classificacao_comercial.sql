@@ -1,6 +1,6 @@
 -- Commercial classification of attendances and service orders (codes such as 3001, 300201).
 CREATE TABLE IF NOT EXISTS `classificacao_comercial` (
-  `id` INT NOT NULL AUTO_INCREMENT,
+  `id` VARCHAR(20) NOT NULL,
   `descricao` VARCHAR(150) NULL,
   `prazo_urbano` BIGINT NULL DEFAULT 0,
   `prazo_rural` BIGINT NULL DEFAULT 0,
