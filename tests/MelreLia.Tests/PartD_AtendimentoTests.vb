@@ -39,6 +39,7 @@ Public Class PartD_AtendimentoTests
         classMySQL.Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` IN (SELECT * FROM (SELECT `protocolo` FROM `atendimento_comercial` WHERE `id_consumidor` IN (1001, 1002) OR `nome_reclamante` = 'RECLAMANTE PARTE D') `p`)")
         classMySQL.Executar("DELETE FROM `os_historico` WHERE `id_consumidor` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `os` WHERE `id_consumidor` IN (1001, 1002)")
+        classMySQL.Executar("DELETE FROM `registro_entrega` WHERE `id_uc` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `reclamante` WHERE `nome` = 'RECLAMANTE PARTE D'")
         classMySQL.Executar("DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.caminho.html'")
     End Sub
@@ -159,6 +160,22 @@ Public Class PartD_AtendimentoTests
         Assert.Equal(2, intMensagens)
         Assert.Equal("0", Valor("SELECT COUNT(*) FROM `os` WHERE `id_consumidor` = 1002"))
         frmAtend.btFinalizarAtendimento.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub RegistroDeEntregaPedeUnidadeECamposEListaAsEntregas()
+        Dim frmEntrega As New frmAtendimentoComercialRegistroEntrega
+        frmEntrega.Show()
+        frmEntrega.btSalvar.PerformClick()
+        frmEntrega.txtCodigoUc.Text = "1001"
+        frmEntrega.LocalizarUC(frmEntrega.txtCodigoUc.Text)
+        frmEntrega.txtDocumento.Text = "CARTA PARTE D"
+        frmEntrega.btSalvar.PerformClick()
+        Assert.Equal("2|0", intMensagens & "|" & Valor("SELECT COUNT(*) FROM `registro_entrega` WHERE `id_uc` = 1001"))
+        frmEntrega.txtRecebedor.Text = "JOAO"
+        frmEntrega.btSalvar.PerformClick()
+        Assert.Equal("CARTA PARTE D|JOAO", Valor("SELECT CONCAT(`documento`, '|', `recebedor`) FROM `registro_entrega` WHERE `id_uc` = 1001"))
+        Assert.Equal("MARIA TESTE PARTE D|1|", frmEntrega.txtNomeUc.Text & "|" & frmEntrega.lvEntregas.Items.Count & "|" & frmEntrega.txtDocumento.Text)
     End Sub
 
 End Class
