@@ -225,6 +225,7 @@ Partial Public Class frmAtendimentoComercial
         txtMunicipioC.Text = Campo(rs, "municipio")
         txtUfC.Text = Campo(rs, "uf")
         txtCepC.Text = Campo(rs, "cep")
+        txtNis.Text = Modulos.classPrincipal.GetValorCampoTabela("`nis`", "`consumidor_nis`", "`ativo` = 1 AND `id_consumidor` = " & pIdConsumidor, "", True, "")
         If pIdUc > 0 Then LocalizarUC(pIdUc)
         VerificarAvisos()
     End Sub
@@ -289,9 +290,11 @@ Partial Public Class frmAtendimentoComercial
         For Each txt As TextBoxBase In New TextBoxBase() {txtNomeConsumidor, txtCpfCnpjConsumidor, txtRgConsumidor, txtTelefone, txtCelular, txtEmail, txtNumeroC, txtComplementoC, txtCodigoEnderecoC}
             txt.ReadOnly = Not pEditar
         Next
-        txtCodigoEnderecoC.Visible = pEditar
-        btLocalizaEndereco.Visible = pEditar
-        btLimparFormEndereco.Visible = pEditar
+        ' Ficam sobre o começo do endereço, que fica atrás deles.
+        For Each ctl As Control In New Control() {txtCodigoEnderecoC, btLocalizaEndereco, btLimparFormEndereco}
+            ctl.Visible = pEditar
+            ctl.BringToFront()
+        Next
     End Sub
 
     ''' <summary>Retorno da pesquisa de logradouros: o endereço do reclamante.</summary>
@@ -461,6 +464,9 @@ Partial Public Class frmAtendimentoComercial
                 frmServico = New frmConveniosTaxasDiversos
             Case "30.12.10"
                 frmServico = New frmOrdemServicoAlterarDataVencto(protocolo, strCodigo, txtZlc.Text, idConsumidor, idUc, ti)
+            Case "30.12.03"
+                ControlarNis(strCodigo, DescricaoItem(sender))
+                Exit Sub
             Case Else
                 RegistrarServico(strCodigo, DescricaoItem(sender))
                 Exit Sub
@@ -472,6 +478,24 @@ Partial Public Class frmAtendimentoComercial
         ' Uma emergência na rede pode ser avisada por quem não tem unidade.
         If Not ValidarAtendimento(False) Then Exit Sub
         RegistrarServico(CodigoItem(sender), DescricaoItem(sender))
+    End Sub
+
+    ''' <summary>
+    ''' Controle NIS/BPC: com um benefício ativo, pergunta se ele deve ser desativado e pede o motivo
+    ''' (frmBeneficios_Motivo_Desativacao); sem benefício ativo, registra a solicitação.
+    ''' </summary>
+    Private Sub ControlarNis(ByVal pCodigo As String, ByVal pDescricao As String)
+        If txtNis.Text = "" Then
+            RegistrarServico(pCodigo, pDescricao)
+            Exit Sub
+        End If
+        If MsgBox("O consumidor possui o NIS/BPC " & txtNis.Text & " ativo. Deseja desativá-lo?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        Dim frmMotivo As New frmBeneficios_Motivo_Desativacao
+        If frmMotivo.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+        Modulos.classMySQL.ExecutarParametros("UPDATE `consumidor_nis` SET `ativo` = 0, `motivo_desativacao` = ?, `data_desativacao` = NOW(), `id_usuario` = ?, `data_hora_usuario` = NOW() WHERE `ativo` = 1 AND `id_consumidor` = ?",
+                                              frmMotivo.motivo, Modulos.classPrincipal.usuario.id, idConsumidor)
+        RegistrarServico(pCodigo, "Desativação do NIS/BPC " & txtNis.Text & ": " & frmMotivo.motivo)
+        txtNis.Clear()
     End Sub
 
     ''' <summary>Registra a ordem de serviço do item e informa o protocolo e o sub-protocolo dela.</summary>

@@ -14,6 +14,8 @@ Public Class PartD_AtendimentoTests
     ''' <summary>The message boxes shown so far; the button whose text starts with strResposta is pressed, else the box is closed.</summary>
     Private intMensagens As Integer = 0
     Private strResposta As String = ""
+    ''' <summary>The reason typed in the benefit deactivation dialog; after the first try it becomes a filled one.</summary>
+    Private strMotivo As String = " "
 
     Public Sub New()
         classMySQL.Executar("INSERT IGNORE INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `tipo_pessoa`, `consreg_fatwin`) VALUES (1001, 'MARIA TESTE PARTE D', '123.456.789-09', 'F', '1001'), (1002, 'JOSE SEM UNIDADE PARTE D', '98765432100', 'F', '1002')")
@@ -22,6 +24,11 @@ Public Class PartD_AtendimentoTests
         classMySQL.Executar("INSERT IGNORE INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `unid_id`, `cons_id`, `flgst`, `datavenc`) VALUES (1001, 1001, 1001, '', '2026-01-10')")
         AddHandler tmrMensagens.Tick, Sub()
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                              If TypeOf f Is frmBeneficios_Motivo_Desativacao AndAlso f.Visible Then
+                                                  CType(f, frmBeneficios_Motivo_Desativacao).txtMotivoDesativacao.Text = strMotivo
+                                                  strMotivo = "MUDOU DE ENDERECO"
+                                                  f.BeginInvoke(New Action(AddressOf CType(f, frmBeneficios_Motivo_Desativacao).btnConfirmar.PerformClick))
+                                              End If
                                               If f.GetType.Name <> "MessageBoxForm" Then Continue For
                                               intMensagens += 1
                                               Dim btResposta As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) strResposta <> "" AndAlso b.Text.Replace("&", "").StartsWith(strResposta))
@@ -39,6 +46,7 @@ Public Class PartD_AtendimentoTests
         classMySQL.Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` IN (SELECT * FROM (SELECT `protocolo` FROM `atendimento_comercial` WHERE `id_consumidor` IN (1001, 1002) OR `nome_reclamante` = 'RECLAMANTE PARTE D') `p`)")
         classMySQL.Executar("DELETE FROM `os_historico` WHERE `id_consumidor` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `os` WHERE `id_consumidor` IN (1001, 1002)")
+        classMySQL.Executar("DELETE FROM `consumidor_nis` WHERE `id_consumidor` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `registro_entrega` WHERE `id_uc` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `reclamante` WHERE `nome` = 'RECLAMANTE PARTE D'")
         classMySQL.Executar("DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.caminho.html'")
@@ -176,6 +184,20 @@ Public Class PartD_AtendimentoTests
         frmEntrega.btSalvar.PerformClick()
         Assert.Equal("CARTA PARTE D|JOAO", Valor("SELECT CONCAT(`documento`, '|', `recebedor`) FROM `registro_entrega` WHERE `id_uc` = 1001"))
         Assert.Equal("MARIA TESTE PARTE D|1|", frmEntrega.txtNomeUc.Text & "|" & frmEntrega.lvEntregas.Items.Count & "|" & frmEntrega.txtDocumento.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ControleNisDesativaOBeneficioComOMotivo()
+        classMySQL.Executar("INSERT INTO `consumidor_nis` (`id_consumidor`, `nis`, `ativo`) VALUES (1001, '12345678901', 1)")
+        Dim frmAtend As frmAtendimentoComercial = AbrirComConsumidor(1001, 1001)
+        Assert.Equal("12345678901", frmAtend.txtNis.Text)
+        frmAtend.btIniciarAtendimento.PerformClick()
+        strResposta = "Yes"
+        intMensagens = 0
+        frmAtend.mnuSolicitacaoServicos301203.PerformClick()
+        Assert.Equal("0|MUDOU DE ENDERECO", Valor("SELECT CONCAT(`ativo`, '|', `motivo_desativacao`) FROM `consumidor_nis` WHERE `id_consumidor` = 1001"))
+        Assert.Equal("30.12.03", Valor("SELECT `id_class_comercial` FROM `os` WHERE `id` = " & frmAtend.txtProtocolo.Text))
+        Assert.Equal("3|", intMensagens & "|" & frmAtend.txtNis.Text)
     End Sub
 
 End Class
