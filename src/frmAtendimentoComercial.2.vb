@@ -225,7 +225,7 @@ Partial Public Class frmAtendimentoComercial
         txtMunicipioC.Text = Campo(rs, "municipio")
         txtUfC.Text = Campo(rs, "uf")
         txtCepC.Text = Campo(rs, "cep")
-        txtNis.Text = Modulos.classPrincipal.GetValorCampoTabela("`nis`", "`consumidor_nis`", "`ativo` = 1 AND `id_consumidor` = " & pIdConsumidor, "", True, "")
+        txtNis.Text = Valor("SELECT `nis` FROM `consumidor_nis` WHERE `ativo` = 1 AND `id_consumidor` = ?", pIdConsumidor)
         If pIdUc > 0 Then LocalizarUC(pIdUc)
         VerificarAvisos()
     End Sub
@@ -257,6 +257,13 @@ Partial Public Class frmAtendimentoComercial
         txtCep.Text = Campo(rs, "cep")
     End Sub
 
+    ''' <summary>A primeira coluna da primeira linha da consulta, como texto ("" sem linha ou nula).</summary>
+    Private Shared Function Valor(ByVal pSQL As String, ByVal ParamArray pValores() As Object) As String
+        Dim rs As ADODB.Recordset = Modulos.classMySQL.ExecutarParametros(pSQL, pValores)
+        If rs.EOF Then Return ""
+        Return Convert.ToString(Modulos.classPrincipal.ValidarCampo(rs.Fields(0), ""))
+    End Function
+
     Private Shared Function Campo(ByVal pRecordset As ADODB.Recordset, ByVal pCampo As String) As String
         Return Convert.ToString(Modulos.classPrincipal.ValidarCampo(pRecordset.Fields(pCampo), ""))
     End Function
@@ -265,7 +272,7 @@ Partial Public Class frmAtendimentoComercial
     Private Sub VerificarAvisos()
         Dim rs As New ADODB.Recordset
         Panel1.Visible = Modulos.classMySQL.Consultar(sql_UC_Dividas.Replace("{@idconsumidor}", idConsumidor), rs, False, True) AndAlso rs.RecordCount > 0
-        Panel3.Visible = Modulos.classPrincipal.VerificaRegistroTabela("`id`", "`uc`", "`id_consumidor` = " & idConsumidor & " AND `aparelho_saude` = 1")
+        Panel3.Visible = Valor("SELECT `id` FROM `uc` WHERE `id_consumidor` = ? AND `aparelho_saude` = 1 LIMIT 1", idConsumidor) <> ""
         Panel2.Visible = GetParcelamentoEmAberto(Val(txtConsReg.Text))
     End Sub
 
@@ -433,11 +440,11 @@ Partial Public Class frmAtendimentoComercial
         Dim intSub As Integer = RegistrarOS(strCodigo, "")
         If intSub = 0 Then Exit Sub
         ' As classificações marcadas para a ouvidoria abrem a reclamação de ouvidoria sobre a OS aberta.
-        If Modulos.classPrincipal.GetValorCampoTabela("`ouvidoria`", "`classificacao_comercial`", "`id` = '" & Modulos.classPrincipal.SetStringMySql(strCodigo) & "'", "", True, "") = "S" Then
+        If Valor("SELECT `ouvidoria` FROM `classificacao_comercial` WHERE `id` = ?", strCodigo) = "S" Then
             Dim frmOuvidoria As New frmReclamacaoOuvidoria(0, True, "", "")
             frmOuvidoria.Show(Me)
             frmOuvidoria.LocalizarConsumidor(idConsumidor)
-            frmOuvidoria.LocalizarAtendimentoComercial(Modulos.classPrincipal.GetValorCampoTabela("`sequencia_os`", "`os`", "`id` = " & protocolo & " AND `id_sub` = " & intSub, 0, True, ""))
+            frmOuvidoria.LocalizarAtendimentoComercial(Val(Valor("SELECT `sequencia_os` FROM `os` WHERE `id` = ? AND `id_sub` = ?", protocolo, intSub)))
         Else
             Dim frmEdit As New frmReclamacaoEdit(CLng(protocolo), intSub)
             frmEdit.Show(Me)
