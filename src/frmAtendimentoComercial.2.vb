@@ -208,6 +208,7 @@ Partial Public Class frmAtendimentoComercial
         rbPessoaFisica.Checked = Not rbPessoaJuridica.Checked
         txtCpfCnpjConsumidor.Text = Modulos.classPrincipal.GetNumericFromString(Campo(rs, "cpf_cnpj"))
         txtRgConsumidor.Text = Campo(rs, "rg")
+        cmbEstadoCivil.Text = Campo(rs, "estado_civil")
         txtIeConsumidor.Text = Campo(rs, "ie")
         If IsDate(rs.Fields("data_nascimento").Value) Then dtpDataNascto.Value = rs.Fields("data_nascimento").Value
         txtTelefone.Text = Campo(rs, "telefone")
@@ -242,6 +243,7 @@ Partial Public Class frmAtendimentoComercial
         txtTipoInstalacao.Text = ti
         txtClasse.Text = Campo(rs, "classe")
         txtDiaVencto.Text = Campo(rs, "dia_vencimento")
+        txtTensao.Text = Campo(rs, "tensao")
         txtFase.Text = Campo(rs, "tipo_fase")
         txtFaseLigacao.Text = Campo(rs, "fase_ligacao")
         txtGrupo.Text = Campo(rs, "grupo")

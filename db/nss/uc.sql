@@ -61,5 +61,6 @@ CREATE TABLE IF NOT EXISTS `uc` (
   `data_desligamento` DATETIME NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `tensao` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );
