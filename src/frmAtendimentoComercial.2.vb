@@ -412,7 +412,7 @@ Partial Public Class frmAtendimentoComercial
         Return intSub
     End Function
 
-    Private Sub mnuInformacao_Click(sender As Object, e As EventArgs) Handles mnuInformacao1001.Click, mnuInformacao1002.Click, mnuInformacao1003.Click, mnuInformacao1004.Click, mnuInformacao1005.Click, mnuInformacao1006.Click, mnuInformacao1007.Click, mnuInformacao1008.Click, mnuInformacao1009.Click, mnuInformacao1010.Click, mnuInformacao1011.Click
+    Private Sub mnuInformacao_Click(sender As Object, e As EventArgs) Handles mnuInformacao1001.Click, mnuInformacao1002.Click, mnuInformacao1003.Click, mnuInformacao1004.Click, mnuInformacao1005.Click, mnuInformacao1006.Click, mnuInformacao1007.Click, mnuInformacao1008.Click, mnuInformacao1009.Click, mnuInformacao1010.Click, mnuInformacao1011.Click, mnuInformacao1012.Click
         Dim strCodigo As String = CodigoItem(sender)
         If strCodigo = "10.07" Then
             If Not ValidarAtendimento() Then Exit Sub
@@ -431,7 +431,7 @@ Partial Public Class frmAtendimentoComercial
         frmInfo.Show(Me)
     End Sub
 
-    Private Sub mnuReclamacao_Click(sender As Object, e As EventArgs) Handles mnuReclamacao2001.Click, mnuReclamacao2002.Click, mnuReclamacao2003.Click, mnuReclamacao2004.Click, mnuReclamacao2005.Click, mnuReclamacao2006.Click, mnuReclamacao2007.Click, mnuReclamacao2008.Click, mnuReclamacao2009.Click, mnuReclamacao2010.Click, mnuReclamacao2011.Click, mnuReclamacao2012.Click, mnuReclamacao2013.Click, mnuReclamacao2014.Click, mnuReclamacao2015.Click, mnuReclamacao2016.Click
+    Private Sub mnuReclamacao_Click(sender As Object, e As EventArgs) Handles mnuReclamacao2001.Click, mnuReclamacao2002.Click, mnuReclamacao2003.Click, mnuReclamacao2004.Click, mnuReclamacao2005.Click, mnuReclamacao2006.Click, mnuReclamacao2007.Click, mnuReclamacao2008.Click, mnuReclamacao2009.Click, mnuReclamacao2010.Click, mnuReclamacao2011.Click, mnuReclamacao2012.Click, mnuReclamacao2013.Click, mnuReclamacao2014.Click, mnuReclamacao2015.Click, mnuReclamacao2016.Click, mnuReclamacao2017.Click
         If Not ValidarAtendimento() Then Exit Sub
         Dim strCodigo As String = CodigoItem(sender)
         If strCodigo = "20.08" Then
@@ -453,7 +453,7 @@ Partial Public Class frmAtendimentoComercial
         End If
     End Sub
 
-    Private Sub mnuSolicitacaoServicos_Click(sender As Object, e As EventArgs) Handles mnuSolicitacaoServicos3001.Click, mnuSolicitacaoServicos300201.Click, mnuSolicitacaoServicos300202.Click, mnuSolicitacaoServicos3003.Click, mnuSolicitacaoServicos3004.Click, mnuSolicitacaoServicos3005.Click, mnuSolicitacaoServicos3006.Click, mnuSolicitacaoServicos3007.Click, mnuSolicitacaoServicos3008.Click, mnuSolicitacaoServicos3009.Click, mnuSolicitacaoServicos3010.Click, mnuSolicitacaoServicos3011.Click, mnuSolicitacaoServicos301201.Click, mnuSolicitacaoServicos301202.Click, mnuSolicitacaoServicos301203.Click, mnuSolicitacaoServicos301204.Click, mnuSolicitacaoServicos301205.Click, mnuSolicitacaoServicos301206.Click, mnuSolicitacaoServicos301207.Click, mnuSolicitacaoServicos301208.Click, mnuSolicitacaoServicos301209.Click, mnuSolicitacaoServicos301210.Click, mnuSolicitacaoServicos301211.Click, mnuSolicitacaoServicos301212.Click, mnuSolicitacaoServicos301213.Click, mnuSolicitacaoServicos301214.Click
+    Private Sub mnuSolicitacaoServicos_Click(sender As Object, e As EventArgs) Handles mnuSolicitacaoServicos3001.Click, mnuSolicitacaoServicos300201.Click, mnuSolicitacaoServicos300202.Click, mnuSolicitacaoServicos3003.Click, mnuSolicitacaoServicos3004.Click, mnuSolicitacaoServicos3005.Click, mnuSolicitacaoServicos3006.Click, mnuSolicitacaoServicos3007.Click, mnuSolicitacaoServicos3008.Click, mnuSolicitacaoServicos3009.Click, mnuSolicitacaoServicos3010.Click, mnuSolicitacaoServicos3011.Click, mnuSolicitacaoServicos301201.Click, mnuSolicitacaoServicos301202.Click, mnuSolicitacaoServicos301203.Click, mnuSolicitacaoServicos301204.Click, mnuSolicitacaoServicos301205.Click, mnuSolicitacaoServicos301206.Click, mnuSolicitacaoServicos301207.Click, mnuSolicitacaoServicos301208.Click, mnuSolicitacaoServicos301209.Click, mnuSolicitacaoServicos301210.Click, mnuSolicitacaoServicos301211.Click, mnuSolicitacaoServicos301212.Click, mnuSolicitacaoServicos301213.Click, mnuSolicitacaoServicos301214.Click, mnuSolicitacaoServicos3013.Click
         Dim strCodigo As String = CodigoItem(sender)
         ' A ligação nova é pedida para uma unidade que ainda não existe.
         If Not ValidarAtendimento(strCodigo <> "30.01") Then Exit Sub
