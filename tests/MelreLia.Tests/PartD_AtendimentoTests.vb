@@ -49,6 +49,7 @@ Public Class PartD_AtendimentoTests
         classMySQL.Executar("DELETE FROM `consumidor_nis` WHERE `id_consumidor` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `registro_entrega` WHERE `id_uc` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `reclamante` WHERE `nome` = 'RECLAMANTE PARTE D'")
+        classMySQL.Executar("DELETE FROM `logra_rua` WHERE `id` = 1001")
         classMySQL.Executar("DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.caminho.html'")
     End Sub
 
@@ -123,8 +124,15 @@ Public Class PartD_AtendimentoTests
         frmAtend.btIniciarAtendimento.PerformClick()
         Assert.Equal("", frmAtend.txtProtocolo.Text)
         frmAtend.txtNomeConsumidor.Text = "RECLAMANTE PARTE D"
+        classMySQL.Executar("INSERT IGNORE INTO `logra_rua` (`id`, `descricao`, `cep`, `descricao_municipio`) VALUES (1001, 'RUA PARTE D', '02000-000', 'SAO PAULO')")
+        frmAtend.btLocalizaEndereco.PerformClick()
+        Dim frmPesquisa As Apoio.UI.frmPesquisaSimples = frmAtend.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples).Single
+        frmPesquisa.txtCriterios.Text = "rua parte d"
+        frmPesquisa.btPesquisar.PerformClick()
+        frmPesquisa.RetornarResultado()
+        Assert.Equal("RUA PARTE D|SAO PAULO", frmAtend.txtEnderecoC.Text & "|" & frmAtend.txtMunicipioC.Text)
         frmAtend.btIniciarAtendimento.PerformClick()
-        Assert.Equal(Valor("SELECT `id` FROM `reclamante` WHERE `nome` = 'RECLAMANTE PARTE D'"), Valor("SELECT `id_reclamante` FROM `atendimento_comercial` WHERE `protocolo` = " & frmAtend.txtProtocolo.Text))
+        Assert.Equal(Valor("SELECT `id` FROM `reclamante` WHERE `nome` = 'RECLAMANTE PARTE D' AND `endereco` = 'RUA PARTE D'"), Valor("SELECT `id_reclamante` FROM `atendimento_comercial` WHERE `protocolo` = " & frmAtend.txtProtocolo.Text))
         Assert.True(frmAtend.txtNomeConsumidor.ReadOnly)
         frmAtend.btFinalizarAtendimento.PerformClick()
     End Sub
