@@ -8,5 +8,9 @@ CREATE TABLE IF NOT EXISTS `colaborador` (
   `situacao` VARCHAR(150) NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `profissao` VARCHAR(100) NULL,
+  `id_setor` INT NULL DEFAULT 0,
+  `descricao_setor` VARCHAR(100) NULL,
+  `ativo` TINYINT(1) NOT NULL DEFAULT 1,
   PRIMARY KEY (`id`)
 );

@@ -1,6 +1,14 @@
-' Placeholder: part O writes this screen.
 Namespace Global.Cadastro.UI
+
+    ''' <summary>Cadastro dos motivos de causas (motivo_causas) que a conclusão das ordens de serviço registra.</summary>
     Public Class FrmCadastroMotivoCausas
-        Inherits System.Windows.Forms.Form
+        Inherits frmCadastroPadrao
+
+        Public Sub New()
+            Configurar("Motivos de Causas", "", "motivo_causas", "id", "`descricao`")
+            AdicionarCampo("descricao", "Descrição", True)
+        End Sub
+
     End Class
+
 End Namespace

@@ -1,6 +1,14 @@
-' Placeholder: part O writes this screen.
 Namespace Global.Cadastro.UI
+
+    ''' <summary>Cadastro dos postos de atendimento (posto_atendimento) que a entrada no programa oferece.</summary>
     Public Class FrmCadastroPostoAtendimento
-        Inherits System.Windows.Forms.Form
+        Inherits frmCadastroPadrao
+
+        Public Sub New()
+            Configurar("Postos de Atendimento", "", "posto_atendimento", "id", "`descricao`")
+            AdicionarCampo("descricao", "Descrição", True)
+        End Sub
+
     End Class
+
 End Namespace

@@ -1,6 +1,14 @@
-' Placeholder: part O writes this screen.
 Namespace Global.Cadastro.UI
+
+    ''' <summary>Cadastro dos setores (setor) dos colaboradores.</summary>
     Public Class FrmCadastroSetores
-        Inherits System.Windows.Forms.Form
+        Inherits frmCadastroPadrao
+
+        Public Sub New()
+            Configurar("Setores", "", "setor", "id", "`descricao`")
+            AdicionarCampo("descricao", "Descrição", True)
+        End Sub
+
     End Class
+
 End Namespace

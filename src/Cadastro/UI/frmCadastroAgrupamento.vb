@@ -1,6 +1,14 @@
-' Placeholder: part O writes this screen.
 Namespace Global.Cadastro.UI
+
+    ''' <summary>Cadastro dos agrupamentos (agrupamento) a que as unidades consumidoras pertencem (uc.id_agrupamento).</summary>
     Public Class frmCadastroAgrupamento
-        Inherits System.Windows.Forms.Form
+        Inherits frmCadastroPadrao
+
+        Public Sub New()
+            Configurar("Cadastro de Agrupamentos", "", "agrupamento")
+            AdicionarCampo("descricao", "Descrição", True)
+        End Sub
+
     End Class
+
 End Namespace

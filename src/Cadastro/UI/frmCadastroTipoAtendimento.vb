@@ -1,6 +1,14 @@
-' Placeholder: part O writes this screen.
 Namespace Global.Cadastro.UI
+
+    ''' <summary>Cadastro dos tipos de atendimento (tipo_atendimento).</summary>
     Public Class frmCadastroTipoAtendimento
-        Inherits System.Windows.Forms.Form
+        Inherits frmCadastroPadrao
+
+        Public Sub New()
+            Configurar("Cadastro de Tipos de Atendimento", "", "tipo_atendimento")
+            AdicionarCampo("descricao", "Descrição", True)
+        End Sub
+
     End Class
+
 End Namespace
