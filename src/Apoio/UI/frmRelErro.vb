@@ -24,9 +24,7 @@ Namespace Global.Apoio.UI
             For Each cmpCampo As clsCampo In lstCampos
                 CType(cmpCampo.Controle, TextBox).ReadOnly = True
             Next
-            btNovo.Visible = False
-            btSalvar.Visible = False
-            btExcluir.Visible = False
+            ModoRelatorio("")
             Filtrar()
         End Sub
 

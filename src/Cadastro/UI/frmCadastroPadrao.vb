@@ -86,11 +86,12 @@ Namespace Global.Cadastro.UI
         End Sub
 
         ''' <summary>
-        ''' Um campo escolhido entre as linhas de outra tabela: a coluna recebe o id e, quando dada,
-        ''' pColunaDescricao recebe a descrição escolhida.
+        ''' Um campo escolhido entre as linhas de outra tabela: a coluna recebe o id (pColunaIdLista) e,
+        ''' quando dada, pColunaDescricao recebe a descrição escolhida. Quando o id é a própria
+        ''' descrição, o campo é uma lista dos valores da tabela.
         ''' </summary>
         Protected Sub AdicionarCombo(ByVal pColuna As String, ByVal pTitulo As String, ByVal pBancoLista As String, ByVal pTabelaLista As String, ByVal pColunaDescricao As String, Optional ByVal pObrigatorio As Boolean = False, Optional ByVal pColunaDescricaoLista As String = "descricao", Optional ByVal pColunaIdLista As String = "id")
-            Dim cmpCampo As clsCampo = AdicionarCampo(pColuna, pTitulo, pObrigatorio, "C")
+            Dim cmpCampo As clsCampo = AdicionarCampo(pColuna, pTitulo, pObrigatorio, IIf(pColunaIdLista = pColunaDescricaoLista, "L", "C"))
             cmpCampo.BancoLista = pBancoLista
             cmpCampo.TabelaLista = pTabelaLista
             cmpCampo.ColunaDescricao = pColunaDescricao
@@ -105,8 +106,25 @@ Namespace Global.Cadastro.UI
 
 #Region "Lista"
         Private Sub frmCadastroPadrao_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If lstCampos.Count > 8 Then
+                ' Muitos campos: dois por linha, para a lista caber abaixo deles.
+                pnlCampos.ColumnCount = 4
+                pnlCampos.ColumnStyles(1).Width = 50
+                pnlCampos.ColumnStyles.Add(New ColumnStyle(SizeType.AutoSize))
+                pnlCampos.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
+                Me.Width = 1000
+            End If
             For Each cmpCampo As clsCampo In lstCampos.FindAll(Function(c) c.Tipo = "C")
                 classPrincipal.CarregaTabelaComboBox(cmpCampo.Controle, cmpCampo.TabelaLista, cmpCampo.ColunaIdLista, cmpCampo.ColunaDescricaoLista, "", cmpCampo.ColunaDescricaoLista, "ASC", cmpCampo.BancoLista, False)
+            Next
+            For Each cmpCampo As clsCampo In lstCampos.FindAll(Function(c) c.Tipo = "L" And c.TabelaLista <> "")
+                Dim rstLista As ADODB.Recordset = Nothing
+                If classMySQL.Consultar("SELECT `" & cmpCampo.ColunaIdLista & "` FROM " & IIf(cmpCampo.BancoLista = "", "", "`" & cmpCampo.BancoLista & "`.") & "`" & cmpCampo.TabelaLista & "` ORDER BY 1", rstLista) Then
+                    Do While Not rstLista.EOF
+                        CType(cmpCampo.Controle, ComboBox).Items.Add(classPrincipal.ValidarCampo(rstLista.Fields(0), "").ToString)
+                        rstLista.MoveNext()
+                    Loop
+                End If
             Next
             Try
                 Dim rstColunas As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT * FROM " & NomeTabela & " LIMIT 0")
@@ -118,11 +136,8 @@ Namespace Global.Cadastro.UI
             Listar()
         End Sub
 
-        ''' <summary>
-        ''' Enche a lista com as linhas da tabela (as que atendem strFiltro, cujos "?" recebem
-        ''' objFiltroValores) e volta a mostrar a linha de objChave.
-        ''' </summary>
-        Protected Sub Listar()
+        ''' <summary>A consulta da lista: a chave e as colunas dos campos, com o filtro e a ordem.</summary>
+        Protected Overridable Function SQLLista() As String
             Dim strColunas As String = "`" & strChave & "`"
             For Each cmpCampo As clsCampo In lstCampos
                 If cmpCampo.Coluna <> strChave And cmpCampo.Tipo <> "S" Then strColunas &= ", `" & cmpCampo.Coluna & "`"
@@ -130,7 +145,15 @@ Namespace Global.Cadastro.UI
             Next
             Dim strSQL As String = "SELECT " & strColunas & " FROM " & NomeTabela
             If strFiltro <> "" Then strSQL &= " WHERE " & strFiltro
-            strSQL &= " ORDER BY " & IIf(strOrdem = "", "`" & strChave & "`", strOrdem)
+            Return strSQL & " ORDER BY " & IIf(strOrdem = "", "`" & strChave & "`", strOrdem)
+        End Function
+
+        ''' <summary>
+        ''' Enche a lista com as linhas da tabela (as que atendem strFiltro, cujos "?" recebem
+        ''' objFiltroValores) e volta a mostrar a linha de objChave.
+        ''' </summary>
+        Protected Sub Listar()
+            Dim strSQL As String = SQLLista()
             bolCarregando = True
             dgvRegistros.DataSource = Nothing
             Try
@@ -142,9 +165,9 @@ Namespace Global.Cadastro.UI
             dgvRegistros.ClearSelection()
             bolCarregando = False
             For Each dgcColuna As DataGridViewColumn In dgvRegistros.Columns
-                Dim cmpCampo As clsCampo = Campo(dgcColuna.Name)
-                dgcColuna.HeaderText = If(cmpCampo Is Nothing, If(dgcColuna.Name = strChave, "Código", dgcColuna.Name), cmpCampo.Titulo)
-                If cmpCampo IsNot Nothing AndAlso cmpCampo.Tipo = "C" AndAlso cmpCampo.ColunaDescricao <> "" Then dgcColuna.Visible = False
+                Dim cmpCampo As clsCampo = If(Campo(dgcColuna.Name), lstCampos.Find(Function(c) c.ColunaDescricao = dgcColuna.Name))
+                dgcColuna.HeaderText = If(cmpCampo Is Nothing, If(dgcColuna.Name.StartsWith("id"), "Código", dgcColuna.Name), cmpCampo.Titulo)
+                If cmpCampo IsNot Nothing AndAlso cmpCampo.Coluna = dgcColuna.Name AndAlso cmpCampo.ColunaDescricao <> "" Then dgcColuna.Visible = False
             Next
             For Each dgrLinha As DataGridViewRow In dgvRegistros.Rows
                 If objChave IsNot Nothing AndAlso dgrLinha.Cells(strChave).Value.ToString = objChave.ToString Then
@@ -194,7 +217,10 @@ Namespace Global.Cadastro.UI
             bolCarregando = True
             dgvRegistros.ClearSelection()
             bolCarregando = False
-            classPrincipal.LimparForm(pnlCampos)
+            For Each cmpCampo As clsCampo In lstCampos
+                If TypeOf cmpCampo.Controle Is CheckBox Then CType(cmpCampo.Controle, CheckBox).Checked = False
+                If TypeOf cmpCampo.Controle Is ComboBox Then CType(cmpCampo.Controle, ComboBox).SelectedIndex = -1 Else cmpCampo.Controle.Text = ""
+            Next
         End Sub
 
         Private Sub btNovo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btNovo.Click
@@ -209,6 +235,10 @@ Namespace Global.Cadastro.UI
         Protected Overridable Function Validar() As String
             Return ""
         End Function
+
+        ''' <summary>O que a tela grava antes de incluir ou alterar a linha.</summary>
+        Protected Overridable Sub AntesSalvar(ByVal pNovo As Boolean)
+        End Sub
 
         ''' <summary>O que a tela grava além da linha, depois de incluí-la ou alterá-la.</summary>
         Protected Overridable Sub AposSalvar(ByVal pNovo As Boolean)
@@ -225,7 +255,7 @@ Namespace Global.Cadastro.UI
                 Case "B"
                     Return IIf(CType(pCampo.Controle, CheckBox).Checked, 1, 0)
                 Case "C"
-                    Return If(CType(pCampo.Controle, ComboBox).SelectedIndex < 0, 0, classPrincipal.GetValorComboBoxDDS(pCampo.Controle, 0))
+                    Return If(CType(pCampo.Controle, ComboBox).SelectedIndex < 0, If(pCampo.ColunaIdLista.StartsWith("id"), 0, ""), classPrincipal.GetValorComboBoxDDS(pCampo.Controle, 0))
                 Case "N"
                     Return If(strTexto = "", Nothing, CObj(CDbl(strTexto)))
                 Case "D"
@@ -255,6 +285,7 @@ Namespace Global.Cadastro.UI
             Dim objChaveNova As Object = Nothing
             For Each cmpCampo As clsCampo In lstCampos
                 If cmpCampo.Tipo = "S" And cmpCampo.Controle.Text = "" Then Continue For
+                If TypeOf cmpCampo.Controle Is TextBox AndAlso CType(cmpCampo.Controle, TextBox).ReadOnly Then Continue For
                 lstColunas.Add(cmpCampo.Coluna)
                 lstMarcas.Add(IIf(cmpCampo.Tipo = "S", "SHA2(?, 256)", "?"))
                 lstValores.Add(Valor(cmpCampo))
@@ -273,6 +304,7 @@ Namespace Global.Cadastro.UI
 
             Dim bolNovo As Boolean = (objChave Is Nothing)
             Try
+                AntesSalvar(bolNovo)
                 If bolNovo Then
                     classMySQL.ExecutarParametros("INSERT INTO " & NomeTabela & " (`" & String.Join("`, `", lstColunas) & "`) VALUES (" & String.Join(", ", lstMarcas) & ")", lstValores.ToArray)
                     objChave = If(objChaveNova, classPrincipal.GetLastInsertID(strTabela))
@@ -307,6 +339,44 @@ Namespace Global.Cadastro.UI
             End Try
             objChave = Nothing
             Listar()
+        End Sub
+#End Region
+
+#Region "Relatório"
+        Friend WithEvents btImprimir As Button
+        Private strRelatorio As String = ""
+
+        ''' <summary>
+        ''' Faz da tela um relatório: ela só lista as linhas (as que atendem os filtros da tela) e
+        ''' imprime as linhas listadas com a definição rel\pRelatorio.rpt.
+        ''' </summary>
+        Protected Sub ModoRelatorio(ByVal pRelatorio As String)
+            btNovo.Visible = False
+            btSalvar.Visible = False
+            btExcluir.Visible = False
+            strRelatorio = pRelatorio
+            btImprimir = New Button With {.Name = "btImprimir", .Text = "Imprimir", .Size = btFechar.Size, .Visible = (pRelatorio <> "")}
+            pnlBotoes.Controls.Add(btImprimir)
+        End Sub
+
+        Private Sub btImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btImprimir.Click
+            If dgvRegistros.Rows.Count = 0 Then
+                MessageBox.Show("Sem registros para imprimir!", classPrincipal.strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
+            Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Try
+                cryRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\" & strRelatorio & ".rpt")
+            Catch ex As Exception
+                MessageBox.Show("Não foi possível localizar o arquivo `" & strRelatorio & ".rpt`!", classPrincipal.strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End Try
+            cryRpt.SetDataSource(dgvRegistros.DataSource)
+            cryRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio(Me.Text, ""))
+            Dim frmImprimir As New Apoio.UI.frmRelatorio
+            frmImprimir.Text = Me.Text
+            frmImprimir.cryRpt = cryRpt
+            frmImprimir.Show(Me)
         End Sub
 #End Region
 

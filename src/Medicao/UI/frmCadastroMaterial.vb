@@ -1,8 +1,14 @@
-' Placeholder: part P writes this screen.
 Namespace Global.Medicao.UI
+
+    ''' <summary>Cadastro dos materiais de ramal (material) no banco de medição pBancoMedicao, que o cadastro de ramais escolhe.</summary>
     Public Class frmCadastroMaterial
-        Inherits System.Windows.Forms.Form
+        Inherits Cadastro.UI.frmCadastroPadrao
+
         Public Sub New(ByVal pBancoMedicao As String)
+            Configurar("Cadastro de Materiais de Ramal", pBancoMedicao, "material", "id", "`descricao`")
+            AdicionarCampo("descricao", "Descrição", True)
         End Sub
+
     End Class
+
 End Namespace

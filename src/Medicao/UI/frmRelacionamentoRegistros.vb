@@ -1,6 +1,33 @@
-' Placeholder: part P writes this screen.
 Namespace Global.Medicao.UI
+
+    ''' <summary>
+    ''' Relaciona cada unidade consumidora (uc) ao ramal do banco de medição que a atende
+    ''' (uc.id_ramal), gravando a auditoria da unidade (uc_auditoria) antes ("O") e depois ("U").
+    ''' </summary>
     Public Class frmRelacionamentoRegistros
-        Inherits System.Windows.Forms.Form
+        Inherits Cadastro.UI.frmCadastroPadrao
+
+        Public Sub New()
+            Configurar("Relacionamento Ramal x Unidade Consumidora", "", "uc", "id", "`nome`")
+            CType(AdicionarCampo("zlc", "Zona/Livro/Conta").Controle, TextBox).ReadOnly = True
+            CType(AdicionarCampo("nome", "Nome").Controle, TextBox).ReadOnly = True
+            AdicionarCombo("id_ramal", "Ramal", classPrincipal.strBD_Medicao, "ramal", "", True)
+            btNovo.Visible = False
+            btExcluir.Visible = False
+        End Sub
+
+        Protected Overrides Function Validar() As String
+            Return IIf(objChave Is Nothing, "Escolha na lista a unidade consumidora.", "")
+        End Function
+
+        Protected Overrides Sub AntesSalvar(ByVal pNovo As Boolean)
+            classPrincipal.SalvarAuditoria("uc", objChave, "O", 0, 0, "")
+        End Sub
+
+        Protected Overrides Sub AposSalvar(ByVal pNovo As Boolean)
+            classPrincipal.SalvarAuditoria("uc", objChave, "U", 0, 0, "")
+        End Sub
+
     End Class
+
 End Namespace
