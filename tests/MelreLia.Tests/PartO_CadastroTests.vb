@@ -7,7 +7,7 @@ Imports Modulos
 ''' The registration screens of the main menu, opened from their menu items as a user does. Rows
 ''' carry 8xxx in their names (part O's range) and are deleted by the tests.
 ''' </summary>
-Partial Public Class PartO_CadastroTests
+Public Class PartO_CadastroTests
 
     ''' <summary>While True, a question box is answered Yes; any other message box is closed.</summary>
     Friend Shared bolConfirmar As Boolean = False
@@ -89,9 +89,6 @@ Partial Public Class PartO_CadastroTests
         End Try
     End Sub
 
-End Class
-
-Partial Public Class PartO_CadastroTests
 
     Private Shared Sub Entrar(ByVal pLogin As frmLogin, ByVal pUsuario As String, ByVal pSenha As String)
         pLogin.txtUsuario.Text = pUsuario
@@ -255,25 +252,18 @@ Partial Public Class PartO_CadastroTests
         End Try
     End Sub
 
-End Class
 
-Partial Public Class PartO_CadastroTests
-
-    ''' <summary>Every registration screen of the menu opens and lists its table with no error logged.</summary>
-    <Fact>
-    Public Sub CadaCadastroDoMenuAbreEListaSuaTabela()
+    ''' <summary>
+    ''' Clicks each menu item of a new main window and returns the items whose screen did not open as
+    ''' a registration screen, and the listing errors logged meanwhile (empty when all listed).
+    ''' </summary>
+    Friend Shared Function TelasQueNaoListam(ByVal pItens As Func(Of frmPrincipal, ToolStripMenuItem())) As String
         Dim oPrincipal As New frmPrincipal
         Dim strErros As String = ""
-        Dim lngUltimoErro As String = Valor("SELECT IFNULL(MAX(`id`), 0) FROM `log_erro`")
+        Dim strUltimoErro As String = Valor("SELECT IFNULL(MAX(`id`), 0) FROM `log_erro`")
         Try
             ComDialogos(Sub()
-                            For Each oItem As ToolStripMenuItem In {oPrincipal.MenuCadastrosColaborador, oPrincipal.MenuCadastrosDiaVencimento, oPrincipal.MenuCadastrosConveniosTaxasOutros,
-                                                                    oPrincipal.MenuCadastrosAgrupamento, oPrincipal.MenuCadastrosRota, oPrincipal.mnuTipoAtendimento, oPrincipal.MotivoParaAferiçãoDeMedidorToolStripMenuItem,
-                                                                    oPrincipal.MenuCadastrosCaminhoHtmlInformacoes, oPrincipal.mnuFamilia, oPrincipal.mnuFamiliaFornecedor, oPrincipal.MenuCadastrosMotivoReprovacaoOs,
-                                                                    oPrincipal.MenuCadatrosMotivoAlteracaoCarga, oPrincipal.MenuCadastrosCausaPerturbacaoDanoEletrico, oPrincipal.MenuCadastrosServicosDanoEletrico,
-                                                                    oPrincipal.MenuCadastrosFornecedor, oPrincipal.NacionalidadeToolStripMenuItem, oPrincipal.MuncípioToolStripMenuItem, oPrincipal.DistritoToolStripMenuItem,
-                                                                    oPrincipal.BairroToolStripMenuItem, oPrincipal.MenuCadastrosDanoEletricosEquipamentosFamilia, oPrincipal.MotivoDeCausasToolStripMenuItem,
-                                                                    oPrincipal.PostosDeAtendimentoToolStripMenuItem, oPrincipal.SetoresToolStripMenuItem}
+                            For Each oItem As ToolStripMenuItem In pItens(oPrincipal)
                                 Dim intTelas As Integer = Application.OpenForms.Count
                                 oItem.PerformClick()
                                 Dim oTela As Form = Application.OpenForms(Application.OpenForms.Count - 1)
@@ -281,11 +271,22 @@ Partial Public Class PartO_CadastroTests
                                 oTela.Close()
                             Next
                         End Sub)
-            strErros &= Valor("SELECT GROUP_CONCAT(`descricao`) FROM `log_erro` WHERE `descricao` LIKE 'Erro ao listar%' AND `id` > " & lngUltimoErro)
+            Return strErros & Valor("SELECT GROUP_CONCAT(`descricao`) FROM `log_erro` WHERE `descricao` LIKE 'Erro ao listar%' AND `id` > " & strUltimoErro)
         Finally
             oPrincipal.Dispose()
         End Try
-        Assert.Equal("", strErros)
+    End Function
+
+    ''' <summary>Every registration screen of the menu opens and lists its table with no error logged.</summary>
+    <Fact>
+    Public Sub CadaCadastroDoMenuAbreEListaSuaTabela()
+        Assert.Equal("", TelasQueNaoListam(Function(p) {p.MenuCadastrosColaborador, p.MenuCadastrosDiaVencimento, p.MenuCadastrosConveniosTaxasOutros,
+                                                         p.MenuCadastrosAgrupamento, p.MenuCadastrosRota, p.mnuTipoAtendimento, p.MotivoParaAferiçãoDeMedidorToolStripMenuItem,
+                                                         p.MenuCadastrosCaminhoHtmlInformacoes, p.mnuFamilia, p.mnuFamiliaFornecedor, p.MenuCadastrosMotivoReprovacaoOs,
+                                                         p.MenuCadatrosMotivoAlteracaoCarga, p.MenuCadastrosCausaPerturbacaoDanoEletrico, p.MenuCadastrosServicosDanoEletrico,
+                                                         p.MenuCadastrosFornecedor, p.NacionalidadeToolStripMenuItem, p.MuncípioToolStripMenuItem, p.DistritoToolStripMenuItem,
+                                                         p.BairroToolStripMenuItem, p.MenuCadastrosDanoEletricosEquipamentosFamilia, p.MotivoDeCausasToolStripMenuItem,
+                                                         p.PostosDeAtendimentoToolStripMenuItem, p.SetoresToolStripMenuItem}))
     End Sub
 
 End Class

@@ -158,29 +158,12 @@ Public Class PartP_MedicaoTests
     ''' <summary>Every metering screen of the menu opens and lists its table with no error logged.</summary>
     <Fact>
     Public Sub CadaCadastroDeMedicaoAbreEListaSuaTabela()
-        Dim oPrincipal As New frmPrincipal
-        Dim strErros As String = ""
-        Dim strUltimoErro As String = PartO_CadastroTests.Valor("SELECT IFNULL(MAX(`id`), 0) FROM `log_erro`")
-        Try
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                For Each oItem As ToolStripMenuItem In {oPrincipal.CorrenteToolStripMenuItem, oPrincipal.DisjuntorToolStripMenuItem, oPrincipal.FabricanteToolStripMenuItem,
-                                                                                        oPrincipal.FormaçãoToolStripMenuItem, oPrincipal.GrandezaDeMedidaToolStripMenuItem, oPrincipal.IsolaçãoToolStripMenuItem,
-                                                                                        oPrincipal.LocalDeInstalaçãoToolStripMenuItem, oPrincipal.MaterialDeRamalToolStripMenuItem, oPrincipal.PotênciaToolStripMenuItem,
-                                                                                        oPrincipal.ProprietárioToolStripMenuItem, oPrincipal.SituaçãoToolStripMenuItem, oPrincipal.TensãoToolStripMenuItem,
-                                                                                        oPrincipal.RamalToolStripMenuItem, oPrincipal.TipoMedidorAlmoxToolStripMenuItem, oPrincipal.TransformadorToolStripMenuItem,
-                                                                                        oPrincipal.MenuCadastrosMedicao_TipoPadraoMedicao}
-                                                    Dim intTelas As Integer = Application.OpenForms.Count
-                                                    oItem.PerformClick()
-                                                    Dim oTela As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                                                    If Application.OpenForms.Count <> intTelas + 1 Or Not TypeOf oTela Is Cadastro.UI.frmCadastroPadrao Then strErros &= oItem.Name & " não abriu; "
-                                                    oTela.Close()
-                                                Next
-                                            End Sub)
-            strErros &= PartO_CadastroTests.Valor("SELECT GROUP_CONCAT(`descricao`) FROM `log_erro` WHERE `descricao` LIKE 'Erro ao listar%' AND `id` > " & strUltimoErro)
-        Finally
-            oPrincipal.Dispose()
-        End Try
-        Assert.Equal("", strErros)
+        Assert.Equal("", PartO_CadastroTests.TelasQueNaoListam(Function(p) {p.CorrenteToolStripMenuItem, p.DisjuntorToolStripMenuItem, p.FabricanteToolStripMenuItem,
+                                                                             p.FormaçãoToolStripMenuItem, p.GrandezaDeMedidaToolStripMenuItem, p.IsolaçãoToolStripMenuItem,
+                                                                             p.LocalDeInstalaçãoToolStripMenuItem, p.MaterialDeRamalToolStripMenuItem, p.PotênciaToolStripMenuItem,
+                                                                             p.ProprietárioToolStripMenuItem, p.SituaçãoToolStripMenuItem, p.TensãoToolStripMenuItem,
+                                                                             p.RamalToolStripMenuItem, p.TipoMedidorAlmoxToolStripMenuItem, p.TransformadorToolStripMenuItem,
+                                                                             p.MenuCadastrosMedicao_TipoPadraoMedicao}))
     End Sub
 
 End Class

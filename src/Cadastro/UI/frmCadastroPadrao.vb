@@ -33,6 +33,9 @@ Namespace Global.Cadastro.UI
         Protected objFiltroValores() As Object = {}
         Protected lstCampos As New List(Of clsCampo)
 
+        ''' <summary>Grava a auditoria (tabela_auditoria) da linha antes ("O") e depois ("U") de alterá-la.</summary>
+        Protected bolAuditoria As Boolean = False
+
         ''' <summary>A chave da linha mostrada nos campos; Nothing quando é uma linha nova.</summary>
         Protected objChave As Object = Nothing
 
@@ -236,10 +239,6 @@ Namespace Global.Cadastro.UI
             Return ""
         End Function
 
-        ''' <summary>O que a tela grava antes de incluir ou alterar a linha.</summary>
-        Protected Overridable Sub AntesSalvar(ByVal pNovo As Boolean)
-        End Sub
-
         ''' <summary>O que a tela grava além da linha, depois de incluí-la ou alterá-la.</summary>
         Protected Overridable Sub AposSalvar(ByVal pNovo As Boolean)
         End Sub
@@ -304,7 +303,8 @@ Namespace Global.Cadastro.UI
 
             Dim bolNovo As Boolean = (objChave Is Nothing)
             Try
-                AntesSalvar(bolNovo)
+                Dim strAuditoria As String = IIf(strBanco = "", "", "`" & strBanco & "`.") & strTabela
+                If bolAuditoria And Not bolNovo Then classPrincipal.SalvarAuditoria(strAuditoria, objChave, "O", 0, 0, "")
                 If bolNovo Then
                     classMySQL.ExecutarParametros("INSERT INTO " & NomeTabela & " (`" & String.Join("`, `", lstColunas) & "`) VALUES (" & String.Join(", ", lstMarcas) & ")", lstValores.ToArray)
                     objChave = If(objChaveNova, classPrincipal.GetLastInsertID(strTabela))
@@ -313,6 +313,7 @@ Namespace Global.Cadastro.UI
                     classMySQL.ExecutarParametros("UPDATE " & NomeTabela & " SET " & String.Join(", ", lstColunas.Select(Function(c, i) "`" & c & "` = " & lstMarcas(i))) & " WHERE `" & strChave & "` = ?", lstValores.ToArray)
                     If objChaveNova IsNot Nothing Then objChave = objChaveNova
                 End If
+                If bolAuditoria Then classPrincipal.SalvarAuditoria(strAuditoria, objChave, "U", 0, 0, "")
                 AposSalvar(bolNovo)
             Catch ex As Exception
                 classPrincipal.GravaErro("Erro ao gravar em " & strTabela & ": " & ex.Message, "")

@@ -10,6 +10,7 @@ Namespace Global.Medicao.UI
 
         Public Sub New(ByVal pBancoMedicao As String)
             Configurar("Cadastro de Medidores", pBancoMedicao, "medidor", "id", "`numero`")
+            bolAuditoria = True
             AdicionarCampo("numero", "Número", True)
             AdicionarCampo("modelo", "Modelo")
             AdicionarCombo("id_fabricante", "Fabricante", pBancoMedicao, "fabricante", "descricao_fabricante", True)
@@ -29,14 +30,6 @@ Namespace Global.Medicao.UI
             AdicionarCampo("outros_lacres", "Outros Lacres")
             AdicionarCampo("id_almox", "Código no Almoxarifado", False, "N")
             AdicionarCombo("situacao", "Situação", pBancoMedicao, "situacao", "", True, "descricao", "sigla")
-        End Sub
-
-        Protected Overrides Sub AntesSalvar(ByVal pNovo As Boolean)
-            If Not pNovo Then classPrincipal.SalvarAuditoria("`" & strBanco & "`." & strTabela, objChave, "O", 0, 0, "")
-        End Sub
-
-        Protected Overrides Sub AposSalvar(ByVal pNovo As Boolean)
-            classPrincipal.SalvarAuditoria("`" & strBanco & "`." & strTabela, objChave, "U", 0, 0, "")
         End Sub
 
     End Class

@@ -10,6 +10,7 @@ Namespace Global.Medicao.UI
 
         Public Sub New(ByVal pBancoMedicao As String, ByVal pBancoAlmox As String, ByVal pBancoVida As String, ByVal pBancoDados As String, ByVal pForm As Form)
             Configurar("Cadastro de Ramais", pBancoMedicao, "ramal")
+            bolAuditoria = True
             AdicionarCampo("descricao", "Descrição", True)
             AdicionarCombo("id_almox", "Material", pBancoMedicao, "material", "descricao_almox", True)
             AdicionarCombo("descricao_formacao", "Formação", pBancoMedicao, "formacao", "", False, "descricao", "descricao")
@@ -20,14 +21,6 @@ Namespace Global.Medicao.UI
             AdicionarLista("tipo_ligacao", "Tipo de Ligação (A aérea, S subterrânea)", True, "A", "S")
             AdicionarCombo("situacao", "Situação", pBancoMedicao, "situacao", "", False, "descricao", "sigla")
             AdicionarCampo("ativo", "Ativo", False, "B")
-        End Sub
-
-        Protected Overrides Sub AntesSalvar(ByVal pNovo As Boolean)
-            If Not pNovo Then classPrincipal.SalvarAuditoria("`" & strBanco & "`." & strTabela, objChave, "O", 0, 0, "")
-        End Sub
-
-        Protected Overrides Sub AposSalvar(ByVal pNovo As Boolean)
-            classPrincipal.SalvarAuditoria("`" & strBanco & "`." & strTabela, objChave, "U", 0, 0, "")
         End Sub
 
     End Class

@@ -46,10 +46,15 @@ Namespace Global.Medicao.UI
             Return lstLinhas
         End Function
 
-        Private Sub btProcurar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btProcurar.Click
+        ''' <summary>Escolhe o arquivo do SGD e põe seu caminho na caixa pArquivo.</summary>
+        Friend Shared Sub ProcurarArquivo(ByVal pDono As Form, ByVal pArquivo As TextBox)
             Using dlgArquivo As New OpenFileDialog With {.Filter = "Arquivos do SGD (*.csv;*.txt)|*.csv;*.txt|Todos (*.*)|*.*"}
-                If dlgArquivo.ShowDialog(Me) = DialogResult.OK Then txtArquivo.Text = dlgArquivo.FileName
+                If dlgArquivo.ShowDialog(pDono) = DialogResult.OK Then pArquivo.Text = dlgArquivo.FileName
             End Using
+        End Sub
+
+        Private Sub btProcurar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btProcurar.Click
+            ProcurarArquivo(Me, txtArquivo)
         End Sub
 
         Private Sub btImportar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btImportar.Click

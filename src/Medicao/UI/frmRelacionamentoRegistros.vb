@@ -9,6 +9,7 @@ Namespace Global.Medicao.UI
 
         Public Sub New()
             Configurar("Relacionamento Ramal x Unidade Consumidora", "", "uc", "id", "`nome`")
+            bolAuditoria = True
             CType(AdicionarCampo("zlc", "Zona/Livro/Conta").Controle, TextBox).ReadOnly = True
             CType(AdicionarCampo("nome", "Nome").Controle, TextBox).ReadOnly = True
             AdicionarCombo("id_ramal", "Ramal", classPrincipal.strBD_Medicao, "ramal", "", True)
@@ -19,14 +20,6 @@ Namespace Global.Medicao.UI
         Protected Overrides Function Validar() As String
             Return IIf(objChave Is Nothing, "Escolha na lista a unidade consumidora.", "")
         End Function
-
-        Protected Overrides Sub AntesSalvar(ByVal pNovo As Boolean)
-            classPrincipal.SalvarAuditoria("uc", objChave, "O", 0, 0, "")
-        End Sub
-
-        Protected Overrides Sub AposSalvar(ByVal pNovo As Boolean)
-            classPrincipal.SalvarAuditoria("uc", objChave, "U", 0, 0, "")
-        End Sub
 
     End Class
 

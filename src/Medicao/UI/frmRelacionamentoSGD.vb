@@ -25,9 +25,7 @@ Namespace Global.Medicao.UI
         End Sub
 
         Private Sub btProcurar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btProcurar.Click
-            Using dlgArquivo As New OpenFileDialog With {.Filter = "Arquivos do SGD (*.csv;*.txt)|*.csv;*.txt|Todos (*.*)|*.*"}
-                If dlgArquivo.ShowDialog(Me) = DialogResult.OK Then txtArquivo.Text = dlgArquivo.FileName
-            End Using
+            frmImportaRamalSGD.ProcurarArquivo(Me, txtArquivo)
         End Sub
 
         Private Sub btRelacionar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btRelacionar.Click
