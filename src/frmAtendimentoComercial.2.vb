@@ -421,10 +421,10 @@ Partial Public Class frmAtendimentoComercial
             Exit Sub
         End If
         If Not ValidarAtendimento(False) Then Exit Sub
-        ' Os textos de cada informação são arquivos HTML com o código como nome, na pasta da configuração.
-        Dim strCaminho As String = Modulos.classPrincipal.GetConfig("atendimento.caminho.html", My.Application.Info.DirectoryPath & "\html") & "\" & strCodigo & ".html"
-        If Not IO.File.Exists(strCaminho) Then
-            MsgBox("O arquivo com as informações de " & DescricaoItem(sender) & " não foi encontrado:" & vbNewLine & strCaminho, MsgBoxStyle.Exclamation)
+        ' O arquivo HTML de cada informação é o cadastrado para a classificação (Caminho dos HTML de Informações).
+        Dim strCaminho As String = Valor("SELECT `caminho` FROM `caminho_html_informacao` WHERE `id_class_comercial` = ?", strCodigo)
+        If strCaminho = "" OrElse Not IO.File.Exists(strCaminho) Then
+            MsgBox("O arquivo com as informações de " & strCodigo & " - " & DescricaoItem(sender) & " não foi encontrado:" & vbNewLine & strCaminho, MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         Dim frmInfo As New frmInformacao(strCaminho, protocolo, strCodigo, idConsumidor, txtNomeConsumidor.Text, idUc, txtNomeUc.Text, idReclamante, IIf(idReclamante > 0, txtNomeConsumidor.Text, ""))

@@ -50,7 +50,7 @@ Public Class PartD_AtendimentoTests
         classMySQL.Executar("DELETE FROM `registro_entrega` WHERE `id_uc` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `reclamante` WHERE `nome` = 'RECLAMANTE PARTE D'")
         classMySQL.Executar("DELETE FROM `logra_rua` WHERE `id` = 1001")
-        classMySQL.Executar("DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.caminho.html'")
+        classMySQL.Executar("DELETE FROM `caminho_html_informacao` WHERE `id` IN (1001, 1002)")
     End Sub
 
     ''' <summary>The screen as the main menu opens it, with consumer pIdConsumidor and unit pIdUc chosen from the search.</summary>
@@ -155,7 +155,7 @@ Public Class PartD_AtendimentoTests
         Dim strPasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "partd_html")
         IO.Directory.CreateDirectory(strPasta)
         IO.File.WriteAllText(IO.Path.Combine(strPasta, "10.01.html"), "<html><body>Tarifas</body></html>")
-        classMySQL.Executar("REPLACE INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.caminho.html', '" & strPasta & "')")
+        classMySQL.Executar("INSERT INTO `caminho_html_informacao` (`id`, `id_class_comercial`, `caminho`) VALUES (1001, '10.01', '" & IO.Path.Combine(strPasta, "10.01.html") & "'), (1002, '10.02', '" & IO.Path.Combine(strPasta, "10.02.html") & "')")
         frmAtend.mnuInformacao1002.PerformClick()
         Assert.Empty(frmAtend.OwnedForms.OfType(Of frmInformacao))
         frmAtend.mnuInformacao1001.PerformClick()
