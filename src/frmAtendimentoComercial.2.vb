@@ -248,6 +248,7 @@ Partial Public Class frmAtendimentoComercial
         txtFaseLigacao.Text = Campo(rs, "fase_ligacao")
         txtGrupo.Text = Campo(rs, "grupo")
         txtNumeroMedidor.Text = Campo(rs, "numero_medidor")
+        txtBanco.Text = Valor("SELECT `descricao` FROM `banco` WHERE `id` = ?", Val(Campo(rs, "id_banco")))
         txtLocalEntrega.Text = Trim(Campo(rs, "endereco_entrega") & " " & Campo(rs, "numero_entrega"))
         txtEndereco.Text = Campo(rs, "endereco")
         txtNumero.Text = Campo(rs, "numero")
