@@ -50,6 +50,10 @@ Public Class PartD_AtendimentoTests
         classMySQL.Executar("DELETE FROM `registro_entrega` WHERE `id_uc` IN (1001, 1002)")
         classMySQL.Executar("DELETE FROM `reclamante` WHERE `nome` = 'RECLAMANTE PARTE D'")
         classMySQL.Executar("DELETE FROM `logra_rua` WHERE `id` = 1001")
+        classMySQL.Executar("DELETE FROM `uc` WHERE `id` IN (1001, 1002)")
+        classMySQL.Executar("DELETE FROM `consumidor` WHERE `id` IN (1001, 1002)")
+        classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `id` = 1001")
+        classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`consum` WHERE `consreg` = 1001")
         classMySQL.Executar("DELETE FROM `caminho_html_informacao` WHERE `id` IN (1001, 1002)")
     End Sub
 
