@@ -61,7 +61,10 @@ Public Class frmBaixaParcelamento
         Dispose()
     End Sub
 
-    Private Declare Function GetActiveWindow Lib "user32" Alias "GetActiveWindow" () As IntPtr
+    ''' <summary>A janela ativa do programa (a da user32 não existe fora do Windows).</summary>
+    Private Function GetActiveWindow() As IntPtr
+        Return If(Form.ActiveForm Is Nothing, IntPtr.Zero, Form.ActiveForm.Handle)
+    End Function
     Private Sub frmBaixaParcelamento_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Disabling the owner makes this modeless form block it until FormClosing enables it
         ' again.
@@ -176,7 +179,7 @@ Public Class frmBaixaParcelamento
         lstrSql &= "      JOIN `" & classPrincipal.strBD_MelreLia & "`.`configuracoes` ON `configuracoes`.`nome` IN ('parcelamento.Banco')" & vbNewLine
         lstrSql &= " LEFT JOIN `" & classPrincipal.strBD_MelreLia & "`.`" & _tabela_parcelamento_det & "` ON `" & _tabela_parcelamento_det & "`.`id_parcela` = `parcelamento_fatd`.`id` " & vbNewLine
         lstrSql &= " LEFT JOIN `" & classPrincipal.strBD_Faturamento & "`.`parcelamento` ON `parcelamento`.`id_parcela` = `" & _tabela_parcelamento_det & "`.`id_parcela` AND `parcelamento`.`numero_parcela` = `" & _tabela_parcelamento_det & "`.`numero_parcela` " & vbNewLine
-        lstrSql &= " LEFT JOIN `selteza`.`usuarios`  ON `usuarios`.`id` = `" & _tabela_parcelamento_det & "`.`id_usuario_pagamento` " & vbNewLine
+        lstrSql &= " LEFT JOIN `" & classPrincipal.strBD_MelreLia & "`.`usuarios`  ON `usuarios`.`id` = `" & _tabela_parcelamento_det & "`.`id_usuario_pagamento` " & vbNewLine
         ' When the billing row is flagged 'P', the bank shown is the configured parcelamento.Banco
         ' value, not the detail's own bank, so such installments count as paid even with no
         ' payment date.

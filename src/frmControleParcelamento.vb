@@ -448,7 +448,10 @@ Public Class frmControleParcelamento
         Next
     End Sub
 
-    Private Declare Function GetActiveWindow Lib "user32" () As IntPtr
+    ''' <summary>A janela ativa do programa (a da user32 não existe fora do Windows).</summary>
+    Private Function GetActiveWindow() As IntPtr
+        Return If(Form.ActiveForm Is Nothing, IntPtr.Zero, Form.ActiveForm.Handle)
+    End Function
     <DebuggerStepThrough()> _
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Draws only while this form is the active window, so drawing pauses while the payment

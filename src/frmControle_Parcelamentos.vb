@@ -29,7 +29,10 @@ Public Class frmControle_Parcelamentos
                                             "uc.cpf_cnpj",
                                             "consumidor.cpf_cnpj"}
 
-    Private Declare Function GetActiveWindow Lib "user32" () As IntPtr
+    ''' <summary>A janela ativa do programa (a da user32 não existe fora do Windows).</summary>
+    Private Function GetActiveWindow() As IntPtr
+        Return If(Form.ActiveForm Is Nothing, IntPtr.Zero, Form.ActiveForm.Handle)
+    End Function
 #End Region
 
 #Region "Carregamento"

@@ -3,3 +3,6 @@ CREATE TABLE IF NOT EXISTS `configuracoes` (
   `valor` TEXT NULL,
   `descricao` VARCHAR(255) NULL
 );
+INSERT IGNORE INTO `configuracoes` (`nome`, `valor`, `descricao`) VALUES
+  ('integracao.bd.fatwin', 'fatwin', 'Banco de dados do faturamento'),
+  ('parcelamento.Banco', '1', 'Banco das parcelas cobradas na fatura');

@@ -15,5 +15,6 @@ CREATE TABLE IF NOT EXISTS `os_parcela` (
   `valor_total_divida` DECIMAL(14,2) NULL DEFAULT 0,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `img_ctrl` BLOB NULL,
   PRIMARY KEY (`id`)
 );

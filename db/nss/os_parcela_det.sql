@@ -16,5 +16,8 @@ CREATE TABLE IF NOT EXISTS `os_parcela_det` (
   `cons_id` BIGINT NULL DEFAULT 0,
   `flg` VARCHAR(150) NULL,
   `dt_cadastro` DATETIME NULL,
+  `protocolo_atendimento_pagamento` VARCHAR(30) NULL,
+  `id_banco_pagamento` INT NULL,
+  `id_usuario_pagamento` INT NULL,
   PRIMARY KEY (`id`)
 );
