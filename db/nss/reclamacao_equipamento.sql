@@ -1,0 +1,25 @@
+-- The equipment of an electrical damage claim and its steps: forwarding to a repair shop, delivery,
+-- the shop's opinion and the repair value.
+CREATE TABLE IF NOT EXISTS `reclamacao_equipamento` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `protocolo` BIGINT NOT NULL,
+  `sub_protocolo` INT NOT NULL,
+  `id_equipamento` INT NOT NULL DEFAULT 0,
+  `descricao` VARCHAR(100) NULL,
+  `familia` VARCHAR(100) NULL,
+  `tipo` VARCHAR(100) NULL,
+  `id_marca` INT NOT NULL DEFAULT 0,
+  `marca` VARCHAR(100) NULL,
+  `modelo` VARCHAR(100) NULL,
+  `numero_serie` VARCHAR(60) NULL,
+  `defeito` VARCHAR(250) NULL,
+  `prazo` INT NOT NULL DEFAULT 0,
+  `prazo_sigla` CHAR(2) NULL,
+  `perecivel` TINYINT NOT NULL DEFAULT 0,
+  `assistencia` VARCHAR(150) NULL,
+  `data_encaminhamento` DATETIME NULL,
+  `data_entrega` DATETIME NULL,
+  `parecer` VARCHAR(250) NULL,
+  `valor_conserto` DOUBLE NOT NULL DEFAULT 0,
+  KEY `protocolo` (`protocolo`, `sub_protocolo`)
+);

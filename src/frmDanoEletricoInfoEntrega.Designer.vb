@@ -1,0 +1,94 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmDanoEletricoInfoEntrega
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lvEquipamentos = New System.Windows.Forms.ListView()
+        Me.lblData = New System.Windows.Forms.Label()
+        Me.dtpData = New System.Windows.Forms.DateTimePicker()
+        Me.btSalvar = New System.Windows.Forms.Button()
+        Me.btFechar = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'lvEquipamentos
+        '
+        Me.lvEquipamentos.Location = New System.Drawing.Point(12, 12)
+        Me.lvEquipamentos.Name = "lvEquipamentos"
+        Me.lvEquipamentos.Size = New System.Drawing.Size(520, 150)
+        Me.lvEquipamentos.TabIndex = 0
+        Me.lvEquipamentos.CheckBoxes = True
+        Me.lvEquipamentos.FullRowSelect = True
+        Me.lvEquipamentos.View = System.Windows.Forms.View.Details
+        Me.lvEquipamentos.Columns.Add("Código", 60)
+        Me.lvEquipamentos.Columns.Add("Equipamento", 150)
+        Me.lvEquipamentos.Columns.Add("Assistência", 130)
+        Me.lvEquipamentos.Columns.Add("Encaminhamento", 85)
+        Me.lvEquipamentos.Columns.Add("Entrega", 85)
+        '
+        'lblData
+        '
+        Me.lblData.AutoSize = True
+        Me.lblData.Location = New System.Drawing.Point(12, 175)
+        Me.lblData.Name = "lblData"
+        Me.lblData.TabIndex = 1
+        Me.lblData.Text = "Data da entrega:"
+        '
+        'dtpData
+        '
+        Me.dtpData.Location = New System.Drawing.Point(150, 172)
+        Me.dtpData.Name = "dtpData"
+        Me.dtpData.Size = New System.Drawing.Size(140, 20)
+        Me.dtpData.TabIndex = 2
+        Me.dtpData.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpData.CustomFormat = "dd/MM/yyyy HH:mm"
+        '
+        'btSalvar
+        '
+        Me.btSalvar.Location = New System.Drawing.Point(376, 200)
+        Me.btSalvar.Name = "btSalvar"
+        Me.btSalvar.Size = New System.Drawing.Size(75, 25)
+        Me.btSalvar.TabIndex = 3
+        Me.btSalvar.Text = "&Salvar"
+        '
+        'btFechar
+        '
+        Me.btFechar.Location = New System.Drawing.Point(457, 200)
+        Me.btFechar.Name = "btFechar"
+        Me.btFechar.Size = New System.Drawing.Size(75, 25)
+        Me.btFechar.TabIndex = 4
+        Me.btFechar.Text = "&Fechar"
+        '
+        'frmDanoEletricoInfoEntrega
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(544, 235)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lvEquipamentos, Me.lblData, Me.dtpData, Me.btSalvar, Me.btFechar})
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmDanoEletricoInfoEntrega"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Recebimento dos Equipamentos pela Assistência Técnica"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents lvEquipamentos As System.Windows.Forms.ListView
+    Friend WithEvents lblData As System.Windows.Forms.Label
+    Friend WithEvents dtpData As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btSalvar As System.Windows.Forms.Button
+    Friend WithEvents btFechar As System.Windows.Forms.Button
+End Class
