@@ -27,7 +27,7 @@ Public Class frmDanoEletricoEncAssistencia
         Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT * FROM `reclamacao_equipamento` WHERE `protocolo` = ? AND `sub_protocolo` = ? ORDER BY `id`", protocolo, sub_protocolo)
         Do While Not rst.EOF
             lvEquipamentos.Items.Add(rst.Fields("id").Value.ToString).SubItems.AddRange(New String() {rst.Fields("descricao").Value & "", rst.Fields("marca").Value & "", rst.Fields("assistencia").Value & "",
-                                                                                       IIf(IsDBNull(rst.Fields("data_encaminhamento").Value), "", Format(rst.Fields("data_encaminhamento").Value, "dd/MM/yyyy"))})
+                                                                                       If(IsDBNull(rst.Fields("data_encaminhamento").Value), "", Format(rst.Fields("data_encaminhamento").Value, "dd/MM/yyyy"))})
             rst.MoveNext()
         Loop
         If lvEquipamentos.Items.Count = 0 Then

@@ -21,8 +21,8 @@ Public Class frmDanoEletricoInfoEntrega
         Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT * FROM `reclamacao_equipamento` WHERE `protocolo` = ? AND `sub_protocolo` = ? ORDER BY `id`", protocolo, sub_protocolo)
         Do While Not rst.EOF
             lvEquipamentos.Items.Add(rst.Fields("id").Value.ToString).SubItems.AddRange(New String() {rst.Fields("descricao").Value & "", rst.Fields("assistencia").Value & "",
-                                                                                       IIf(IsDBNull(rst.Fields("data_encaminhamento").Value), "", Format(rst.Fields("data_encaminhamento").Value, "dd/MM/yyyy")),
-                                                                                       IIf(IsDBNull(rst.Fields("data_entrega").Value), "", Format(rst.Fields("data_entrega").Value, "dd/MM/yyyy"))})
+                                                                                       If(IsDBNull(rst.Fields("data_encaminhamento").Value), "", Format(rst.Fields("data_encaminhamento").Value, "dd/MM/yyyy")),
+                                                                                       If(IsDBNull(rst.Fields("data_entrega").Value), "", Format(rst.Fields("data_entrega").Value, "dd/MM/yyyy"))})
             rst.MoveNext()
         Loop
     End Sub

@@ -59,7 +59,7 @@ Public Class frmDanoEletricoLaudo
         Next
         classMySQL.ExecutarParametros("INSERT INTO `laudo_dano_eletrico` (`protocolo`, `sub_protocolo`, `data`, `procedente`, `parecer`, `valor`, `data_ressarcimento`, `id_usuario`) VALUES (?, ?, ?, ?, ?, ?, ?, ?) " &
                                       "ON DUPLICATE KEY UPDATE `data` = VALUES(`data`), `procedente` = VALUES(`procedente`), `parecer` = VALUES(`parecer`), `valor` = VALUES(`valor`), `data_ressarcimento` = VALUES(`data_ressarcimento`), `id_usuario` = VALUES(`id_usuario`)",
-                                      protocolo, sub_protocolo, dtpData.Value, IIf(rbProcedente.Checked, 1, 0), txtParecer.Text, ValorTotal(), IIf(chkRessarcido.Checked, dtpRessarcimento.Value, DBNull.Value), usuario.id)
+                                      protocolo, sub_protocolo, dtpData.Value, IIf(rbProcedente.Checked, 1, 0), txtParecer.Text, ValorTotal(), IIf(chkRessarcido.Checked, dtpRessarcimento.Value, Nothing), usuario.id)
         GravarHistoricoOs("Laudo de dano elétrico: " & IIf(rbProcedente.Checked, "procedente, valor " & Format(ValorTotal(), "#,##0.00"), "improcedente"), 0, 0, 0, protocolo, sub_protocolo)
         MsgBox("Laudo gravado com sucesso.", MsgBoxStyle.Information, strTituloMensagem)
         Close()
