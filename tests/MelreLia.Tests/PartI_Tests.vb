@@ -61,7 +61,7 @@ Public Class PartI_Tests
     End Function
 
     Private Shared Sub Limpar()
-        For Each strTabela As String In {"os", "os_historico", "reclamacao_dano_eletrico", "reclamacao_equipamento", "analise_perturbacao", "laudo_dano_eletrico", "reclamacao_indeferimento", "laudo_tensao", "comunicacao_tensao"}
+        For Each strTabela As String In {"os", "os_historico", "reclamacao_dano_eletrico", "reclamacao_equipamento", "analise_perturbacao", "laudo_dano_eletrico", "reclamacao_indeferimento", "laudo_tensao", "comunicacao_tensao", "anexoiii_ressarcimento"}
             Dim strCampo As String = IIf(strTabela = "os", "id", IIf(strTabela = "os_historico", "id_atendimento", "protocolo"))
             Executar("DELETE FROM `" & strTabela & "` WHERE `" & strCampo & "` BETWEEN 6000000 AND 6999999")
         Next
@@ -280,6 +280,43 @@ Public Class PartI_Tests
         frmSem.Show()
         Assert.Contains("Não há laudo", lstMensagens.Last)
         Assert.False(frmSem.btSalvar.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioRessarcimento_SoProcedentesDoPeriodoEPendentes()
+        CriarReclamacao()
+        Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `data`) VALUES (6000002, 2, 6001, '20.08', NOW()), (6000002, 3, 6001, '20.08', NOW())")
+        Executar("INSERT INTO `laudo_dano_eletrico` (`protocolo`, `sub_protocolo`, `data`, `procedente`, `valor`, `data_ressarcimento`) VALUES " &
+                 "(6000002, 1, '2031-06-10', 1, 200, NULL), (6000002, 2, '2031-06-11', 1, 80, '2031-06-20'), (6000002, 3, '2031-06-12', 0, 0, NULL)")
+        Dim frm As New frmRelRessarcimento
+        frm.Show()
+        frm.dtpInicial.Value = #6/15/2031#
+        frm.dtpFinal.Value = #6/1/2031#
+        frm.btImprimir.PerformClick()
+        Assert.Contains("anterior", lstMensagens.Last)
+        frm.dtpInicial.Value = #6/1/2031#
+        frm.dtpFinal.Value = #6/30/2031#
+        frm.btImprimir.PerformClick()
+        Dim strTodos As String = TextoRelatorio(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last)
+        Assert.Contains("CorpoModeloPaisagem", strTodos)
+        Assert.Contains("total = 280.00", strTodos)
+        frm.chkPendentes.Checked = True
+        frm.btImprimir.PerformClick()
+        Assert.Contains("total = 200.00", TextoRelatorio(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last))
+    End Sub
+
+    <Fact>
+    Public Sub CalculoRessarcimentoAtendimento_ListaOMesComTotal()
+        Executar("INSERT INTO `anexoiii_ressarcimento` (`anomes`, `id_consumidor`, `id_uc`, `sequencia_os`, `valor`, `protocolo`, `sub_protocolo`, `enviado`) VALUES " &
+                 "(203106, 6001, 6001, 1, 12.5, 6000004, 1, 0), (203106, 6001, 6001, 2, 7.5, 6000004, 2, 1), (203107, 6001, 6001, 3, 99, 6000004, 3, 0)")
+        Dim frm As New frmCalculoRessarcimentoAtendimento
+        frm.Show()
+        frm.dtpMesAno.Value = #6/1/2031#
+        frm.btPesquisar.PerformClick()
+        Assert.Equal("2 ressarcimento(s), total de 20.00", frm.lblTotal.Text)
+        frm.dtpMesAno.Value = #8/1/2031#
+        frm.btPesquisar.PerformClick()
+        Assert.Contains("Não há ressarcimentos", lstMensagens.Last)
     End Sub
 
 End Class
