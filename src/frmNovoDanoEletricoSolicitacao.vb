@@ -79,15 +79,18 @@ Partial Public Class frmNovoDanoEletricoSolicitacao
         End If
         CarregarEquipamentos()
         dgwMarcas.DataSource = classPrincipal.Convert_Record_Set_To_DataTable(classMySQL.ExecutarParametros("SELECT `id`, `descricao` AS `Marca` FROM `dano_eletrico_marca` ORDER BY `descricao`"))
-        dgwMarcas.Columns("id").Visible = False
         idts_Eq_Dados = New DataSet
         idtb_Eq_Tabela = idts_Eq_Dados.Tables.Add("equipamentos")
         For Each strColuna As String In {"id_equipamento", "Equipamento", "Familia", "Tipo", "id_marca", "Marca", "Modelo", "Numero_Serie", "Defeito", "prazo", "prazo_sigla"}
             idtb_Eq_Tabela.Columns.Add(strColuna)
         Next
         dgwEQ_Equipamentos.DataSource = idtb_Eq_Tabela
-        For Each strColuna As String In {"id_equipamento", "id_marca", "prazo", "prazo_sigla"}
-            dgwEQ_Equipamentos.Columns(strColuna).Visible = False
+    End Sub
+
+    ''' <summary>As grades mostram só as colunas de nome em maiúscula; as de código ficam escondidas.</summary>
+    Private Sub dgw_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles dgwMarcas.DataBindingComplete, dgwEquipamentosAlfabetico.DataBindingComplete, dgwEQ_Equipamentos.DataBindingComplete
+        For Each dgcColuna As DataGridViewColumn In CType(sender, DataGridView).Columns
+            dgcColuna.Visible = Char.IsUpper(dgcColuna.Name(0))
         Next
     End Sub
 
@@ -98,9 +101,6 @@ Partial Public Class frmNovoDanoEletricoSolicitacao
                                                                    "FROM `dano_eletrico_equipamento` `e` LEFT JOIN `dano_eletrico_familia` `f` ON `f`.`id` = `e`.`id_familia` LEFT JOIN `dano_eletrico_tipo` `t` ON `t`.`id` = `e`.`id_tipo` " &
                                                                    "LEFT JOIN `dano_eletrico_prazo` `p` ON `p`.`id` = `e`.`id_prazo` ORDER BY `e`.`descricao`"))
         dgwEquipamentosAlfabetico.DataSource = dtbEquipamentos
-        For Each dgcColuna As DataGridViewColumn In dgwEquipamentosAlfabetico.Columns
-            dgcColuna.Visible = dgcColuna.Name = "Equipamento" OrElse dgcColuna.Name = "Familia"
-        Next
         tvwEquipamentosPorFamilia.Nodes.Clear()
         For Each drwEquipamento As DataRow In dtbEquipamentos.Select("", "Familia, Equipamento")
             Dim strFamilia As String = IIf(drwEquipamento("Familia") = "", "(Sem família)", drwEquipamento("Familia"))
@@ -234,8 +234,7 @@ Partial Public Class frmNovoDanoEletricoSolicitacao
     Private Sub tsbMenuPrincipal_Salvar_Click(sender As Object, e As EventArgs) Handles tsbMenuPrincipal_Salvar.Click
         txtDR_RelatoConsumidor.AccessibleDescription = "Relato do Consumidor"
         txtDR_Representante_Nome.AccessibleDescription = "Nome do Representante"
-        Dim strErro As String = classPrincipal.TestarCampos(txtDR_RelatoConsumidor)
-        If rbnDR_Reclamante_Representante.Checked Then strErro &= classPrincipal.TestarCampos(txtDR_Representante_Nome)
+        Dim strErro As String = classPrincipal.TestarCampos(If(rbnDR_Reclamante_Representante.Checked, New Control() {txtDR_RelatoConsumidor, txtDR_Representante_Nome}, New Control() {txtDR_RelatoConsumidor}))
         If idtb_Eq_Tabela.Rows.Count = 0 Then strErro &= vbNewLine & "Inclua ao menos um equipamento danificado."
         If String.IsNullOrEmpty(protocolo) OrElse Val(txtUC_Id.Text) = 0 Then strErro = "A solicitação precisa do protocolo do atendimento e da unidade consumidora."
         If strErro <> "" Then
