@@ -61,11 +61,11 @@ Public Class PartI_Tests
     End Function
 
     Private Shared Sub Limpar()
-        For Each strTabela As String In {"os", "os_historico", "reclamacao_dano_eletrico", "reclamacao_equipamento", "analise_perturbacao", "laudo_dano_eletrico", "reclamacao_indeferimento", "laudo_tensao", "comunicacao_tensao", "anexoiii_ressarcimento"}
+        Executar("DELETE FROM `laudo_tensao_det` WHERE `id_laudo` IN (SELECT `id` FROM `laudo_tensao` WHERE `protocolo` BETWEEN 6000000 AND 6999999)")
+        For Each strTabela As String In {"os", "os_historico", "reclamacao_dano_eletrico", "reclamacao_equipamento", "analise_perturbacao", "laudo_dano_eletrico", "reclamacao_indeferimento", "vistoria_dano_eletrico", "laudo_tensao", "comunicacao_tensao", "anexoiii_ressarcimento"}
             Dim strCampo As String = IIf(strTabela = "os", "id", IIf(strTabela = "os_historico", "id_atendimento", "protocolo"))
             Executar("DELETE FROM `" & strTabela & "` WHERE `" & strCampo & "` BETWEEN 6000000 AND 6999999")
         Next
-        Executar("DELETE FROM `laudo_tensao_det` WHERE `id_laudo` NOT IN (SELECT `id` FROM `laudo_tensao`)")
         For Each strTabela As String In {"uc", "consumidor", "dano_eletrico_familia", "dano_eletrico_equipamento", "dano_eletrico_marca", "dano_eletrico_motivo_indeferimento", "feriado"}
             Executar("DELETE FROM `" & strTabela & "` WHERE `id` BETWEEN 6000 AND 6999")
         Next
@@ -317,6 +317,21 @@ Public Class PartI_Tests
         frm.dtpMesAno.Value = #8/1/2031#
         frm.btPesquisar.PerformClick()
         Assert.Contains("Não há ressarcimentos", lstMensagens.Last)
+    End Sub
+
+    <Fact>
+    Public Sub VistoriaUnidadeConsumidora_ExigeResponsavelEGrava()
+        CriarReclamacao()
+        Executar("INSERT INTO `" & classPrincipal.strBD_Veiculos & "`.`colaborador` (`id`, `nome`) VALUES (6001, 'PARTI VISTORIADOR')")
+        Dim frm As New frmDanoEletricoVistoriaAUnidadeConsumidora(6000002, 1)
+        frm.Show()
+        frm.txtObservacao.Text = "TOMADAS SEM ATERRAMENTO"
+        frm.btSalvar.PerformClick()
+        Assert.Contains("Responsável", lstMensagens.Last)
+        frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindStringExact("PARTI VISTORIADOR")
+        frm.btSalvar.PerformClick()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal("PARTI VISTORIADOR|TOMADAS SEM ATERRAMENTO", Valor("SELECT CONCAT(`responsavel`, '|', `observacao`) FROM `vistoria_dano_eletrico` WHERE `protocolo` = 6000002"))
     End Sub
 
 End Class
