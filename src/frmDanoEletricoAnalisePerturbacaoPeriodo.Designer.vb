@@ -25,6 +25,8 @@ Partial Class frmDanoEletricoAnalisePerturbacaoPeriodo
         Me.txtPerturbacao = New System.Windows.Forms.TextBox()
         Me.rbProcedente = New System.Windows.Forms.RadioButton()
         Me.rbImprocedente = New System.Windows.Forms.RadioButton()
+        Me.lblCausa = New System.Windows.Forms.Label()
+        Me.cmbCausa = New System.Windows.Forms.ComboBox()
         Me.btSalvar = New System.Windows.Forms.Button()
         Me.btFechar = New System.Windows.Forms.Button()
         Me.SuspendLayout()
@@ -113,12 +115,28 @@ Partial Class frmDanoEletricoAnalisePerturbacaoPeriodo
         Me.rbImprocedente.TabIndex = 9
         Me.rbImprocedente.Text = "Improcedente"
         '
+        'lblCausa
+        '
+        Me.lblCausa.AutoSize = True
+        Me.lblCausa.Location = New System.Drawing.Point(240, 203)
+        Me.lblCausa.Name = "lblCausa"
+        Me.lblCausa.TabIndex = 10
+        Me.lblCausa.Text = "Causa:"
+        '
+        'cmbCausa
+        '
+        Me.cmbCausa.Location = New System.Drawing.Point(285, 200)
+        Me.cmbCausa.Name = "cmbCausa"
+        Me.cmbCausa.Size = New System.Drawing.Size(167, 21)
+        Me.cmbCausa.TabIndex = 11
+        Me.cmbCausa.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        '
         'btSalvar
         '
         Me.btSalvar.Location = New System.Drawing.Point(296, 230)
         Me.btSalvar.Name = "btSalvar"
         Me.btSalvar.Size = New System.Drawing.Size(75, 25)
-        Me.btSalvar.TabIndex = 10
+        Me.btSalvar.TabIndex = 12
         Me.btSalvar.Text = "&Salvar"
         '
         'btFechar
@@ -126,7 +144,7 @@ Partial Class frmDanoEletricoAnalisePerturbacaoPeriodo
         Me.btFechar.Location = New System.Drawing.Point(377, 230)
         Me.btFechar.Name = "btFechar"
         Me.btFechar.Size = New System.Drawing.Size(75, 25)
-        Me.btFechar.TabIndex = 11
+        Me.btFechar.TabIndex = 13
         Me.btFechar.Text = "&Fechar"
         '
         'frmDanoEletricoAnalisePerturbacaoPeriodo
@@ -134,7 +152,7 @@ Partial Class frmDanoEletricoAnalisePerturbacaoPeriodo
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(464, 265)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblOcorrencia, Me.txtOcorrencia, Me.lblInicial, Me.dtpInicial, Me.lblFinal, Me.dtpFinal, Me.lblPerturbacao, Me.txtPerturbacao, Me.rbProcedente, Me.rbImprocedente, Me.btSalvar, Me.btFechar})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblOcorrencia, Me.txtOcorrencia, Me.lblInicial, Me.dtpInicial, Me.lblFinal, Me.dtpFinal, Me.lblPerturbacao, Me.txtPerturbacao, Me.rbProcedente, Me.rbImprocedente, Me.lblCausa, Me.cmbCausa, Me.btSalvar, Me.btFechar})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -155,6 +173,8 @@ Partial Class frmDanoEletricoAnalisePerturbacaoPeriodo
     Friend WithEvents txtPerturbacao As System.Windows.Forms.TextBox
     Friend WithEvents rbProcedente As System.Windows.Forms.RadioButton
     Friend WithEvents rbImprocedente As System.Windows.Forms.RadioButton
+    Friend WithEvents lblCausa As System.Windows.Forms.Label
+    Friend WithEvents cmbCausa As System.Windows.Forms.ComboBox
     Friend WithEvents btSalvar As System.Windows.Forms.Button
     Friend WithEvents btFechar As System.Windows.Forms.Button
 End Class

@@ -26,6 +26,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
             Exit Sub
         End If
         id_uc = rst.Fields("id_uc").Value
+        CarregaTabelaComboBox(cmbCausa, "dano_eletrico_causa_perturbacao", "id", "descricao", "", "descricao", "", "", False)
         ' Sem a data da ocorrência, o período parte da abertura da reclamação.
         Dim dtOcorrencia As Date = IIf(IsDBNull(rst.Fields("data_ocorrencia").Value), rst.Fields("data").Value, rst.Fields("data_ocorrencia").Value)
         txtOcorrencia.Text = Format(dtOcorrencia, "dd/MM/yyyy HH:mm")
@@ -38,6 +39,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
             txtPerturbacao.Text = rst.Fields("perturbacao").Value & ""
             rbProcedente.Checked = rst.Fields("procedente").Value = 1
             rbImprocedente.Checked = rst.Fields("procedente").Value = 0
+            cmbCausa.SelectedValue = rst.Fields("id_causa").Value
         End If
     End Sub
 
@@ -49,9 +51,9 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
             MsgBox(strErro.Trim, MsgBoxStyle.Exclamation, strTituloMensagem)
             Exit Sub
         End If
-        classMySQL.ExecutarParametros("INSERT INTO `analise_perturbacao` (`protocolo`, `sub_protocolo`, `data`, `data_inicial`, `data_final`, `perturbacao`, `procedente`, `id_usuario`) VALUES (?, ?, NOW(), ?, ?, ?, ?, ?)",
-                                      protocolo, sub_protocolo, dtpInicial.Value, dtpFinal.Value, txtPerturbacao.Text, IIf(rbProcedente.Checked, 1, 0), usuario.id)
-        GravarHistoricoOs("Análise de perturbação no período: " & IIf(rbProcedente.Checked, "procedente", "improcedente"), id_uc, 0, 0, protocolo, sub_protocolo)
+        classMySQL.ExecutarParametros("INSERT INTO `analise_perturbacao` (`protocolo`, `sub_protocolo`, `data`, `data_inicial`, `data_final`, `perturbacao`, `id_causa`, `procedente`, `id_usuario`) VALUES (?, ?, NOW(), ?, ?, ?, ?, ?, ?)",
+                                      protocolo, sub_protocolo, dtpInicial.Value, dtpFinal.Value, txtPerturbacao.Text, GetValorComboBoxDDS(cmbCausa, 0), IIf(rbProcedente.Checked, 1, 0), usuario.id)
+        GravarHistoricoOs("Análise de perturbação no período: " & IIf(rbProcedente.Checked, "procedente", "improcedente") & IIf(cmbCausa.SelectedIndex < 0, "", " (" & cmbCausa.Text & ")"), id_uc, 0, 0, protocolo, sub_protocolo)
         MsgBox("Análise gravada com sucesso.", MsgBoxStyle.Information, strTituloMensagem)
         Close()
     End Sub

@@ -98,7 +98,7 @@ Partial Public Class frmNovoDanoEletricoSolicitacao
     Private Sub CarregarEquipamentos()
         Dim dtbEquipamentos As DataTable = classPrincipal.Convert_Record_Set_To_DataTable(classMySQL.ExecutarParametros("SELECT `e`.`id`, `e`.`descricao` AS `Equipamento`, IFNULL(`f`.`descricao`, '') AS `Familia`, " &
                                                                    "`e`.`id_familia`, IFNULL(`t`.`descricao`, '') AS `Tipo`, `e`.`id_tipo`, `e`.`id_prazo`, IFNULL(`p`.`descricao`, '') AS `prazo_descricao`, IFNULL(`p`.`sigla`, '') AS `prazo_sigla`, IFNULL(`p`.`quantidade`, 0) AS `prazo` " &
-                                                                   "FROM `dano_eletrico_equipamento` `e` LEFT JOIN `dano_eletrico_familia` `f` ON `f`.`id` = `e`.`id_familia` LEFT JOIN `dano_eletrico_tipo` `t` ON `t`.`id` = `e`.`id_tipo` " &
+                                                                   "FROM `dano_eletrico_equipamento` `e` LEFT JOIN `dano_eletrico_equipamento_familia` `f` ON `f`.`id` = `e`.`id_familia` LEFT JOIN `dano_eletrico_tipo` `t` ON `t`.`id` = `e`.`id_tipo` " &
                                                                    "LEFT JOIN `dano_eletrico_prazo` `p` ON `p`.`id` = `e`.`id_prazo` ORDER BY `e`.`descricao`"))
         dgwEquipamentosAlfabetico.DataSource = dtbEquipamentos
         tvwEquipamentosPorFamilia.Nodes.Clear()

@@ -306,10 +306,10 @@ Partial Public Class frmOrdemServicoVisualizacaoDanoEletrico
     ''' </summary>
     Private Sub ImprimirCarta(ByVal cryRpt As ReportDocument, ByVal pTitulo As String)
         cryRpt.SetDataSource(classMySQL.ExecutarParametros("SELECT `os`.`id` AS `protocolo`, `os`.`id_sub` AS `sub_protocolo`, `os`.`data`, `c`.`nome` AS `nome_consumidor`, `u`.`id` AS `id_uc`, `u`.`nome` AS `nome_uc`, " &
-                                                           "`u`.`endereco`, `u`.`numero`, `u`.`bairro`, `u`.`cidade`, `u`.`uf`, `u`.`cep`, `r`.`data_ocorrencia`, `a`.`data_inicial`, `a`.`data_final`, `a`.`perturbacao`, " &
+                                                           "`u`.`endereco`, `u`.`numero`, `u`.`bairro`, `u`.`cidade`, `u`.`uf`, `u`.`cep`, `r`.`data_ocorrencia`, `a`.`data_inicial`, `a`.`data_final`, `a`.`perturbacao`, `cp`.`descricao` AS `causa`, " &
                                                            "`l`.`data` AS `data_laudo`, `l`.`parecer`, `l`.`valor` FROM `os` LEFT JOIN `consumidor` `c` ON `c`.`id` = `os`.`id_consumidor` LEFT JOIN `uc` `u` ON `u`.`id` = `os`.`id_uc` " &
                                                            "LEFT JOIN `reclamacao_dano_eletrico` `r` ON `r`.`protocolo` = `os`.`id` AND `r`.`sub_protocolo` = `os`.`id_sub` " &
-                                                           "LEFT JOIN `analise_perturbacao` `a` ON `a`.`id` = ? LEFT JOIN `laudo_dano_eletrico` `l` ON `l`.`protocolo` = `os`.`id` AND `l`.`sub_protocolo` = `os`.`id_sub` " &
+                                                           "LEFT JOIN `analise_perturbacao` `a` ON `a`.`id` = ? LEFT JOIN `dano_eletrico_causa_perturbacao` `cp` ON `cp`.`id` = `a`.`id_causa` LEFT JOIN `laudo_dano_eletrico` `l` ON `l`.`protocolo` = `os`.`id` AND `l`.`sub_protocolo` = `os`.`id_sub` " &
                                                            "WHERE `os`.`id` = ? AND `os`.`id_sub` = ?", Val(txtCodigoAnalise.Text), os_id, os_id_sub))
         cryRpt.Subreports("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio(pTitulo, "Protocolo: " & os_id & "-" & os_id_sub))
         cryRpt.Subreports("equipamentos").SetDataSource(classMySQL.ExecutarParametros("SELECT `descricao`, `marca`, `modelo`, `numero_serie`, `defeito`, `parecer`, `valor_conserto` FROM `reclamacao_equipamento` WHERE `protocolo` = ? AND `sub_protocolo` = ? ORDER BY `id`", os_id, os_id_sub))

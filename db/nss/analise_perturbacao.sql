@@ -7,6 +7,7 @@ CREATE TABLE IF NOT EXISTS `analise_perturbacao` (
   `data_inicial` DATETIME NULL,
   `data_final` DATETIME NULL,
   `perturbacao` TEXT NULL,
+  `id_causa` INT NOT NULL DEFAULT 0,
   `procedente` TINYINT NOT NULL DEFAULT 0,
   `id_usuario` INT NOT NULL DEFAULT 0,
   KEY `protocolo` (`protocolo`, `sub_protocolo`)

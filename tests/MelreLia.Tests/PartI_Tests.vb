@@ -66,7 +66,7 @@ Public Class PartI_Tests
             Dim strCampo As String = IIf(strTabela = "os", "id", IIf(strTabela = "os_historico", "id_atendimento", "protocolo"))
             Executar("DELETE FROM `" & strTabela & "` WHERE `" & strCampo & "` BETWEEN 6000000 AND 6999999")
         Next
-        For Each strTabela As String In {"uc", "consumidor", "dano_eletrico_familia", "dano_eletrico_equipamento", "dano_eletrico_marca", "dano_eletrico_motivo_indeferimento", "feriado"}
+        For Each strTabela As String In {"uc", "consumidor", "dano_eletrico_equipamento_familia", "dano_eletrico_equipamento", "dano_eletrico_marca", "dano_eletrico_motivo_indeferimento", "dano_eletrico_causa_perturbacao", "feriado"}
             Executar("DELETE FROM `" & strTabela & "` WHERE `id` BETWEEN 6000 AND 6999")
         Next
         Executar("DELETE FROM `" & classPrincipal.strBD_Veiculos & "`.`colaborador` WHERE `id` BETWEEN 6000 AND 6999")
@@ -86,7 +86,7 @@ Public Class PartI_Tests
 
     <Fact>
     Public Sub SolicitacaoDanoEletrico_EscolheEquipamentosERegistraAOrdem()
-        Executar("INSERT INTO `dano_eletrico_familia` (`id`, `descricao`) VALUES (6001, 'PARTI REFRIGERACAO')")
+        Executar("INSERT INTO `dano_eletrico_equipamento_familia` (`id`, `descricao`) VALUES (6001, 'PARTI REFRIGERACAO')")
         Executar("INSERT INTO `dano_eletrico_equipamento` (`id`, `descricao`, `id_familia`, `id_prazo`) VALUES (6001, 'PARTI GELADEIRA', 6001, 2), (6002, 'PARTI TELEVISOR', 0, 1)")
         Executar("INSERT INTO `dano_eletrico_marca` (`id`, `descricao`) VALUES (6001, 'PARTI MARCA A'), (6002, 'PARTI MARCA B')")
         Dim frm As New frmNovoDanoEletricoSolicitacao("6000001", 6001)
@@ -158,6 +158,7 @@ Public Class PartI_Tests
     Public Sub VisualizacaoDanoEletrico_EtapasAteOLaudoEACarta()
         CriarReclamacao()
         Executar("INSERT INTO `feriado` (`id`, `data`, `descricao`) VALUES (6001, '2031-06-09', 'PARTI FERIADO')")
+        Executar("INSERT INTO `dano_eletrico_causa_perturbacao` (`id`, `descricao`) VALUES (6001, 'PARTI DESCARGA ATMOSFERICA')")
         Dim frm As New frmOrdemServicoVisualizacaoDanoEletrico(6000002, 1)
         frm.Show()
         ' The fridge's 1 working day skips the weekend and the Monday holiday.
@@ -172,6 +173,7 @@ Public Class PartI_Tests
         acaoDialogo = Sub(f)
                           Dim a As frmDanoEletricoAnalisePerturbacaoPeriodo = f
                           a.rbProcedente.Checked = True
+                          a.cmbCausa.SelectedValue = 6001
                           a.btSalvar.PerformClick()
                           a.txtPerturbacao.Text = "DESLIGAMENTO NO ALIMENTADOR 3"
                           a.btSalvar.PerformClick()
@@ -220,6 +222,7 @@ Public Class PartI_Tests
         Dim strCarta As String = TextoRelatorio(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last)
         Assert.Contains("RelAnalisePertubacaoCartaLaudoTecnico", strCarta)
         Assert.Contains("SOBRETENSAO", strCarta)
+        Assert.Contains("PARTI DESCARGA ATMOSFERICA", strCarta)
         Assert.Contains("PARTI TELEVISOR", strCarta)
         Assert.True(frm.lvHistorico.Items.Count >= 4)
     End Sub
