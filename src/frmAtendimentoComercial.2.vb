@@ -436,7 +436,7 @@ Partial Public Class frmAtendimentoComercial
         If Not ValidarAtendimento() Then Exit Sub
         Dim strCodigo As String = CodigoItem(sender)
         If strCodigo = "20.08" Then
-            Dim frmDano As New frmNovoDanoEletricoSolicitacao
+            Dim frmDano As New frmNovoDanoEletricoSolicitacao(protocolo, idUc)
             frmDano.Show(Me)
             Exit Sub
         End If
@@ -471,7 +471,7 @@ Partial Public Class frmAtendimentoComercial
             Case "30.12.01"
                 frmServico = New frmTransfLigacao(protocolo, strCodigo, idUc)
             Case "30.12.02"
-                frmServico = New frmConveniosTaxasDiversos
+                frmServico = New frmConveniosTaxasDiversos(protocolo, strCodigo, idUc)
             Case "30.12.10"
                 frmServico = New frmOrdemServicoAlterarDataVencto(protocolo, strCodigo, txtZlc.Text, idConsumidor, idUc, ti)
             Case "30.12.03"

@@ -30,5 +30,6 @@ CREATE TABLE IF NOT EXISTS `os` (
   `mediacao` TEXT NULL,
   `acao` TEXT NULL,
   `data_agendamento` DATETIME NULL,
+  `nome` VARCHAR(150) NULL,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );
