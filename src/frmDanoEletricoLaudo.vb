@@ -37,7 +37,7 @@ Public Class frmDanoEletricoLaudo
     Private Function ValorTotal() As Double
         ValorTotal = 0
         For Each dgrLinha As DataGridViewRow In dgvEquipamentos.Rows
-            ValorTotal += Val(dgrLinha.Cells("valor_conserto").Value & "")
+            ValorTotal += If(IsNumeric(dgrLinha.Cells("valor_conserto").Value), CDbl(dgrLinha.Cells("valor_conserto").Value), 0)
         Next
     End Function
 
@@ -55,7 +55,7 @@ Public Class frmDanoEletricoLaudo
             Exit Sub
         End If
         For Each dgrLinha As DataGridViewRow In dgvEquipamentos.Rows
-            classMySQL.ExecutarParametros("UPDATE `reclamacao_equipamento` SET `parecer` = ?, `valor_conserto` = ? WHERE `id` = ?", dgrLinha.Cells("parecer").Value & "", Val(dgrLinha.Cells("valor_conserto").Value & ""), dgrLinha.Cells("id").Value)
+            classMySQL.ExecutarParametros("UPDATE `reclamacao_equipamento` SET `parecer` = ?, `valor_conserto` = ? WHERE `id` = ?", dgrLinha.Cells("parecer").Value & "", If(IsNumeric(dgrLinha.Cells("valor_conserto").Value), CDbl(dgrLinha.Cells("valor_conserto").Value), 0), dgrLinha.Cells("id").Value)
         Next
         classMySQL.ExecutarParametros("INSERT INTO `laudo_dano_eletrico` (`protocolo`, `sub_protocolo`, `data`, `procedente`, `parecer`, `valor`, `data_ressarcimento`, `id_usuario`) VALUES (?, ?, ?, ?, ?, ?, ?, ?) " &
                                       "ON DUPLICATE KEY UPDATE `data` = VALUES(`data`), `procedente` = VALUES(`procedente`), `parecer` = VALUES(`parecer`), `valor` = VALUES(`valor`), `data_ressarcimento` = VALUES(`data_ressarcimento`), `id_usuario` = VALUES(`id_usuario`)",

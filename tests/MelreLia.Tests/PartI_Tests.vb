@@ -302,10 +302,10 @@ Public Class PartI_Tests
         frm.btImprimir.PerformClick()
         Dim strTodos As String = TextoRelatorio(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last)
         Assert.Contains("CorpoModeloPaisagem", strTodos)
-        Assert.Contains("total = 280.00", strTodos)
+        Assert.Contains("total = 280,00", strTodos)
         frm.chkPendentes.Checked = True
         frm.btImprimir.PerformClick()
-        Assert.Contains("total = 200.00", TextoRelatorio(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last))
+        Assert.Contains("total = 200,00", TextoRelatorio(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last))
     End Sub
 
     <Fact>
@@ -316,7 +316,7 @@ Public Class PartI_Tests
         frm.Show()
         frm.dtpMesAno.Value = #6/1/2031#
         frm.btPesquisar.PerformClick()
-        Assert.Equal("2 ressarcimento(s), total de 20.00", frm.lblTotal.Text)
+        Assert.Equal("2 ressarcimento(s), total de 20,00", frm.lblTotal.Text)
         frm.dtpMesAno.Value = #8/1/2031#
         frm.btPesquisar.PerformClick()
         Assert.Contains("Não há ressarcimentos", lstMensagens.Last)

@@ -126,10 +126,6 @@ Public Class PartP_MedicaoTests
                             "('MED8102', 8102, 'Tipo 8102', 'V'), ('MED8103', 8102, 'Tipo 8102', 'V'), ('MED8104', 8102, 'Tipo 8102', 'I'), ('MED8105', 8101, 'Tipo 8101', 'V')")
         classMySQL.Executar("INSERT INTO `rel_medidores` (`id`, `id_medidor`, `quantidade`, `tipo_medidor`, `data`) VALUES " &
                             "(8101, 0, 1, 'Tipo 8102', NOW()), (8102, 0, -1, 'Tipo 8102', NOW()), (8103, 0, -1, 'Tipo 8102', '2000-01-01')")
-        ' The test runner runs a shadow copy of the program: the report definitions go beside it.
-        Dim strRel As String = IO.Path.Combine(Global.MelreLia.My.Application.Info.DirectoryPath, "rel")
-        IO.Directory.CreateDirectory(strRel)
-        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(frmPrincipal).Assembly.CodeBase).LocalPath), "rel", "RelSaldoMedidor.rpt"), IO.Path.Combine(strRel, "RelSaldoMedidor.rpt"), True)
         Dim oPrincipal As New frmPrincipal
         Try
             PartO_CadastroTests.ComDialogos(Sub()
