@@ -413,6 +413,7 @@ Module modFatwin
         End If
 
         pintQtdeAbertoOutras = plsvFaturasAbertasOutrasUC.Items.Count
+        pintQtdeAbertoReserva = plsvFaturasReserva.Items.Count
         pdblValorAbertoOutras = Format(dblTotAbertoOutras, "#,##0.00")
         If plsvFaturasAbertasOutrasUC.Items.Count = 0 Then
             pstrVencMaiorOutras = ""

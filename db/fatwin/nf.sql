@@ -63,5 +63,7 @@ CREATE TABLE IF NOT EXISTS `nf` (
   `datasegvia` DATETIME NULL,
   `motivosegvia` VARCHAR(150) NULL,
   `usuariosegvia` VARCHAR(150) NULL,
+  `dataprazo` DATETIME NULL,
+  `cancelada_numnf` BIGINT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

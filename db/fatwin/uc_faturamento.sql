@@ -71,5 +71,7 @@ CREATE TABLE IF NOT EXISTS `uc_faturamento` (
   `dem_contr_ponta` VARCHAR(150) NULL,
   `dem_contr_fp` VARCHAR(150) NULL,
   `arredonda_temp` VARCHAR(150) NULL,
+  `envio_email_fatura` VARCHAR(150) NULL,
+  `historico` TEXT NULL,
   PRIMARY KEY (`id`)
 );

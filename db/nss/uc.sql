@@ -61,5 +61,7 @@ CREATE TABLE IF NOT EXISTS `uc` (
   `data_desligamento` DATETIME NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `descricao_classe` VARCHAR(150) NULL,
+  `historico` TEXT NULL,
   PRIMARY KEY (`id`)
 );

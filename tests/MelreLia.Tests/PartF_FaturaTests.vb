@@ -1,0 +1,83 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports MelreLia
+Imports Modulos
+
+''' <summary>
+''' The invoices of a unit (frmAtendimentoFatura, opened from the customer service screen with the
+''' protocol, the 10.07 class, the unit's zone/book/account, the consumer and the unit) and the
+''' billing screens of the main menu, on rows 3000-3999 of the billing database.
+''' </summary>
+Public Class PartF_FaturaTests
+
+    Private Shared ReadOnly strFat As String = "`" & classPrincipal.strBD_FatWin & "`."
+
+    Private Shared Sub Executar(ByVal pSQL As String)
+        Assert.True(classMySQL.Executar(pSQL, False, False), pSQL)
+    End Sub
+
+    ''' <summary>
+    ''' Unit 3001 (billing unit 3001, consumer 3001) with two open invoices, one paid and one in
+    ''' reserve; unit 3002 of the same consumer has one open invoice.
+    ''' </summary>
+    Private Shared Sub CriarFaturas()
+        ApagarFaturas()
+        Executar("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (3001, 'PARTF CONSUMIDOR', '3001')")
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin`) VALUES (3001, 3001, 'PARTF UC', '300.01.003001', 'B', 'B1', 'M', 'U', 3001)")
+        Executar("INSERT INTO " & strFat & "`uc_faturamento` (`id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `grupo`, `envio_email_fatura`, `historico`) VALUES " &
+                 "(3001, 3001, 'PARTF UC', '300', '01', '003001', 'B', 'N', NULL), (3002, 3001, 'PARTF UC 2', '300', '01', '003002', 'B', 'S', NULL)")
+        Executar("INSERT INTO " & strFat & "`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `codclas`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `datapag`, `dataleitant`, `dataleit`, `dias`, `valortot`, `valorliq`, `flgst`, `itensserv`) VALUES " &
+                 "(3001, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30001, '01/2026', '202601', '202601', '2026-02-10', NULL, '2025-12-15', '2026-01-15', 31, 100.50, 100.50, '', '030201008?150;030201009?150;0302990039?1150;0302990040?1000;'), " &
+                 "(3002, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30002, '02/2026', '202602', '202602', '2099-03-10', NULL, '2026-01-15', '2026-02-15', 31, 80.25, 80.25, '', '030201008?120;030201009?120;0302990039?1270;0302990040?1150;'), " &
+                 "(3003, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30003, '12/2025', '202512', '202512', '2026-01-10', '2026-01-08', '2025-11-15', '2025-12-15', 30, 90.00, 90.00, 'P', '030201008?200;030201009?200;0302990039?1000;0302990040?800;'), " &
+                 "(3004, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30004, '11/2025', '202511', '202511', '2025-12-10', NULL, '2025-10-15', '2025-11-15', 31, 70.00, 70.00, 'R', '030201008?100;'), " &
+                 "(3005, 3002, 3001, '300', '01', '003002', 'B', '01B1011101', '1', 30005, '02/2026', '202602', '202602', '2026-03-10', NULL, '2026-01-15', '2026-02-15', 31, 20.00, 20.00, '', '030201008?50;')")
+    End Sub
+
+    Private Shared Sub ApagarFaturas()
+        Executar("DELETE FROM " & strFat & "`nf` WHERE `id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM " & strFat & "`uc_faturamento` WHERE `id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM `uc` WHERE `id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM `consumidor` WHERE `id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM `os` WHERE `id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM `os_historico` WHERE `id_atendimento` BETWEEN 3000 AND 3999")
+    End Sub
+
+    ''' <summary>The screen as the customer service screen opens it for unit 3001.</summary>
+    Private Shared Function AbrirFaturas(ByVal pDono As Form) As frmAtendimentoFatura
+        Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "300.01.003001", 3001, "PARTF CONSUMIDOR", 3001, "PARTF UC")
+        oFrm.Show(pDono)
+        Return oFrm
+    End Function
+
+    <Fact>
+    Public Sub FaturasDaUnidadeListaAbertasPagasReservaOutrasEConsumos()
+        CriarFaturas()
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As frmAtendimentoFatura = AbrirFaturas(oDono)
+            Assert.Equal("02/2026|01/2026", String.Join("|", oFrm.lvFaturasAberto.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
+            Assert.Equal("30.002", oFrm.lvFaturasAberto.Items(0).SubItems(oFrm.colAbertoFatura.Index).Text.Replace(",", "."))
+            Assert.Equal("2", oFrm.txtQuantFatAberto.Text)
+            Assert.Equal("12/2025", oFrm.lvFaturasPagas.Items.Cast(Of ListViewItem).Single.Text)
+            Assert.Equal("11/2025", oFrm.lvFaturasReserva.Items.Cast(Of ListViewItem).Single.Text)
+            Assert.Equal("02/2026", oFrm.lvFaturasAbertoOutrasUC.Items.Cast(Of ListViewItem).Single.Text)
+            ' Open, other units' and reserve invoices: 2 + 1 + 1 of them, 180.75 + 20 + 70 in all.
+            Assert.Equal("4", oFrm.txtQuantFatAbertoOutrasReserva.Text)
+            Assert.Equal(270.75, CDbl(oFrm.txtTotalAbertoReserva.Text))
+            ' Consumption of the last months, newest first, and the chart over it.
+            Assert.Equal("02/2026|01/2026|12/2025|11/2025", String.Join("|", oFrm.lvConsumos.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
+            Assert.Equal("200", oFrm.txtConsumoMaior.Text)
+            Dim objGrafico As Object = oFrm.Controls.Find("chtConsumo", True)(0)
+            Assert.Equal(4, objGrafico.Series(0).Points.Count)
+            oFrm.Close()
+            Assert.Equal(2, CInt(classMySQL.ExecutarParametros("SELECT COUNT(*) AS n FROM `atendimento_comercial` WHERE `protocolo` = 3001 AND `codigo_classificacao_comercial` = '10.07'").Fields("n").Value))
+        Finally
+            oDono.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
+End Class
