@@ -51,6 +51,39 @@ Public Class PartF_FaturaTests
         Return oFrm
     End Function
 
+    ''' <summary>
+    ''' Runs pAcao (a click that opens a modal dialog) with a timer that hands each open form to
+    ''' pTela on the dialog's own loop; message boxes are closed and their text kept.
+    ''' </summary>
+    Private Shared Function Responder(ByVal pAcao As Action, ByVal pTela As Func(Of Form, Boolean)) As String
+        Dim strMensagens As String = ""
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                     If f.GetType.Name = "MessageBoxForm" Then
+                                         strMensagens &= CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) & "|"
+                                         f.Close()
+                                     ElseIf pTela(f) Then
+                                         tmr.Stop()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        pAcao()
+        tmr.Dispose()
+        Return strMensagens
+    End Function
+
+    ''' <summary>The text of the last report opened (the report stand-in writes its rows as text).</summary>
+    Private Shared Function UltimoRelatorio() As String
+        Dim oRel As Apoio.UI.frmRelatorio = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).LastOrDefault
+        If oRel Is Nothing Then Return ""
+        Dim strArquivo As String = IO.Path.GetTempFileName
+        oRel.cryRpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.Text, strArquivo)
+        oRel.Close()
+        Return IO.File.ReadAllText(strArquivo)
+    End Function
+
     <Fact>
     Public Sub FaturasDaUnidadeListaAbertasPagasReservaOutrasEConsumos()
         CriarFaturas()
@@ -74,6 +107,45 @@ Public Class PartF_FaturaTests
             Assert.Equal(4, objGrafico.Series(0).Points.Count)
             oFrm.Close()
             Assert.Equal(2, CInt(classMySQL.ExecutarParametros("SELECT COUNT(*) AS n FROM `atendimento_comercial` WHERE `protocolo` = 3001 AND `codigo_classificacao_comercial` = '10.07'").Fields("n").Value))
+        Finally
+            oDono.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HistoricoDaUnidadeTrazAsFaturasDoPeriodoComLeiturasEConsumos()
+        CriarFaturas()
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As frmAtendimentoFatura = AbrirFaturas(oDono)
+            Responder(Sub() oFrm.btHistoricoUC.PerformClick(),
+                      Function(f)
+                          Dim oPar = TryCast(f, FrmParametroHistoricoUC)
+                          If oPar Is Nothing Then Return False
+                          oPar.dtpInicial.Value = #12/1/2025#
+                          oPar.dtpFinal.Value = #1/1/2026#
+                          oPar.btImprimir.PerformClick()
+                          oPar.Close()
+                          Return True
+                      End Function)
+            Dim strRel As String = UltimoRelatorio()
+            Assert.Contains("30003 | 12/2025", strRel)
+            Assert.Contains("30001 | 01/2026", strRel)
+            Assert.DoesNotContain("02/2026", strRel)
+            Assert.Matches("30001 \| 01/2026 \|.*\| 1000 \| 1150 \| 150 \|.*\| EM ABERTO", strRel)
+            oFrm.Close()
+
+            ' From the main menu the unit is typed; without it nothing is printed.
+            Dim oRel As New FrmRelParametrosHistoricoUC
+            oRel.Show(oDono)
+            Dim strMsg As String = Responder(Sub() oRel.btImprimir.PerformClick(), Function(f) False)
+            Assert.Contains("Informe a unidade", strMsg)
+            oRel.txtUnidade.Text = "3002"
+            oRel.btImprimir.PerformClick()
+            Assert.Contains("30005 | 02/2026", UltimoRelatorio())
+            oRel.Close()
         Finally
             oDono.Close()
             ApagarFaturas()
