@@ -80,7 +80,7 @@ Partial Module modImpressaoFatwin
                     modPrincipal.atualizaHistoricoUnidade(codUc, UCase(grupo), Historico)
                     ' Fatwin history takes only the first letter of the group, while the unit
                     ' history takes the whole group in upper case.
-                    atualizaHistoricoFatwin(codUc, Mid(grupo, 1, 1), Historico)
+                    atualizaHistoricoFatwin(unid_id_fatwin, Mid(grupo, 1, 1), Historico)
                 End If
             End If
         End If

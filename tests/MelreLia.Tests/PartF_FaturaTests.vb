@@ -9,6 +9,18 @@ Imports Modulos
 ''' billing screens of the main menu, on rows 3000-3999 of the billing database.
 ''' </summary>
 Public Class PartF_FaturaTests
+    Implements IDisposable
+
+    Private ReadOnly objCultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    ''' <summary>The screens are written for Brazilian Portuguese (decimal comma, dotted thousands).</summary>
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.Thread.CurrentThread.CurrentCulture = objCultura
+    End Sub
 
     Private Shared ReadOnly strFat As String = "`" & classPrincipal.strBD_FatWin & "`."
 
@@ -17,21 +29,21 @@ Public Class PartF_FaturaTests
     End Sub
 
     ''' <summary>
-    ''' Unit 3001 (billing unit 3001, consumer 3001) with two open invoices, one paid and one in
-    ''' reserve; unit 3002 of the same consumer has one open invoice.
+    ''' Unit 3001 (billing unit 3101, consumer 3001) with two open invoices, one paid and one in
+    ''' reserve; billing unit 3102 of the same consumer has one open invoice.
     ''' </summary>
     Private Shared Sub CriarFaturas()
         ApagarFaturas()
         Executar("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (3001, 'PARTF CONSUMIDOR', '3001')")
-        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin`) VALUES (3001, 3001, 'PARTF UC', '300.01.003001', 'B', 'B1', 'M', 'U', 3001)")
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin`) VALUES (3001, 3001, 'PARTF UC', '30001003001', 'B', 'B1', 'M', 'U', 3101)")
         Executar("INSERT INTO " & strFat & "`uc_faturamento` (`id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `grupo`, `envio_email_fatura`, `historico`) VALUES " &
-                 "(3001, 3001, 'PARTF UC', '300', '01', '003001', 'B', 'N', NULL), (3002, 3001, 'PARTF UC 2', '300', '01', '003002', 'B', 'S', NULL)")
+                 "(3101, 3001, 'PARTF UC', '300', '01', '003001', 'B', 'N', NULL), (3102, 3001, 'PARTF UC 2', '300', '01', '003002', 'B', 'S', NULL)")
         Executar("INSERT INTO " & strFat & "`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `codclas`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `datapag`, `dataleitant`, `dataleit`, `dias`, `valortot`, `valorliq`, `flgst`, `itensserv`) VALUES " &
-                 "(3001, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30001, '01/2026', '202601', '202601', '2026-02-10', NULL, '2025-12-15', '2026-01-15', 31, 100.50, 100.50, '', '030201008?150;030201009?150;0302990039?1150;0302990040?1000;'), " &
-                 "(3002, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30002, '02/2026', '202602', '202602', '2099-03-10', NULL, '2026-01-15', '2026-02-15', 31, 80.25, 80.25, '', '030201008?120;030201009?120;0302990039?1270;0302990040?1150;'), " &
-                 "(3003, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30003, '12/2025', '202512', '202512', '2026-01-10', '2026-01-08', '2025-11-15', '2025-12-15', 30, 90.00, 90.00, 'P', '030201008?200;030201009?200;0302990039?1000;0302990040?800;'), " &
-                 "(3004, 3001, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30004, '11/2025', '202511', '202511', '2025-12-10', NULL, '2025-10-15', '2025-11-15', 31, 70.00, 70.00, 'R', '030201008?100;'), " &
-                 "(3005, 3002, 3001, '300', '01', '003002', 'B', '01B1011101', '1', 30005, '02/2026', '202602', '202602', '2026-03-10', NULL, '2026-01-15', '2026-02-15', 31, 20.00, 20.00, '', '030201008?50;')")
+                 "(3001, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30001, '01/2026', '202601', '202601', '2026-02-10', NULL, '2025-12-15', '2026-01-15', 31, 100.50, 100.50, '', '030201008?150;030201009?150;0302990039?1150;0302990040?1000;'), " &
+                 "(3002, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30002, '02/2026', '202602', '202602', '2099-03-10', NULL, '2026-01-15', '2026-02-15', 31, 80.25, 80.25, '', '030201008?120;030201009?120;0302990039?1270;0302990040?1150;'), " &
+                 "(3003, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30003, '12/2025', '202512', '202512', '2026-01-10', '2026-01-08', '2025-11-15', '2025-12-15', 30, 90.00, 90.00, 'P', '030201008?200;030201009?200;0302990039?1000;0302990040?800;'), " &
+                 "(3004, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30004, '11/2025', '202511', '202511', '2025-12-10', NULL, '2025-10-15', '2025-11-15', 31, 70.00, 70.00, 'R', '030201008?100;'), " &
+                 "(3005, 3102, 3001, '300', '01', '003002', 'B', '01B1011101', '1', 30005, '02/2026', '202602', '202602', '2026-03-10', NULL, '2026-01-15', '2026-02-15', 31, 20.00, 20.00, '', '030201008?50;')")
     End Sub
 
     Private Shared Sub ApagarFaturas()
@@ -42,11 +54,13 @@ Public Class PartF_FaturaTests
         Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM `os` WHERE `id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM `os_historico` WHERE `id_atendimento` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM " & strFat & "`taxas` WHERE `unid_id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM " & strFat & "`codigos` WHERE `descri` = 'PARTF SEGUNDA VIA'")
     End Sub
 
     ''' <summary>The screen as the customer service screen opens it for unit 3001.</summary>
     Private Shared Function AbrirFaturas(ByVal pDono As Form) As frmAtendimentoFatura
-        Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "300.01.003001", 3001, "PARTF CONSUMIDOR", 3001, "PARTF UC")
+        Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "30001003001", 3001, "PARTF CONSUMIDOR", 3001, "PARTF UC")
         oFrm.Show(pDono)
         Return oFrm
     End Function
@@ -55,14 +69,15 @@ Public Class PartF_FaturaTests
     ''' Runs pAcao (a click that opens a modal dialog) with a timer that hands each open form to
     ''' pTela on the dialog's own loop; message boxes are closed and their text kept.
     ''' </summary>
-    Private Shared Function Responder(ByVal pAcao As Action, ByVal pTela As Func(Of Form, Boolean)) As String
+    Private Shared Function Responder(ByVal pAcao As Action, ByVal pTela As Func(Of Form, Boolean), Optional ByVal pResposta As DialogResult = DialogResult.Yes) As String
         Dim strMensagens As String = ""
         Dim tmr As New Timer With {.Interval = 100}
         AddHandler tmr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                      If f.GetType.Name = "MessageBoxForm" Then
                                          strMensagens &= CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) & "|"
-                                         f.Close()
+                                         Dim btResposta As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = pResposta.ToString)
+                                         If btResposta IsNot Nothing Then btResposta.PerformClick() Else f.Close()
                                      ElseIf pTela(f) Then
                                          tmr.Stop()
                                      End If
@@ -133,7 +148,7 @@ Public Class PartF_FaturaTests
             Dim strRel As String = UltimoRelatorio()
             Assert.Contains("30003 | 12/2025", strRel)
             Assert.Contains("30001 | 01/2026", strRel)
-            Assert.DoesNotContain("02/2026", strRel)
+            Assert.DoesNotContain("30002 |", strRel)
             Assert.Matches("30001 \| 01/2026 \|.*\| 1000 \| 1150 \| 150 \|.*\| EM ABERTO", strRel)
             oFrm.Close()
 
@@ -142,10 +157,44 @@ Public Class PartF_FaturaTests
             oRel.Show(oDono)
             Dim strMsg As String = Responder(Sub() oRel.btImprimir.PerformClick(), Function(f) False)
             Assert.Contains("Informe a unidade", strMsg)
-            oRel.txtUnidade.Text = "3002"
+            oRel.txtUnidade.Text = "3102"
             oRel.btImprimir.PerformClick()
             Assert.Contains("30005 | 02/2026", UltimoRelatorio())
             oRel.Close()
+        Finally
+            oDono.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SegundaViaCobraATaxaVigenteEConcluiAOrdemDeServico()
+        CriarFaturas()
+        ' Group B, single phase: fee 904000006 + 1.
+        Executar("INSERT INTO " & strFat & "`codigos` (`num`, `descri`, `valor`, `datanova`) VALUES ('9040000061', 'PARTF SEGUNDA VIA', '3,50', '2026-01-01')")
+        Executar("INSERT IGNORE INTO " & strFat & "`configuracoes` (`nome`, `valor`) VALUES ('mes.ano.faturamento', '02/2026')")
+        Dim datJanela As Date = classPrincipal.GetMesFaturamentoAberto().AddMonths(1)
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As frmAtendimentoFatura = AbrirFaturas(oDono)
+            oFrm.lvFaturasAberto.Items(1).Checked = True
+            oFrm.txtSolicitante.Text = ""
+            Assert.Contains("informar o solicitante", Responder(Sub() oFrm.btSegundaVia.PerformClick(), Function(f) False))
+            Assert.Equal(0, CInt(classMySQL.ExecutarParametros("SELECT COUNT(*) AS n FROM " & strFat & "`taxas` WHERE `unid_id` = 3101").Fields("n").Value))
+
+            oFrm.txtSolicitante.Text = "PARTF SOLICITANTE"
+            Responder(Sub() oFrm.btSegundaVia.PerformClick(), Function(f) False)
+            Dim rstTaxa As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT * FROM " & strFat & "`taxas` WHERE `unid_id` = 3101")
+            Assert.Equal(1, rstTaxa.RecordCount)
+            Assert.Equal("300|01|003001|3001|9040000061|3.50|01/2026", String.Join("|", {"zona", "livro", "conta", "cons_id", "codigo", "valor", "ref"}.Select(Function(c) CStr(rstTaxa.Fields(c).Value).Replace(",", "."))))
+            Assert.Equal(datJanela, CDate(rstTaxa.Fields("dt_ini").Value))
+            Assert.Contains("GERADA E COBRADA 2ª VIA DA FATURA 30001 - 01/2026", CStr(classMySQL.ExecutarParametros("SELECT `historico` FROM " & strFat & "`uc_faturamento` WHERE `id` = 3101").Fields("historico").Value))
+            Assert.Contains("GERADA E COBRADA 2ª VIA DA FATURA 30001 - 01/2026", CStr(classMySQL.ExecutarParametros("SELECT `historico` FROM `uc` WHERE `id` = 3001").Fields("historico").Value))
+            Dim rstOS As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `status`, `historico` FROM `os` WHERE `id` = 3001 AND `id_class_comercial` = '30.05'")
+            Assert.Equal("Concluída", CStr(rstOS.Fields("status").Value))
+            Assert.StartsWith("GERADA 2ª VIA DA FATURA 30.001 - 01/2026", CStr(rstOS.Fields("historico").Value))
+            oFrm.Close()
         Finally
             oDono.Close()
             ApagarFaturas()
