@@ -201,4 +201,33 @@ Public Class PartF_FaturaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PesquisaDeTaxasFiltraCompetenciaContaETaxa()
+        ApagarFaturas()
+        Executar("INSERT INTO " & strFat & "`taxas` (`id`, `zona`, `livro`, `conta`, `cons_id`, `unid_id`, `codigo`, `valor`, `dt_ini`, `dt_fim`, `ref`) VALUES " &
+                 "(3001, '300', '01', '003001', 3001, 3101, '9040000061', 3.50, '2031-03-01', '2031-03-31', '01/2031'), " &
+                 "(3002, '300', '01', '003001', 3001, 3101, '9040000041', 12.00, '2031-03-01', '2031-03-31', '03/2031'), " &
+                 "(3003, '300', '01', '003002', 3001, 3102, '9040000061', 3.50, '2031-03-01', '2031-03-31', '02/2031'), " &
+                 "(3004, '300', '01', '003001', 3001, 3101, '9040000061', 3.50, '2031-05-01', '2031-05-31', '04/2031')")
+        Dim oFrm As New frmPesquisaTaxasFatwin
+        oFrm.Show()
+        Try
+            oFrm.dtpInicial.Value = #3/15/2031#
+            oFrm.dtpFinal.Value = #4/15/2031#
+            oFrm.txtZonaLivroConta.Text = "30001003001"
+            oFrm.btPesquisar.PerformClick()
+            Assert.Equal("01/2031|03/2031", String.Join("|", oFrm.dtgResultado.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Referência").Value)))
+            Assert.EndsWith("total 15,50", oFrm.lblTotal.Text)
+
+            oFrm.txtZonaLivroConta.Text = "300"
+            Assert.Contains("11 dígitos", Responder(Sub() oFrm.btPesquisar.PerformClick(), Function(f) False, DialogResult.OK))
+            oFrm.txtZonaLivroConta.Text = ""
+            oFrm.dtpFinal.Value = #2/15/2031#
+            Assert.Contains("posterior", Responder(Sub() oFrm.btPesquisar.PerformClick(), Function(f) False, DialogResult.OK))
+        Finally
+            oFrm.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
 End Class
