@@ -65,5 +65,10 @@ CREATE TABLE IF NOT EXISTS `nf` (
   `usuariosegvia` VARCHAR(150) NULL,
   `dataprazo` DATETIME NULL,
   `cancelada_numnf` BIGINT NULL DEFAULT 0,
+  `tarifa_branca` VARCHAR(150) NULL,
+  `irrigacao_aquicultura` VARCHAR(150) NULL,
+  `mensagem_bandeira` VARCHAR(255) NULL,
+  `rota` VARCHAR(150) NULL,
+  `agencia` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );

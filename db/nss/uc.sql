@@ -63,5 +63,6 @@ CREATE TABLE IF NOT EXISTS `uc` (
   `data_hora_usuario` DATETIME NULL,
   `descricao_classe` VARCHAR(150) NULL,
   `historico` TEXT NULL,
+  `conjuge_fatura` INT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

@@ -36,19 +36,23 @@ Public Class PartF_FaturaTests
         ApagarFaturas()
         Executar("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (3001, 'PARTF CONSUMIDOR', '3001')")
         Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin`) VALUES (3001, 3001, 'PARTF UC', '30001003001', 'B', 'B1', 'M', 'U', 3101)")
+        Executar("INSERT INTO " & strFat & "`consum` (`consreg`, `nome`, `cgc`) VALUES (3001, 'PARTF CONSUMIDOR', '12345678901')")
+        Executar("INSERT INTO " & strFat & "`classe` (`id`, `codigo`, `descricao`) VALUES (3001, '3001', 'PARTF RESIDENCIAL')")
         Executar("INSERT INTO " & strFat & "`uc_faturamento` (`id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `grupo`, `envio_email_fatura`, `historico`) VALUES " &
                  "(3101, 3001, 'PARTF UC', '300', '01', '003001', 'B', 'N', NULL), (3102, 3001, 'PARTF UC 2', '300', '01', '003002', 'B', 'S', NULL)")
         Executar("INSERT INTO " & strFat & "`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `codclas`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `datapag`, `dataleitant`, `dataleit`, `dias`, `valortot`, `valorliq`, `flgst`, `itensserv`) VALUES " &
-                 "(3001, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30001, '01/2026', '202601', '202601', '2026-02-10', NULL, '2025-12-15', '2026-01-15', 31, 100.50, 100.50, '', '030201008?150;030201009?150;0302990039?1150;0302990040?1000;'), " &
-                 "(3002, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30002, '02/2026', '202602', '202602', '2099-03-10', NULL, '2026-01-15', '2026-02-15', 31, 80.25, 80.25, '', '030201008?120;030201009?120;0302990039?1270;0302990040?1150;'), " &
-                 "(3003, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30003, '12/2025', '202512', '202512', '2026-01-10', '2026-01-08', '2025-11-15', '2025-12-15', 30, 90.00, 90.00, 'P', '030201008?200;030201009?200;0302990039?1000;0302990040?800;'), " &
-                 "(3004, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '1', 30004, '11/2025', '202511', '202511', '2025-12-10', NULL, '2025-10-15', '2025-11-15', 31, 70.00, 70.00, 'R', '030201008?100;'), " &
-                 "(3005, 3102, 3001, '300', '01', '003002', 'B', '01B1011101', '1', 30005, '02/2026', '202602', '202602', '2026-03-10', NULL, '2026-01-15', '2026-02-15', 31, 20.00, 20.00, '', '030201008?50;')")
+                 "(3001, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '3001', 30001, '01/2026', '202601', '202601', '2026-02-10', NULL, '2025-12-15', '2026-01-15', 31, 100.50, 100.50, '', '030201008?150;030201009?150;0302990039?1150;0302990040?1000;'), " &
+                 "(3002, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '3001', 30002, '02/2026', '202602', '202602', '2099-03-10', NULL, '2026-01-15', '2026-02-15', 31, 80.25, 80.25, '', '030201008?120;030201009?120;0302990039?1270;0302990040?1150;'), " &
+                 "(3003, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '3001', 30003, '12/2025', '202512', '202512', '2026-01-10', '2026-01-08', '2025-11-15', '2025-12-15', 30, 90.00, 90.00, 'P', '030201008?200;030201009?200;0302990039?1000;0302990040?800;'), " &
+                 "(3004, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '3001', 30004, '11/2025', '202511', '202511', '2025-12-10', NULL, '2025-10-15', '2025-11-15', 31, 70.00, 70.00, 'R', '030201008?100;'), " &
+                 "(3005, 3102, 3001, '300', '01', '003002', 'B', '01B1011101', '3001', 30005, '02/2026', '202602', '202602', '2026-03-10', NULL, '2026-01-15', '2026-02-15', 31, 20.00, 20.00, '', '030201008?50;')")
     End Sub
 
     Private Shared Sub ApagarFaturas()
         Executar("DELETE FROM " & strFat & "`nf` WHERE `id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM " & strFat & "`uc_faturamento` WHERE `id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM " & strFat & "`consum` WHERE `consreg` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM " & strFat & "`classe` WHERE `id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM `uc` WHERE `id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM `consumidor` WHERE `id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 3000 AND 3999")
@@ -226,6 +230,28 @@ Public Class PartF_FaturaTests
             Assert.Contains("posterior", Responder(Sub() oFrm.btPesquisar.PerformClick(), Function(f) False, DialogResult.OK))
         Finally
             oFrm.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DemonstrativoImprimeAFaturaMarcadaComSeuHistorico()
+        CriarFaturas()
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As frmAtendimentoFatura = AbrirFaturas(oDono)
+            oFrm.lvFaturasAberto.Items(1).Checked = True
+            Assert.Equal("", Responder(Sub() oFrm.btDemonstrativo.PerformClick(), Function(f) False))
+            Dim strRel As String = UltimoRelatorio()
+            Assert.Contains("Relatório: FaturaSelritraGrupoBvelha", strRel)
+            Assert.Equal(1, Text.RegularExpressions.Regex.Matches(strRel, "DEMONSTRATIVO DA FATURA").Count)
+            Assert.Contains("| 30001 | 01/2026 |", strRel)
+            ' The history of the bill: its month and the ones before it, newest first.
+            Assert.Matches("\| 150 \| 100,5 \| 01/2026 \|.*\| 200 \| 90 \| 12/2025 \|", strRel)
+            oFrm.Close()
+        Finally
+            oDono.Close()
             ApagarFaturas()
         End Try
     End Sub

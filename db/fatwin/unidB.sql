@@ -1,0 +1,7 @@
+-- Group B units of the billing database, as the barcode slip names them (table unid plus the group).
+CREATE TABLE IF NOT EXISTS `unidB` (
+  `unid_id` BIGINT NOT NULL,
+  `nome` VARCHAR(150) NULL,
+  `end` VARCHAR(150) NULL,
+  PRIMARY KEY (`unid_id`)
+);
