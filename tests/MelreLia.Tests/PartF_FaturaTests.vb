@@ -36,6 +36,7 @@ Public Class PartF_FaturaTests
         ApagarFaturas()
         Executar("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (3001, 'PARTF CONSUMIDOR', '3001')")
         Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin`) VALUES (3001, 3001, 'PARTF UC', '30001003001', 'B', 'B1', 'M', 'U', 3101)")
+        Executar("INSERT INTO " & strFat & "`unidB` (`unid_id`, `nome`, `end`) VALUES (3101, 'PARTF UC', 'RUA PARTF 1')")
         Executar("INSERT INTO " & strFat & "`consum` (`consreg`, `nome`, `cgc`) VALUES (3001, 'PARTF CONSUMIDOR', '12345678901')")
         Executar("INSERT INTO " & strFat & "`classe` (`id`, `codigo`, `descricao`) VALUES (3001, '3001', 'PARTF RESIDENCIAL')")
         Executar("INSERT INTO " & strFat & "`uc_faturamento` (`id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `grupo`, `envio_email_fatura`, `historico`) VALUES " &
@@ -51,6 +52,7 @@ Public Class PartF_FaturaTests
     Private Shared Sub ApagarFaturas()
         Executar("DELETE FROM " & strFat & "`nf` WHERE `id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM " & strFat & "`uc_faturamento` WHERE `id` BETWEEN 3000 AND 3999")
+        Executar("DELETE FROM " & strFat & "`unidB` WHERE `unid_id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM " & strFat & "`consum` WHERE `consreg` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM " & strFat & "`classe` WHERE `id` BETWEEN 3000 AND 3999")
         Executar("DELETE FROM `uc` WHERE `id` BETWEEN 3000 AND 3999")
@@ -249,6 +251,28 @@ Public Class PartF_FaturaTests
             Assert.Contains("| 30001 | 01/2026 |", strRel)
             ' The history of the bill: its month and the ones before it, newest first.
             Assert.Matches("\| 150 \| 100,5 \| 01/2026 \|.*\| 200 \| 90 \| 12/2025 \|", strRel)
+            oFrm.Close()
+        Finally
+            oDono.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CodigoDeBarrasImprimeUmaLinhaPorFaturaMarcadaDaConta()
+        CriarFaturas()
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As frmAtendimentoFatura = AbrirFaturas(oDono)
+            oFrm.lvFaturasAberto.Items(0).Checked = True
+            oFrm.lvFaturasAberto.Items(1).Checked = True
+            Assert.Equal("", Responder(Sub() oFrm.btCodBarras.PerformClick(), Function(f) False))
+            Dim strRel As String = UltimoRelatorio()
+            Assert.Contains("Relatório: FaturaBarras", strRel)
+            Assert.Matches("\| 30002 \| 02/2026 \|.*\| 300 \| 01 \| 003001 \|.*\| PARTF UC \| RUA PARTF 1 \|.*\| 80,25 \|", strRel)
+            Assert.Matches("\| 30001 \| 01/2026 \|.*\| 100,5 \|", strRel)
+            Assert.Equal(2, Text.RegularExpressions.Regex.Matches(strRel, "RUA PARTF 1").Count)
             oFrm.Close()
         Finally
             oDono.Close()
