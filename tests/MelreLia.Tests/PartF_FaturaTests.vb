@@ -280,4 +280,24 @@ Public Class PartF_FaturaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ConverterLigaAsUnidadesEOsConsumidoresAoFaturamentoPelaConta()
+        CriarFaturas()
+        Executar("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (3002, 'PARTF CONSUMIDOR 2', NULL)")
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `unid_id_fatwin`) VALUES (3002, 3002, 'PARTF UC 2', '300-01-003002', 'B', 0), (3003, 3002, 'PARTF UC 3', '30001003999', 'B', 0)")
+        Dim oFrm As New frmConverteFatwin
+        oFrm.Show()
+        Try
+            oFrm.btConverter.PerformClick()
+            Assert.Contains(3002, oFrm.dtgResultado.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("Unidade").Value)))
+            Dim rstUc As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `uc`.`id`, `unid_id_fatwin`, `consreg_fatwin` FROM `uc` JOIN `consumidor` ON `consumidor`.`id` = `uc`.`id_consumidor` WHERE `uc`.`id` IN (3002, 3003) ORDER BY `uc`.`id`")
+            Assert.Equal("3102|3001", rstUc.Fields("unid_id_fatwin").Value & "|" & rstUc.Fields("consreg_fatwin").Value)
+            rstUc.MoveNext()
+            Assert.Equal(0, CInt(rstUc.Fields("unid_id_fatwin").Value))
+        Finally
+            oFrm.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
 End Class
