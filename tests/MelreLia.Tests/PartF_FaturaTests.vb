@@ -300,4 +300,23 @@ Public Class PartF_FaturaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ExtratoDoUltimoAnoTrazAsFaturasDaUnidadePorSituacao()
+        CriarFaturas()
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As frmAtendimentoFatura = AbrirFaturas(oDono)
+            Assert.Contains("extrato completo", Responder(Sub() oFrm.btExtrato.PerformClick(), Function(f) False, DialogResult.No))
+            Dim strRel As String = UltimoRelatorio()
+            Assert.Contains("Relatório: ExtratoUC", strRel)
+            Assert.Matches("Relatório: FaturasAberto\r\n.*\r\n.*\| 02/2026 \|.*\r\n.*\| 01/2026 \|.*\r\n *Relatório: FaturasPagas\r\n.*\r\n.*\| 12/2025 \|.*\r\n *Relatório: FaturasReservaJudice\r\n.*\r\n.*\| 11/2025 \|", strRel)
+            Assert.DoesNotContain("30005", strRel)
+            oFrm.Close()
+        Finally
+            oDono.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
 End Class
