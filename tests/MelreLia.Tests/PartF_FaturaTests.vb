@@ -18,7 +18,11 @@ Public Class PartF_FaturaTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
     End Sub
 
+    ''' <summary>Closes what a test left open (waiting and report windows), so the program's start ends in later tests.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Close()
+        Next
         Threading.Thread.CurrentThread.CurrentCulture = objCultura
     End Sub
 
