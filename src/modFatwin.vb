@@ -1144,14 +1144,14 @@ Module modFatwin
     End Sub
 
     ''' <summary>
-    ''' Fills the combo with the consumer classes as "0007 - Descrição", the form the screens look
-    ''' them up by.
+    ''' Fills the combo with the consumer classes of the billing database as "0007 - Descrição", the
+    ''' form the screens look them up by.
     ''' </summary>
     Public Sub CarregaComboClasse(ByVal cmb As ComboBox, ByVal pSelecionarPrimeiro As Boolean)
         Dim rst As New ADODB.Recordset
 
         cmb.Items.Clear()
-        If classMySQL.Consultar("SELECT `id`, `descricao` FROM `classe` ORDER BY `id`", rst, True, True) Then
+        If classMySQL.Consultar("SELECT `id`, `descricao` FROM `" & classPrincipal.strBD_FatWin & "`.`classe` ORDER BY `id`", rst, True, True) Then
             Do While Not rst.EOF
                 cmb.Items.Add(Format(rst.Fields("id").Value, "0000") & " - " & rst.Fields("descricao").Value.ToString)
                 rst.MoveNext()

@@ -43,8 +43,8 @@ Public Class PartF_FaturaTests
         Executar("INSERT INTO " & strFat & "`unidB` (`unid_id`, `nome`, `end`) VALUES (3101, 'PARTF UC', 'RUA PARTF 1')")
         Executar("INSERT INTO " & strFat & "`consum` (`consreg`, `nome`, `cgc`) VALUES (3001, 'PARTF CONSUMIDOR', '12345678901')")
         Executar("INSERT INTO " & strFat & "`classe` (`id`, `codigo`, `descricao`) VALUES (3001, '3001', 'PARTF RESIDENCIAL')")
-        Executar("INSERT INTO " & strFat & "`uc_faturamento` (`id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `grupo`, `envio_email_fatura`, `historico`) VALUES " &
-                 "(3101, 3001, 'PARTF UC', '300', '01', '003001', 'B', 'N', NULL), (3102, 3001, 'PARTF UC 2', '300', '01', '003002', 'B', 'S', NULL)")
+        Executar("INSERT INTO " & strFat & "`uc_faturamento` (`id`, `unid_id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `grupo`, `envio_email_fatura`, `historico`) VALUES " &
+                 "(3101, 3101, 3001, 'PARTF UC', '300', '01', '003001', 'B', 'N', NULL), (3102, 3102, 3001, 'PARTF UC 2', '300', '01', '003002', 'B', 'S', NULL)")
         Executar("INSERT INTO " & strFat & "`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `codclas`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `datapag`, `dataleitant`, `dataleit`, `dias`, `valortot`, `valorliq`, `flgst`, `itensserv`) VALUES " &
                  "(3001, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '3001', 30001, '01/2026', '202601', '202601', '2026-02-10', NULL, '2025-12-15', '2026-01-15', 31, 100.50, 100.50, '', '030201008?150;030201009?150;0302990039?1150;0302990040?1000;'), " &
                  "(3002, 3101, 3001, '300', '01', '003001', 'B', '01B1011101', '3001', 30002, '02/2026', '202602', '202602', '2099-03-10', NULL, '2026-01-15', '2026-02-15', 31, 80.25, 80.25, '', '030201008?120;030201009?120;0302990039?1270;0302990040?1150;'), " &
