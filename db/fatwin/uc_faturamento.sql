@@ -73,5 +73,12 @@ CREATE TABLE IF NOT EXISTS `uc_faturamento` (
   `arredonda_temp` VARCHAR(150) NULL,
   `envio_email_fatura` VARCHAR(150) NULL,
   `historico` TEXT NULL,
+  `data_religacao` DATE NULL,
+  `data_corte` DATE NULL,
+  `data_desligamento` DATE NULL,
+  `ultleit_desligamento` DOUBLE NULL DEFAULT 0,
+  `ult_leit_corte` DOUBLE NULL DEFAULT 0,
+  `idmedidor` BIGINT NULL DEFAULT 0,
+  `medkvarh` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );

@@ -323,4 +323,25 @@ Public Class PartF_FaturaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SituacaoDaUnidadeVaiAoFaturamentoComALeituraEOMedidorRetirado()
+        CriarFaturas()
+        Try
+            Executar("UPDATE " & strFat & "`uc_faturamento` SET `num` = 'M3101', `idmedidor` = 3101 WHERE `id` = 3101")
+            modFatwin.FW_AtualizaSituacaoUnidade(3001, "D", #3/5/2026#, "OS", "S", 1234.5)
+            Dim rstUc As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT * FROM " & strFat & "`uc_faturamento` WHERE `id` = 3101")
+            Assert.Equal("D|2026-03-05|1234.5||0", rstUc.Fields("situacao").Value & "|" & Format(rstUc.Fields("data_desligamento").Value, "yyyy-MM-dd") & "|" &
+                         CDbl(rstUc.Fields("ultleit_desligamento").Value).ToString(Globalization.CultureInfo.InvariantCulture) & "|" & rstUc.Fields("num").Value & "|" & rstUc.Fields("idmedidor").Value)
+
+            ' Reconnected: the cut date is cleared; the other unit of the account is untouched.
+            modFatwin.FW_AtualizaSituacaoUnidade(3001, "L", #3/9/2026#)
+            rstUc = classMySQL.ExecutarParametros("SELECT `id`, `situacao`, `data_religacao`, `data_corte` FROM " & strFat & "`uc_faturamento` WHERE `id` IN (3101, 3102) ORDER BY `id`")
+            Assert.Equal("L|2026-03-09|True", rstUc.Fields("situacao").Value & "|" & Format(rstUc.Fields("data_religacao").Value, "yyyy-MM-dd") & "|" & IsDBNull(rstUc.Fields("data_corte").Value))
+            rstUc.MoveNext()
+            Assert.True(IsDBNull(rstUc.Fields("situacao").Value))
+        Finally
+            ApagarFaturas()
+        End Try
+    End Sub
+
 End Class
