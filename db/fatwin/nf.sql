@@ -70,5 +70,6 @@ CREATE TABLE IF NOT EXISTS `nf` (
   `mensagem_bandeira` VARCHAR(255) NULL,
   `rota` VARCHAR(150) NULL,
   `agencia` VARCHAR(150) NULL,
+  `cpf_cnpj` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );

@@ -344,4 +344,37 @@ Public Class PartF_FaturaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DemonstrativoDoGrupoATrazOsItensEOHistoricoDaFatura()
+        CriarFaturas()
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `tipo_fase`, `unid_id_fatwin`) VALUES (3004, 3001, 'PARTF UC A', '30001003004', 'A', 'T', 3104)")
+        Executar("INSERT INTO " & strFat & "`uc_faturamento` (`id`, `unid_id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `grupo`) VALUES (3104, 3104, 3001, 'PARTF UC A', '300', '01', '003004', 'A')")
+        Executar("INSERT INTO " & strFat & "`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `codclas`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `dataleit`, `dias`, `valortot`, `valorliq`, `flgst`, `itensserv`) VALUES " &
+                 "(3010, 3104, 3001, '300', '01', '003004', 'A', '01AS1011', '3001', 30010, '01/2026', '202601', '202601', '2026-02-10', '2026-01-15', 31, 1800, 1800, '', '0302010010?5000;0302010021?80;0302020008?1500.5;9040000061?3.5;'), " &
+                 "(3011, 3104, 3001, '300', '01', '003004', 'A', '01AS1011', '3001', 30011, '12/2025', '202512', '202512', '2026-01-10', '2025-12-15', 30, 1700, 1700, 'P', '0302010010?4800;0302010021?78;')")
+        Executar("DELETE FROM " & strFat & "`temp_item_fatura` WHERE `numnf` BETWEEN 30000 AND 39999")
+        Dim intEmpresa As Integer = classPrincipal.intIdEmpresa
+        classPrincipal.intIdEmpresa = 201
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "30001003004", 3001, "PARTF CONSUMIDOR", 3004, "PARTF UC A")
+            oFrm.Show(oDono)
+            oFrm.lvFaturasAberto.Items(0).Checked = True
+            Assert.Equal("", Responder(Sub() oFrm.btDemonstrativo.PerformClick(), Function(f) False))
+            Dim strRel As String = UltimoRelatorio()
+            Assert.Contains("Relatório: FaturaNORSAVELGrupoAHoro", strRel)
+            Assert.Matches("\| 30010 \|.*\| 300 \| 01 \| 003004 \|.*\| 1800 \|.*\| DEMONSTRATIVO DA FATURA \|", strRel)
+            ' Its history, newest first, and the items it prints (the fee among them).
+            Assert.Matches("Relatório: repHistorico\r\n.*\r\n.*\| 01/2026 \| 5000 \| 0 \| 80 \|.*\r\n.*\| 12/2025 \| 4800 \|", strRel)
+            Assert.Matches("Relatório: repItem\r\n.*\r\n.*\| 0302020008 \|.*\| 1500,5 \|.*\r\n.*\| 9040000061 \|", strRel)
+            oFrm.Close()
+        Finally
+            classPrincipal.intIdEmpresa = intEmpresa
+            oDono.Close()
+            Executar("DELETE FROM " & strFat & "`temp_item_fatura` WHERE `numnf` BETWEEN 30000 AND 39999")
+            ApagarFaturas()
+        End Try
+    End Sub
+
 End Class
