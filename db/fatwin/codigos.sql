@@ -1,5 +1,5 @@
--- Codes of the billing database's items and fees (num), with the fee value (decimal comma, as the
--- billing database writes it) and the date it is in force from.
+-- Billing codes of agreements, fees and other charges: num, description and value (text, as the
+-- billing system writes it, with a decimal comma).
 CREATE TABLE IF NOT EXISTS `codigos` (
   `num` VARCHAR(20) NOT NULL,
   `descri` VARCHAR(150) NULL,

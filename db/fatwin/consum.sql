@@ -1,4 +1,4 @@
--- Consumers of the billing database (consreg), with what the bills print of them.
+-- Consumers of the billing database (the invoices' cons_id is their consreg).
 CREATE TABLE IF NOT EXISTS `consum` (
   `consreg` INT NOT NULL AUTO_INCREMENT,
   `nome` VARCHAR(150) NULL,
