@@ -30,7 +30,7 @@ Partial Public Class frmAtendimentoFatura
         Dim objConsumidorAux As New ADODB.Recordset
         protocolo = pProtocolo
         codigoClassificacaoComercial = pCodigoClassificacaoComercial
-        zlc = Replace(pZLC, "-", "")
+        zlc = Replace(Replace(pZLC, "-", ""), ".", "")
         id_consumidor = pIdConsumidor
         nome_consumidor = pNomeConsumidor
         id_uc = pIdUC

@@ -68,9 +68,9 @@ Public Class PartF_FaturaTests
         Executar("DELETE FROM " & strFat & "`codigos` WHERE `descri` = 'PARTF SEGUNDA VIA'")
     End Sub
 
-    ''' <summary>The screen as the customer service screen opens it for unit 3001.</summary>
+    ''' <summary>The screen as the customer service screen opens it for unit 3001 (zone/book/account as it shows them).</summary>
     Private Shared Function AbrirFaturas(ByVal pDono As Form) As frmAtendimentoFatura
-        Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "30001003001", 3001, "PARTF CONSUMIDOR", 3001, "PARTF UC")
+        Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "300.01.003001", 3001, "PARTF CONSUMIDOR", 3001, "PARTF UC")
         oFrm.Show(pDono)
         Return oFrm
     End Function
@@ -358,7 +358,7 @@ Public Class PartF_FaturaTests
         Dim oDono As New Form
         oDono.Show()
         Try
-            Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "30001003004", 3001, "PARTF CONSUMIDOR", 3004, "PARTF UC A")
+            Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "300.01.003004", 3001, "PARTF CONSUMIDOR", 3004, "PARTF UC A")
             oFrm.Show(oDono)
             oFrm.lvFaturasAberto.Items(0).Checked = True
             Assert.Equal("", Responder(Sub() oFrm.btDemonstrativo.PerformClick(), Function(f) False))
