@@ -31,5 +31,6 @@ CREATE TABLE IF NOT EXISTS `consumidor` (
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
   `estado_civil` VARCHAR(150) NULL,
+  `conjuge` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );
