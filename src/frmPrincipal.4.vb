@@ -219,6 +219,8 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub RelatorioControleAtendimentosToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RelatorioControleAtendimentosToolStripMenuItem.Click
+        Dim frmRCA As New frmRelatorioControleAtendimentos(True)
+        frmRCA.Show(Me)
     End Sub
 
     Private Sub ModelosCartasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModelosCartasToolStripMenuItem.Click

@@ -42,6 +42,14 @@ Public Class frmRelFichaSocio
         End If
     End Sub
 
+    ''' <summary>
+    ''' Chamado pela pesquisa de consumidores com o código escolhido: traz a matrícula dele e a localiza.
+    ''' </summary>
+    Public Sub LocalizarConsumidor(pId As Integer, pNada As Boolean)
+        Me.txtMatricula.Text = classPrincipal.GetValorCampoTabela("matricula", "consumidor", "id = " & pId, "", True, "").ToString
+        If Me.txtMatricula.Text <> "" Then Localizar(Me.txtMatricula.Text)
+    End Sub
+
     Private Sub frmRelFichaSocio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.cbOrdem.SelectedIndex = 0
     End Sub

@@ -22,5 +22,8 @@ CREATE TABLE IF NOT EXISTS `concorte` (
   `id_parcela` BIGINT NULL DEFAULT 0,
   `numero_parcela` BIGINT NULL DEFAULT 0,
   `dt_cadastro` DATETIME NULL,
+  `nome` VARCHAR(150) NULL,
+  `datacorte` DATETIME NULL,
+  `leitura` DOUBLE NULL,
   PRIMARY KEY (`id`)
 );

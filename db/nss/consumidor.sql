@@ -30,5 +30,6 @@ CREATE TABLE IF NOT EXISTS `consumidor` (
   `data_cadastro` DATETIME NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `associado` BIGINT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );
