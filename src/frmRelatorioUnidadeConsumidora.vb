@@ -151,7 +151,7 @@ Public Class frmRelatorioUnidadeConsumidora
                 Do While rsRotas.EOF = False
                     ' Pads each route to four digits, e.g. 7 becomes "0007". The same text is used
                     ' in the filter and in the report header.
-                    Me.cbxRota.Items.Add(Format(rsRotas.Fields.Item("rota").Value, "0000")) ' adiciona a Rota no combo
+                    Me.cbxRota.Items.Add(Format(Val(rsRotas.Fields.Item("rota").Value.ToString), "0000")) ' adiciona a Rota no combo
                     rsRotas.MoveNext()  ' próximo registro
                 Loop
             End If

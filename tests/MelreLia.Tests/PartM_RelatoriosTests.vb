@@ -1,0 +1,180 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports MelreLia
+Imports Modulos
+
+''' <summary>
+''' The reports and searches of the main menu, opened from their menu items as a user does. Rows use
+''' ids, codes and names in 11xxx (part M's range) and are deleted by the tests.
+''' </summary>
+Public Class PartM_RelatoriosTests
+
+    Private Shared ReadOnly strFatWin As String = "`" & classPrincipal.strBD_FatWin & "`."
+    Private Shared ReadOnly strMedicao As String = "`" & classPrincipal.strBD_Medicao & "`."
+
+    Private Shared Sub Limpar()
+        classMySQL.Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` IN (SELECT `id` FROM `os` WHERE `id_uc` BETWEEN 11000 AND 11999) OR `protocolo` BETWEEN 11000 AND 11999")
+        classMySQL.Executar("DELETE FROM `os` WHERE `id_uc` BETWEEN 11000 AND 11999 OR `id` BETWEEN 11000 AND 11999")
+        classMySQL.Executar("DELETE FROM `os_conclusao` WHERE `id` BETWEEN 11000 AND 11999")
+        classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` LIKE '%.11___'")
+        classMySQL.Executar("DELETE FROM `uc` WHERE `id` BETWEEN 11000 AND 11999")
+        classMySQL.Executar("DELETE FROM `consumidor` WHERE `id` BETWEEN 11000 AND 11999")
+        classMySQL.Executar("DELETE FROM `rel_medidores` WHERE `id` BETWEEN 11000 AND 11999")
+        classMySQL.Executar("DELETE FROM `banco` WHERE `id` BETWEEN 11000 AND 11999")
+        classMySQL.Executar("DELETE FROM " & strMedicao & "`medidor` WHERE `numero` LIKE 'MED11___'")
+        classMySQL.Executar("DELETE FROM " & strFatWin & "`concorte` WHERE `zona` = '110'")
+        classMySQL.Executar("DELETE FROM " & strFatWin & "`nf` WHERE `zona` = '110'")
+    End Sub
+
+    ''' <summary>Units 11001 (cut), 11002 (off, with a branch) and 11003 (on), holders 11001 (member) and 11002.</summary>
+    Private Shared Sub Cadastros()
+        Limpar()
+        classMySQL.Executar("INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `matricula`, `associado`) VALUES (11001, 'Socio 11001', '11001', 11001, 1), (11002, 'Ex socio 11002', '11002', 11002, 0)")
+        classMySQL.Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `rota`, `situacao`, `id_ramal`, `data_desligamento`, `regiao`) VALUES " &
+                            "(11001, 11001, 'UC 11001', '11011011001', '1101', 'L', 0, NULL, 'U'), (11002, 11002, 'UC 11002', '11011011002', '1101', 'D', 11002, '2001-01-01', 'U'), " &
+                            "(11003, 11002, 'UC 11003', '11011011003', '1102', 'L', 0, NULL, 'U')")
+    End Sub
+
+    ''' <summary>The test runner runs a shadow copy of the program: the report definitions go beside it.</summary>
+    Private Shared Sub Relatorios()
+        Dim strOrigem As String = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(frmPrincipal).Assembly.CodeBase).LocalPath), "rel")
+        Dim strDestino As String = IO.Path.Combine(Global.MelreLia.My.Application.Info.DirectoryPath, "rel")
+        IO.Directory.CreateDirectory(strDestino)
+        For Each strArquivo As String In IO.Directory.GetFiles(strOrigem)
+            IO.File.Copy(strArquivo, IO.Path.Combine(strDestino, IO.Path.GetFileName(strArquivo)), True)
+        Next
+    End Sub
+
+    ''' <summary>The text of the last report window, which must carry pTitulo; the window is closed.</summary>
+    Private Shared Function Relatorio(ByVal pTitulo As String) As String
+        Dim oRelatorio = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last
+        Assert.Equal(pTitulo, oRelatorio.Text)
+        Dim strArquivo As String = IO.Path.GetTempFileName
+        oRelatorio.cryRpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.Text, strArquivo)
+        oRelatorio.Close()
+        Dim strTexto As String = IO.File.ReadAllText(strArquivo)
+        IO.File.Delete(strArquivo)
+        Return strTexto
+    End Function
+
+    Private Shared Function Relatorios(ByVal pAntes As Integer) As Integer
+        Return Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Count - pAntes
+    End Function
+
+    Private Shared Sub ComPrincipal(ByVal pAcao As Action(Of frmPrincipal))
+        Relatorios()
+        Dim oPrincipal As New frmPrincipal
+        Try
+            PartO_CadastroTests.ComDialogos(Sub() pAcao(oPrincipal))
+        Finally
+            Limpar()
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BancosEUnidadesSaemNosRelatoriosComOsFiltrosEscolhidos()
+        Cadastros()
+        classMySQL.Executar("INSERT INTO `banco` (`id`, `descricao`, `codigo_febraban`) VALUES (11001, 'Banco 11001', '110')")
+        ComPrincipal(Sub(oPrincipal)
+                         Dim oBancos = PartO_CadastroTests.Abrir(Of frmRelatorioBanco)(oPrincipal, oPrincipal.BancosToolStripMenuItem)
+                         oBancos.btImprimir.PerformClick()
+                         Assert.Contains("11001 | Banco 11001 | 110", Relatorio("Relatório de Bancos"))
+                         oBancos.Close()
+
+                         Dim oUnidades = PartO_CadastroTests.Abrir(Of frmRelatorioUnidadeConsumidora)(oPrincipal, oPrincipal.UnidadeConsumidoraToolStripMenuItem1)
+                         oUnidades.LocalizarUC(11999)
+                         Assert.Equal("<Não especificado>", oUnidades.txtNomeUC.Text)
+                         oUnidades.cbxRota.SelectedItem = "1101"
+                         oUnidades.cbxClassificacao.SelectedIndex = 1
+                         oUnidades.btImprimir.PerformClick()
+                         Dim strTexto As String = Relatorio("Relatório de Unidades Consumidoras")
+                         Assert.True(strTexto.IndexOf("UC 11002") < strTexto.IndexOf("UC 11001") And strTexto.Contains("UC 11001"))
+                         Assert.DoesNotContain("UC 11003", strTexto)
+                         oUnidades.LocalizarUC(11003)
+                         oUnidades.btImprimir.PerformClick()
+                         Assert.Equal(0, Relatorios(0))
+                         oUnidades.Close()
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OrdensDoPeriodoEMedidoresSaemComOResumoPorClassificacao()
+        Cadastros()
+        classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`) VALUES ('20.11001', 'Recl 11001'), ('20.11002', 'Recl 11002')")
+        classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `data`, `data_conclusao`, `data_cancelamento`) VALUES " &
+                            "(11001, 1, 11001, '20.11001', 'Recl 11001', '2001-03-05 10:00:00', '2001-03-06 10:00:00', NULL), (11002, 1, 11003, '20.11001', 'Recl 11001', '2001-03-07 10:00:00', NULL, NULL), " &
+                            "(11003, 1, 11002, '20.11002', 'Recl 11002', '2001-03-08 10:00:00', NULL, '2001-03-09 10:00:00')")
+        classMySQL.Executar("INSERT INTO " & strMedicao & "`medidor` (`numero`, `id_almox`) VALUES ('MED11001', 11001)")
+        classMySQL.Executar("INSERT INTO `rel_medidores` (`id`, `id_sub`, `id_medidor`, `id_uc`, `quantidade`, `data`) SELECT 11001, 1, `id`, 0, 1, '2001-03-05 11:00:00' FROM " & strMedicao & "`medidor` WHERE `numero` = 'MED11001'")
+        ComPrincipal(Sub(oPrincipal)
+                         Dim oOS = PartO_CadastroTests.Abrir(Of frmRelOS)(oPrincipal, oPrincipal.OrdeDeServiçoReclamaçãoToolStripMenuItem)
+                         oOS.dtpDataInicial.Value = #3/1/2001#
+                         oOS.dtpDataFinal.Value = #3/31/2001#
+                         oOS.lvAtend.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "20.11002").Checked = False
+                         oOS.btImprimir.PerformClick()
+                         Dim strTexto As String = Relatorio("Relatório de OS - Reclamação")
+                         Assert.Contains("110.11.011001", strTexto)
+                         Assert.Contains("110.11.011003", strTexto)
+                         Assert.DoesNotContain("110.11.011002", strTexto)
+                         Assert.Equal("2|1|0|1|50|50", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', `total`, `concluida`, `cancelada`, `aberta`, `perc_concluida`, `perc_aberta`) FROM `tmp_rel_os_det` WHERE `id_class_comercial` = '20.11001'"))
+                         oOS.dtpDataInicial.Value = #3/1/2000#
+                         oOS.dtpDataFinal.Value = #3/31/2000#
+                         oOS.btImprimir.PerformClick()
+                         Assert.Equal(0, Relatorios(0))
+                         oOS.Close()
+
+                         Dim oMedidores = PartO_CadastroTests.Abrir(Of frmRelMedidores)(oPrincipal, oPrincipal.MedidoresInstaladosERetiradosToolStripMenuItem)
+                         oMedidores.dtpDataInicial.Value = #3/1/2001#
+                         oMedidores.dtpDataFinal.Value = #3/31/2001#
+                         oMedidores.btImprimir.PerformClick()
+                         strTexto = Relatorio("Relatório de Medidores")
+                         Assert.Contains("MED11001", strTexto)
+                         Assert.Contains("pQuantidadeTotal = 1", strTexto)
+                         oMedidores.Close()
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CorteRegistradoNasFaturasDaUnidadeSaiNaConsultaENoRelatorioDeCortadas()
+        Cadastros()
+        classMySQL.Executar("INSERT INTO " & strFatWin & "`concorte` (`zona`, `livro`, `conta`, `mesano`, `numnf`, `valor`) VALUES ('110', '11', '011001', '01/2001', 11001, 10), ('110', '11', '011001', '02/2001', 11002, 20)")
+        classMySQL.Executar("INSERT INTO `rel_medidores` (`id`, `id_uc`, `quantidade`, `data`) VALUES (11002, 11001, -1, NOW())")
+        ComPrincipal(Sub(oPrincipal)
+                         Dim oCorte = PartO_CadastroTests.Abrir(Of frmRegistraCorte)(oPrincipal, oPrincipal.MenuAtendimentoComercialSuspendeFornecimento)
+                         PartO_CadastroTests.intMensagens = 0
+                         oCorte.tsbRegistrar.PerformClick()
+                         oCorte.LocalizarUC(11001)
+                         Assert.Equal(2, oCorte.dwgFaturas.RowCount)
+                         oCorte.tsbRegistrar.PerformClick()
+                         Assert.Equal(2, PartO_CadastroTests.intMensagens)
+                         Assert.Equal("2", PartO_CadastroTests.Valor("SELECT COUNT(*) FROM " & strFatWin & "`concorte` WHERE `zona` = '110' AND `datacorte` IS NULL"))
+                         oCorte.txtLeitura.Text = "1234,5"
+                         PartO_CadastroTests.bolConfirmar = True
+                         oCorte.tsbRegistrar.PerformClick()
+                         Assert.Equal("2|1234.5|UC 11001", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', COUNT(*), MAX(`leitura`), MAX(`nome`)) FROM " & strFatWin & "`concorte` WHERE `zona` = '110' AND DATE(`datacorte`) = CURDATE()"))
+                         Assert.Equal("C", PartO_CadastroTests.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 11001"))
+                         Assert.Equal(0, oCorte.dwgFaturas.RowCount)
+
+                         oCorte.tsbConsultar.PerformClick()
+                         Dim oConsulta = Application.OpenForms.OfType(Of frmRegistraCorteConsulta).Single
+                         oConsulta.tsbPesquisar.PerformClick()
+                         Assert.Equal(2, oConsulta.dwgReavisos.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells("Z.L.C.").Value.ToString = "110.11.011001"))
+                         PartO_CadastroTests.intMensagens = 0
+                         oConsulta.dtpIni.Value = Today.AddDays(1)
+                         oConsulta.tsbPesquisar.PerformClick()
+                         Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                         oConsulta.Close()
+                         oCorte.Close()
+
+                         Dim oCortadas = PartO_CadastroTests.Abrir(Of frmRelUCsCortadas)(oPrincipal, oPrincipal.UCsCortadasToolStripMenuItem)
+                         oCortadas.txtZona.Text = "110"
+                         oCortadas.btImprimir.PerformClick()
+                         Dim strTexto As String = Relatorio("UCs Cortadas")
+                         Assert.Contains("UC 11001", strTexto)
+                         Assert.DoesNotContain("UC 11003", strTexto)
+                         oCortadas.Close()
+                     End Sub)
+    End Sub
+
+End Class
