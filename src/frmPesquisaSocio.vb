@@ -139,7 +139,7 @@ Public Class frmPesquisaSocio
         mSQL += " AND nf.anomes_fat <= '" & Now.Year & "01' "
 
         mSQL += " AND (nf.`flgst` NOT IN ('P') OR (nf.`flgst` IN ('P') AND nf.`datapag` >= '" & Format(dtEmDiaAte.Value, "yyyy-MM-dd") & "')) " & vbNewLine
-        mSQL += " GROUP BY ZONA, LIVRO, CONTA) SIT ON SIT.ZLC = VW.ZLC " & vbNewLine
+        mSQL += " GROUP BY ZONA, LIVRO, CONTA) SIT ON SIT.ZLC = vw.ZLC " & vbNewLine
 
         mSQL += " WHERE 1 = 1 AND `vw`.`matricula` > 0 "
         ' FILTRO (BOTAO DE PESQUISA) 

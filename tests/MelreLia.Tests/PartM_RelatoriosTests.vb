@@ -177,4 +177,57 @@ Public Class PartM_RelatoriosTests
                      End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SociosAchadosPelaMatriculaSaemNasFichasNaPesquisaENaListaDePresenca()
+        Cadastros()
+        ComPrincipal(Sub(oPrincipal)
+                         Dim oFicha = PartO_CadastroTests.Abrir(Of frmRelFichaSocio)(oPrincipal, oPrincipal.FichaToolStripMenuItem)
+                         oFicha.btPesquisar.PerformClick()
+                         Dim oPesquisa = oFicha.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples)().Single()
+                         oPesquisa.txtCriterios.Text = "11001"
+                         oPesquisa.btPesquisar.PerformClick()
+                         Assert.Equal(1, oPesquisa.dtgResultado.RowCount)
+                         oPesquisa.RetornarResultado()
+                         Assert.Equal("11001|Socio 11001", oFicha.txtMatricula.Text & "|" & oFicha.txtNome.Text)
+                         oFicha.btImprimir.PerformClick()
+                         Assert.Contains("Socio 11001", Relatorio("Ficha de Sócio"))
+                         PartO_CadastroTests.intMensagens = 0
+                         oFicha.LocalizarConsumidor(11002, True)
+                         Assert.Equal("1|", PartO_CadastroTests.intMensagens & "|" & oFicha.txtNome.Text)
+                         oFicha.Close()
+
+                         Dim oMatricula = PartO_CadastroTests.Abrir(Of frmRelFichaMatricula)(oPrincipal, oPrincipal.MenuRelatoriosFichaMatriculaSocio)
+                         PartO_CadastroTests.intMensagens = 0
+                         oMatricula.btImprimir.PerformClick()
+                         Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                         Assert.Equal(0, Relatorios(0))
+                         oMatricula.LocalizarConsumidorReclamante(11001, True)
+                         oMatricula.btImprimir.PerformClick()
+                         Assert.Contains("Socio 11001", Relatorio("Ficha de Matrícula - 1ª via"))
+                         oMatricula.Close()
+
+                         Dim oSocios = PartO_CadastroTests.Abrir(Of frmPesquisaSocio)(oPrincipal, oPrincipal.PesquisaSóciosToolStripMenuItem)
+                         oSocios.cmbFiltrarPor.SelectedIndex = 1
+                         oSocios.txtCriterios.Text = "11002"
+                         oSocios.btPesquisar.PerformClick()
+                         Assert.Equal("Resultado da Pesquisa (2 registros encontrados)", oSocios.GroupBox2.Text)
+                         oSocios.btnRpt.PerformClick()
+                         Assert.Contains("Ex socio 11002", Relatorio("Relação de Sócios"))
+                         oSocios.Close()
+
+                         Dim oVotacao = PartO_CadastroTests.Abrir(Of frmRelSocioVotacao)(oPrincipal, oPrincipal.FolhaDeVotaçãoToolStripMenuItem)
+                         oVotacao.chkListarRestrito.Checked = True
+                         oVotacao.btImprimir.PerformClick()
+                         Assert.Contains("Socio 11001", Relatorio("Lista de Presença"))
+                         oVotacao.Close()
+
+                         Dim oAssociados = PartO_CadastroTests.Abrir(Of frmAssociados)(oPrincipal, oPrincipal.AssociadosToolStripMenuItem)
+                         oAssociados.txtCriterios.Text = "11002"
+                         oAssociados.btPesquisar.PerformClick()
+                         Assert.Equal("11002|Ex socio 11002|Desassociado", String.Join("|", oAssociados.dtgResultado.Rows(0).Cells("Matrícula").Value, oAssociados.dtgResultado.Rows(0).Cells("Nome").Value, oAssociados.dtgResultado.Rows(0).Cells("Situação").Value))
+                         Assert.Equal("1", oAssociados.txtQtde.Text)
+                         oAssociados.Close()
+                     End Sub)
+    End Sub
+
 End Class
