@@ -17,6 +17,7 @@ Public Class PartM_RelatoriosTests
         classMySQL.Executar("DELETE FROM `os` WHERE `id_uc` BETWEEN 11000 AND 11999 OR `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `os_conclusao` WHERE `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` LIKE '%.11___'")
+        classMySQL.Executar("DELETE FROM `uc_auditoria` WHERE `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `uc` WHERE `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `consumidor` WHERE `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `rel_medidores` WHERE `id` BETWEEN 11000 AND 11999")
@@ -227,6 +228,94 @@ Public Class PartM_RelatoriosTests
                          Assert.Equal("11002|Ex socio 11002|Desassociado", String.Join("|", oAssociados.dtgResultado.Rows(0).Cells("Matrícula").Value, oAssociados.dtgResultado.Rows(0).Cells("Nome").Value, oAssociados.dtgResultado.Rows(0).Cells("Situação").Value))
                          Assert.Equal("1", oAssociados.txtQtde.Text)
                          oAssociados.Close()
+                     End Sub)
+    End Sub
+
+    ''' <summary>The text of the cells of a spreadsheet the program wrote (its XML parts, read through the zip classes).</summary>
+    Private Shared Function Planilha(ByVal pArquivo As String) As String
+        Dim asmZip = Reflection.Assembly.Load("System.IO.Compression, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")
+        Dim strTexto As String = ""
+        Using stmArquivo As IO.Stream = IO.File.OpenRead(pArquivo)
+            Dim objZip As Object = Activator.CreateInstance(asmZip.GetType("System.IO.Compression.ZipArchive"), stmArquivo)
+            For Each objParte As Object In objZip.Entries
+                Using rdrParte As New IO.StreamReader(CType(objParte.Open(), IO.Stream))
+                    strTexto &= rdrParte.ReadToEnd()
+                End Using
+            Next
+        End Using
+        IO.File.Delete(pArquivo)
+        Return strTexto
+    End Function
+
+    Private Shared Sub Exportar(ByVal pTela As Form, ByVal pPasta As String)
+        CType(pTela.GetType.GetField("_FolderBrowserDialog1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(pTela), FolderBrowserDialog).SelectedPath = pPasta
+        pTela.GetType.GetMethod("exportar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pTela, Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub AtendimentosOrdensEAuditoriaPesquisadosEExportados()
+        Cadastros()
+        classMySQL.Executar("INSERT IGNORE INTO `classificacao_comercial` (`id`, `descricao`, `anexoi`) VALUES ('20.11001', 'Recl 11001', 1), ('30.01.11001', 'Ligacao 11001', 0), ('30.12.04', 'Retirada de Ramal', 0)")
+        classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `data`, `data_conclusao`, `status`, `status_sub`, `ti`, `valor`) VALUES " &
+                            "(11001, 1, 11001, '20.11001', 'Recl 11001', '2001-03-05 10:00:00', '2001-03-06 10:00:00', 'Concluída', 'Aprovada', 'U', 0), (11002, 1, 11003, '20.11001', 'Recl 11001', '2001-03-07 10:00:00', NULL, 'Aberta', NULL, 'U', 0), " &
+                            "(11003, 1, 11003, '30.01.11001', 'Ligacao 11001', '2001-03-08 10:00:00', '2001-03-09 10:00:00', 'Concluída', 'Aprovada', 'R', 12.5)")
+        classMySQL.Executar("INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (11001, 1, '1')")
+        classMySQL.Executar("INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `nome_uc`, `observacao`, `data_hora`, `id_usuario`) VALUES (11001, 1, '20.11001', 'UC 11001', 'Obs 11001', NOW(), 1)")
+        classPrincipal.SalvarAuditoria("uc", "11001", "O", 11001, 1, "20.11001")
+        ComPrincipal(Sub(oPrincipal)
+                         Dim oProtocolos = PartO_CadastroTests.Abrir(Of frmRelOSAtendimentoComercial)(oPrincipal, oPrincipal.OSAtendimentoComercialProtocoloToolStripMenuItem)
+                         Dim dtgProtocolos As DataGridView = oProtocolos.Controls.Find("dtgResultado", True)(0)
+                         oProtocolos.txtCriterios.Text = "Obs 11001"
+                         oProtocolos.btPesquisa.PerformClick()
+                         Assert.Equal(1, dtgProtocolos.RowCount)
+                         dtgProtocolos.CurrentCell = dtgProtocolos.Rows(0).Cells(0)
+                         dtgProtocolos.Rows(0).Selected = True
+                         GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dtgProtocolos, {New DataGridViewCellEventArgs(0, 0)})
+                         Dim strTexto As String = Relatorio("Protocolo de Atendimento 11001")
+                         Assert.Contains("UC 11001", strTexto)
+                         Assert.Contains("Recl 11001", strTexto)
+                         oProtocolos.Close()
+
+                         Dim oAuditoria = PartO_CadastroTests.Abrir(Of frmPesquisaAuditoria)(oPrincipal, oPrincipal.PesquisaDeAlteraçõesEAuditoriaToolStripMenuItem)
+                         oAuditoria.cmbTabela.SelectedItem = "uc_auditoria"
+                         oAuditoria.btPesquisar.PerformClick()
+                         Assert.Equal(1, CType(oAuditoria.Controls.Find("dtgResultado", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells("id").Value.ToString = "11001"))
+                         oAuditoria.Close()
+
+                         Dim strPasta As String = IO.Path.GetTempPath
+                         Dim oPAC = PartO_CadastroTests.Abrir(Of frmPACReclamacoes)(oPrincipal, oPrincipal.ReclamaçõesToolStripMenuItem)
+                         oPAC.dtpInicio.Value = #3/1/2001#
+                         oPAC.dtpFim.Value = #3/31/2001#
+                         Exportar(oPAC, strPasta)
+                         strTexto = Planilha(IO.Path.Combine(strPasta, "PAC_Reclamacoes-032001-032001.xlsx"))
+                         Assert.Contains("2001-03-06", strTexto)
+                         Assert.DoesNotContain("2001-03-07", strTexto)
+                         oPAC.Close()
+
+                         Dim oLigacoes = PartO_CadastroTests.Abrir(Of frmPacLigReligDeslig)(oPrincipal, oPrincipal.LigaçõesReligaçõesEDesligamentosToolStripMenuItem)
+                         oLigacoes.dtpInicio.Value = #3/1/2001#
+                         oLigacoes.dtpFim.Value = #3/31/2001#
+                         Exportar(oLigacoes, strPasta)
+                         strTexto = Planilha(IO.Path.Combine(strPasta, "PAC_LIG.RELIG.DESLIG.-032001-032001.xlsx"))
+                         Assert.Contains("Ligacao 11001", strTexto)
+                         Assert.Contains("Rural", strTexto)
+                         Assert.DoesNotContain("Recl 11001", strTexto)
+                         oLigacoes.Close()
+
+                         Dim oRamais = PartO_CadastroTests.Abrir(Of frmRelUCDesligadaRamal)(oPrincipal, oPrincipal.UCsDesligadasComRamalToolStripMenuItem)
+                         oRamais.txtDias.Text = "30"
+                         oRamais.btPesquisar.PerformClick()
+                         For Each oItem As ListViewItem In oRamais.lvResultado.Items
+                             oItem.Checked = oItem.Text = "11002"
+                         Next
+                         Assert.Equal(1, oRamais.lvResultado.CheckedItems.Count)
+                         Assert.DoesNotContain("11001", oRamais.lvResultado.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                         PartO_CadastroTests.bolConfirmar = True
+                         oRamais.btGerarOS.PerformClick()
+                         Assert.Equal("30.12.04|11002", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `id_uc`) FROM `os` WHERE `id_uc` = 11002"))
+                         oRamais.btPesquisar.PerformClick()
+                         Assert.False(oRamais.lvResultado.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "11002").Checked)
+                         oRamais.Close()
                      End Sub)
     End Sub
 
