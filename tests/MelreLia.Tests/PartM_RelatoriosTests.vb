@@ -319,4 +319,31 @@ Public Class PartM_RelatoriosTests
                      End Sub)
     End Sub
 
+    ' Mono's own chart library throws on every member: the screen needs the chart stand-in
+    ' (stubs/System.Windows.Forms.DataVisualization) that part F brings; drop Skip once it is merged.
+    <Fact(Skip:="needs part F's chart stand-in")>
+    Public Sub ControleDeAtendimentosContaAsReclamacoesDoPeriodoEImprime()
+        Cadastros()
+        classMySQL.Executar("INSERT IGNORE INTO `classificacao_comercial` (`id`, `descricao`, `anexoi`, `prazo_urbano`) VALUES ('20.11001', 'Recl 11001', 1, 15)")
+        classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `data`, `data_conclusao`, `ti`) VALUES " &
+                            "(11001, 1, 11001, '20.11001', 'Recl 11001', '2001-03-05 10:00:00', '2001-03-06 10:00:00', 'U'), (11002, 1, 11003, '20.11001', 'Recl 11001', '2001-03-07 10:00:00', NULL, 'U')")
+        classMySQL.Executar("INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (11001, 1, '1')")
+        ComPrincipal(Sub(oPrincipal)
+                         Dim oControle = PartO_CadastroTests.Abrir(Of frmRelatorioControleAtendimentos)(oPrincipal, oPrincipal.RelatorioControleAtendimentosToolStripMenuItem)
+                         Assert.True(oControle.rbtFiltroOuvidoria.Checked)
+                         oControle.rbtFiltroAnexoI.Checked = True
+                         oControle.rbtPeriodoPeriodoFaixa.Checked = True
+                         oControle.dtpIni.Value = #3/1/2001#
+                         oControle.dtpFim.Value = #3/31/2001#
+                         oControle.tsbProcessar.PerformClick()
+                         Dim dtgResultado As DataGridView = oControle.Controls.Find("dtgResultado", True)(0)
+                         Dim dgrLinha As DataGridViewRow = dtgResultado.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Descrição").Value.ToString = "Recl 11001")
+                         Assert.Equal("2|1|1|0", String.Join("|", dgrLinha.Cells("Recebidas").Value, dgrLinha.Cells("Concluídas").Value, dgrLinha.Cells("Procedente").Value, dgrLinha.Cells("Improcedente").Value))
+                         oControle.tsbImprimir.PerformClick()
+                         Assert.Contains("Recl 11001 | 2 | 1", Relatorio("Relatório de Relatório de Reclamações  - Período: 01/03/2001 até 31/03/2001"))
+                         oControle.Close()
+                         Assert.True(oPrincipal.Enabled)
+                     End Sub)
+    End Sub
+
 End Class
