@@ -35,6 +35,7 @@ Public Class frmAssociados
         Catch ex As Exception
             MsgBox("Erro ao consultar!" & vbCrLf & ex.Message, MsgBoxStyle.Critical, classPrincipal.strTituloMensagem)
         End Try
+        dtgResultado.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         txtQtde.Text = Format(dtgResultado.RowCount, "###,###0")
     End Sub
 

@@ -48,6 +48,7 @@ Public Class frmRegistraCorte
         txtZLC.Text = Strings.Left(strZLC, 3) & "." & Mid(strZLC, 4, 2) & "." & Mid(strZLC, 6)
         dwgFaturas.DataSource = classPrincipal.Convert_Record_Set_To_DataTable(classMySQL.ExecutarParametros("SELECT `mesano` 'Mês/Ano', `numnf` 'Nota', `datavenc` 'Vencimento', `valor` 'Valor' FROM `" & classPrincipal.strBD_FatWin & "`.`concorte` " &
                                                                                                              "WHERE `zona` = ? AND `livro` = ? AND `conta` = ? AND `datacorte` IS NULL ORDER BY `mesano`", Strings.Left(strZLC, 3), Mid(strZLC, 4, 2), Mid(strZLC, 6)))
+        dwgFaturas.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
     End Sub
 
     Private Sub tsbRegistrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbRegistrar.Click
