@@ -27,8 +27,10 @@ CREATE TABLE IF NOT EXISTS `os` (
   `data_reprovacao` DATETIME NULL,
   `id_usuario` INT NOT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
-  `nome` VARCHAR(150) NULL,
+  `mediacao` TEXT NULL,
+  `acao` TEXT NULL,
   `data_agendamento` DATETIME NULL,
+  `nome` VARCHAR(150) NULL,
   `valor` DECIMAL(14,2) NULL DEFAULT 0,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );
