@@ -36,10 +36,11 @@ Public Class PartM_RelatoriosTests
                             "(11003, 11002, 'UC 11003', '11011011003', '1102', 'L', 0, NULL, 'U')")
     End Sub
 
-    ''' <summary>The test runner runs a shadow copy of the program: the report definitions go beside it.</summary>
+    ''' <summary>When the test runner runs a shadow copy of the program, the report definitions go beside it.</summary>
     Private Shared Sub Relatorios()
         Dim strOrigem As String = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(frmPrincipal).Assembly.CodeBase).LocalPath), "rel")
         Dim strDestino As String = IO.Path.Combine(Global.MelreLia.My.Application.Info.DirectoryPath, "rel")
+        If IO.Path.GetFullPath(strOrigem) = IO.Path.GetFullPath(strDestino) Then Exit Sub
         IO.Directory.CreateDirectory(strDestino)
         For Each strArquivo As String In IO.Directory.GetFiles(strOrigem)
             IO.File.Copy(strArquivo, IO.Path.Combine(strDestino, IO.Path.GetFileName(strArquivo)), True)
