@@ -193,7 +193,7 @@ Public Class frmRelOS
         End If
 
 
-        sSql = "SELECT os.*,(select u.nome from selteza.usuarios u where u.id=os.id_usuario) as nome_usuario, CONCAT(MID(uc.zlc,1,3),'.',MID(uc.zlc,4,2),'.',MID(uc.zlc,6)) AS zlc  "
+        sSql = "SELECT os.*,(select u.nome from " & strBD_MelreLia & ".usuarios u where u.id=os.id_usuario) as nome_usuario, CONCAT(MID(uc.zlc,1,3),'.',MID(uc.zlc,4,2),'.',MID(uc.zlc,6)) AS zlc  "
         sSql &= "FROM os left join uc on(uc.id = os.id_uc) where "
         ' The detail list reuses the same where clause as the summary, so both parts of the report
         ' cover the same orders.

@@ -32,5 +32,6 @@ CREATE TABLE IF NOT EXISTS `consumidor` (
   `data_hora_usuario` DATETIME NULL,
   `estado_civil` VARCHAR(150) NULL,
   `conjuge` VARCHAR(150) NULL,
+  `associado` BIGINT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

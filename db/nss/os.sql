@@ -31,5 +31,6 @@ CREATE TABLE IF NOT EXISTS `os` (
   `acao` TEXT NULL,
   `data_agendamento` DATETIME NULL,
   `nome` VARCHAR(150) NULL,
+  `valor` DECIMAL(14,2) NULL DEFAULT 0,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );
