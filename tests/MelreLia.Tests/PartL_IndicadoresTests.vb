@@ -1,0 +1,66 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports MelreLia
+Imports Modulos
+
+''' <summary>
+''' DRP/DRC indicators, management indicators and the annex reports, opened from the main menu.
+''' Rows carry codes 10001-10999 (part L's range), competence 11/2099, and are deleted by the tests.
+''' </summary>
+Public Class PartL_IndicadoresTests
+
+    Private Shared Function Valor(ByVal pSQL As String) As String
+        Return PartO_CadastroTests.Valor(pSQL)
+    End Function
+
+    <Fact>
+    Public Sub DrpDrcAbreCompetenciaCadastraUCRecusaIndicadorVazioEFechaCompetencia()
+        Dim oPrincipal As New frmPrincipal
+        Dim strAbertas As String = Valor("SELECT IFNULL(GROUP_CONCAT(`id`), '') FROM `fechamento_competencia` WHERE IFNULL(`fechado`, 0) = 0")
+        Dim tmrCompetencia As New Timer With {.Interval = 100}
+        AddHandler tmrCompetencia.Tick, Sub()
+                                            Dim oInicio As FrmInicioCompetencia = Application.OpenForms.OfType(Of FrmInicioCompetencia).FirstOrDefault
+                                            If oInicio Is Nothing OrElse Not oInicio.Visible Then Exit Sub
+                                            oInicio.txtMesAno.Text = "112099"
+                                            oInicio.btAbrir.PerformClick()
+                                        End Sub
+        Try
+            If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 1 WHERE `id` IN (" & strAbertas & ")")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `id_antigo`, `zona`, `livro`, `conta`, `nome`) VALUES (10001, 10001, '100', '01', '010001', 'UC 10001')")
+            tmrCompetencia.Start()
+            PartO_CadastroTests.bolConfirmar = True
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                PartO_CadastroTests.bolConfirmar = True
+                                                Dim oCadastro = PartO_CadastroTests.Abrir(Of frmCadastroUC_DRP_DRC)(oPrincipal, oPrincipal.menuCadastroDrpDrcToolStripMenuItem1)
+                                                Assert.Equal("112099", oCadastro.txtMesAno.Text)
+                                                Assert.Equal("0", Valor("SELECT IFNULL(`fechado`, 0) FROM `fechamento_competencia` WHERE `ano_mes` = 209911"))
+
+                                                oCadastro.txtCodigoUC.Text = "10001"
+                                                oCadastro.txtValorDRC.Text = "0,5"
+                                                oCadastro.btSalvar.PerformClick()
+                                                Assert.Equal("0", Valor("SELECT COUNT(*) FROM `drp_drc` WHERE `codigo_uc` = '10001'"))
+                                                oCadastro.txtValorDRP.Text = "1,5"
+                                                oCadastro.btSalvar.PerformClick()
+                                                Assert.Equal("209911|1.50|0.50|11/2099", Valor("SELECT CONCAT(`ano_mes`, '|', `drp_indicador`, '|', `drc_indicador`, '|', `mes_ano_formatado`) FROM `drp_drc` WHERE `codigo_uc` = '10001'"))
+                                                oCadastro.Close()
+
+                                                PartO_CadastroTests.bolConfirmar = True
+                                                Dim oFechamento = PartO_CadastroTests.Abrir(Of FrmFechamentoDrpDrc)(oPrincipal, oPrincipal.menuFechamentoDrpDrcToolStripMenuItem1)
+                                                Dim oLinha As DataGridViewRow = oFechamento.dgvCompetencias.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = "209911")
+                                                oFechamento.dgvCompetencias.CurrentCell = oLinha.Cells(0)
+                                                oFechamento.btFecharCompetencia.PerformClick()
+                                                Assert.Equal("1", Valor("SELECT `fechado` FROM `fechamento_competencia` WHERE `ano_mes` = 209911"))
+                                                Assert.Equal(0, oFechamento.dgvCompetencias.Rows.Count)
+                                                oFechamento.Close()
+                                            End Sub)
+        Finally
+            tmrCompetencia.Dispose()
+            classMySQL.Executar("DELETE FROM `drp_drc` WHERE `codigo_uc` = '10001'")
+            classMySQL.Executar("DELETE FROM `fechamento_competencia` WHERE `ano_mes` = 209911")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 10001")
+            If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 0 WHERE `id` IN (" & strAbertas & ")")
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
+End Class
