@@ -89,7 +89,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         strSQL += "LEFT JOIN `uc` ON (`os`.`id_uc` = `uc`.`id`) "
         strSQL += "LEFT JOIN `consumidor` ON (`os`.`id_consumidor` = `consumidor`.`id`) "
         strSQL += "LEFT JOIN `reclamacao_equipamento` AS `re` ON (`os`.`id` = `re`.`protocolo` AND `os`.`id_sub` = `re`.`sub_protocolo`) "
-        strSQL += "LEFT JOIN `laudo_dano_eletrico` AS `lde` ON (`os`.`id` = `lde`.`protocolo` AND `os`.`id_sub` = `re`.`sub_protocolo`) "
+        strSQL += "LEFT JOIN `laudo_dano_eletrico` AS `lde` ON (`os`.`id` = `lde`.`protocolo` AND `os`.`id_sub` = `lde`.`sub_protocolo`) "
         strSQL += "LEFT JOIN `convenios_taxas_diversos` AS `ctd` ON (`os`.`id` = `ctd`.`protocolo` AND `os`.`id_sub` = `ctd`.`sub_protocolo`) "
         strSQL += "LEFT JOIN `classificacao_comercial` AS `cc`  ON (`os`.`id_class_comercial` = `cc`.`id`) "
         If pArtigo = "art. 197" Then

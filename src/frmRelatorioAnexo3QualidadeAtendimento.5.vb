@@ -403,6 +403,105 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         tsbRessarcir.Enabled = VerificaRegistroTabela("anomes", "anexoiii_ressarcimento", "`anomes` = " & Format(dtpMesAno.Value, "yyyyMM") & " AND `enviado` = 0")
     End Sub
 
+    ''' <summary>
+    ''' Processes the month: counts again every service order concluded in it under its Anexo III line
+    ''' (anexoiii_os, with InsereDados), keeps the compensations already sent and shows the totals.
+    ''' A month whose XML was generated is not processed again.
+    ''' </summary>
+    Private Sub tsbProcessar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbProcessar.Click
+        Dim lngAnoMes As Long = CLng(Format(dtpMesAno.Value, "yyyyMM"))
+        Dim rsLinhas As ADODB.Recordset
+
+        If VerificaRegistroTabela("ano_mes", "anexoiii_os", "`ano_mes` = " & lngAnoMes & " AND `xml_gerado` = 1") Then
+            MsgBox("O arquivo XML deste mês já foi gerado, não é mais possível processar.", vbExclamation, strTituloMensagem)
+            Exit Sub
+        End If
+
+        Dim frm As New Apoio.UI.frmAguarde
+        frm.Show(Me)
+
+        classMySQL.ExecutarParametros("DELETE FROM `anexoiii_os` WHERE `ano_mes` = ?", lngAnoMes)
+        classMySQL.ExecutarParametros("DELETE FROM `anexoiii_ressarcimento` WHERE `enviado` = 0 AND `anomes` = ?", lngAnoMes)
+        tsbRessarcir.Enabled = False
+
+        rsLinhas = classMySQL.ExecutarParametros("SELECT `id_classificacao_comercial`, `artigo`, `tipo_padrao`, `prazo`, `ti`, `grupo` FROM `anexoiii` WHERE `id_modelo` = 414 AND `id_classificacao_comercial` <> '' ORDER BY `ordem`")
+        Do While Not rsLinhas.EOF
+            ProcessaLinha(rsLinhas.Fields("id_classificacao_comercial").Value, rsLinhas.Fields("artigo").Value, rsLinhas.Fields("tipo_padrao").Value, rsLinhas.Fields("prazo").Value, rsLinhas.Fields("ti").Value, rsLinhas.Fields("grupo").Value)
+            rsLinhas.MoveNext()
+        Loop
+        rsLinhas.Close()
+
+        TotalizaGrade()
+        CarregaDataGridView(IIf(chkModAneel.Checked, 1, 414))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the month's orders of one line: its classification (for art. 197 the whole family "20",
+    ''' without scheduling for 5 days and with it for 15), its region and its group, as
+    ''' GravaQuantidadesProtocolo selects them.
+    ''' </summary>
+    Private Sub ProcessaLinha(ByVal pClassComercial As String, ByVal pArtigo As String, ByVal pTipoPadrao As String, ByVal pPrazo As String, ByVal pTi As String, ByVal pGrupo As String)
+        Dim strCriterio As String = "`id_classificacao_comercial` = '" & EscapaTextoMySql(pClassComercial) & "' AND `artigo` = '" & EscapaTextoMySql(pArtigo) & "' AND `prazo` = '" & EscapaTextoMySql(pPrazo) & "' AND `ti` = '" & EscapaTextoMySql(pTi) & "' AND `grupo` = '" & EscapaTextoMySql(pGrupo) & "'"
+        Dim dtmInicio As Date = New Date(dtpMesAno.Value.Year, dtpMesAno.Value.Month, 1)
+        Dim rsOS As ADODB.Recordset
+
+        rsOS = classMySQL.ExecutarParametros("SELECT `os`.`id`, `os`.`id_sub`, `os`.`sequencia_os`, IFNULL(`os`.`data`, `os`.`data_conclusao`) `data`, `os`.`data_conclusao`, IFNULL(`os`.`nome`, '') `nome`, IFNULL(`os`.`ti`, '') `ti`, " &
+                                             "`os`.`id_class_comercial`, IFNULL(`os`.`descr_class_comercial`, '') `descr_class_comercial`, `os`.`id_uc`, IFNULL(`os`.`id_consumidor`, 0) `id_consumidor`, " &
+                                             "IFNULL(`uc`.`grupo`, '') `grupo`, IFNULL(`uc`.`zlc`, '') `zlc`, IFNULL(`uc`.`unid_id_fatwin`, 0) `unid_id`, IFNULL(`consumidor`.`consreg_fatwin`, 0) `cons_id` " &
+                                             "FROM `os` LEFT JOIN `uc` ON (`os`.`id_uc` = `uc`.`id`) LEFT JOIN `consumidor` ON (`os`.`id_consumidor` = `consumidor`.`id`) " &
+                                             "WHERE IF(? = 'art. 197', LEFT(`os`.`id_class_comercial`, 2) = ? AND `os`.`id_class_comercial` NOT IN ('20.06', '20.08', '200.01') AND (`os`.`data_agendamento` IS NULL) = (? = '5'), `os`.`id_class_comercial` = ?) " &
+                                             "AND `os`.`data_conclusao` >= ? AND `os`.`data_conclusao` < ? AND `os`.`data_cancelamento` IS NULL " &
+                                             "AND (? = '' OR `os`.`ti` = ?) AND (? = '' OR IFNULL(`uc`.`grupo`, '') = ?) " &
+                                             "AND (? <> '30.01' OR `os`.`data_reprovacao` IS NULL) AND (? <> '30.02.02' OR IFNULL(`uc`.`grupo`, '') <> 'A') " &
+                                             "ORDER BY `os`.`id`, `os`.`id_sub`",
+                                             pArtigo, pClassComercial, pPrazo, pClassComercial, Format(dtmInicio, "yyyy-MM-dd"), Format(dtmInicio.AddMonths(1), "yyyy-MM-dd"),
+                                             pTi, pTi, pGrupo, pGrupo, pClassComercial, pClassComercial)
+        Do While Not rsOS.EOF
+            InsereDados(rsOS.Fields("id_class_comercial").Value, rsOS.Fields("descr_class_comercial").Value, rsOS.Fields("id").Value, rsOS.Fields("id_sub").Value, rsOS.Fields("sequencia_os").Value,
+                        rsOS.Fields("data").Value, rsOS.Fields("data_conclusao").Value, rsOS.Fields("nome").Value, rsOS.Fields("ti").Value, rsOS.Fields("id_uc").Value,
+                        rsOS.Fields("id_consumidor").Value, rsOS.Fields("zlc").Value, rsOS.Fields("grupo").Value, CLng(Val(pPrazo)), strCriterio,
+                        rsOS.Fields("unid_id").Value, Val(rsOS.Fields("cons_id").Value), pTipoPadrao)
+            rsOS.MoveNext()
+        Loop
+        rsOS.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Sends the month's compensations not yet sent to billing, as agreements (convenios) of the
+    ''' following month, and marks them sent.
+    ''' </summary>
+    Private Sub tsbRessarcir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbRessarcir.Click
+        Dim lngAnoMes As Long = CLng(Format(dtpMesAno.Value, "yyyyMM"))
+        Dim dtmInicio As Date = New Date(dtpMesAno.Value.Year, dtpMesAno.Value.Month, 1).AddMonths(1)
+        Dim intEnviados As Integer = 0
+
+        If MsgBox("Enviar ao faturamento os ressarcimentos de " & Format(dtpMesAno.Value, "MM/yyyy") & "?", vbQuestion + vbYesNo, strTituloMensagem) = vbNo Then Exit Sub
+
+        Dim rsRessarcimentos As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT * FROM `anexoiii_ressarcimento` WHERE `anomes` = ? AND `enviado` = 0", lngAnoMes)
+        Do While Not rsRessarcimentos.EOF
+            With rsRessarcimentos
+                classMySQL.ExecutarParametros("INSERT INTO `" & strBD_FatWin & "`.`convenios` (`zona`, `livro`, `conta`, `cons_id`, `unid_id`, `convenio`, `valor`, `dt_ini`, `dt_fim`, `ref`, `sit`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 'NOVO')",
+                                              .Fields("zona").Value, .Fields("livro").Value, .Fields("conta").Value, .Fields("cons_id").Value, .Fields("unid_id").Value, .Fields("id_codigo").Value,
+                                              CStr(.Fields("valor").Value).Replace(",", "."), Format(dtmInicio, "yyyy-MM-dd"), Format(dtmInicio.AddMonths(1).AddDays(-1), "yyyy-MM-dd"), .Fields("referencia").Value)
+                classMySQL.ExecutarParametros("UPDATE `anexoiii_ressarcimento` SET `enviado` = 1, `data_envio` = NOW() WHERE `anomes` = ? AND `id_consumidor` = ? AND `id_uc` = ? AND `sequencia_os` = ?",
+                                              lngAnoMes, .Fields("id_consumidor").Value, .Fields("id_uc").Value, .Fields("sequencia_os").Value)
+                intEnviados += 1
+                .MoveNext()
+            End With
+        Loop
+        rsRessarcimentos.Close()
+
+        tsbRessarcir.Enabled = False
+        MsgBox(intEnviados & " ressarcimento(s) enviado(s) ao faturamento.", vbInformation, strTituloMensagem)
+    End Sub
+
+    ''' <summary>The IASC period is chosen only when the IASC option is checked.</summary>
+    Private Sub chk_IASC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_IASC.CheckedChanged
+        dtp_IASC_MesAno_Ini.Enabled = chk_IASC.Checked
+        dtp_IASC_MesAno_Fim.Enabled = chk_IASC.Checked
+    End Sub
+
     Private Sub tsbExportarXml_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbExportarXml.Click
         ' Confirmation is asked because, as the message states, processing is no longer possible
         ' after the XML file is generated.

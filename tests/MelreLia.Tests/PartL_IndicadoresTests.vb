@@ -2,6 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports MelreLia
 Imports Modulos
+Imports System.Data
 
 ''' <summary>
 ''' DRP/DRC indicators, management indicators and the annex reports, opened from the main menu.
@@ -59,6 +60,49 @@ Public Class PartL_IndicadoresTests
             classMySQL.Executar("DELETE FROM `fechamento_competencia` WHERE `ano_mes` = 209911")
             classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 10001")
             If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 0 WHERE `id` IN (" & strAbertas & ")")
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnexoIIIProcessaOMesRessarceEMesComXmlNaoEProcessado()
+        Dim oPrincipal As New frmPrincipal
+        Try
+            classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_consumidor`, `id_class_comercial`, `descr_class_comercial`, `nome`, `data`, `data_conclusao`, `data_cancelamento`) VALUES " &
+                                "(10001, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10001', '2099-10-01 08:00:00', '2099-11-15 08:00:00', NULL), " &
+                                "(10002, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10002', '2099-11-01 08:00:00', '2099-11-11 08:00:00', NULL), " &
+                                "(10003, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10003', '2099-11-01 08:00:00', '2099-11-05 08:00:00', '2099-11-02 08:00:00')")
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                Dim oAnexo = PartO_CadastroTests.Abrir(Of frmRelatorioAnexo3QualidadeAtendimento)(oPrincipal, oPrincipal.AtendimentoComercialToolStripMenuItem)
+                                                oAnexo.dtpMesAno.Value = New Date(2099, 11, 1)
+                                                oAnexo.tsbProcessar.PerformClick()
+                                                Assert.Equal("10001:45|10002:10", Valor("SELECT GROUP_CONCAT(CONCAT(`protocolo`, ':', `pv`) ORDER BY `protocolo` SEPARATOR '|') FROM `anexoiii_os` WHERE `ano_mes` = 209911 AND `ordem_a` = 16 AND `ordem_b` = 11"))
+                                                Dim oLinha As DataRow = CType(oAnexo.dwgResultado.DataSource, DataTable).Select("ordem = 16")(0)
+                                                Assert.Equal("2|27,5", oLinha("quantidade").ToString & "|" & oLinha("prazo_medio").ToString)
+
+                                                classMySQL.Executar("INSERT INTO `anexoiii_ressarcimento` (`anomes`, `id_consumidor`, `id_uc`, `sequencia_os`, `unid_id`, `zona`, `livro`, `conta`, `id_codigo`, `valor`, `referencia`, `protocolo`, `sub_protocolo`, `enviado`) " &
+                                                                    "VALUES (209911, 10001, 10001, 10001, 10001, '100', '01', '010001', 9070000041, 12.34, '11/2099', 10001, 1, 0)")
+                                                oAnexo.tsbPesquisar.PerformClick()
+                                                Assert.True(oAnexo.tsbRessarcir.Enabled)
+                                                PartO_CadastroTests.bolConfirmar = True
+                                                oAnexo.tsbRessarcir.PerformClick()
+                                                Assert.Equal("1", Valor("SELECT `enviado` FROM `anexoiii_ressarcimento` WHERE `anomes` = 209911 AND `id_consumidor` = 10001"))
+                                                Assert.Equal("9070000041|12.34|2099-12-01|2099-12-31|NOVO", Valor("SELECT CONCAT(`convenio`, '|', `valor`, '|', `dt_ini`, '|', `dt_fim`, '|', `sit`) FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001"))
+
+                                                classMySQL.Executar("UPDATE `anexoiii_os` SET `xml_gerado` = 1 WHERE `ano_mes` = 209911")
+                                                classMySQL.Executar("DELETE FROM `os` WHERE `id` = 10002")
+                                                oAnexo.tsbProcessar.PerformClick()
+                                                Assert.Equal("2", Valor("SELECT COUNT(*) FROM `anexoiii_os` WHERE `ano_mes` = 209911"))
+
+                                                oAnexo.chk_IASC.Checked = True
+                                                Assert.True(oAnexo.dtp_IASC_MesAno_Ini.Enabled And oAnexo.dtp_IASC_MesAno_Fim.Enabled)
+                                                oAnexo.Close()
+                                            End Sub)
+        Finally
+            classMySQL.Executar("DELETE FROM `os` WHERE `id` BETWEEN 10001 AND 10003")
+            classMySQL.Executar("DELETE FROM `anexoiii_os` WHERE `ano_mes` = 209911")
+            classMySQL.Executar("DELETE FROM `anexoiii_ressarcimento` WHERE `anomes` = 209911")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001")
             oPrincipal.Dispose()
         End Try
     End Sub

@@ -1,0 +1,30 @@
+-- Service orders counted by the Anexo III processing (frmRelatorioAnexo3QualidadeAtendimento), by month: the
+-- line of each model (ordem_a under model 414, ordem_b under model 1), the deadline (pp), the time taken (pv),
+-- the unit's EUSD and the compensation; xml_gerado marks a month already sent, which is no longer processed.
+CREATE TABLE IF NOT EXISTS `anexoiii_os` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `ano_mes` INT NOT NULL DEFAULT 0,
+  `id_classificacao_comercial` VARCHAR(10) NOT NULL DEFAULT '',
+  `descricao` VARCHAR(255) DEFAULT '',
+  `protocolo` BIGINT NOT NULL DEFAULT 0,
+  `protocolo_sub` INT NOT NULL DEFAULT 0,
+  `sequencia_os` BIGINT NOT NULL DEFAULT 0,
+  `data_inicial` DATETIME NULL,
+  `data_termino` DATETIME NULL,
+  `nome` VARCHAR(150) DEFAULT '',
+  `ti` CHAR(1) DEFAULT '',
+  `id_uc` INT NOT NULL DEFAULT 0,
+  `id_consumidor` INT NOT NULL DEFAULT 0,
+  `zona` VARCHAR(3) DEFAULT '',
+  `livro` VARCHAR(2) DEFAULT '',
+  `conta` VARCHAR(6) DEFAULT '',
+  `grupo` VARCHAR(2) DEFAULT '',
+  `pp` INT NOT NULL DEFAULT 0,
+  `pv` DOUBLE NOT NULL DEFAULT 0,
+  `eusd` DOUBLE NOT NULL DEFAULT 0,
+  `valor` DOUBLE NOT NULL DEFAULT 0,
+  `ordem_a` INT NOT NULL DEFAULT 0,
+  `ordem_b` INT NOT NULL DEFAULT 0,
+  `xml_gerado` TINYINT NOT NULL DEFAULT 0,
+  KEY `ano_mes` (`ano_mes`)
+);
