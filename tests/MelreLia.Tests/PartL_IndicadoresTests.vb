@@ -107,4 +107,38 @@ Public Class PartL_IndicadoresTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ReligacoesDeUrgenciaContamTempoEmHorasEForaDoPrazoUrbano()
+        Dim oPrincipal As New frmPrincipal
+        Dim intClasse As Integer = 0
+        Dim strTexto As String = ""
+        Try
+            classMySQL.Executar("INSERT IGNORE INTO `classificacao_comercial` (`id`, `descricao`, `prazo_urbano`, `prazo_rural`) VALUES ('30.02.02', 'Religação de urgência', 4, 8)", True, True, intClasse)
+            classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_class_comercial`, `nome`, `ti`, `data`, `data_conclusao`, `data_cancelamento`) VALUES " &
+                                "(10011, 1, '30.02.02', 'Teste 10011', 'U', '2099-11-01 08:00:00', '2099-11-01 14:00:00', NULL), " &
+                                "(10012, 1, '30.02.02', 'Teste 10012', 'U', '2099-11-02 08:00:00', '2099-11-02 10:00:00', NULL), " &
+                                "(10013, 1, '30.02.02', 'Teste 10013', 'U', '2099-11-03 08:00:00', '2099-11-03 20:00:00', '2099-11-03 09:00:00')")
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                Dim oIndicador = PartO_CadastroTests.Abrir(Of frmRelatorioIndicadores3001e300202)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresReligacoesUrgencia)
+                                                oIndicador.dtpDataInicial.Value = New Date(2099, 11, 1)
+                                                oIndicador.dtpDataFinal.Value = New Date(2099, 11, 30)
+                                                oIndicador.btImprimir.PerformClick()
+                                                Dim oRelatorio = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last
+                                                Dim strArquivo As String = IO.Path.GetTempFileName
+                                                oRelatorio.cryRpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.Text, strArquivo)
+                                                strTexto = IO.File.ReadAllText(strArquivo)
+                                                IO.File.Delete(strArquivo)
+                                                oRelatorio.Close()
+                                                oIndicador.Close()
+                                            End Sub)
+        Finally
+            classMySQL.Executar("DELETE FROM `os` WHERE `id` BETWEEN 10011 AND 10013")
+            If intClasse = 1 Then classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` = '30.02.02'")
+            oPrincipal.Dispose()
+        End Try
+        Assert.Contains("Quantidade: 2 - Tempo médio: 4,00 horas - Fora do prazo: 1", strTexto)
+        Assert.Contains("Teste 10011", strTexto)
+        Assert.DoesNotContain("Teste 10013", strTexto)
+    End Sub
+
 End Class

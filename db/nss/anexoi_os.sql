@@ -1,0 +1,31 @@
+-- Complaints counted by the Anexo I report (frmRelatorioAnexo1Reclamacao), by month (yyyyMM): each order with its
+-- commercial and regulator classification, received/upheld/not upheld and the hours taken; xml_gerado marks a month sent.
+CREATE TABLE IF NOT EXISTS `anexoi_os` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `ano_mes` INT NOT NULL DEFAULT 0,
+  `id_classificacao_comercial` VARCHAR(10) NOT NULL DEFAULT '',
+  `ds_classificacao_comercial` VARCHAR(255) NOT NULL DEFAULT '',
+  `id_classificacao_aneel` VARCHAR(10) NOT NULL DEFAULT '',
+  `ds_classificacao_aneel` VARCHAR(255) NOT NULL DEFAULT '',
+  `sequencia_os` BIGINT NOT NULL DEFAULT 0,
+  `protocolo` BIGINT NOT NULL DEFAULT 0,
+  `protocolo_sub` INT NOT NULL DEFAULT 0,
+  `data_inicial` DATETIME NOT NULL DEFAULT '1900-01-01 00:00:00',
+  `data_termino` DATETIME NOT NULL DEFAULT '1900-01-01 00:00:00',
+  `nome` VARCHAR(255) NOT NULL DEFAULT '',
+  `ti` CHAR(1) NOT NULL DEFAULT '',
+  `id_uc` INT NOT NULL DEFAULT 0,
+  `id_consumidor` INT NOT NULL DEFAULT 0,
+  `zona` CHAR(3) NOT NULL DEFAULT '',
+  `livro` CHAR(2) NOT NULL DEFAULT '',
+  `conta` CHAR(6) NOT NULL DEFAULT '',
+  `grupo` CHAR(1) NOT NULL DEFAULT '',
+  `recebida` TINYINT NOT NULL DEFAULT 0,
+  `procedente` TINYINT NOT NULL DEFAULT 0,
+  `improcedente` TINYINT NOT NULL DEFAULT 0,
+  `prazo_procedente` DOUBLE(14,2) NOT NULL DEFAULT 0,
+  `quantidade_uc` INT NOT NULL DEFAULT 1,
+  `calc_der_fer` TINYINT NOT NULL DEFAULT 0,
+  `xml_gerado` TINYINT NOT NULL DEFAULT 0,
+  PRIMARY KEY (`id`, `ano_mes`)
+);
