@@ -141,4 +141,34 @@ Public Class PartL_IndicadoresTests
         Assert.DoesNotContain("Teste 10013", strTexto)
     End Sub
 
+    <Fact>
+    Public Sub AtendimentosDoMesVaoParaOArquivoDaAneelEPastaInexistenteERecusada()
+        Dim oPrincipal As New frmPrincipal
+        Dim strPasta As String = IO.Path.Combine(IO.Path.GetTempPath, "partl_10021")
+        Dim strArquivo As String = IO.Path.Combine(strPasta, "ATENDIMENTOS_" & classPrincipal.GetConfig("aneel.codigo_distribuidora", "0000", "", "") & "_209911.csv")
+        Try
+            If IO.Directory.Exists(strPasta) Then IO.Directory.Delete(strPasta, True)
+            classMySQL.Executar("INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`, `nome_consumidor`, `id_uc`, `data_hora`) VALUES " &
+                                "(10021, 1, '10.01', 'I', 'Teste 10021', 10021, '2099-11-05 09:30:00'), (10022, 1, '10.01', 'F', 'Teste 10022', 10022, '2099-11-05 10:00:00'), (10023, 1, '10.01', 'I', 'Teste 10023', 10023, '2099-12-01 00:00:00')")
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                Dim oExporta = PartO_CadastroTests.Abrir(Of frmAneelGerarAtendimentos)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresAneelExportaAntendimentos)
+                                                oExporta.dtpMesAno.Value = New Date(2099, 11, 1)
+                                                oExporta.txtPasta.Text = strPasta
+                                                oExporta.btGerar.PerformClick()
+                                                Assert.False(IO.File.Exists(strArquivo))
+                                                IO.Directory.CreateDirectory(strPasta)
+                                                oExporta.btGerar.PerformClick()
+                                                oExporta.Close()
+                                            End Sub)
+            Dim strLinhas() As String = IO.File.ReadAllLines(strArquivo)
+            Assert.Equal(2, strLinhas.Length)
+            Assert.StartsWith("10021;1;05/11/2099 09:30:00;10.01;", strLinhas(1))
+            Assert.Contains("Teste 10021", strLinhas(1))
+        Finally
+            classMySQL.Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 10021 AND 10023")
+            If IO.Directory.Exists(strPasta) Then IO.Directory.Delete(strPasta, True)
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
 End Class
