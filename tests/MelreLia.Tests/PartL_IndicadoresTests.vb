@@ -171,4 +171,36 @@ Public Class PartL_IndicadoresTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SacLeOXmlPorMunicipioETipologiaESomaOsTotaisEArquivoInvalidoERecusado()
+        Dim oPrincipal As New frmPrincipal
+        Dim strArquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "partl_10031.xml")
+        Try
+            IO.File.WriteAllText(strArquivo, "<servicoSCR><referencia><agente>10031</agente><mes_referencia>11</mes_referencia><ano_referencia>2099</ano_referencia></referencia>" &
+                                 "<SAC><Municipio CODIGO_MUNICIPIO=""4300001""><Tipologia CODIGO_TIPOLOGIA=""20.01"" CODIGO_FORMA_CONTATO=""1""><Quantidade_recebidas>5</Quantidade_recebidas>" &
+                                 "<Quantidade_procedentes>3</Quantidade_procedentes><Quantidade_improcedentes>2</Quantidade_improcedentes><Prazo_tratamento_procedentes>4.5</Prazo_tratamento_procedentes>" &
+                                 "<Prazo_tratamento_improcedentes>2</Prazo_tratamento_improcedentes></Tipologia><Tipologia CODIGO_TIPOLOGIA=""20.02"" CODIGO_FORMA_CONTATO=""2""><Quantidade_recebidas>1</Quantidade_recebidas>" &
+                                 "<Quantidade_procedentes>1</Quantidade_procedentes><Quantidade_improcedentes>0</Quantidade_improcedentes></Tipologia></Municipio></SAC></servicoSCR>")
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                Dim oSAC = PartO_CadastroTests.Abrir(Of frmGeraIndGer_SAC)(oPrincipal, oPrincipal.IndgerToolStripMenuItem1)
+                                                oSAC.txtArquivo.Text = strArquivo
+                                                oSAC.btImportar.PerformClick()
+                                                Assert.Equal("Agente 10031 - 11/2099", oSAC.lblReferencia.Text)
+                                                Assert.Equal("Recebidas: 6 - Procedentes: 4 - Improcedentes: 2", oSAC.lblTotal.Text)
+                                                Assert.Equal("4300001|20.01|1|5|3|2|4.5", String.Join("|", oSAC.dgvIndicadores.Rows(0).Cells.Cast(Of DataGridViewCell).Take(7).Select(Function(c) c.Value)))
+                                                Assert.Equal(2, oSAC.dgvIndicadores.Rows.Count)
+
+                                                IO.File.WriteAllText(strArquivo, "<outro/>")
+                                                PartO_CadastroTests.intMensagens = 0
+                                                oSAC.btImportar.PerformClick()
+                                                Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                                                Assert.Equal(2, oSAC.dgvIndicadores.Rows.Count)
+                                                oSAC.Close()
+                                            End Sub)
+        Finally
+            IO.File.Delete(strArquivo)
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
 End Class
