@@ -450,4 +450,113 @@ Partial Public Class frmGeraIndicadoresGerenciais
     ''' </summary>
     Friend WithEvents Rbt_Tom_Sub As System.Windows.Forms.RadioButton
     Friend WithEvents Rbt_Indger As System.Windows.Forms.RadioButton
+
+#Region " Eventos "
+
+    Private Sub frmGeraIndicadoresGerenciais_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim dtServidor As Date = Modulos.classPrincipal.GetDataHoraMySQL
+        Dim rstCidades As ADODB.Recordset = Modulos.classMySQL.ExecutarParametros("SELECT DISTINCT `cidade` FROM `uc` WHERE IFNULL(`cidade`, '') <> '' ORDER BY `cidade`")
+
+        cmbMunicipio.Items.Add("Todos")
+        Do While Not rstCidades.EOF
+            cmbMunicipio.Items.Add(rstCidades.Fields("cidade").Value.ToString)
+            rstCidades.MoveNext()
+        Loop
+        cmbMunicipio.SelectedIndex = 0
+        cmbTDist.Items.AddRange(New Object() {"Todas", "Urbana", "Rural"})
+        cmbTDist.SelectedIndex = 0
+        dtpDataInicial.Value = DateSerial(dtServidor.Year, dtServidor.Month, 1)
+        dtpDataFinal.Value = dtpDataInicial.Value
+    End Sub
+
+    Private Sub frmGeraIndicadoresGerenciais_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        dtsDados.Dispose()
+        dtbTabela.Dispose()
+    End Sub
+
+    Private Sub tsbFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFechar.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Totals, month by month, the service orders concluded in the period (by municipality and urban or
+    ''' rural area): per commercial classification the quantity, the mean time in days and how many
+    ''' passed their deadline.
+    ''' </summary>
+    Private Sub tsbProcessar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbProcessar.Click
+        Dim dtmInicio As Date = DateSerial(dtpDataInicial.Value.Year, dtpDataInicial.Value.Month, 1)
+        Dim dtmFim As Date = DateSerial(dtpDataFinal.Value.Year, dtpDataFinal.Value.Month + 1, 1)
+        Dim strCidade As String = If(cmbMunicipio.SelectedIndex > 0, cmbMunicipio.Text, "")
+        Dim strTi As String = Choose(cmbTDist.SelectedIndex + 1, "", "U", "R")
+
+        If dtmInicio >= dtmFim Then
+            MsgBox("O período inicial não pode ser maior do que o final!", MsgBoxStyle.Exclamation)
+            dtpDataInicial.Select()
+            Exit Sub
+        End If
+
+        txtStatus.Text = "Processando..."
+        dtbTabela = Modulos.classPrincipal.Convert_Record_Set_To_DataTable(Modulos.classMySQL.ExecutarParametros(
+            "SELECT DATE_FORMAT(`os`.`data_conclusao`, '%m/%Y') AS `mes_ano`, `os`.`id_class_comercial` AS `classificacao`, MAX(IFNULL(`os`.`descr_class_comercial`, '')) AS `descricao`, COUNT(*) AS `quantidade`, " &
+            "ROUND(AVG(TIMESTAMPDIFF(HOUR, IFNULL(`os`.`data`, `os`.`data_conclusao`), `os`.`data_conclusao`)) / 24, 2) AS `prazo_medio`, " &
+            "SUM(`os`.`prazo` > 0 AND TIMESTAMPDIFF(HOUR, IFNULL(`os`.`data`, `os`.`data_conclusao`), `os`.`data_conclusao`) > `os`.`prazo` * 24) AS `fora_prazo` " &
+            "FROM `os` LEFT JOIN `uc` ON `uc`.`id` = `os`.`id_uc` " &
+            "WHERE `os`.`data_conclusao` >= ? AND `os`.`data_conclusao` < ? AND `os`.`data_cancelamento` IS NULL AND (? = '' OR `uc`.`cidade` = ?) AND (? = '' OR `os`.`ti` = ?) " &
+            "GROUP BY DATE_FORMAT(`os`.`data_conclusao`, '%Y%m'), `mes_ano`, `os`.`id_class_comercial` ORDER BY DATE_FORMAT(`os`.`data_conclusao`, '%Y%m'), `os`.`id_class_comercial`",
+            Format(dtmInicio, "yyyy-MM-dd"), Format(dtmFim, "yyyy-MM-dd"), strCidade, strCidade, strTi, strTi))
+        dgwTabelaColunas.DataSource = dtbTabela
+        txtDe.Text = Format(dtmInicio, "MM/yyyy")
+        txtAte.Text = Format(dtmFim.AddMonths(-1), "MM/yyyy")
+        txtStatus.Text = dtbTabela.Rows.Count & " indicador(es) processado(s)."
+        tsbSalvar.Visible = dtbTabela.Rows.Count > 0
+        tssSeparador.Visible = tsbSalvar.Visible
+        If dtbTabela.Rows.Count = 0 Then MsgBox("Nenhuma ordem de serviço concluída no período.", MsgBoxStyle.Information)
+    End Sub
+
+    ''' <summary>Writes the processed indicators as the regulator's TIQ XML (indicador per row).</summary>
+    Private Sub tsbSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSalvar.Click
+        Dim lstIndicadores As New List(Of indicador)
+        If Not EscolhePasta() Then Exit Sub
+        For Each drwIndicador As DataRow In dtbTabela.Rows
+            lstIndicadores.Add(New indicador With {.codigo_conjunto = " ", .codigo_UC = "", .sigla_indice = drwIndicador("classificacao").ToString, .valor_indicador = drwIndicador("quantidade").ToString,
+                                                   .periodo_competencia = Strings.Left(drwIndicador("mes_ano").ToString, 2), .ano_competencia = Strings.Right(drwIndicador("mes_ano").ToString, 4)})
+        Next
+        istrNomeArquivo = NomeArquivo() & ".xml"
+        Using frmXml As New FrmCalculoDRP_DRC
+            frmXml.GeraArquivoXMLDRP(lstIndicadores, IO.Path.Combine(istrCaminhoCsv, istrNomeArquivo), "S01")
+        End Using
+        MsgBox("Arquivo XML gerado com sucesso!", MsgBoxStyle.Information)
+    End Sub
+
+    Private Sub tsbExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbExportar.Click
+        If dtbTabela.Rows.Count = 0 Then
+            MsgBox("Sem dados para exportar, clique em processar!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If Not EscolhePasta() Then Exit Sub
+        iexcArquivo = New ExcelFile
+        iexcArquivo.Worksheets.Add("Plan1")
+        For intColuna As Integer = 0 To dtbTabela.Columns.Count - 1
+            iexcArquivo.Worksheets("Plan1").Cells(0, intColuna).Value = dtbTabela.Columns(intColuna).ColumnName
+            For intLinha As Integer = 0 To dtbTabela.Rows.Count - 1
+                iexcArquivo.Worksheets("Plan1").Cells(intLinha + 1, intColuna).Value = dtbTabela.Rows(intLinha)(intColuna).ToString
+            Next
+        Next
+        istrNomeArquivo = NomeArquivo() & ".csv"
+        iexcArquivo.SaveCsv(IO.Path.Combine(istrCaminhoCsv, istrNomeArquivo), CsvType.SemicolonDelimited)
+        MsgBox("Arquivo CSV gerado com sucesso!", MsgBoxStyle.Information)
+    End Sub
+
+    Private Function EscolhePasta() As Boolean
+        If sfd.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Return False
+        istrCaminhoCsv = sfd.SelectedPath
+        Return True
+    End Function
+
+    Private Function NomeArquivo() As String
+        Return If(Rbt_Indger.Checked, "INDGER_", "TOMADA_SUBSIDIO_") & Format(dtpDataInicial.Value, "yyyyMM") & "_" & Format(dtpDataFinal.Value, "yyyyMM")
+    End Function
+
+#End Region
+
 End Class

@@ -203,4 +203,38 @@ Public Class PartL_IndicadoresTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub IndicadoresGerenciaisTotalizamPorMesEClassificacaoDoMunicipioEPeriodoInvertidoERecusado()
+        Dim oPrincipal As New frmPrincipal
+        Try
+            classMySQL.Executar("INSERT INTO `uc` (`id`, `cidade`) VALUES (10041, 'Cidade 10041')")
+            classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `prazo`, `ti`, `data`, `data_conclusao`) VALUES " &
+                                "(10041, 1, 10041, '30.07', 'Aferição', 2, 'U', '2099-11-01 08:00:00', '2099-11-04 08:00:00'), (10042, 1, 10041, '30.07', 'Aferição', 2, 'U', '2099-11-10 08:00:00', '2099-11-11 08:00:00'), " &
+                                "(10043, 1, 10041, '30.07', 'Aferição', 2, 'R', '2099-11-10 08:00:00', '2099-11-11 08:00:00'), (10044, 1, 0, '30.07', 'Aferição', 2, 'U', '2099-11-10 08:00:00', '2099-11-11 08:00:00')")
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                Dim oIndicadores = PartO_CadastroTests.Abrir(Of frmGeraIndicadoresGerenciais)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresGerenciais)
+                                                oIndicadores.cmbMunicipio.SelectedItem = "Cidade 10041"
+                                                oIndicadores.cmbTDist.SelectedItem = "Urbana"
+                                                oIndicadores.dtpDataInicial.Value = New Date(2099, 12, 1)
+                                                oIndicadores.dtpDataFinal.Value = New Date(2099, 11, 1)
+                                                PartO_CadastroTests.intMensagens = 0
+                                                oIndicadores.tsbProcessar.PerformClick()
+                                                Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                                                Assert.False(oIndicadores.tsbSalvar.Visible)
+
+                                                oIndicadores.dtpDataInicial.Value = New Date(2099, 11, 1)
+                                                oIndicadores.tsbProcessar.PerformClick()
+                                                Dim dtbIndicadores As DataTable = CType(oIndicadores.dgwTabelaColunas.DataSource, DataTable)
+                                                Assert.Equal(1, dtbIndicadores.Rows.Count)
+                                                Assert.Equal("11/2099|30.07|2|2,00|1", String.Join("|", {"mes_ano", "classificacao", "quantidade", "prazo_medio", "fora_prazo"}.Select(Function(c) dtbIndicadores.Rows(0)(c).ToString)))
+                                                Assert.True(oIndicadores.tsbSalvar.Visible)
+                                                oIndicadores.Close()
+                                            End Sub)
+        Finally
+            classMySQL.Executar("DELETE FROM `os` WHERE `id` BETWEEN 10041 AND 10044")
+            classMySQL.Executar("DELETE FROM `uc` WHERE `id` = 10041")
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
 End Class
