@@ -15,7 +15,7 @@ Public Class PartL_IndicadoresTests
     End Function
 
     <Fact>
-    Public Sub DrpDrcAbreCompetenciaCadastraUCRecusaIndicadorVazioEFechaCompetencia()
+    Public Sub DrpDrcAbreCompetenciaCadastraUCMetaCalculaConsultaEFechaCompetencia()
         Dim oPrincipal As New frmPrincipal
         Dim strAbertas As String = Valor("SELECT IFNULL(GROUP_CONCAT(`id`), '') FROM `fechamento_competencia` WHERE IFNULL(`fechado`, 0) = 0")
         Dim tmrCompetencia As New Timer With {.Interval = 100}
@@ -28,6 +28,8 @@ Public Class PartL_IndicadoresTests
         Try
             If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 1 WHERE `id` IN (" & strAbertas & ")")
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `id_antigo`, `zona`, `livro`, `conta`, `nome`) VALUES (10001, 10001, '100', '01', '010001', 'UC 10001')")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `numnf`, `anomes_fat`, `flgmedfat`, `itensserv`) " &
+                                "VALUES (10001, 10001, '100', '01', '010001', 'B', '01B1', 10001, '209911', 'N', '01B1011201?0.5$;0302010090?100$;')")
             tmrCompetencia.Start()
             PartO_CadastroTests.bolConfirmar = True
             PartO_CadastroTests.ComDialogos(Sub()
@@ -45,6 +47,29 @@ Public Class PartL_IndicadoresTests
                                                 Assert.Equal("209911|1.50|0.50|11/2099", Valor("SELECT CONCAT(`ano_mes`, '|', `drp_indicador`, '|', `drc_indicador`, '|', `mes_ano_formatado`) FROM `drp_drc` WHERE `codigo_uc` = '10001'"))
                                                 oCadastro.Close()
 
+                                                Dim oMetas = PartO_CadastroTests.Abrir(Of frmCadastroMetas_DRP_DRC)(oPrincipal, oPrincipal.menuMetasDrpDrcToolStripMenuItem1)
+                                                oMetas.txtDataCadastro.Value = New Date(2099, 11, 30)
+                                                oMetas.txtValorDRP.Text = "1"
+                                                oMetas.txtValorDRC.Text = "1"
+                                                oMetas.btSalvar.PerformClick()
+                                                oMetas.Close()
+
+                                                Dim oCalculo = PartO_CadastroTests.Abrir(Of FrmCalculoDRP_DRC)(oPrincipal, oPrincipal.menuCalculoDrpDrcToolStripMenuItem1)
+                                                oCalculo.btAtualizar.PerformClick()
+                                                Assert.Equal("10001|50,00|3|0|0,75", String.Join("|", {0, 16, 21, 22, 26}.Select(Function(c) oCalculo.dgvDRP_DRC.Rows(0).Cells(c).Value.ToString)))
+                                                oCalculo.btImprimir.PerformClick()
+                                                Assert.Equal("0,75", Valor("SELECT `ressarcir` FROM `drp_drc_impressao` WHERE `ano_mes` = 209911 AND `uc` = '10001'"))
+                                                For Each oRelatorio In Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).ToList
+                                                    oRelatorio.Close()
+                                                Next
+                                                oCalculo.Close()
+
+                                                Dim oConsulta = PartO_CadastroTests.Abrir(Of FrmConsultaDRP_DRC)(oPrincipal, oPrincipal.ConsultaToolStripMenuItem)
+                                                oConsulta.txtMesAno.Text = "112099"
+                                                oConsulta.btBuscar.PerformClick()
+                                                Assert.Equal("10001|0,75", oConsulta.dgvDRP_DRC.Rows(0).Cells(0).Value.ToString & "|" & oConsulta.dgvDRP_DRC.Rows(0).Cells(26).Value.ToString)
+                                                oConsulta.Close()
+
                                                 PartO_CadastroTests.bolConfirmar = True
                                                 Dim oFechamento = PartO_CadastroTests.Abrir(Of FrmFechamentoDrpDrc)(oPrincipal, oPrincipal.menuFechamentoDrpDrcToolStripMenuItem1)
                                                 Dim oLinha As DataGridViewRow = oFechamento.dgvCompetencias.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = "209911")
@@ -57,6 +82,9 @@ Public Class PartL_IndicadoresTests
         Finally
             tmrCompetencia.Dispose()
             classMySQL.Executar("DELETE FROM `drp_drc` WHERE `codigo_uc` = '10001'")
+            classMySQL.Executar("DELETE FROM `drp_drc_impressao` WHERE `ano_mes` = 209911")
+            classMySQL.Executar("DELETE FROM `drp_drc_metas` WHERE `data_cadastro` = '2099-11-30'")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `unid_id` = 10001")
             classMySQL.Executar("DELETE FROM `fechamento_competencia` WHERE `ano_mes` = 209911")
             classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 10001")
             If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 0 WHERE `id` IN (" & strAbertas & ")")
