@@ -11,7 +11,7 @@ Public Class FrmFechamentoDrpDrc
     End Sub
 
     Private Sub carregarCompetencias()
-        FillDataGrid("SELECT ano_mes, CONCAT(mes, '/', ano) AS competencia, abertura FROM fechamento_competencia WHERE ifnull(fechado,0)=0 ORDER BY ano_mes", dgvCompetencias)
+        FillDataGrid("SELECT ano_mes AS `Ano/Mês`, CONCAT(mes, '/', ano) AS `Competência`, abertura AS `Abertura` FROM fechamento_competencia WHERE ifnull(fechado,0)=0 ORDER BY ano_mes", dgvCompetencias)
     End Sub
 
     Private Sub btFecharCompetencia_Click(sender As Object, e As EventArgs) Handles btFecharCompetencia.Click

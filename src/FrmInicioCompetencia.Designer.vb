@@ -32,7 +32,7 @@ Partial Class FrmInicioCompetencia
         '
         'txtMesAno
         '
-        Me.txtMesAno.Location = New System.Drawing.Point(150, 12)
+        Me.txtMesAno.Location = New System.Drawing.Point(170, 12)
         Me.txtMesAno.Mask = "00/0000"
         Me.txtMesAno.Name = "txtMesAno"
         Me.txtMesAno.Size = New System.Drawing.Size(70, 20)
@@ -41,7 +41,7 @@ Partial Class FrmInicioCompetencia
         '
         'btAbrir
         '
-        Me.btAbrir.Location = New System.Drawing.Point(64, 45)
+        Me.btAbrir.Location = New System.Drawing.Point(84, 45)
         Me.btAbrir.Name = "btAbrir"
         Me.btAbrir.Size = New System.Drawing.Size(75, 25)
         Me.btAbrir.TabIndex = 1
@@ -49,7 +49,7 @@ Partial Class FrmInicioCompetencia
         '
         'btCancelar
         '
-        Me.btCancelar.Location = New System.Drawing.Point(145, 45)
+        Me.btCancelar.Location = New System.Drawing.Point(165, 45)
         Me.btCancelar.Name = "btCancelar"
         Me.btCancelar.Size = New System.Drawing.Size(75, 25)
         Me.btCancelar.TabIndex = 2
@@ -59,7 +59,7 @@ Partial Class FrmInicioCompetencia
         '
         Me.AcceptButton = Me.btAbrir
         Me.CancelButton = Me.btCancelar
-        Me.ClientSize = New System.Drawing.Size(240, 82)
+        Me.ClientSize = New System.Drawing.Size(260, 82)
         Me.Controls.Add(Me.lblMesAno)
         Me.Controls.Add(Me.txtMesAno)
         Me.Controls.Add(Me.btAbrir)
@@ -68,7 +68,7 @@ Partial Class FrmInicioCompetencia
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "FrmInicioCompetencia"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Abrir Competência DRP/DRC"
         Me.ResumeLayout(False)
         Me.PerformLayout()
