@@ -265,4 +265,30 @@ Public Class PartL_IndicadoresTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AnexoIContaRecebidasEProcedentesDoMesPorClassificacao()
+        Dim oPrincipal As New frmPrincipal
+        Try
+            classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`, `anexoi`, `calc_der_fer`) VALUES ('20.10010', 'Reclamação 10010', 1, 0)")
+            classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_class_comercial`, `descr_class_comercial`, `nome`, `data`, `data_conclusao`) VALUES " &
+                                "(10051, 1, '20.10010', 'Reclamação 10010', 'Teste 10051', '2099-11-02 08:00:00', '2099-11-03 08:00:00'), (10052, 1, '20.10010', 'Reclamação 10010', 'Teste 10052', '2099-11-05 08:00:00', NULL)")
+            classMySQL.Executar("INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (10051, 1, '1')")
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                Dim oAnexo = PartO_CadastroTests.Abrir(Of frmRelatorioAnexo1Reclamacao)(oPrincipal, oPrincipal.ReclamaçãoToolStripMenuItem)
+                                                oAnexo.dtpMesAno.Value = New Date(2099, 11, 1)
+                                                oAnexo.tsbProcessar.PerformClick()
+                                                Assert.Equal("2|1|0|24", Valor("SELECT CONCAT(`recebida`, '|', `procedente`, '|', `improcedente`, '|', ROUND(`prazo_medio`)) FROM `anexoi_total` WHERE `ano_mes` = 209911 AND `id_classificacao_comercial` = '20.10010'"))
+                                                oAnexo.Close()
+                                            End Sub)
+        Finally
+            classMySQL.Executar("DELETE FROM `os_conclusao` WHERE `id` = 10051")
+            classMySQL.Executar("DELETE FROM `os` WHERE `id` BETWEEN 10051 AND 10052")
+            classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` = '20.10010'")
+            classMySQL.Executar("DELETE FROM `anexoi_os` WHERE `ano_mes` = 209911")
+            classMySQL.Executar("DELETE FROM `anexoi_total` WHERE `ano_mes` = 209911")
+            classMySQL.Executar("DELETE FROM `anexoi_manifestacoes_total` WHERE `ano_mes` = 209911")
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
 End Class
