@@ -362,8 +362,8 @@ Public Class FrmCalculoDRP_DRC
 
         ' The distributor code is padded to five digits with leading zeros, e.g. "123" becomes
         ' "00123".
-        xmlElement.CodigoConcessionario = classPrincipal.GetConfig("aneel.codigo_distribuidora", Nothing, "", "").PadLeft(5, "0"c)    'geração do campo com 5 digitos com zeros a esquerda
-        xmlElement.Sigla = classPrincipal.GetConfig("aneel.sigla_distribuidora", Nothing, "", "")
+        xmlElement.CodigoConcessionario = classPrincipal.GetConfig("aneel.codigo_distribuidora", "", "", "").PadLeft(5, "0"c)    'geração do campo com 5 digitos com zeros a esquerda
+        xmlElement.Sigla = classPrincipal.GetConfig("aneel.sigla_distribuidora", "", "", "")
         ' InvariantCulture keeps "/" as the separator whatever the machine's date settings are.
         xmlElement.DataGeracaoArquivo = DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
         If tipoArquivo = "S01" Then
@@ -404,7 +404,7 @@ Public Class FrmCalculoDRP_DRC
         Dim dataSistema As String = Format(Date.Now.Day, "00") & Format(Date.Now.Month, "00") & Format(Date.Now.Year, "00")
         Dim diretorio As String = ""
         'nome do arquivo
-        Dim filtro As String = classPrincipal.GetConfig("aneel.codigo_distribuidora", Nothing, "", "").PadLeft(5, "0"c)        'geração do campo com 5 digitos com zeros a esquerda
+        Dim filtro As String = classPrincipal.GetConfig("aneel.codigo_distribuidora", "", "", "").PadLeft(5, "0"c)        'geração do campo com 5 digitos com zeros a esquerda
         ' Default name, e.g. "APLTIQ00123INDICADORES_05032024_S01.xml". The S02 name differs only
         ' in the suffix.
         Dim fileName_s01 As String = "APLTIQ" & filtro & "INDICADORES" & "_" & dataSistema & "_S01" & ".xml"
