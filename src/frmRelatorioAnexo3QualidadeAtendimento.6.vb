@@ -167,7 +167,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
         cmbCidade.Items.Clear()
 
-        strSQL = "SELECT DISTINCT cidade FROM UC "
+        strSQL = "SELECT DISTINCT cidade FROM uc "
         If classMySQL.Consultar(strSQL, rsRegistro, True, True) Then
             cmbCidade.Items.Add("Todos")
             Do While rsRegistro.EOF = False

@@ -103,7 +103,9 @@ Public Class PartL_IndicadoresTests
             PartO_CadastroTests.ComDialogos(Sub()
                                                 Dim oAnexo = PartO_CadastroTests.Abrir(Of frmRelatorioAnexo3QualidadeAtendimento)(oPrincipal, oPrincipal.AtendimentoComercialToolStripMenuItem)
                                                 oAnexo.dtpMesAno.Value = New Date(2099, 11, 1)
+                                                PartO_CadastroTests.intMensagens = 0
                                                 oAnexo.tsbProcessar.PerformClick()
+                                                Assert.Equal(0, PartO_CadastroTests.intMensagens)
                                                 Assert.Equal("10001:45|10002:10", Valor("SELECT GROUP_CONCAT(CONCAT(`protocolo`, ':', `pv`) ORDER BY `protocolo` SEPARATOR '|') FROM `anexoiii_os` WHERE `ano_mes` = 209911 AND `ordem_a` = 16 AND `ordem_b` = 11"))
                                                 Dim oLinha As DataRow = CType(oAnexo.dwgResultado.DataSource, DataTable).Select("ordem = 16")(0)
                                                 Assert.Equal("2|27,5", oLinha("quantidade").ToString & "|" & oLinha("prazo_medio").ToString)
