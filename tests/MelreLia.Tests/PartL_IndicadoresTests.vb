@@ -55,7 +55,9 @@ Public Class PartL_IndicadoresTests
                                                 oMetas.Close()
 
                                                 Dim oCalculo = PartO_CadastroTests.Abrir(Of FrmCalculoDRP_DRC)(oPrincipal, oPrincipal.menuCalculoDrpDrcToolStripMenuItem1)
+                                                PartO_CadastroTests.intMensagens = 0
                                                 oCalculo.btAtualizar.PerformClick()
+                                                Assert.Equal(0, PartO_CadastroTests.intMensagens)
                                                 Assert.Equal("10001|50,00|3|0|0,75", String.Join("|", {0, 16, 21, 22, 26}.Select(Function(c) oCalculo.dgvDRP_DRC.Rows(0).Cells(c).Value.ToString)))
                                                 oCalculo.btImprimir.PerformClick()
                                                 Assert.Equal("0,75", Valor("SELECT `ressarcir` FROM `drp_drc_impressao` WHERE `ano_mes` = 209911 AND `uc` = '10001'"))
@@ -278,7 +280,9 @@ Public Class PartL_IndicadoresTests
             PartO_CadastroTests.ComDialogos(Sub()
                                                 Dim oAnexo = PartO_CadastroTests.Abrir(Of frmRelatorioAnexo1Reclamacao)(oPrincipal, oPrincipal.ReclamaçãoToolStripMenuItem)
                                                 oAnexo.dtpMesAno.Value = New Date(2099, 11, 1)
+                                                PartO_CadastroTests.intMensagens = 0
                                                 oAnexo.tsbProcessar.PerformClick()
+                                                Assert.Equal(0, PartO_CadastroTests.intMensagens)
                                                 Assert.Equal("2|1|0|24", Valor("SELECT CONCAT(`recebida`, '|', `procedente`, '|', `improcedente`, '|', ROUND(`prazo_medio`)) FROM `anexoi_total` WHERE `ano_mes` = 209911 AND `id_classificacao_comercial` = '20.10010'"))
                                                 oAnexo.Close()
                                             End Sub)
