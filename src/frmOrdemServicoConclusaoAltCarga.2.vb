@@ -75,13 +75,17 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": " & txtOBS.Text, uc, consumidor, reclamante, protocolo, sub_protocolo, nova_ligacao)
         End If
 
-        classMySQL.ExecutarParametros("INSERT INTO `os_conclusao` (`id`, `id_sub`, `data`, `id_class_comercial`, `descr_class_comercial`, `historico`, `justificativa`, `procedente`, `data_hora_usuario`, `medidor_lacre_caixa`, `medidor_lacre`, `medidor_outros_lacres`, `id_usuario`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                                      protocolo, sub_protocolo, strData, txtCodigoComercial.Text, txtDescrCodComercial.Text, txtOBS.Text, txtJustificativa.Text, IIf(aprovada, 1, 0), strData, txtLacreCaixa.Text, txtLacreMedidor.Text, txtOutrosLacres.Text, classPrincipal.usuario.id)
+        classMySQL.ExecutarParametros("INSERT INTO `os_conclusao` (`id`, `id_sub`, `data`, `id_class_comercial`, `descr_class_comercial`, `historico`, `justificativa`, `procedente`, `data_hora_usuario`, `medidor_lacre_caixa`, `medidor_lacre`, `medidor_outros_lacres`, `id_medidor`, `medidor_numero`, `medidor_leitura_kwh`, `id_ramal`, `id_usuario`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                                      protocolo, sub_protocolo, strData, txtCodigoComercial.Text, txtDescrCodComercial.Text, txtOBS.Text, txtJustificativa.Text, IIf(aprovada, 1, 0), strData, txtLacreCaixa.Text, txtLacreMedidor.Text, txtOutrosLacres.Text, Val(txtCodigoMedidor.Text), txtNrMedidor.Text, txtMedidorLeitura.Text, Val(txtCodigoRamal.Text), classPrincipal.usuario.id)
 
         If aprovada And uc > 0 Then
             ' tipo_fase da UC é M, B ou T (Monofásico, Bifásico, Trifásico)
             classMySQL.ExecutarParametros("UPDATE `uc` SET `tipo_fase` = ?, `fase_ligacao` = ? WHERE `id` = ?", Strings.Left(cmbFaseUC.Text, 1), IIf(chkFaseA.Checked, "A", "") & IIf(chkFaseB.Checked, "B", "") & IIf(chkFaseC.Checked, "C", "") & IIf(chkFaseN.Checked, "N", ""), uc)
-            If chkTrocaMedidor.Checked Then classMySQL.ExecutarParametros("UPDATE `uc` SET `id_medidor` = ? WHERE `id` = ?", txtCodigoMedidor.Text, uc)
+            If chkTrocaMedidor.Checked Then
+                Dim medidor_retirado As Long = classPrincipal.GetValorCampoTabela("id_medidor", "uc", "`id` = " & uc, 0, True, "")
+                classMySQL.ExecutarParametros("UPDATE `uc` SET `id_medidor` = ?, `numero_medidor` = ? WHERE `id` = ?", txtCodigoMedidor.Text, txtNrMedidor.Text, uc)
+                classPrincipal.GravarHistoricoOs("Medidor Código " & medidor_retirado & " retirado com a leitura " & txtUltimaLeitura.Text & "; medidor Código " & txtCodigoMedidor.Text & " instalado com a leitura " & txtMedidorLeitura.Text & ".", uc, consumidor, reclamante, protocolo, sub_protocolo, nova_ligacao)
+            End If
             If chkRetiradaRamal.Checked Then classMySQL.ExecutarParametros("UPDATE `uc` SET `id_ramal` = ? WHERE `id` = ?", txtCodigoRamal.Text, uc)
         End If
 
@@ -224,6 +228,64 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             End If
         End If
 
+    End Sub
+
+#Region "Medidor"
+    ''' <summary>
+    ''' Mostra o medidor pIdMedidor (o novo medidor, na troca); a pesquisa de medidores o devolve
+    ''' por este nome.
+    ''' </summary>
+    Public Sub LocalizarMedidor(ByVal pIdMedidor As Long)
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `numero`, `descricao_fabricante`, `modelo`, `numero_digitos`, `descricao_tipo_medidor`, `descricao_tensao`, `descricao_corrente`, `const_kwh`, `patrimonio`, `ultima_leitura_kwh` " &
+                                                                  "FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` = ?", pIdMedidor)
+
+        btLimparMedidor_Click(Nothing, Nothing)
+        If rs.EOF Then
+            MsgBox("O medidor '" & pIdMedidor & "' não foi localizado!", MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
+        Else
+            txtCodigoMedidor.Text = pIdMedidor
+            txtNrMedidor.Text = rs.Fields("numero").Value.ToString
+            txtMarca.Text = rs.Fields("descricao_fabricante").Value.ToString
+            txtModelo.Text = rs.Fields("modelo").Value.ToString
+            txtNrDigitos.Text = rs.Fields("numero_digitos").Value.ToString
+            txtTipoMedidor.Text = rs.Fields("descricao_tipo_medidor").Value.ToString
+            txtTensao.Text = rs.Fields("descricao_tensao").Value.ToString
+            txtCorrente.Text = rs.Fields("descricao_corrente").Value.ToString
+            txtConstante.Text = rs.Fields("const_kwh").Value.ToString
+            txtNrPatrimonial.Text = rs.Fields("patrimonio").Value.ToString
+            txtMedidorLeitura.Text = rs.Fields("ultima_leitura_kwh").Value.ToString
+        End If
+    End Sub
+
+    Private Sub btPesqMedidor_Click(sender As Object, e As EventArgs) Handles btPesqMedidor.Click
+        Medicao.UI.modPesquisa.PesquisarMedidor(Me, "LocalizarMedidor", classPrincipal.strBD_Medicao)
+    End Sub
+
+    Private Sub btLimparMedidor_Click(sender As Object, e As EventArgs) Handles btLimparMedidor.Click
+        For Each txt As TextBox In {txtCodigoMedidor, txtNrMedidor, txtMarca, txtModelo, txtNrDigitos, txtTipoMedidor, txtTensao, txtCorrente, txtConstante, txtNrPatrimonial, txtMedidorLeitura}
+            txt.Clear()
+        Next
+    End Sub
+
+    Private Sub txtCodigoMedidor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoMedidor.KeyDown
+        If e.KeyCode = Keys.Enter And Val(txtCodigoMedidor.Text) > 0 Then LocalizarMedidor(Val(txtCodigoMedidor.Text))
+    End Sub
+
+    Private Sub txtCodigoMedidor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoMedidor.KeyPress
+        classPrincipal.SomenteInteger(e.KeyChar)
+    End Sub
+
+    Private Sub txtMedidorLeitura_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMedidorLeitura.KeyPress, txtUltimaLeitura.KeyPress
+        classPrincipal.SomenteDouble(e.KeyChar, sender)
+    End Sub
+
+    Private Sub txtCodigoMedidor_GotFocus(sender As Object, e As EventArgs) Handles txtCodigoMedidor.GotFocus, txtMedidorLeitura.GotFocus
+        CType(sender, TextBox).SelectAll()
+    End Sub
+#End Region
+
+    Private Sub btPesqRamal_Click(sender As Object, e As EventArgs) Handles btPesqRamal.Click
+        modPesquisa.PesquisarRamal(Me, "LocalizarRamal", classPrincipal.strBD_Medicao, "`ativo` = 1")
     End Sub
 
 End Class

@@ -90,11 +90,11 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
     End Sub
 
-    Private Sub btPesqRamalAgrupado_Click(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub btPesqRamalAgrupado_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btPesqRamalAgrupado.Click
         Call PesquisarRamalAgrupado(Me, "LocalizarRamal", "`id_ramal` <> 0 ")
     End Sub
 
-    Private Sub btLimparRamal_Click(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub btLimparRamal_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btLimparRamal.Click
         txtCodigoRamal.Clear()
         txtTipoLigacaoRamal.Clear()
         txtFaseLigacaoRamal.Clear()
@@ -108,7 +108,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
 #Region "Medidor"
 
-    Private Sub chkTrocaMedidor_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chkTrocaMedidor_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkTrocaMedidor.CheckedChanged
         ' The meter code and its buttons stay disabled unless a meter replacement is ticked.
         If chkTrocaMedidor.Checked = True Then
             Me.txtCodigoMedidor.Enabled = True
@@ -121,7 +121,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
         End If
     End Sub
 
-    Private Sub chkRetiradaRamal_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chkRetiradaRamal_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkRetiradaRamal.CheckedChanged
         If chkRetiradaRamal.Checked = True Then
             grpRamal.Enabled = True
         Else
