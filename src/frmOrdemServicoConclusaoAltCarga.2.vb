@@ -236,7 +236,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
     ''' por este nome.
     ''' </summary>
     Public Sub LocalizarMedidor(ByVal pIdMedidor As Long)
-        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `numero`, `descricao_fabricante`, `modelo`, `numero_digitos`, `descricao_tipo_medidor`, `descricao_tensao`, `descricao_corrente`, `const_kwh`, `patrimonio`, `ultima_leitura_kwh` " &
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `numero`, `descricao_fabricante`, `modelo`, `numero_digitos`, `descricao_tipo_medidor`, `descricao_tensao`, `descricao_corrente`, `const_kwh`, `ultima_leitura_kwh` " &
                                                                   "FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` = ?", pIdMedidor)
 
         btLimparMedidor_Click(Nothing, Nothing)
@@ -252,7 +252,6 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             txtTensao.Text = rs.Fields("descricao_tensao").Value.ToString
             txtCorrente.Text = rs.Fields("descricao_corrente").Value.ToString
             txtConstante.Text = rs.Fields("const_kwh").Value.ToString
-            txtNrPatrimonial.Text = rs.Fields("patrimonio").Value.ToString
             txtMedidorLeitura.Text = rs.Fields("ultima_leitura_kwh").Value.ToString
         End If
     End Sub

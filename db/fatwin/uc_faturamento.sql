@@ -71,5 +71,12 @@ CREATE TABLE IF NOT EXISTS `uc_faturamento` (
   `dem_contr_ponta` VARCHAR(150) NULL,
   `dem_contr_fp` VARCHAR(150) NULL,
   `arredonda_temp` VARCHAR(150) NULL,
+  `data_religacao` DATE NULL,
+  `data_corte` DATE NULL,
+  `data_desligamento` DATE NULL,
+  `ultleit_desligamento` DOUBLE NULL DEFAULT 0,
+  `ult_leit_corte` DOUBLE NULL DEFAULT 0,
+  `idmedidor` BIGINT NULL DEFAULT 0,
+  `medkvarh` DOUBLE NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

@@ -15,5 +15,13 @@ CREATE TABLE IF NOT EXISTS `medidor` (
   `situacao` VARCHAR(150) NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `numero_digitos` INT NULL DEFAULT 0,
+  `descricao_tensao` VARCHAR(150) NULL,
+  `descricao_corrente` VARCHAR(150) NULL,
+  `const_kwh` DOUBLE NULL DEFAULT 1,
+  `ultima_leitura_kwh` DOUBLE NULL DEFAULT 0,
+  `lacre_medidor` VARCHAR(150) NULL,
+  `lacre_caixa` VARCHAR(150) NULL,
+  `outros_lacres` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );

@@ -27,5 +27,8 @@ CREATE TABLE IF NOT EXISTS `os` (
   `data_reprovacao` DATETIME NULL,
   `id_usuario` INT NOT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `nome` VARCHAR(150) NULL,
+  `id_tipo_conclusao_os` INT NOT NULL DEFAULT 0,
+  `data_prevista_religamento` DATETIME NULL,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );

@@ -4,7 +4,7 @@ CREATE TABLE IF NOT EXISTS `os_conclusao` (
   `id` BIGINT NULL DEFAULT 0,
   `id_sub` BIGINT NULL DEFAULT 0,
   `data` DATETIME NULL,
-  `id_class_comercial` BIGINT NULL DEFAULT 0,
+  `id_class_comercial` VARCHAR(20) NULL DEFAULT '',
   `descr_class_comercial` VARCHAR(150) NULL,
   `historico` TEXT NULL,
   `justificativa` TEXT NULL,

@@ -8,5 +8,6 @@ CREATE TABLE IF NOT EXISTS `colaborador` (
   `situacao` VARCHAR(150) NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `ativo` TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (`id`)
 );

@@ -1,0 +1,132 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports MelreLia
+Imports Modulos
+
+''' <summary>
+''' As telas de conclusão de OS, abertas como frmOrdemServico as abre (New tela(protocolo, sub)),
+''' sobre linhas feitas aqui (ids 5000-5999). As caixas de mensagem são respondidas por um timer:
+''' Sim (ou OK) em todas, guardando o texto de cada uma.
+''' </summary>
+Public Class PartH_ConclusaoTests
+    Implements IDisposable
+
+    Private Const UC As Integer = 5001
+    Private Const PROTOCOLO As Long = 5001
+    Private ReadOnly strMedicao As String = "`" & classPrincipal.strBD_Medicao & "`"
+    Private ReadOnly lstMensagens As New List(Of String)
+    Private ReadOnly tmrRespostas As New Timer With {.Interval = 50}
+
+    Private ReadOnly culOriginal As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        ' As telas leem e escrevem datas como dd/MM/yyyy: rodam na cultura do Brasil.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Limpar()
+        Sql("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `situacao`, `id_medidor`, `numero_medidor`, `id_ramal`) VALUES (5001, 5001, 'PARTH UC', '500100005001', 'B', 'C', 5001, 'M5001', 5001)")
+        Sql("INSERT INTO " & strMedicao & ".`medidor` (`id`, `numero`, `descricao_fabricante`, `modelo`, `numero_digitos`, `const_kwh`, `ultima_leitura_kwh`, `situacao`) VALUES (5001, 'M5001', 'FAB', 'MOD', 5, 1, 1200, 'I'), (5002, 'M5002', 'FAB', 'MOD2', 6, 1, 0, 'E')")
+        Sql("INSERT INTO " & strMedicao & ".`ramal` (`id`, `descricao`, `situacao`, `ativo`) VALUES (5001, 'RAMAL PARTH', 'A', 1), (5002, 'RAMAL PARTH 2', 'A', 1)")
+        AddHandler tmrRespostas.Tick, AddressOf Responder
+        tmrRespostas.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmrRespostas.Dispose()
+        Threading.Thread.CurrentThread.CurrentCulture = culOriginal
+        Limpar()
+    End Sub
+
+    Private Sub Limpar()
+        For Each strTabela As String In {"os", "os_conclusao", "os_historico"}
+            Dim strCampo As String = If(strTabela = "os_historico", "id_atendimento", "id")
+            Sql("DELETE FROM `" & strTabela & "` WHERE `" & strCampo & "` BETWEEN 5000 AND 5999")
+        Next
+        Sql("DELETE FROM `os_reprovacao` WHERE `protocolo` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `uc` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`ramal` WHERE `id` BETWEEN 5000 AND 5999")
+    End Sub
+
+    Private Shared Sub Sql(ByVal pSQL As String)
+        Assert.True(classMySQL.Executar(pSQL, False, True), pSQL)
+    End Sub
+
+    Private Shared Function Valor(ByVal pSQL As String) As String
+        Dim rs As ADODB.Recordset = Nothing
+        Assert.True(classMySQL.Consultar(pSQL, rs, False, True), pSQL)
+        Return If(rs.EOF, "", rs.Fields(0).Value.ToString)
+    End Function
+
+    ''' <summary>Responde Sim (ou OK) às caixas de mensagem abertas e guarda o texto delas.</summary>
+    Private Sub Responder(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Name = "MessageBoxForm" Then
+                Dim fldTexto = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                lstMensagens.Add(If(fldTexto Is Nothing, "", CStr(fldTexto.GetValue(f))))
+                Dim btn As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.DialogResult = DialogResult.OK)
+                If btn IsNot Nothing Then btn.PerformClick() Else f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Abre a OS 5001-pSub da classificação pClasse na UC 5001, aberta há um dia.</summary>
+    Private Shared Sub CriarOs(ByVal pSub As Integer, ByVal pClasse As String, Optional ByVal pSubParent As Integer = 0)
+        classMySQL.ExecutarParametros("INSERT INTO `os` (`id`, `id_sub`, `id_sub_parent`, `id_consumidor`, `id_uc`, `nome`, `id_class_comercial`, `descr_class_comercial`, `solicitante`, `prazo`, `status`, `data`, `id_tipo_conclusao_os`) " &
+                                      "VALUES (?, ?, ?, 5001, 5001, 'PARTH UC', ?, ?, 'SOLICITANTE', 2, 'Incluída', NOW() - INTERVAL 1 DAY, 1)", PROTOCOLO, pSub, pSubParent, pClasse, "CLASSE " & pClasse)
+    End Sub
+
+    Private Function Abrir(Of T As Form)(ByVal frm As T) As T
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Shared Function SituacaoOs(ByVal pSub As Integer) As String
+        Return Valor("SELECT CONCAT(`status`, '/', IFNULL(`status_sub`, '')) FROM `os` WHERE `id` = 5001 AND `id_sub` = " & pSub)
+    End Function
+
+    <Fact>
+    Public Sub VerificacaoDeLeituraGravaALeituraEReprovarPedeOMotivo()
+        CriarOs(1, "30.06")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoVerifLeitura(PROTOCOLO, 1))
+        Assert.Equal("5001", frm.txtCodigoMedidor.Text)
+        Assert.Equal("1200", frm.txtMedidorLeitura.Text)
+        frm.dtpDataConclusao.Value = Now
+        frm.btReprovar.PerformClick()
+        Assert.Contains("motivo da reprovação", lstMensagens.Last)
+        Assert.Equal("Incluída/", SituacaoOs(1))
+
+        frm.txtMedidorLeitura.Text = "1234"
+        frm.btConcluir.PerformClick()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(1))
+        Assert.Equal("1234|5001|30.06", Valor("SELECT CONCAT(`medidor_leitura_kwh`, '|', `id_ramal`, '|', `id_class_comercial`) FROM `os_conclusao` WHERE `id` = 5001 AND `id_sub` = 1"))
+        Assert.Equal("C", Valor("SELECT `situacao` FROM `uc` WHERE `id` = 5001"))
+    End Sub
+
+    <Fact>
+    Public Sub AfericaoDeDataAnteriorAAberturaNaoConclui()
+        CriarOs(2, "30.07")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoAfericao(PROTOCOLO, 2))
+        frm.dtpDataConclusao.Value = Now.AddDays(-3)
+        frm.btConcluir.PerformClick()
+        Assert.Contains("deve ser maior", lstMensagens.Last)
+        Assert.Equal("Incluída/", SituacaoOs(2))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReligacaoReligaAUnidadeEGravaOHistorico()
+        CriarOs(3, "30.02.01")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoReligacao(PROTOCOLO, 3))
+        frm.dtpDataConclusao.Value = Now
+        frm.txtMedidorLeitura.Text = "1250"
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(3))
+        Assert.Equal("L", Valor("SELECT `situacao` FROM `uc` WHERE `id` = 5001"))
+        Assert.Equal("2", Valor("SELECT COUNT(*) FROM `uc_auditoria` WHERE `protocolo` = 5001 AND `sub_protocolo` = 3"))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM `os_historico` WHERE `id_atendimento` = 5001 AND `historico` = 'UC RELIGADA'"))
+    End Sub
+
+End Class
