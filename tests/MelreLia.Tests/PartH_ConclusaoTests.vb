@@ -42,6 +42,8 @@ Public Class PartH_ConclusaoTests
             Sql("DELETE FROM `" & strTabela & "` WHERE `" & strCampo & "` BETWEEN 5000 AND 5999")
         Next
         Sql("DELETE FROM `os_reprovacao` WHERE `protocolo` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `tensao` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` BETWEEN 5000 AND 5999")
@@ -64,7 +66,7 @@ Public Class PartH_ConclusaoTests
             If f.GetType.Name = "MessageBoxForm" Then
                 Dim fldTexto = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 lstMensagens.Add(If(fldTexto Is Nothing, "", CStr(fldTexto.GetValue(f))))
-                Dim btn As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.DialogResult = DialogResult.OK)
+                Dim btn As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"Yes", "OK", "Sim"}.Contains(b.Text.Replace("&", "")))
                 If btn IsNot Nothing Then btn.PerformClick() Else f.Close()
             End If
         Next
@@ -127,6 +129,91 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("L", Valor("SELECT `situacao` FROM `uc` WHERE `id` = 5001"))
         Assert.Equal("2", Valor("SELECT COUNT(*) FROM `uc_auditoria` WHERE `protocolo` = 5001 AND `sub_protocolo` = 3"))
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM `os_historico` WHERE `id_atendimento` = 5001 AND `historico` = 'UC RELIGADA'"))
+    End Sub
+
+    <Fact>
+    Public Sub TrocaDeMedidorInstalaONovoMedidorNaUnidade()
+        Sql("INSERT INTO `tensao` (`id`, `tensao`) VALUES (5001, '220 PARTH')")
+        CriarOs(4, "30.10")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoTrocaMedidor(PROTOCOLO, 4))
+        frm.dtpConclusao.Value = Now
+        frm.LocalizarMedidor(5002)
+        Assert.Equal("M5002", frm.txtNrMedidor.Text)
+        frm.txtMedidorLeitura.Text = "10"
+        frm.txtUltimaLeitura.Text = "1300"
+        frm.btConcluir.PerformClick()
+        Assert.Contains("fase da unidade", lstMensagens.Last)
+        Assert.Equal("Incluída/", SituacaoOs(4))
+
+        frm.cmbFaseUC.SelectedIndex = 0
+        frm.chkFaseA.Checked = True
+        frm.cmbTensaoUC.SelectedIndex = frm.cmbTensaoUC.FindStringExact("220 PARTH")
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(4))
+        Assert.Equal("5002|M5002|M|A", Valor("SELECT CONCAT(`id_medidor`, '|', `numero_medidor`, '|', `tipo_fase`, '|', `fase_ligacao`) FROM `uc` WHERE `id` = 5001"))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM `os_historico` WHERE `id_atendimento` = 5001 AND `historico` LIKE 'Medidor Código 5001 retirado com a leitura 1300;%'"))
+    End Sub
+
+    <Fact>
+    Public Sub SubstituicaoDeRamalLigaAUnidadeAoNovoRamal()
+        Sql("INSERT INTO `tensao` (`id`, `tensao`) VALUES (5001, '220 PARTH')")
+        CriarOs(5, "30.12.05")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoSubstRamal(PROTOCOLO, 5))
+        Assert.Equal("5001", frm.txtCodigoRamal.Text)
+        Assert.True(frm.grpRamal.Enabled)
+        frm.LocalizarRamal(5002)
+        frm.dtpConclusao.Value = Now
+        frm.cmbFaseUC.SelectedIndex = 1
+        frm.chkFaseA.Checked = True
+        frm.chkFaseB.Checked = True
+        frm.cmbTensaoUC.SelectedIndex = frm.cmbTensaoUC.FindStringExact("220 PARTH")
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(5))
+        Assert.Equal("5002|5001|B", Valor("SELECT CONCAT(`id_ramal`, '|', `id_medidor`, '|', `tipo_fase`) FROM `uc` WHERE `id` = 5001"))
+    End Sub
+
+    <Fact>
+    Public Sub DesligamentoProgramadoDesligaEAbreAReligacaoQueReligaAUnidade()
+        CriarOs(6, "30.12.08")
+        CriarOs(7, "30.12.06", 6)
+        Dim frmDeslig = Abrir(New frmOrdemServicoConclusaoDesligProgramado(PROTOCOLO, 7))
+        frmDeslig.dtpConclusao.Value = Now
+        frmDeslig.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(7))
+        Assert.Equal("D", Valor("SELECT `situacao` FROM `uc` WHERE `id` = 5001"))
+        Dim intSubReligacao As Integer = Val(Valor("SELECT `id_sub` FROM `os` WHERE `id` = 5001 AND `id_class_comercial` = '30.12.07'"))
+        Assert.Equal(8, intSubReligacao)
+
+        Dim frmRelig = Abrir(New frmOrdemServicoConclusaoReligProgramada(PROTOCOLO, intSubReligacao))
+        frmRelig.dtpConclusao.Value = Now
+        frmRelig.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(intSubReligacao))
+        Assert.Equal("L", Valor("SELECT `situacao` FROM `uc` WHERE `id` = 5001"))
+    End Sub
+
+    <Fact>
+    Public Sub RetiradaDeRamalDesativaORamalEAUnidade()
+        CriarOs(9, "30.12.04")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoRetiradaRamal(PROTOCOLO, 9))
+        Assert.True(frm.chkRetirarRamal.Checked And frm.chkRetirarMedidor.Checked)
+        Assert.False(frm.chkRetirarRamal.Enabled)
+        frm.dtpDataConclusao.Value = Now
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(9))
+        Assert.Equal("D", Valor("SELECT `situacao` FROM " & strMedicao & ".`ramal` WHERE `id` = 5001"))
+        Assert.Equal("I|0|", Valor("SELECT CONCAT(`situacao`, '|', `id_ramal`, '|', IFNULL(`id_medidor`, '')) FROM `uc` WHERE `id` = 5001"))
+        Assert.Equal("V", Valor("SELECT `situacao` FROM " & strMedicao & ".`medidor` WHERE `id` = 5001"))
+    End Sub
+
+    <Fact>
+    Public Sub ConclusaoDeReclamacaoGravaProcedenciaEJustificativa()
+        CriarOs(10, "20.01")
+        Dim frm = Abrir(New frmReclamacaoConclusao(PROTOCOLO, 10))
+        frm.dtpConclusao.Value = Now
+        frm.txtJustificativa.Text = "REDE REPARADA"
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(10))
+        Assert.Equal("1|REDE REPARADA", Valor("SELECT CONCAT(`procedente`, '|', `justificativa`) FROM `os_conclusao` WHERE `id` = 5001 AND `id_sub` = 10"))
     End Sub
 
 End Class
