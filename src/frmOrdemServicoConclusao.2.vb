@@ -125,11 +125,11 @@ Partial Public Class frmOrdemServicoConclusao
   ''' </summary>
   Private Sub sConcluiManobra(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer)
     If TxtCodigoOrigem.Text <> "" Then
-      classMySQL.ExecutarParametros("INSERT INTO `os_conclusao_dec_fec` (`protocolo`, `sub_protocolo`, `id_dec_fec_origem`, `nome_dec_fec_origem`, `id_dec_fec_tipo`, `nome_dec_fec_tipo`, `id_dec_fec_causa`, `nome_dec_fec_causa`, `id_dec_fec_detalhe`, `nome_dec_fec_detalhe`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+      classMySQL.ExecutarParametros("INSERT INTO `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` (`protocolo`, `sub_protocolo`, `id_dec_fec_origem`, `nome_dec_fec_origem`, `id_dec_fec_tipo`, `nome_dec_fec_tipo`, `id_dec_fec_causa`, `nome_dec_fec_causa`, `id_dec_fec_detalhe`, `nome_dec_fec_detalhe`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
                                     pProtocolo, pSubProtocolo, TxtCodigoOrigem.Text, TxtDescricaoOrigem.Text, IIf(TxtCodigoTipo.Text = "", Nothing, TxtCodigoTipo.Text), TxtDescricaoTipo.Text, IIf(TxtCodigoCausa.Text = "", Nothing, TxtCodigoCausa.Text), TxtDescricaoCausa.Text, IIf(TxtCodigoDetalhe.Text = "", Nothing, TxtCodigoDetalhe.Text), TxtDescricaoDetalhe.Text)
     End If
     If TxtCodigoMotivoCausas.Text <> "" Then
-      classMySQL.ExecutarParametros("INSERT INTO `os_motivo_causas` (`protocolo`, `sub_protocolo`, `id_motivo`, `descricao_motivo`) VALUES (?, ?, ?, ?)", pProtocolo, pSubProtocolo, TxtCodigoMotivoCausas.Text, TxtDescricaoMotivoCausas.Text)
+      classMySQL.ExecutarParametros("INSERT INTO `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` (`protocolo`, `sub_protocolo`, `id_motivo`, `descricao_motivo`) VALUES (?, ?, ?, ?)", pProtocolo, pSubProtocolo, TxtCodigoMotivoCausas.Text, TxtDescricaoMotivoCausas.Text)
     End If
   End Sub
 
@@ -276,6 +276,65 @@ Partial Public Class frmOrdemServicoConclusao
 
     Me.Close()
 
+  End Sub
+#End Region
+
+#Region "Sub-causas e OS vinculadas"
+  ''' <summary>
+  ''' Mostra a sub-causa pId do cadastro de motivos de causas; a pesquisa a devolve por este nome.
+  ''' </summary>
+  Public Sub LocalizarMotivoCausa(ByVal pId As Integer)
+    Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `descricao` FROM `motivo_causas` WHERE `id` = ?", pId)
+
+    If rs.EOF Then
+      MsgBox("A sub-causa '" & pId & "' não foi localizada!", MsgBoxStyle.Exclamation, "Atenção")
+      btLimparMotivoCausa_Click(Nothing, Nothing)
+    Else
+      TxtCodigoMotivoCausas.Text = pId
+      TxtDescricaoMotivoCausas.Text = rs.Fields("descricao").Value.ToString
+    End If
+  End Sub
+
+  Private Sub btPesquisarMotivoCausa_Click(sender As System.Object, e As System.EventArgs) Handles btPesquisarMotivoCausa.Click
+    Dim vPesquisa As New Apoio.UI.frmPesquisaSimples
+    vPesquisa.p0TituloJanelaPesquisa = "Pesquisar Sub-Causas"
+    vPesquisa.p1FormOrigem = Me
+    vPesquisa.p2MetodoOrigem = "LocalizarMotivoCausa"
+    vPesquisa.p3Tabela = "`motivo_causas`"
+    vPesquisa.p5OrdemListagem = "`descricao`"
+    vPesquisa.p6Colunas = {{"Código", "D"}, {"Descrição", "E"}}
+    vPesquisa.p7ColunasLista = {"`id`", "`descricao`"}
+    vPesquisa.p8ColunasFiltro = {"`id`", "`descricao`"}
+    vPesquisa.Show(Me)
+  End Sub
+
+  Private Sub btLimparMotivoCausa_Click(sender As System.Object, e As System.EventArgs) Handles btLimparMotivoCausa.Click
+    TxtCodigoMotivoCausas.Clear()
+    TxtDescricaoMotivoCausas.Clear()
+  End Sub
+
+  Private Sub TxtCodigoMotivoCausas_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCodigoMotivoCausas.KeyDown
+    If e.KeyCode = Keys.Enter And Val(TxtCodigoMotivoCausas.Text) > 0 Then LocalizarMotivoCausa(Val(TxtCodigoMotivoCausas.Text))
+  End Sub
+
+  Private Sub TxtCodigoMotivoCausas_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCodigoMotivoCausas.KeyPress
+    classPrincipal.SomenteInteger(e.KeyChar)
+  End Sub
+
+  Private Sub txtCapacidade_GotFocus(sender As Object, e As System.EventArgs) Handles txtCapacidade.GotFocus
+    txtCapacidade.SelectAll()
+  End Sub
+
+  Private Sub txtCapacidade_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtCapacidade.KeyPress
+    classPrincipal.SomenteDouble(e.KeyChar, txtCapacidade)
+  End Sub
+
+  ''' <summary>Abre a OS vinculada escolhida (colunas 1 e 3: protocolo e sub-protocolo).</summary>
+  Private Sub lvOS_DoubleClick(sender As Object, e As System.EventArgs) Handles lvOS.DoubleClick
+    If lvOS.SelectedItems.Count > 0 Then
+      Dim frm As New frmOrdemServicoVisualizacao(CLng(lvOS.SelectedItems(0).SubItems(1).Text), CInt(lvOS.SelectedItems(0).SubItems(3).Text))
+      frm.Show(Me)
+    End If
   End Sub
 #End Region
 

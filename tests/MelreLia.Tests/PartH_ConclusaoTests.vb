@@ -44,6 +44,9 @@ Public Class PartH_ConclusaoTests
         Sql("DELETE FROM `os_reprovacao` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `tensao` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `motivo_causas` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` WHERE `protocolo` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` BETWEEN 5000 AND 5999")
@@ -214,6 +217,31 @@ Public Class PartH_ConclusaoTests
         frm.btConcluir.PerformClick()
         Assert.Equal("Concluída/Aprovada", SituacaoOs(10))
         Assert.Equal("1|REDE REPARADA", Valor("SELECT CONCAT(`procedente`, '|', `justificativa`) FROM `os_conclusao` WHERE `id` = 5001 AND `id_sub` = 10"))
+    End Sub
+
+    <Fact>
+    Public Sub ConclusaoDeManobraPedeAOrigemEGravaACausaPesquisada()
+        Sql("INSERT INTO `motivo_causas` (`id`, `descricao`) VALUES (5001, 'ARVORE NA REDE PARTH')")
+        CriarOs(11, "200.01")
+        Dim frm = Abrir(New frmOrdemServicoConclusao(PROTOCOLO, 11, "( 5001 )"))
+        Assert.Equal(1, frm.lvOS.Items.Count)
+        frm.dtpConclusao.Value = Now
+        frm.btConcluir.PerformClick()
+        Assert.Contains("Origem", lstMensagens.Last)
+        Assert.Equal("Incluída/", SituacaoOs(11))
+
+        frm.btPesquisarMotivoCausa.PerformClick()
+        Dim frmPesquisa = frm.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples)().Single()
+        frmPesquisa.txtCriterios.Text = "arvore na rede parth"
+        frmPesquisa.btPesquisar.PerformClick()
+        frmPesquisa.RetornarResultado()
+        Assert.Equal("ARVORE NA REDE PARTH", frm.TxtDescricaoMotivoCausas.Text)
+        frm.TxtCodigoOrigem.Text = "1"
+        frm.TxtCodigoTipo.Text = "2"
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(11))
+        Assert.Equal("1|2", Valor("SELECT CONCAT(`id_dec_fec_origem`, '|', `id_dec_fec_tipo`) FROM `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` WHERE `protocolo` = 5001 AND `sub_protocolo` = 11"))
+        Assert.Equal("5001", Valor("SELECT `id_motivo` FROM `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` WHERE `protocolo` = 5001 AND `sub_protocolo` = 11"))
     End Sub
 
 End Class
