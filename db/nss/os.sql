@@ -30,5 +30,6 @@ CREATE TABLE IF NOT EXISTS `os` (
   `nome` VARCHAR(150) NULL,
   `id_tipo_conclusao_os` INT NOT NULL DEFAULT 0,
   `data_prevista_religamento` DATETIME NULL,
+  `ds_tipo_conclusao_os` VARCHAR(150) NULL,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );

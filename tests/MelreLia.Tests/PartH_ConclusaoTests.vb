@@ -45,6 +45,8 @@ Public Class PartH_ConclusaoTests
         Sql("DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `tensao` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `motivo_causas` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `motivo_reprovacao` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `os_reprovacao_motivo` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
@@ -242,6 +244,38 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("Concluída/Aprovada", SituacaoOs(11))
         Assert.Equal("1|2", Valor("SELECT CONCAT(`id_dec_fec_origem`, '|', `id_dec_fec_tipo`) FROM `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` WHERE `protocolo` = 5001 AND `sub_protocolo` = 11"))
         Assert.Equal("5001", Valor("SELECT `id_motivo` FROM `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` WHERE `protocolo` = 5001 AND `sub_protocolo` = 11"))
+    End Sub
+
+    <Fact>
+    Public Sub TipoDeConclusaoGravaOTipoEscolhido()
+        CriarOs(12, "30.08")
+        Sql("UPDATE `os` SET `id_tipo_conclusao_os` = 0 WHERE `id` = 5001 AND `id_sub` = 12")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoTipo(PROTOCOLO, 12))
+        frm.cmbTipoConclusaoOs.SelectedIndex = frm.cmbTipoConclusaoOs.FindStringExact("PAGAMENTO PARCELADO")
+        frm.btConcluir.PerformClick()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal("2|PAGAMENTO PARCELADO", Valor("SELECT CONCAT(`id_tipo_conclusao_os`, '|', `ds_tipo_conclusao_os`) FROM `os` WHERE `id` = 5001 AND `id_sub` = 12"))
+    End Sub
+
+    <Fact>
+    Public Sub VistoriaReprovadaGravaOsMotivosMarcados()
+        Sql("INSERT INTO `motivo_reprovacao` (`id`, `descricao`) VALUES (5001, 'PADRAO FORA DA NORMA PARTH')")
+        CriarOs(13, "30.01.01")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoVistoria(PROTOCOLO, 13))
+        frm.dtpConclusao.Value = Now
+        frm.btReprovar.PerformClick()
+        Assert.Contains("motivo da reprovação", lstMensagens.Last)
+
+        frm.txtOBS.Text = "VER MOTIVOS"
+        frm.btReprovar.PerformClick()
+        Dim frmMotivo = frm.OwnedForms.OfType(Of frmOrdemServicoConclusaoMotivoReprovacao)().Single()
+        frmMotivo.btConcluir.PerformClick()
+        Assert.Contains("selecione pelo menos um item", lstMensagens.Last)
+        frmMotivo.ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "PADRAO FORA DA NORMA PARTH").Checked = True
+        frmMotivo.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Reprovada", SituacaoOs(13))
+        Assert.Equal("5001", Valor("SELECT `id_motivo` FROM `os_reprovacao_motivo` WHERE `protocolo` = 5001 AND `sub_protocolo` = 13"))
+        Assert.Equal("VER MOTIVOS", Valor("SELECT `motivo` FROM `os_reprovacao` WHERE `protocolo` = 5001 AND `sub_protocolo` = 13"))
     End Sub
 
 End Class
