@@ -22,5 +22,7 @@ CREATE TABLE IF NOT EXISTS `concorte` (
   `id_parcela` BIGINT NULL DEFAULT 0,
   `numero_parcela` BIGINT NULL DEFAULT 0,
   `dt_cadastro` DATETIME NULL,
+  `datacorte` DATETIME NULL,
+  `leitura` DOUBLE NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

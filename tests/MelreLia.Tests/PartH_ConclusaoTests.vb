@@ -46,6 +46,11 @@ Public Class PartH_ConclusaoTests
         Sql("DELETE FROM `tensao` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `motivo_causas` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `motivo_reprovacao` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `os_corte_nf` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `os_conclusao_colaborador` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`concorte` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_Veiculos & "`.`colaborador` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `os_reprovacao_motivo` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` WHERE `protocolo` BETWEEN 5000 AND 5999")
@@ -276,6 +281,30 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("Concluída/Reprovada", SituacaoOs(13))
         Assert.Equal("5001", Valor("SELECT `id_motivo` FROM `os_reprovacao_motivo` WHERE `protocolo` = 5001 AND `sub_protocolo` = 13"))
         Assert.Equal("VER MOTIVOS", Valor("SELECT `motivo` FROM `os_reprovacao` WHERE `protocolo` = 5001 AND `sub_protocolo` = 13"))
+    End Sub
+
+    <Fact>
+    Public Sub SuspensaoPorInadimplenciaCortaAUnidadeEAsFaturas()
+        Sql("UPDATE `uc` SET `situacao` = 'L' WHERE `id` = 5001")
+        Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `zona`, `livro`, `conta`, `situacao`) VALUES (5001, '500', '10', '005001', 'L')")
+        Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`concorte` (`id`, `numnf`, `mesano`, `sit`) VALUES (5001, 5001, '11/2026', 'A')")
+        Sql("INSERT INTO `os_corte_nf` (`id`, `id_sub`, `id_uc`, `numero_nf`, `mesano`) VALUES (5001, 14, 5001, 5001, '11/2026')")
+        Sql("INSERT INTO `" & classPrincipal.strBD_Veiculos & "`.`colaborador` (`id`, `nome`, `ativo`) VALUES (5001, 'ELETRICISTA PARTH', 1)")
+        CriarOs(14, "30.12.10")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoSuspensaoInadimplemcia(PROTOCOLO, 14))
+        frm.dtpDataConclusao.Value = Now
+        frm.txtMedidorLeitura.Text = ""
+        frm.btConcluir.PerformClick()
+        Assert.Contains("leitura atual do medidor", lstMensagens.Last)
+
+        frm.txtMedidorLeitura.Text = "1260"
+        frm.lvColaborador.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "ELETRICISTA PARTH").Checked = True
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(14))
+        Assert.Equal("C", Valor("SELECT `situacao` FROM `uc` WHERE `id` = 5001"))
+        Assert.Equal("C|1260", Valor("SELECT CONCAT(`situacao`, '|', `ult_leit_corte`) FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 5001"))
+        Assert.Equal("C|1260", Valor("SELECT CONCAT(`sit`, '|', `leitura`) FROM `" & classPrincipal.strBD_FatWin & "`.`concorte` WHERE `id` = 5001"))
+        Assert.Equal("ELETRICISTA PARTH", Valor("SELECT `nome` FROM `os_conclusao_colaborador` WHERE `id` = 5001 AND `id_sub` = 14"))
     End Sub
 
 End Class
