@@ -23,7 +23,7 @@ Public Class PartH_ConclusaoTests
         ' As telas leem e escrevem datas como dd/MM/yyyy: rodam na cultura do Brasil.
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Limpar()
-        Sql("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `situacao`, `id_medidor`, `numero_medidor`, `id_ramal`) VALUES (5001, 5001, 'PARTH UC', '500100005001', 'B', 'C', 5001, 'M5001', 5001)")
+        Sql("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `situacao`, `id_medidor`, `numero_medidor`, `id_ramal`) VALUES (5001, 5001, 'PARTH UC', '50010005001', 'B', 'C', 5001, 'M5001', 5001)")
         Sql("INSERT INTO " & strMedicao & ".`medidor` (`id`, `numero`, `descricao_fabricante`, `modelo`, `numero_digitos`, `const_kwh`, `ultima_leitura_kwh`, `situacao`) VALUES (5001, 'M5001', 'FAB', 'MOD', 5, 1, 1200, 'I'), (5002, 'M5002', 'FAB', 'MOD2', 6, 1, 0, 'E')")
         Sql("INSERT INTO " & strMedicao & ".`ramal` (`id`, `descricao`, `situacao`, `ativo`) VALUES (5001, 'RAMAL PARTH', 'A', 1), (5002, 'RAMAL PARTH 2', 'A', 1)")
         AddHandler tmrRespostas.Tick, AddressOf Responder
@@ -55,7 +55,9 @@ Public Class PartH_ConclusaoTests
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
-        Sql("DELETE FROM `uc` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `uc` WHERE `id` BETWEEN 5000 AND 5999 OR `nome` = 'PARTH NOVA LIGACAO'")
+        Sql("DELETE FROM `uc_nova_ligacao` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `rel_medidores` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`ramal` WHERE `id` BETWEEN 5000 AND 5999")
     End Sub
@@ -305,6 +307,31 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("C|1260", Valor("SELECT CONCAT(`situacao`, '|', `ult_leit_corte`) FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 5001"))
         Assert.Equal("C|1260", Valor("SELECT CONCAT(`sit`, '|', `leitura`) FROM `" & classPrincipal.strBD_FatWin & "`.`concorte` WHERE `id` = 5001"))
         Assert.Equal("ELETRICISTA PARTH", Valor("SELECT `nome` FROM `os_conclusao_colaborador` WHERE `id` = 5001 AND `id_sub` = 14"))
+    End Sub
+
+    <Fact>
+    Public Sub NovaLigacaoCadastraAUnidadeLigadaComMedidorERamal()
+        Sql("INSERT INTO `uc_nova_ligacao` (`id`, `id_consumidor`, `nome`, `endereco`, `zlc`, `rota`, `sequencia`) VALUES (5001, 5001, 'PARTH NOVA LIGACAO', 'RUA PARTH', '50010005002', '007', 12)")
+        Sql("INSERT INTO `tensao` (`id`, `tensao`) VALUES (5001, '220 PARTH')")
+        CriarOs(15, "30.01")
+        Sql("UPDATE `os` SET `uc_nova_ligacao` = 1 WHERE `id` = 5001 AND `id_sub` = 15")
+        Dim frm = Abrir(New frmOrdemServicoConclusaoNovaLigacao(PROTOCOLO, 15))
+        Assert.Equal("500|10|005002", frm.txtZona.Text & "|" & frm.txtLivro.Text & "|" & frm.txtConta.Text)
+        frm.dtpConclusao.Value = Now
+        frm.LocalizarMedidor(5002)
+        frm.txtUltimaLeitura.Text = "3"
+        frm.cmbFase.SelectedIndex = 0
+        frm.cmbTensao.SelectedItem = "220 PARTH"
+        frm.chkFaseA.Checked = True
+        frm.btConcluir.PerformClick()
+        Assert.Contains("ramal instalado", lstMensagens.Last)
+
+        frm.LocalizarRamal(5002)
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(15))
+        Dim strIdUc As String = Valor("SELECT `id_uc` FROM `os` WHERE `id` = 5001 AND `id_sub` = 15 AND `uc_nova_ligacao` = 0")
+        Assert.Equal("PARTH NOVA LIGACAO|50010005002|007|L|5002|5002|M|A", Valor("SELECT CONCAT_WS('|', `nome`, `zlc`, `rota`, `situacao`, `id_medidor`, `id_ramal`, `tipo_fase`, `fase_ligacao`) FROM `uc` WHERE `id` = " & strIdUc))
+        Assert.Equal("I|3", Valor("SELECT CONCAT(`situacao`, '|', `ultima_leitura_kwh`) FROM " & strMedicao & ".`medidor` WHERE `id` = 5002"))
     End Sub
 
 End Class
