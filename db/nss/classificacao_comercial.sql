@@ -11,5 +11,6 @@ CREATE TABLE IF NOT EXISTS `classificacao_comercial` (
   `anexoi` VARCHAR(150) NULL,
   `calc_der_fer` VARCHAR(150) NULL,
   `ouvidoria` VARCHAR(150) NULL,
+  `id_fatwin` VARCHAR(20) NULL,
   PRIMARY KEY (`id`)
 );

@@ -57,7 +57,12 @@ Public Class PartH_ConclusaoTests
         Sql("DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc` WHERE `id` BETWEEN 5000 AND 5999 OR `nome` = 'PARTH NOVA LIGACAO'")
         Sql("DELETE FROM `uc_nova_ligacao` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `consumidor` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `rel_medidores` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `os_parcela` WHERE `id` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `os_parcela_det` WHERE `id_parcela` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `os_parcela_nf` WHERE `id_parcela` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`ramal` WHERE `id` BETWEEN 5000 AND 5999")
     End Sub
@@ -332,6 +337,38 @@ Public Class PartH_ConclusaoTests
         Dim strIdUc As String = Valor("SELECT `id_uc` FROM `os` WHERE `id` = 5001 AND `id_sub` = 15 AND `uc_nova_ligacao` = 0")
         Assert.Equal("PARTH NOVA LIGACAO|50010005002|007|L|5002|5002|M|A", Valor("SELECT CONCAT_WS('|', `nome`, `zlc`, `rota`, `situacao`, `id_medidor`, `id_ramal`, `tipo_fase`, `fase_ligacao`) FROM `uc` WHERE `id` = " & strIdUc))
         Assert.Equal("I|3", Valor("SELECT CONCAT(`situacao`, '|', `ultima_leitura_kwh`) FROM " & strMedicao & ".`medidor` WHERE `id` = 5002"))
+    End Sub
+
+    <Fact>
+    Public Sub ParcelamentoBaixaAsFaturasEMarcaAsParcelas()
+        Dim blnMesCriado As Boolean = classPrincipal.GetValorCampoTabela("COUNT(*)", "`" & classPrincipal.strBD_FatWin & "`.`configuracoes`", "`nome` = 'mes.ano.faturamento'", 0) = 0
+        Sql("INSERT IGNORE INTO `" & classPrincipal.strBD_FatWin & "`.`configuracoes` (`nome`, `valor`) VALUES ('mes.ano.faturamento', '02/2026')")
+        Try
+            Sql("UPDATE `uc` SET `unid_id_fatwin` = 5001 WHERE `id` = 5001")
+            Sql("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (5001, 'PARTH CONSUMIDOR', '5001')")
+            Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `zona`, `livro`, `conta`, `grupo`) VALUES (5001, '500', '10', '005001', 'B')")
+            Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `numnf`, `mesano`, `flgst`) VALUES (5001, 5001, '10/2026', 'A')")
+            Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`concorte` (`id`, `numnf`, `mesano`, `sit`) VALUES (5001, 5001, '10/2026', 'A')")
+            Sql("INSERT INTO `os_parcela` (`id`, `protocolo`, `sub_protocolo`, `id_uc`, `tipo_parcela`, `quantidade_parcelas`) VALUES (5001, 5001, 16, 5001, 'F', 2)")
+            Sql("INSERT INTO `os_parcela_det` (`id`, `id_parcela`, `numero_parcela`, `valor`) VALUES (5001, 5001, 1, 50), (5002, 5001, 2, 50)")
+            Sql("INSERT INTO `os_parcela_nf` (`id_parcela`, `id_uc`, `numero_nf`, `mesano`, `valor`) VALUES (5001, 5001, 5001, '10/2026', 100)")
+            CriarOs(16, "30.12.09")
+            Dim frm = Abrir(New frmOrdemServicoConclusaoParcelamento(PROTOCOLO, 16))
+            Assert.Equal(2, frm.lvParcela.Items.Count)
+            Assert.Equal("100,00", frm.txtValorTotal.Text)
+            frm.txtCodigoBanco.Text = "341"
+            frm.dtpConclusao.Value = Now
+            frm.btConcluir.PerformClick()
+            Assert.Contains(lstMensagens, Function(m) m.Contains("concluída com sucesso"))
+            Assert.Equal("Concluída/Aprovada", SituacaoOs(16))
+            Assert.Equal("P|341", Valor("SELECT CONCAT(`flgst`, '|', `banarrec`) FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `id` = 5001"))
+            Assert.Equal("P", Valor("SELECT `sit` FROM `" & classPrincipal.strBD_FatWin & "`.`concorte` WHERE `id` = 5001"))
+            Assert.Equal("2", Valor("SELECT COUNT(`data_referencia_faturamento`) FROM `os_parcela_det` WHERE `id_parcela` = 5001"))
+            Assert.Equal("F|341", Valor("SELECT CONCAT(`tipo_parcela`, '|', (SELECT `id_banco` FROM `os_parcela_nf` WHERE `id_parcela` = 5001)) FROM `os_parcela` WHERE `id` = 5001"))
+            frm.Close()
+        Finally
+            If blnMesCriado Then Sql("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`configuracoes` WHERE `nome` = 'mes.ano.faturamento'")
+        End Try
     End Sub
 
 End Class
