@@ -371,4 +371,19 @@ Public Class PartH_ConclusaoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DesligamentoAPedidoSemRetiradaDesligaAUnidade()
+        Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `zona`, `livro`, `conta`, `situacao`) VALUES (5001, '500', '10', '005001', 'L')")
+        CriarOs(17, "30.03")
+        Dim frm = Abrir(New frmDesligamentoPedidoConclusao(PROTOCOLO, 17))
+        frm.chkRetirarRamal.Checked = False
+        frm.chkRetirarMedidor.Checked = False
+        frm.dtpDataConclusao.Value = Now
+        frm.btConcluir.PerformClick()
+        Assert.Equal("Concluída/Aprovada", SituacaoOs(17))
+        Assert.Equal("D|5001|5001", Valor("SELECT CONCAT(`situacao`, '|', `id_ramal`, '|', `id_medidor`) FROM `uc` WHERE `id` = 5001"))
+        Assert.Equal("D|1200", Valor("SELECT CONCAT(`situacao`, '|', `ultleit_desligamento`) FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 5001"))
+        Assert.Equal("A", Valor("SELECT `situacao` FROM " & strMedicao & ".`ramal` WHERE `id` = 5001"))
+    End Sub
+
 End Class
