@@ -1,7 +1,6 @@
--- Sub-causes of switching orders (Cadastro de Motivos de Causas).
+-- Cause reasons that the service-order conclusion records (os_motivo_causas).
 CREATE TABLE IF NOT EXISTS `motivo_causas` (
   `id` INT NOT NULL AUTO_INCREMENT,
-  `descricao` VARCHAR(150) NULL,
-  `ativo` TINYINT NOT NULL DEFAULT 1,
+  `descricao` VARCHAR(150) NOT NULL DEFAULT '',
   PRIMARY KEY (`id`)
 );

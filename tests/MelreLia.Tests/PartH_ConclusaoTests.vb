@@ -17,11 +17,7 @@ Public Class PartH_ConclusaoTests
     Private ReadOnly lstMensagens As New List(Of String)
     Private ReadOnly tmrRespostas As New Timer With {.Interval = 50}
 
-    Private ReadOnly culOriginal As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-
     Public Sub New()
-        ' As telas leem e escrevem datas como dd/MM/yyyy: rodam na cultura do Brasil.
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Limpar()
         Sql("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `situacao`, `id_medidor`, `numero_medidor`, `id_ramal`) VALUES (5001, 5001, 'PARTH UC', '50010005001', 'B', 'C', 5001, 'M5001', 5001)")
         Sql("INSERT INTO " & strMedicao & ".`medidor` (`id`, `numero`, `descricao_fabricante`, `modelo`, `numero_digitos`, `const_kwh`, `ultima_leitura_kwh`, `situacao`) VALUES (5001, 'M5001', 'FAB', 'MOD', 5, 1, 1200, 'I'), (5002, 'M5002', 'FAB', 'MOD2', 6, 1, 0, 'E')")
@@ -32,7 +28,6 @@ Public Class PartH_ConclusaoTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         tmrRespostas.Dispose()
-        Threading.Thread.CurrentThread.CurrentCulture = culOriginal
         Limpar()
     End Sub
 
