@@ -154,22 +154,22 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
                 MsgBox("O medidor informado é o mesmo medidor já instalado nesta unidade consumidora!" & Chr(13) & Chr(10) & "Você precisa informar outro medidor ou desmarcar a opção medidor trocado!", vbExclamation, classPrincipal.strTituloMensagem)
                 txtCodigoMedidor.Select()
                 liberadoConcluir = False
-            ElseIf txtCodigoMedidor.Text.Trim <> "" Or txtCodigoMedidor.Text.Trim <> "0" Then
+            Else
                 ' Searches for any other consumer unit already holding this meter. A non-blank zlc
                 ' means the meter is taken.
                 medidor_validador = classPrincipal.GetValorCampoTabela("zlc", "uc", "`id` <> " + IdNumerico(txtCodigoVar.Text) + " AND `id_medidor` = " & IdNumerico(txtCodigoMedidor.Text), "", True, "")
                 If medidor_validador.Trim <> "" Then
-                    MsgBox("O medidor informado pertecente a unidade consumidora " & medidor_validador.Substring(1, 3) & "." & medidor_validador.Substring(4, 2) & "." & medidor_validador.Substring(6, 6) & "!" & Chr(13) & Chr(10) & "Informe outro medidor!", vbExclamation, classPrincipal.strTituloMensagem)
+                    MsgBox("O medidor informado pertecente a unidade consumidora " & medidor_validador.Substring(0, 3) & "." & medidor_validador.Substring(3, 2) & "." & medidor_validador.Substring(5, 6) & "!" & Chr(13) & Chr(10) & "Informe outro medidor!", vbExclamation, classPrincipal.strTituloMensagem)
+                    liberadoConcluir = False
+                ElseIf txtMedidorLeitura.Text = "" Then
+                    MsgBox("Por favor, informe a leitura do medidor!", vbExclamation, classPrincipal.strTituloMensagem)
+                    txtMedidorLeitura.Select()
+                    liberadoConcluir = False
+                ElseIf txtUltimaLeitura.Text = "" Then
+                    MsgBox("Por favor, informe a leitura do medidor retirado!", vbExclamation, classPrincipal.strTituloMensagem)
+                    txtUltimaLeitura.Select()
                     liberadoConcluir = False
                 End If
-            ElseIf txtMedidorLeitura.Text = "" Then
-                MsgBox("Por favor, informe a leitura do medidor!", vbExclamation, classPrincipal.strTituloMensagem)
-                txtMedidorLeitura.Select()
-                liberadoConcluir = False
-            ElseIf txtUltimaLeitura.Text = "" Then
-                MsgBox("Por favor, informe a leitura do medidor retirado!", vbExclamation, classPrincipal.strTituloMensagem)
-                txtUltimaLeitura.Select()
-                liberadoConcluir = False
             End If
         End If
 

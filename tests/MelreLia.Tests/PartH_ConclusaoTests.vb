@@ -151,6 +151,13 @@ Public Class PartH_ConclusaoTests
         frm.dtpConclusao.Value = Now
         frm.LocalizarMedidor(5002)
         Assert.Equal("M5002", frm.txtNrMedidor.Text)
+        Sql("INSERT INTO `uc` (`id`, `nome`, `zlc`, `id_medidor`) VALUES (5002, 'PARTH OUTRA UC', '50010005002', 5002)")
+        frm.btConcluir.PerformClick()
+        Assert.Contains("unidade consumidora 500.10.005002", lstMensagens.Last)
+        Sql("UPDATE `uc` SET `id_medidor` = 0 WHERE `id` = 5002")
+        frm.txtMedidorLeitura.Text = ""
+        frm.btConcluir.PerformClick()
+        Assert.Contains("informe a leitura do medidor!", lstMensagens.Last)
         frm.txtMedidorLeitura.Text = "10"
         frm.txtUltimaLeitura.Text = "1300"
         frm.btConcluir.PerformClick()
