@@ -94,7 +94,8 @@ Partial Public Class frmOrdemServicoConclusao
 
   ''' <summary>
   ''' Conclui a OS protocolo-sub_protocolo na data de dtpConclusao, aprovada ou reprovada, e grava o
-  ''' histórico e a linha de os_conclusao. Pública: frmOrdemServicoConclusaoMotivoReprovacao a chama
+  ''' histórico, a linha de os_conclusao e, reprovada, a observação como motivo em os_reprovacao.
+  ''' Pública: frmOrdemServicoConclusaoMotivoReprovacao a chama
   ''' pelo nome.
   ''' </summary>
   Public Sub ConcluirOs(ByVal aprovada As Boolean)
@@ -103,6 +104,9 @@ Partial Public Class frmOrdemServicoConclusao
 
     classMySQL.ExecutarParametros("UPDATE `os` SET `data_conclusao` = ?, `data_reprovacao` = IF(? = 'Reprovada', `data_conclusao`, `data_reprovacao`), `status` = 'Concluída', `status_sub` = ? WHERE `id` = ? AND `id_sub` = ?",
                                   strData, strStatusSub, strStatusSub, protocolo, sub_protocolo)
+    If Not aprovada Then
+      classMySQL.ExecutarParametros("INSERT INTO `os_reprovacao` (`protocolo`, `sub_protocolo`, `motivo`, `data_hora`, `data_hora_usuario`, `id_usuario`) VALUES (?, ?, ?, ?, NOW(), ?)", protocolo, sub_protocolo, txtOBS.Text, strData, classPrincipal.usuario.id)
+    End If
 
     Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `id_uc`, `id_consumidor`, `id_reclamante`, `uc_nova_ligacao` FROM `os` WHERE `id` = ? AND `id_sub` = ?", protocolo, sub_protocolo)
     Dim uc As Integer = Val(rs.Fields("id_uc").Value & "")

@@ -225,7 +225,7 @@ Public Class PartH_ConclusaoTests
     End Sub
 
     <Fact>
-    Public Sub ConclusaoDeReclamacaoGravaProcedenciaEJustificativa()
+    Public Sub ConclusaoDeReclamacaoGravaProcedenteOuImprocedente()
         CriarOs(10, "20.01")
         Dim frm = Abrir(New frmReclamacaoConclusao(PROTOCOLO, 10))
         frm.dtpConclusao.Value = Now
@@ -233,6 +233,14 @@ Public Class PartH_ConclusaoTests
         frm.btConcluir.PerformClick()
         Assert.Equal("Concluída/Aprovada", SituacaoOs(10))
         Assert.Equal("1|REDE REPARADA", Valor("SELECT CONCAT(`procedente`, '|', `justificativa`) FROM `os_conclusao` WHERE `id` = 5001 AND `id_sub` = 10"))
+
+        CriarOs(18, "20.01")
+        Dim frmImprocedente = Abrir(New frmReclamacaoConclusao(PROTOCOLO, 18))
+        frmImprocedente.dtpConclusao.Value = Now
+        frmImprocedente.txtOBS.Text = "SEM DEFEITO NA REDE"
+        frmImprocedente.btReprovar.PerformClick()
+        Assert.Equal("Concluída/Reprovada", SituacaoOs(18))
+        Assert.Equal("0|SEM DEFEITO NA REDE", Valor("SELECT CONCAT((SELECT `procedente` FROM `os_conclusao` WHERE `id` = 5001 AND `id_sub` = 18), '|', `motivo`) FROM `os_reprovacao` WHERE `protocolo` = 5001 AND `sub_protocolo` = 18"))
     End Sub
 
     <Fact>
