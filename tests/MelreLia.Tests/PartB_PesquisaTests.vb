@@ -25,7 +25,9 @@ Public Class PartB_PesquisaTests
         Assert.Equal(1, frmPesquisa.dtgResultado.RowCount)
         Assert.Equal("PTB0001", frmPesquisa.dtgResultado.Rows(0).Cells(2).Value)
 
-        frmPesquisa.RetornarResultado()
+        ' O duplo clique na grade devolve a linha escolhida e fecha a pesquisa.
+        GetType(System.Windows.Forms.Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmPesquisa.dtgResultado, {EventArgs.Empty})
+        System.Windows.Forms.Application.DoEvents()
         Assert.Equal(9001, frmOrigem.IdRecebido)
         Assert.True(frmPesquisa.IsDisposed)
         frmOrigem.Close()

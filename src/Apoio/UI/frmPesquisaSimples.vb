@@ -148,7 +148,8 @@ Namespace Global.Apoio.UI
         End Sub
 
         Private Sub dtgResultado_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles dtgResultado.DoubleClick
-            RetornarResultado()
+            ' A grade ainda trata o duplo clique depois deste evento: a pesquisa fecha só depois dele.
+            Me.BeginInvoke(New MethodInvoker(AddressOf RetornarResultado))
         End Sub
 
         Private Sub dtgResultado_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dtgResultado.KeyDown
