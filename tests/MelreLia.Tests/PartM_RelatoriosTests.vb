@@ -320,9 +320,7 @@ Public Class PartM_RelatoriosTests
                      End Sub)
     End Sub
 
-    ' Mono's own chart library throws on every member: the screen needs the chart stand-in
-    ' (stubs/System.Windows.Forms.DataVisualization) that part F brings; drop Skip once it is merged.
-    <Fact(Skip:="needs part F's chart stand-in")>
+    <Fact>
     Public Sub ControleDeAtendimentosContaAsReclamacoesDoPeriodoEImprime()
         Cadastros()
         classMySQL.Executar("INSERT IGNORE INTO `classificacao_comercial` (`id`, `descricao`, `anexoi`, `prazo_urbano`) VALUES ('20.11001', 'Recl 11001', 1, 15)")
