@@ -22,6 +22,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Private ReadOnly lstTabelas As New List(Of Tabela)
         Private ReadOnly dicParametros As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         Private ReadOnly objSubreports As New Subreports
+        Private ReadOnly objPrintOptions As New PrintOptions
         Private strLinhasImpressao() As String
         Private intLinhaImpressao, intPaginaImpressao, intPaginaInicial, intPaginaFinal As Integer
 
@@ -65,6 +66,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
+        Public ReadOnly Property PrintOptions As PrintOptions
+            Get
+                Return objPrintOptions
+            End Get
+        End Property
+
         ''' <summary>
         ''' Writes the report as plain text (the only format this stand-in renders).
         ''' </summary>
@@ -73,11 +80,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Sub
 
         ''' <summary>
-        ''' Prints the report text on the default printer; pages 0 to 0 mean every page.
+        ''' Prints the report text on PrintOptions.PrinterName (empty: the default printer); pages 0 to 0 mean every page.
         ''' </summary>
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
             Using objDocumento As New PrintDocument
                 objDocumento.DocumentName = strNome
+                If objPrintOptions.PrinterName <> "" Then objDocumento.PrinterSettings.PrinterName = objPrintOptions.PrinterName
                 objDocumento.PrinterSettings.Copies = CShort(nCopies)
                 objDocumento.PrinterSettings.Collate = collated
                 strLinhasImpressao = GerarTexto().Split(New String() {vbCrLf}, StringSplitOptions.None)
@@ -134,6 +142,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Next
         End Sub
 
+    End Class
+
+    ''' <summary>
+    ''' The printer a report goes to.
+    ''' </summary>
+    Public Class PrintOptions
+        Public Property PrinterName As String = ""
     End Class
 
     ''' <summary>

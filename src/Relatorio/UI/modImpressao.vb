@@ -45,13 +45,18 @@ Namespace Relatorio.UI
         End Function
 
         ''' <summary>
-        ''' Imprime direto ou mostra o relatório. Se a tela de origem vai fechar, a janela não é dela,
-        ''' para ficar aberta.
+        ''' Imprime direto (em pImpressora; vazia, na padrão) ou mostra o relatório. Se a tela de origem
+        ''' vai fechar, a janela não é dela, para ficar aberta.
         ''' </summary>
-        Private Sub Exibir(ByVal cryRpt As ReportDocument, ByVal pFormOrigem As Form, ByVal pTitulo As String, ByVal pFecharFormOrigem As Boolean, Optional ByVal pImprimirDireto As Boolean = False)
+        Private Sub Exibir(ByVal cryRpt As ReportDocument, ByVal pFormOrigem As Form, ByVal pTitulo As String, ByVal pFecharFormOrigem As Boolean, Optional ByVal pImprimirDireto As Boolean = False, Optional ByVal pImpressora As String = "")
             If cryRpt Is Nothing Then Exit Sub
             If pImprimirDireto Then
-                cryRpt.PrintToPrinter(1, False, 0, 0)
+                Try
+                    cryRpt.PrintOptions.PrinterName = pImpressora
+                    cryRpt.PrintToPrinter(1, False, 0, 0)
+                Catch ex As Exception
+                    MsgBox("Erro ao imprimir!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+                End Try
             Else
                 Dim frmRel As New Apoio.UI.frmRelatorio
                 frmRel.Text = pTitulo
@@ -63,13 +68,13 @@ Namespace Relatorio.UI
 
         ''' <summary>
         ''' A ordem de serviço (sub-protocolo vazio: todas do protocolo) com o consumidor e a unidade
-        ''' lida de pTabelaUC (uc ou uc_nova_ligacao; pIdUc 0: a da ordem).
+        ''' lida de pTabelaUC (uc ou uc_nova_ligacao; pIdUc 0: a da ordem, id_uc ou uc_nova_ligacao).
         ''' </summary>
         Private Function ConsultarOS(ByVal pProtocolo As String, ByVal pSubProtocolo As String, ByVal pIdUc As Object, ByVal pTabelaUC As String) As ADODB.Recordset
             Return Consultar("SELECT `os`.`id` AS protocolo, `os`.`id_sub` AS sub_protocolo, `os`.`id_class_comercial`, `os`.`descr_class_comercial`, `os`.`solicitante`, `os`.`historico`, `os`.`descricao_motivo`, `os`.`data`, `os`.`status`, " &
                              "`c`.`nome` AS nome_consumidor, `c`.`cpf_cnpj`, `u`.`id` AS id_uc, `u`.`nome` AS nome_uc, `u`.`endereco`, `u`.`bairro`, `u`.`cidade` " &
                              "FROM `os` LEFT JOIN `consumidor` `c` ON `c`.`id` = `os`.`id_consumidor` " &
-                             "LEFT JOIN `" & pTabelaUC.Replace("`", "") & "` `u` ON `u`.`id` = IF(? > 0, ?, `os`.`id_uc`) " &
+                             "LEFT JOIN `" & pTabelaUC.Replace("`", "") & "` `u` ON `u`.`id` = IF(? > 0, ?, `os`.`" & IIf(pTabelaUC = "uc_nova_ligacao", "uc_nova_ligacao", "id_uc") & "`) " &
                              "WHERE `os`.`id` = ? AND (? = '' OR `os`.`id_sub` = ?) ORDER BY `os`.`id_sub`",
                              Val(pIdUc), Val(pIdUc), pProtocolo, CStr(pSubProtocolo), CStr(pSubProtocolo))
         End Function
@@ -88,7 +93,7 @@ Namespace Relatorio.UI
 
         Public Sub ImprimeOS(ByVal pProtocolo As String, ByVal pIdUc As Object, ByVal pTitulo As String, ByVal pSubTitulo As String, ByVal pFormOrigem As Form, ByVal pFecharFormOrigem As Boolean,
                              ByVal pSubProtocolo As String, ByVal pTabelaUC As String, ByVal pImprimirDireto As Boolean, ByVal pImpressora As String)
-            Exibir(CarregarRelatorio("RelOrdemServico", ConsultarOS(pProtocolo, pSubProtocolo, pIdUc, pTabelaUC), pTitulo, pSubTitulo, "Protocolo: " & pProtocolo & "-" & pSubProtocolo), pFormOrigem, "Ordem de Serviço " & pProtocolo, pFecharFormOrigem, pImprimirDireto)
+            Exibir(CarregarRelatorio("RelOrdemServico", ConsultarOS(pProtocolo, pSubProtocolo, pIdUc, pTabelaUC), pTitulo, pSubTitulo, "Protocolo: " & pProtocolo & "-" & pSubProtocolo), pFormOrigem, "Ordem de Serviço " & pProtocolo, pFecharFormOrigem, pImprimirDireto, pImpressora)
         End Sub
 
         Public Sub ImprimeOS_Aviso_Corte(ByVal pProtocolo As String, ByVal pIdUc As Object, ByVal pTitulo As String, ByVal pSubTitulo As String, ByVal pFormOrigem As Form, ByVal pFecharFormOrigem As Boolean,
@@ -97,7 +102,7 @@ Namespace Relatorio.UI
             If cryRpt Is Nothing Then Exit Sub
             ' As faturas em aberto que levaram ao corte.
             cryRpt.Subreports("faturas").SetDataSource(Consultar("SELECT `mesano`, `datavenc`, `valor` FROM `os_corte_nf` WHERE `id` = ? AND `id_sub` = ? ORDER BY `datavenc`", pProtocolo, pSubProtocolo))
-            Exibir(cryRpt, pFormOrigem, "Aviso de Corte " & pProtocolo, pFecharFormOrigem, pImprimirDireto)
+            Exibir(cryRpt, pFormOrigem, "Aviso de Corte " & pProtocolo, pFecharFormOrigem, pImprimirDireto, pImpressora)
         End Sub
 
         Public Sub ImprimeCroquiOS(ByVal pProtocolo As String, ByVal pSubProtocolo As String, ByVal pIdUc As Object, ByVal pFormOrigem As Form, ByVal pFecharFormOrigem As Boolean, ByVal pTabelaUC As String)
@@ -112,9 +117,17 @@ Namespace Relatorio.UI
                                          ByVal pSubProtocolo As String, ByVal pTipoCadastro As String, ByVal pTabelaUC As String)
             Dim cryRpt As ReportDocument = CarregarRelatorio("RelCargaInstalada", ConsultarOS(pProtocolo, pSubProtocolo, pIdUc, pTabelaUC), pTitulo, pSubTitulo, "Cadastro: " & pTipoCadastro)
             If cryRpt Is Nothing Then Exit Sub
-            cryRpt.Subreports("carga").SetDataSource(Consultar("SELECT `carga_equipamento`.`descricao`, `carga_equipamento`.`potencia`, `carga_det`.* FROM `carga` " &
-                                                               "INNER JOIN `carga_det` ON `carga_det`.`id` = `carga`.`id` LEFT JOIN `carga_equipamento` ON `carga_equipamento`.`id` = `carga_det`.`id_equipamento` " &
-                                                               "WHERE `carga`.`id_uc` = ?", Val(pIdUc)))
+            ' A unidade de uc tem o levantamento dela; a da ligação nova ainda não existe, e o levantamento é do
+            ' consumidor da ordem ou do reclamante do protocolo (pTipoCadastro).
+            Dim strFiltro As String = "`carga`.`id_uc` = ?"
+            Dim objValor As Object = Val(pIdUc)
+            If pTabelaUC <> "uc" Then
+                objValor = pProtocolo
+                strFiltro = IIf(LCase(pTipoCadastro) = "reclamante", "`carga`.`id_reclamante` = (SELECT MAX(`id_reclamante`) FROM `atendimento_comercial` WHERE `protocolo` = ?)",
+                                "`carga`.`id_consumidor` = (SELECT MAX(`id_consumidor`) FROM `os` WHERE `id` = ?)")
+            End If
+            cryRpt.Subreports("carga").SetDataSource(Consultar("SELECT `carga_det`.`descricao`, `carga_det`.`quantidade`, `carga_det`.`potencia_unitario`, `carga_det`.`potencia_total` FROM `carga` " &
+                                                               "INNER JOIN `carga_det` ON `carga_det`.`id` = `carga`.`id` WHERE " & strFiltro & " ORDER BY `carga_det`.`descricao`", objValor))
             Exibir(cryRpt, pFormOrigem, pTitulo, pFecharFormOrigem)
         End Sub
 
