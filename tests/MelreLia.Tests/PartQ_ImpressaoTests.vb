@@ -89,6 +89,9 @@ Public Class PartQ_ImpressaoTests
                          Assert.Contains("Titular 13001 | 13001 | 13001 | UC 13001 | Rua 13001", strTexto)
                          Assert.Contains("ALTERAÇÃO DE CARGA | 30.08 - Alteração de Carga | Protocolo: 13001-1", strTexto)
                          Assert.DoesNotContain("13001 | 2 |", strTexto)
+                         ' The screen goes on to print its protocol receipt with the closed form.
+                         modImpressao.AtendimentoProtocolo(oTela, "13001", "1", "30.08", "Alteração de Carga", True, "Solicitante 13001", "13001", "Motivo: 13001", "")
+                         Assert.Contains("13001 | 1 | 30.08 | Alteração de Carga | Solicitante 13001 | 13001 | Motivo: 13001", Relatorio("Protocolo de Atendimento 13001"))
                          ' A new connection's order finds its unit in uc_nova_ligacao.
                          modImpressao.ImprimeOS("13002", 0, "LIGAÇÃO NOVA", "30.01", Nothing, False, "1", "uc_nova_ligacao", False, "")
                          Assert.Contains("Titular 13002 | 13002 | 13002 | Nova 13002 | Rua 13002", Relatorio("Ordem de Serviço 13002"))
