@@ -258,6 +258,8 @@ Partial Public Class frmReclamacaoOuvidoria
     End Sub
 
     Private Sub cmbClassificacaoComercial_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbClassificacaoComercial.SelectedIndexChanged
+        ' LimparForm clears the choice (index -1) when a consumer is chosen; there is no item to split then.
+        If cmbClassificacaoComercial.SelectedItem Is Nothing Then Exit Sub
         ' Each item must read "code - description". InStr is 1-based, so position minus 1 is the
         ' code's length, and Mid skips the three separator characters. For "12 - Tarifa" the
         ' separator starts at 4, giving "12" and "Tarifa". Only the first " - " splits, so the

@@ -32,5 +32,7 @@ CREATE TABLE IF NOT EXISTS `ouvidoria` (
   `nome_usuario` VARCHAR(150) NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `id_ouvidora_forma` BIGINT NULL DEFAULT 0,
+  `forma_email_assunto` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );

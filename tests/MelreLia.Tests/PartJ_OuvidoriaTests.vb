@@ -1,0 +1,167 @@
+Imports System.Globalization
+Imports System.Reflection
+
+Imports System.Windows.Forms
+Imports Xunit
+Imports MelreLia
+Imports Modulos
+
+''' <summary>
+''' The ombudsman jobs from the program's start: the test user 7000 logs in and opens "Controle de
+''' Ouvidoria" from the main menu. Rows use ids 7000-7999; the complaints are those of origin 7000.
+''' </summary>
+Public Class PartJ_OuvidoriaTests
+    Implements IDisposable
+
+    Private ReadOnly lstMensagens As New List(Of String)
+    Private Const SQL_RECLAMACOES As String = "(SELECT `id` FROM `ouvidoria` WHERE `id_ouvidoria_origem` = 7000)"
+
+    Public Sub New()
+        Dispose()
+        For Each strSQL As String In {
+            "INSERT INTO `usuarios` (`id`, `nome`, `login`, `senha`) VALUES (7000, 'Usuario Ouvidoria', 'teste_ouvidoria', SHA2('teste', 256))",
+            "INSERT IGNORE INTO `configuracoes` (`nome`, `valor`) VALUES ('sistema.opcao.ouvidoria', 'True')",
+            "INSERT INTO `ouvidoria_origem` (`id`, `descricao`) VALUES (7000, 'Origem J')",
+            "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `ouvidoria`) VALUES (7000, 'Reclamacao J', 1)",
+            "INSERT INTO `consumidor` (`id`, `nome`) VALUES (7000, 'Consumidor J')",
+            "INSERT INTO `ouvidoria_setor` (`id`, `descricao`) VALUES (7000, 'Setor J')",
+            "INSERT INTO `ouvidoria_usuario_setor` (`id`, `id_ouvidoria_usuario`, `id_ouvidoria_setor`) VALUES (7000, 7000, 7000)",
+            "INSERT INTO `modelos_cartas` (`id`, `descricao`, `id_modelos_cartas_tipos`, `descricao_modelos_cartas_tipos`, `modelo_rtf`) VALUES (7000, 'Carta J', 1, 'Ouvidoria', '{\\rtf1 Prezado consumidor J\\par}')"}
+            Assert.True(classMySQL.Executar(strSQL, False, False), strSQL)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each strTabela As String In {"ouvidoria_encaminhamento` WHERE `id_ouvidoria_controle_ouvidoria", "ouvidoria_controle` WHERE `id_ouvidoria", "ouvidoria_conclusao` WHERE `id_ouvidoria", "ouvidoria_os` WHERE `id_ouvidoria"}
+            classMySQL.Executar("DELETE FROM `" & strTabela & "` IN " & SQL_RECLAMACOES, False, False)
+        Next
+        For Each strSQL As String In {"`ouvidoria` WHERE `id_ouvidoria_origem` = 7000", "`usuarios` WHERE `id` = 7000", "`configuracoes` WHERE `nome` = 'sistema.opcao.ouvidoria'",
+                                      "`ouvidoria_origem` WHERE `id` = 7000", "`classificacao_comercial` WHERE `id` = 7000", "`consumidor` WHERE `id` = 7000",
+                                      "`ouvidoria_setor` WHERE `id` = 7000", "`ouvidoria_usuario_setor` WHERE `id` = 7000", "`modelos_cartas` WHERE `id` = 7000 OR `descricao` LIKE 'Carta J%'"}
+            classMySQL.Executar("DELETE FROM " & strSQL, False, False)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program under pt-BR (the dates the screens write and read are dd/MM/yyyy), logs in
+    ''' as the test user and hands the main window to pPasso; closes it afterwards. A second timer
+    ''' confirms the regional and service-point dialogs and closes each message box, keeping its text.
+    ''' </summary>
+    Private Sub Executar(ByVal pPasso As Action(Of frmPrincipal))
+        Dim objCultura As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim tmrLogin As New Timer With {.Interval = 100}
+        Dim tmrDialogos As New Timer With {.Interval = 100}
+        AddHandler tmrLogin.Tick, Sub()
+                                      Dim oLogin As frmLogin = Application.OpenForms.OfType(Of frmLogin).FirstOrDefault
+                                      If oLogin Is Nothing OrElse Not oLogin.Visible Then Exit Sub
+                                      tmrLogin.Stop()
+                                      oLogin.txtUsuario.Text = "teste_ouvidoria"
+                                      oLogin.txtSenha.Text = "teste"
+                                      oLogin.btEntrar.PerformClick()
+                                      Dim oPrincipal As frmPrincipal = Application.OpenForms.OfType(Of frmPrincipal).Single
+                                      Try
+                                          pPasso(oPrincipal)
+                                      Finally
+                                          ' Mono leaves the main window's owned screens open when it closes.
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
+                                              f.Close()
+                                          Next
+                                      End Try
+                                  End Sub
+        AddHandler tmrDialogos.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                             If TypeOf f Is frmSelecionarRegional Then CType(f, frmSelecionarRegional).btConfirmar.PerformClick()
+                                             If TypeOf f Is frmSelecionaPostoAtendimento Then CType(f, frmSelecionaPostoAtendimento).btConfirmar.PerformClick()
+                                             If f.GetType.Name = "MessageBoxForm" Then
+                                                 lstMensagens.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                                 f.Close()
+                                             End If
+                                         Next
+                                     End Sub
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Try
+            tmrLogin.Start()
+            tmrDialogos.Start()
+            AppDomain.CurrentDomain.ExecuteAssembly(GetType(frmLogin).Assembly.Location)
+        Finally
+            tmrLogin.Dispose()
+            tmrDialogos.Dispose()
+            Threading.Thread.CurrentThread.CurrentCulture = objCultura
+        End Try
+    End Sub
+
+    Private Shared Function AbrirControle(ByVal pPrincipal As frmPrincipal) As frmControleOuvidoria
+        pPrincipal.MenuAtendimentoComercialControleDeOuvidoria.PerformClick()
+        Return Application.OpenForms.OfType(Of frmControleOuvidoria).Single
+    End Function
+
+    Private Shared Function Valor(ByVal pSQL As String) As String
+        Return CStr(classPrincipal.GetValorCampoTabela(pSQL, "`ouvidoria`", "`id_ouvidoria_origem` = 7000", "", False, "`id` DESC"))
+    End Function
+
+    ''' <summary>
+    ''' A complaint of origin 7000 with its start movement, pending and not forwarded; returns its id.
+    ''' </summary>
+    Private Shared Function CriarReclamacao() As Long
+        classMySQL.Executar("INSERT INTO `ouvidoria` (`protocolo`, `protocolo_sub`, `id_ouvidoria_origem`, `id_consumidor`, `nome_consumidor`, `relato`, `status`, `status_sub`, `status_enc`, `data_prazo`) " &
+                            "VALUES (70000000000001, 1, 7000, 7000, 'Consumidor J', 'Relato J', 'Incluído', 'PE', 'ND', NOW() + INTERVAL 15 DAY)", False, False)
+        Dim lngId As Long = CLng(Valor("`id`"))
+        classMySQL.Executar("INSERT INTO `ouvidoria_controle` (`id_ouvidoria`, `id_ouvidoria_controle_tipos`, `descricao_ouvidoria_controle_tipos`, `motivo`) VALUES (" & lngId & ", 1, 'INÍCIO', 'INICIO DO PROCESSO DE OUVIDORIA')", False, False)
+        Return lngId
+    End Function
+
+    <Fact>
+    Public Sub RegistraEncaminhaNotificaERespondeAReclamacao()
+        Dim strAviso As String = ""
+        Dim strLinha As String = ""
+        Executar(Sub(oPrincipal)
+                     Dim oControle As frmControleOuvidoria = AbrirControle(oPrincipal)
+                     oControle.btNova.PerformClick()
+                     Dim oReclamacao As frmReclamacaoOuvidoria = Application.OpenForms.OfType(Of frmReclamacaoOuvidoria).Single
+                     oReclamacao.rbtSemProtocoloNivelUm.Checked = True
+                     oReclamacao.cmbClassificacaoComercial.SelectedIndex = oReclamacao.cmbClassificacaoComercial.FindString("7000 - ")
+                     oReclamacao.LocalizarConsumidor(7000)
+                     oReclamacao.cmbClassificacaoComercial.SelectedIndex = oReclamacao.cmbClassificacaoComercial.FindString("7000 - ")
+                     oReclamacao.rbtFeitoPorTelefone.Checked = True
+                     oReclamacao.txtFeitoPorTelefone.Text = "4899990000"
+                     oReclamacao.tsbSalvar.PerformClick()
+
+                     Dim oEncaminhamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento).Single
+                     Assert.True(oReclamacao.IsDisposed)
+                     Assert.Equal("ABRIR RECLAMAÇÃO NÍVEL UM.", oEncaminhamento.txtObservacao.Text)
+                     oEncaminhamento.cmbSetor.SelectedIndex = oEncaminhamento.cmbSetor.FindStringExact("Setor J")
+                     oEncaminhamento.cmbUsuario.SelectedIndex = 0
+                     oEncaminhamento.tsbSalvar.PerformClick()
+                     Assert.True(oEncaminhamento.IsDisposed)
+                     strLinha = oControle.dtgResultado.Rows(oControle.dtgResultado.RowCount - 1).Cells("Consumidor").Value & "|" & oControle.dtgResultado.Rows(oControle.dtgResultado.RowCount - 1).Cells("Enc.").Value
+
+                     ' The main window's timer shows the forwarded user the notification.
+                     oPrincipal.TimerNotificacaoOuvidoria.Interval = 50
+                     Dim oNotificacao As classNotificacaoOuvidoria = Nothing
+                     Dim dtmFim As Date = Now.AddSeconds(10)
+                     Do While oNotificacao Is Nothing AndAlso Now < dtmFim
+                         Application.DoEvents()
+                         oNotificacao = Application.OpenForms.OfType(Of classNotificacaoOuvidoria).FirstOrDefault
+                     Loop
+                     oPrincipal.TimerNotificacaoOuvidoria.Enabled = False
+                     strAviso = oNotificacao.Controls(0).Text
+                     oNotificacao.Close()
+
+                     ' The user answers the forwarding from the control screen.
+                     oControle.dtgResultado.CurrentCell = oControle.dtgResultado.Rows(oControle.dtgResultado.RowCount - 1).Cells(0)
+                     oControle.btEncaminhar.PerformClick()
+                     oEncaminhamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento).Single
+                     Assert.Equal("Setor J", oEncaminhamento.cmbSetor.Text)
+                     oEncaminhamento.txtResposta.Text = "Resposta J"
+                     oEncaminhamento.tsbSalvar.PerformClick()
+                 End Sub)
+        Assert.Equal("Consumidor J|PE", strLinha)
+        Assert.Contains("Para:Usuario Ouvidoria" & vbCrLf & "Setor:Setor J" & vbCrLf & "Protocolo:" & Valor("`protocolo`") & "/1", strAviso)
+        Assert.Equal("Incluído|PE|ND|0|7000|7000|Telefone|4899990000", Valor("CONCAT_WS('|', `status`, `status_sub`, `status_enc`, `protocolo_nivel_um`, `id_consumidor`, `id_classificacao_comercial`, `descricao_ouvidoria_forma`, `forma_telefone`)"))
+        Assert.Equal("1|Setor J|Usuario Ouvidoria|1|1", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `c`.`id_ouvidoria_controle_tipos`, `e`.`descricao_ouvidoria_setor`, `e`.`descricao_ouvidoria_usuario`, `e`.`quantidade_notificacao`, `e`.`data_termino` IS NOT NULL)",
+                                                                                       "`ouvidoria_encaminhamento` `e`, `ouvidoria_controle` `c`", "`c`.`id` = `e`.`id_ouvidoria_controle` AND `e`.`id_ouvidoria_controle_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
+        Assert.Equal("ANÁLISE|Resposta J", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `descricao_ouvidoria_controle_tipos`, `motivo`)", "`ouvidoria_controle`", "`id_ouvidoria_controle_tipos` = 6 AND `id_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
+        Assert.Equal({"O registro da Ouvidoria foi gravado com sucesso!", "O encaminhamento da Ouvidoria foi gravado com sucesso!", "O encaminhamento da Ouvidoria foi gravado com sucesso!"}, lstMensagens.ToArray)
+    End Sub
+
+End Class
