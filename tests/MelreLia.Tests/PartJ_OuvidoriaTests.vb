@@ -49,6 +49,7 @@ Public Class PartJ_OuvidoriaTests
     ''' </summary>
     Private Sub Executar(ByVal pPasso As Action(Of frmPrincipal))
         Dim objCultura As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim exErro As Exception = Nothing
         Dim tmrLogin As New Timer With {.Interval = 100}
         Dim tmrDialogos As New Timer With {.Interval = 100}
         AddHandler tmrLogin.Tick, Sub()
@@ -61,6 +62,8 @@ Public Class PartJ_OuvidoriaTests
                                       Dim oPrincipal As frmPrincipal = Application.OpenForms.OfType(Of frmPrincipal).Single
                                       Try
                                           pPasso(oPrincipal)
+                                      Catch ex As Exception
+                                          exErro = ex
                                       Finally
                                           ' Mono leaves the main window's owned screens open when it closes.
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
@@ -88,11 +91,21 @@ Public Class PartJ_OuvidoriaTests
             tmrDialogos.Dispose()
             Threading.Thread.CurrentThread.CurrentCulture = objCultura
         End Try
+        If exErro IsNot Nothing Then Throw exErro
     End Sub
 
-    Private Shared Function AbrirControle(ByVal pPrincipal As frmPrincipal) As frmControleOuvidoria
+    ''' <summary>
+    ''' Opens the control screen from the main menu; with pId, searches that complaint and clicks its row.
+    ''' </summary>
+    Private Shared Function AbrirControle(ByVal pPrincipal As frmPrincipal, Optional ByVal pId As Long = 0) As frmControleOuvidoria
         pPrincipal.MenuAtendimentoComercialControleDeOuvidoria.PerformClick()
-        Return Application.OpenForms.OfType(Of frmControleOuvidoria).Single
+        Dim oControle As frmControleOuvidoria = Application.OpenForms.OfType(Of frmControleOuvidoria).Single
+        If pId > 0 Then
+            oControle.txtCriterios.Text = CStr(pId)
+            oControle.btPesquisa.PerformClick()
+            oControle.dtgResultado.CurrentCell = oControle.dtgResultado.Rows(0).Cells(0)
+        End If
+        Return oControle
     End Function
 
     Private Shared Function Valor(ByVal pSQL As String) As String
@@ -129,6 +142,7 @@ Public Class PartJ_OuvidoriaTests
                      Dim oEncaminhamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento).Single
                      Assert.True(oReclamacao.IsDisposed)
                      Assert.Equal("ABRIR RECLAMAÇÃO NÍVEL UM.", oEncaminhamento.txtObservacao.Text)
+                     oEncaminhamento.tsbSalvar.PerformClick()
                      oEncaminhamento.cmbSetor.SelectedIndex = oEncaminhamento.cmbSetor.FindStringExact("Setor J")
                      oEncaminhamento.cmbUsuario.SelectedIndex = 0
                      oEncaminhamento.tsbSalvar.PerformClick()
@@ -161,7 +175,91 @@ Public Class PartJ_OuvidoriaTests
         Assert.Equal("1|Setor J|Usuario Ouvidoria|1|1", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `c`.`id_ouvidoria_controle_tipos`, `e`.`descricao_ouvidoria_setor`, `e`.`descricao_ouvidoria_usuario`, `e`.`quantidade_notificacao`, `e`.`data_termino` IS NOT NULL)",
                                                                                        "`ouvidoria_encaminhamento` `e`, `ouvidoria_controle` `c`", "`c`.`id` = `e`.`id_ouvidoria_controle` AND `e`.`id_ouvidoria_controle_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
         Assert.Equal("ANÁLISE|Resposta J", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `descricao_ouvidoria_controle_tipos`, `motivo`)", "`ouvidoria_controle`", "`id_ouvidoria_controle_tipos` = 6 AND `id_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
-        Assert.Equal({"O registro da Ouvidoria foi gravado com sucesso!", "O encaminhamento da Ouvidoria foi gravado com sucesso!", "O encaminhamento da Ouvidoria foi gravado com sucesso!"}, lstMensagens.ToArray)
+        Assert.Equal({"O registro da Ouvidoria foi gravado com sucesso!", "Informe o setor e o usuário do encaminhamento!", "O encaminhamento da Ouvidoria foi gravado com sucesso!", "O encaminhamento da Ouvidoria foi gravado com sucesso!"}, lstMensagens.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub ConcluiComACartaDoModelo()
+        Dim lngId As Long = CriarReclamacao()
+        Dim strTextos As String = ""
+        classMySQL.Executar("INSERT INTO `ouvidoria_encaminhamento` (`id_ouvidoria_controle`, `id_ouvidoria_controle_ouvidoria`, `descricao_ouvidoria_setor`, `descricao_ouvidoria_usuario`, `observacao`) " &
+                            "SELECT `id`, `id_ouvidoria`, 'Setor J', 'Usuario Ouvidoria', 'Obs J' FROM `ouvidoria_controle` WHERE `id_ouvidoria` = " & lngId, False, False)
+        classMySQL.Executar("INSERT INTO `ouvidoria_controle` (`id_ouvidoria`, `id_ouvidoria_controle_tipos`, `descricao_ouvidoria_controle_tipos`, `motivo`) VALUES (" & lngId & ", 6, 'ANÁLISE', 'Resposta J')", False, False)
+        Executar(Sub(oPrincipal)
+                     Dim oControle As frmControleOuvidoria = AbrirControle(oPrincipal, lngId)
+                     oControle.btConcluir.PerformClick()
+                     Dim oConclusao = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaConclusao).Single
+                     strTextos = oConclusao.txtEncaminhamento.Text & "|" & oConclusao.txtAnalise.Text
+                     oConclusao.cmbModelos.SelectedIndex = oConclusao.cmbModelos.FindStringExact("Carta J")
+                     oConclusao.btnInsereModelosCartas.PerformClick()
+                     oConclusao.rbtProcedente.Checked = True
+                     oConclusao.tsbConcluir.PerformClick()
+                     Assert.False(oConclusao.tsbConcluir.Enabled)
+                 End Sub)
+        Assert.Contains("Setor: Setor J. Usuário: Usuario Ouvidoria." & vbCrLf & "Observação: Obs J|", strTextos)
+        Assert.Contains("Tipo: ANÁLISE." & vbCrLf & "Texto: Resposta J", strTextos)
+        Assert.Matches("(?s)^Concluído\|EC\|EC\|1\|\{\\rtf.*Prezado consumidor J", Valor("CONCAT_WS('|', `status`, `status_sub`, `status_enc`, `procedente`, `conclusao`)"))
+        Assert.Contains("Prezado consumidor J", CStr(classPrincipal.GetValorCampoTabela("`conclusao`", "`ouvidoria_conclusao`", "`id_ouvidoria` = " & lngId, "", False, "")))
+        Assert.Equal("CONCLUSÃO|TÉRMINO DO PROCESSO DE OUVIDORIA", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `descricao_ouvidoria_controle_tipos`, `motivo`)", "`ouvidoria_controle`", "`id_ouvidoria_controle_tipos` = 2 AND `id_ouvidoria` = " & lngId, "", False, "")))
+        Assert.Equal({"O registro da Conclusão foi gravado com sucesso!"}, lstMensagens.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub CancelaEOControleListaPorSituacaoSoParaConsulta()
+        Dim lngId As Long = CriarReclamacao()
+        Dim strListas As String = ""
+        Dim strBotoes As String = ""
+        Executar(Sub(oPrincipal)
+                     Dim oControle As frmControleOuvidoria = AbrirControle(oPrincipal, lngId)
+                     oControle.btConcluir.PerformClick()
+                     Dim oCancelamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaConclusao).Single
+                     oCancelamento.tsbCancelar.PerformClick()
+                     oCancelamento.Close()
+                     For intSituacao As Integer = 0 To 3
+                         oControle.cmbSituacao.SelectedIndex = intSituacao
+                         strListas &= oControle.dtgResultado.RowCount & ";"
+                     Next
+                     oControle.btAbrir.PerformClick()
+                     Dim oReclamacao = Application.OpenForms.OfType(Of frmReclamacaoOuvidoria).Single
+                     oControle.btConcluir.PerformClick()
+                     Dim oConclusao = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaConclusao).Single
+                     strBotoes = oReclamacao.tsbSalvar.Enabled & "|" & oConclusao.tsbConcluir.Enabled & "|" & oConclusao.tsbCancelar.Enabled
+                 End Sub)
+        Assert.Equal("0;0;1;1;", strListas)
+        Assert.Equal("False|False|False", strBotoes)
+        Assert.Equal("Cancelado|CA|0", Valor("CONCAT_WS('|', `status`, `status_sub`, `procedente`)"))
+        Assert.Equal("CANCELAMENTO", CStr(classPrincipal.GetValorCampoTabela("`descricao_ouvidoria_controle_tipos`", "`ouvidoria_controle`", "`id_ouvidoria_controle_tipos` = 3 AND `id_ouvidoria` = " & lngId, "", False, "")))
+    End Sub
+
+    <Fact>
+    Public Sub ComProtocoloExigeAOrdemEPrazoAte15Dias()
+        Dim strDados As String = ""
+        classMySQL.Executar("INSERT INTO `os` (`sequencia_os`, `id`, `id_sub`, `id_consumidor`, `id_class_comercial`, `descr_class_comercial`, `historico`, `status`, `data`) " &
+                            "VALUES (7000, 7000000, 1, 7000, '7000', 'Reclamacao J', 'Historico J', 'Pendente', NOW())", False, False)
+        Try
+            Executar(Sub(oPrincipal)
+                         AbrirControle(oPrincipal).btNova.PerformClick()
+                         Dim oReclamacao As frmReclamacaoOuvidoria = Application.OpenForms.OfType(Of frmReclamacaoOuvidoria).Single
+                         oReclamacao.cmbOrigem.SelectedIndex = oReclamacao.cmbOrigem.FindStringExact("Origem J")
+                         oReclamacao.txtReclamacao.Text = "Relato J"
+                         oReclamacao.tsbSalvar.PerformClick()
+                         oReclamacao.LocalizarAtendimentoComercial(7000)
+                         strDados = oReclamacao.txtNomeConsumidor.Text & "|" & oReclamacao.txtOSIdClassComercial.Text & "|" & oReclamacao.txtOSReclamacao.Text
+                         oReclamacao.dtpPrazo.Value = Now.AddDays(16)
+                         oReclamacao.tsbSalvar.PerformClick()
+                         oReclamacao.dtpPrazo.Value = Now.AddDays(15)
+                         oReclamacao.tsbSalvar.PerformClick()
+                         Assert.Empty(Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento))
+                     End Sub)
+        Finally
+            classMySQL.Executar("DELETE FROM `os` WHERE `sequencia_os` = 7000", False, False)
+        End Try
+        Assert.Equal("Consumidor J|7000|Historico J", strDados)
+        Assert.Equal(3, lstMensagens.Count)
+        Assert.StartsWith("Informe os campos obrigatórios:", lstMensagens(0))
+        Assert.EndsWith("não pode ser superior a 15 dias!", lstMensagens(1))
+        Assert.Equal("1|Relato J|Origem J|7000", Valor("CONCAT_WS('|', `protocolo_nivel_um`, `relato`, `descricao_ouvidoria_origem`, `id_consumidor`)"))
+        Assert.Equal("7000|7000000|1", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `os_sequencia`, `os_protocolo`, `os_protocolo_sub`)", "`ouvidoria_os`", "`id_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
     End Sub
 
 End Class
