@@ -262,4 +262,27 @@ Public Class PartJ_OuvidoriaTests
         Assert.Equal("7000|7000000|1", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `os_sequencia`, `os_protocolo`, `os_protocolo_sub`)", "`ouvidoria_os`", "`id_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
     End Sub
 
+    <Fact>
+    Public Sub CadastraEAlteraModeloDeCarta()
+        Dim strLista As String = ""
+        Executar(Sub(oPrincipal)
+                     oPrincipal.ModelosCartasToolStripMenuItem.PerformClick()
+                     Dim oCadastro = Application.OpenForms.OfType(Of Cadastro.UI.frmCadastroModeloCarta).Single
+                     oCadastro.tsbSalvar.PerformClick()
+                     oCadastro.txtDescricao.Text = "Carta J nova"
+                     oCadastro.cmbTipo.SelectedIndex = oCadastro.cmbTipo.FindStringExact("Ouvidoria")
+                     oCadastro.richtbModelo.Text = "Texto J"
+                     oCadastro.tsbSalvar.PerformClick()
+                     Dim intLinha As Integer = oCadastro.dtgModelos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Descrição").Value = "Carta J nova").Index
+                     GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oCadastro.dtgModelos, {New DataGridViewCellEventArgs(0, intLinha)})
+                     strLista = oCadastro.txtDescricao.Text & "|" & oCadastro.cmbTipo.Text & "|" & oCadastro.richtbModelo.Text.Trim & "|" & oCadastro.tsbExcluir.Enabled
+                     oCadastro.txtDescricao.Text = "Carta J alterada"
+                     oCadastro.tsbSalvar.PerformClick()
+                 End Sub)
+        Assert.Equal("Carta J nova|Ouvidoria|Texto J|True", strLista)
+        Assert.StartsWith("Informe os campos obrigatórios:", lstMensagens(0))
+        Assert.Equal("Ouvidoria|1", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `descricao_modelos_cartas_tipos`, `modelo_rtf` LIKE '%Texto J%')", "`modelos_cartas`", "`descricao` = 'Carta J alterada'", "", False, "")))
+        Assert.Equal(0, CInt(classPrincipal.GetValorCampoTabela("COUNT(*)", "`modelos_cartas`", "`descricao` = 'Carta J nova'", 0, False, "")))
+    End Sub
+
 End Class
