@@ -171,7 +171,9 @@ Partial Public Class frmReclamacaoOuvidoria
                     LocalizarConsumidor(Convert.ToUInt64(.SelectedRows(0).Cells(0).Value))
                 End If
             End If
-            iFormulario.Close()
+            ' Closed once the grid has finished its double-click: the grid still uses its handle
+            ' after raising the event, and closing disposes it.
+            iFormulario.BeginInvoke(New MethodInvoker(AddressOf iFormulario.Close))
         End With
     End Sub
 

@@ -27,10 +27,15 @@ Public Class frmReclamacaoOuvidoriaEncaminhamento
     End Sub
 
     Private Sub frmReclamacaoOuvidoriaEncaminhamento_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The complaint screen opens this one and closes itself at once, which closes its owned
+        ' forms too: the same forwarding opens again under the complaint screen's owner.
+        If TypeOf Owner Is frmReclamacaoOuvidoria Then
+            Dim frmEncaminhamento As New frmReclamacaoOuvidoriaEncaminhamento(ilngIdOuvidoria, istrStatusSub, istrStatusEnc, iintNivel, txtObservacao.Text)
+            frmEncaminhamento.Show(Owner.Owner)
+            Close()
+            Exit Sub
+        End If
         Icon = Owner.Icon
-        ' The complaint screen opens this one and closes itself at once, which would close its
-        ' owned forms too; this screen goes to the complaint screen's owner instead.
-        If TypeOf Owner Is frmReclamacaoOuvidoria Then Owner = Owner.Owner
 
         txtProtocolo.Text = GetValorCampoTabela("CONCAT(`protocolo`, '/', `protocolo_sub`)", "`ouvidoria`", "`id` = " & ilngIdOuvidoria, "", True, "")
         ' Only a pending complaint is forwarded or answered.

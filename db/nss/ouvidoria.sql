@@ -6,7 +6,7 @@ CREATE TABLE IF NOT EXISTS `ouvidoria` (
   `protocolo_nivel_um` BIGINT NULL DEFAULT 0,
   `id_consumidor` BIGINT NULL DEFAULT 0,
   `nome_consumidor` VARCHAR(150) NULL,
-  `id_classificacao_comercial` BIGINT NULL DEFAULT 0,
+  `id_classificacao_comercial` VARCHAR(20) NULL,
   `descricao_classificacao_comercial` VARCHAR(150) NULL,
   `id_ouvidoria_origem` BIGINT NULL DEFAULT 0,
   `descricao_ouvidoria_origem` VARCHAR(150) NULL,

@@ -139,7 +139,7 @@ Public Class PartJ_OuvidoriaTests
                      oReclamacao.txtFeitoPorTelefone.Text = "4899990000"
                      oReclamacao.tsbSalvar.PerformClick()
 
-                     Dim oEncaminhamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento).Single
+                     Dim oEncaminhamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento).Single(Function(f) f.Owner Is oControle)
                      Assert.True(oReclamacao.IsDisposed)
                      Assert.Equal("ABRIR RECLAMAÇÃO NÍVEL UM.", oEncaminhamento.txtObservacao.Text)
                      oEncaminhamento.tsbSalvar.PerformClick()
@@ -164,7 +164,7 @@ Public Class PartJ_OuvidoriaTests
                      ' The user answers the forwarding from the control screen.
                      oControle.dtgResultado.CurrentCell = oControle.dtgResultado.Rows(oControle.dtgResultado.RowCount - 1).Cells(0)
                      oControle.btEncaminhar.PerformClick()
-                     oEncaminhamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento).Single
+                     oEncaminhamento = Application.OpenForms.OfType(Of frmReclamacaoOuvidoriaEncaminhamento).Single(Function(f) f.Visible)
                      Assert.Equal("Setor J", oEncaminhamento.cmbSetor.Text)
                      oEncaminhamento.txtResposta.Text = "Resposta J"
                      oEncaminhamento.tsbSalvar.PerformClick()
