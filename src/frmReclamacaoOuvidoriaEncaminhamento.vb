@@ -32,7 +32,7 @@ Public Class frmReclamacaoOuvidoriaEncaminhamento
         If TypeOf Owner Is frmReclamacaoOuvidoria Then
             Dim frmEncaminhamento As New frmReclamacaoOuvidoriaEncaminhamento(ilngIdOuvidoria, istrStatusSub, istrStatusEnc, iintNivel, txtObservacao.Text)
             frmEncaminhamento.Show(Owner.Owner)
-            Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close))
             Exit Sub
         End If
         Icon = Owner.Icon

@@ -95,13 +95,13 @@ Public Class PartJ_OuvidoriaTests
     End Sub
 
     ''' <summary>
-    ''' Opens the control screen from the main menu; with pId, searches that complaint and clicks its row.
+    ''' Opens the control screen from the main menu; with pId, searches that complaint (by its protocol) and clicks its row.
     ''' </summary>
     Private Shared Function AbrirControle(ByVal pPrincipal As frmPrincipal, Optional ByVal pId As Long = 0) As frmControleOuvidoria
         pPrincipal.MenuAtendimentoComercialControleDeOuvidoria.PerformClick()
         Dim oControle As frmControleOuvidoria = Application.OpenForms.OfType(Of frmControleOuvidoria).Single
         If pId > 0 Then
-            oControle.txtCriterios.Text = CStr(pId)
+            oControle.txtCriterios.Text = Valor("`protocolo`")
             oControle.btPesquisa.PerformClick()
             oControle.dtgResultado.CurrentCell = oControle.dtgResultado.Rows(0).Cells(0)
         End If
