@@ -77,6 +77,13 @@ Partial Public Class frmAtendimentoComercial
 #Region " Pesquisa "
 
     ''' <summary>
+    ''' Refaz a pesquisa que está na tela; as telas de ouvidoria abertas daqui a chamam (CallByName) ao fechar.
+    ''' </summary>
+    Public Sub Pesquisar()
+        If txtCriterios.Text.Trim <> "" Then btPesquisar.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' Lista em dtgResultado as linhas de p3Tabela em que cada palavra de pCriterios está em alguma
     ''' das colunas p8ColunasFiltro (ou só em pColunaFiltro). Com pExato, a coluna tem de ser igual ao
     ''' critério inteiro. Retorna o número de linhas.
@@ -444,7 +451,7 @@ Partial Public Class frmAtendimentoComercial
         If intSub = 0 Then Exit Sub
         ' As classificações marcadas para a ouvidoria abrem a reclamação de ouvidoria sobre a OS aberta.
         If Valor("SELECT `ouvidoria` FROM `classificacao_comercial` WHERE `id` = ?", strCodigo) = "S" Then
-            Dim frmOuvidoria As New frmReclamacaoOuvidoria(0, True, "", "")
+            Dim frmOuvidoria As New frmReclamacaoOuvidoria(0, True, "PE", "ND")
             frmOuvidoria.Show(Me)
             frmOuvidoria.LocalizarConsumidor(idConsumidor)
             frmOuvidoria.LocalizarAtendimentoComercial(Val(Valor("SELECT `sequencia_os` FROM `os` WHERE `id` = ? AND `id_sub` = ?", protocolo, intSub)))

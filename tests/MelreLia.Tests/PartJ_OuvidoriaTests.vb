@@ -37,7 +37,8 @@ Public Class PartJ_OuvidoriaTests
         Next
         For Each strSQL As String In {"`ouvidoria` WHERE `id_ouvidoria_origem` = 7000", "`usuarios` WHERE `id` = 7000", "`configuracoes` WHERE `nome` = 'sistema.opcao.ouvidoria'",
                                       "`ouvidoria_origem` WHERE `id` = 7000", "`classificacao_comercial` WHERE `id` = 7000", "`consumidor` WHERE `id` = 7000",
-                                      "`ouvidoria_setor` WHERE `id` = 7000", "`ouvidoria_usuario_setor` WHERE `id` = 7000", "`modelos_cartas` WHERE `id` = 7000 OR `descricao` LIKE 'Carta J%'"}
+                                      "`ouvidoria_setor` WHERE `id` = 7000", "`os_historico` WHERE `id_consumidor` = 7000", "`os` WHERE `id_consumidor` = 7000",
+                                      "`atendimento_comercial` WHERE `id_consumidor` = 7000", "`uc` WHERE `id` = 7000", "`classificacao_comercial` WHERE `id` = '20.16' AND `descricao` = 'Reclamacao J ouvidoria'", "`ouvidoria_usuario_setor` WHERE `id` = 7000", "`modelos_cartas` WHERE `id` = 7000 OR `descricao` LIKE 'Carta J%'"}
             classMySQL.Executar("DELETE FROM " & strSQL, False, False)
         Next
     End Sub
@@ -283,6 +284,32 @@ Public Class PartJ_OuvidoriaTests
         Assert.StartsWith("Informe os campos obrigatórios:", lstMensagens(0))
         Assert.Equal("Ouvidoria|1", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `descricao_modelos_cartas_tipos`, `modelo_rtf` LIKE '%Texto J%')", "`modelos_cartas`", "`descricao` = 'Carta J alterada'", "", False, "")))
         Assert.Equal(0, CInt(classPrincipal.GetValorCampoTabela("COUNT(*)", "`modelos_cartas`", "`descricao` = 'Carta J nova'", 0, False, "")))
+    End Sub
+
+    <Fact>
+    Public Sub AtendimentoComercialAbreAReclamacaoSobreAOrdemAberta()
+        Dim strDados As String = ""
+        classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`, `ouvidoria`) VALUES ('20.16', 'Reclamacao J ouvidoria', 'S')", False, False)
+        classMySQL.Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `regiao`, `situacao`) VALUES (7000, 7000, 'Consumidor J', '00101007000', 'U', 'L')", False, False)
+        Executar(Sub(oPrincipal)
+                     oPrincipal.MenuAtendimentoComercialAtendimento.PerformClick()
+                     Dim oAtendimento As frmAtendimentoComercial = Application.OpenForms.OfType(Of frmAtendimentoComercial).Single
+                     oAtendimento.Pesquisar(7000, "`id_uc`", True)
+                     oAtendimento.SelecionarResultado()
+                     oAtendimento.btIniciarAtendimento.PerformClick()
+                     oAtendimento.mnuReclamacao2016.PerformClick()
+                     Dim oReclamacao As frmReclamacaoOuvidoria = Application.OpenForms.OfType(Of frmReclamacaoOuvidoria).Single
+                     strDados = oReclamacao.txtNomeConsumidor.Text & "|" & oReclamacao.txtOSIdClassComercial.Text & "|" & oReclamacao.tsbSalvar.Enabled
+                     oReclamacao.cmbOrigem.SelectedIndex = oReclamacao.cmbOrigem.FindStringExact("Origem J")
+                     oReclamacao.txtReclamacao.Text = "Relato J"
+                     oReclamacao.tsbSalvar.PerformClick()
+                     Assert.True(oReclamacao.IsDisposed)
+                     oAtendimento.btFinalizarAtendimento.PerformClick()
+                 End Sub)
+        Assert.Equal("Consumidor J|20.16|True", strDados)
+        Assert.Equal({"O registro da Ouvidoria foi gravado com sucesso!"}, lstMensagens.ToArray)
+        Assert.Equal("1|20.16|Relato J", Valor("CONCAT_WS('|', `protocolo_nivel_um`, `id_classificacao_comercial`, `relato`)"))
+        Assert.Equal("20.16", CStr(classPrincipal.GetValorCampoTabela("`os`.`id_class_comercial`", "`ouvidoria_os`, `os`", "`os`.`sequencia_os` = `ouvidoria_os`.`os_sequencia` AND `ouvidoria_os`.`id_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
     End Sub
 
 End Class
