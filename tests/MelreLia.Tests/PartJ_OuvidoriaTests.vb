@@ -66,9 +66,11 @@ Public Class PartJ_OuvidoriaTests
                                       Catch ex As Exception
                                           exErro = ex
                                       Finally
-                                          ' Mono leaves the main window's owned screens open when it closes.
+                                          ' Mono leaves the main window's owned screens open when it closes; a screen
+                                          ' that refuses to close (an open attendance) is disposed.
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
                                               f.Close()
+                                              f.Dispose()
                                           Next
                                       End Try
                                   End Sub
