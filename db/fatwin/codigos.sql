@@ -4,5 +4,6 @@ CREATE TABLE IF NOT EXISTS `codigos` (
   `num` VARCHAR(20) NOT NULL,
   `descri` VARCHAR(150) NULL,
   `valor` VARCHAR(20) NULL,
+  `datanova` DATE NULL,
   PRIMARY KEY (`num`)
 );
