@@ -6,7 +6,7 @@ CREATE TABLE IF NOT EXISTS `ouvidoria` (
   `protocolo_nivel_um` BIGINT NULL DEFAULT 0,
   `id_consumidor` BIGINT NULL DEFAULT 0,
   `nome_consumidor` VARCHAR(150) NULL,
-  `id_classificacao_comercial` BIGINT NULL DEFAULT 0,
+  `id_classificacao_comercial` VARCHAR(20) NULL,
   `descricao_classificacao_comercial` VARCHAR(150) NULL,
   `id_ouvidoria_origem` BIGINT NULL DEFAULT 0,
   `descricao_ouvidoria_origem` VARCHAR(150) NULL,
@@ -32,5 +32,7 @@ CREATE TABLE IF NOT EXISTS `ouvidoria` (
   `nome_usuario` VARCHAR(150) NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `id_ouvidora_forma` BIGINT NULL DEFAULT 0,
+  `forma_email_assunto` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );
