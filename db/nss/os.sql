@@ -32,5 +32,8 @@ CREATE TABLE IF NOT EXISTS `os` (
   `data_agendamento` DATETIME NULL,
   `nome` VARCHAR(150) NULL,
   `valor` DECIMAL(14,2) NULL DEFAULT 0,
+  `id_tipo_conclusao_os` INT NOT NULL DEFAULT 0,
+  `data_prevista_religamento` DATETIME NULL,
+  `ds_tipo_conclusao_os` VARCHAR(150) NULL,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );
