@@ -28,8 +28,8 @@ Public Class PartL_IndicadoresTests
         Try
             If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 1 WHERE `id` IN (" & strAbertas & ")")
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `id_antigo`, `zona`, `livro`, `conta`, `nome`) VALUES (10001, 10001, '100', '01', '010001', 'UC 10001')")
-            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `numnf`, `anomes_fat`, `flgmedfat`, `itensserv`) " &
-                                "VALUES (10001, 10001, '100', '01', '010001', 'B', '01B1', 10001, '209911', 'N', '01B1011201?0.5$;0302010090?100$;')")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `numnf`, `anomes_fat`, `flgmedfat`, `itensserv`) " &
+                                "VALUES (10001, 10001, 10001, '100', '01', '010001', 'B', '01B1', 10001, '209911', 'N', '01B1011201?0.5$;0302010090?100$;')")
             tmrCompetencia.Start()
             PartO_CadastroTests.bolConfirmar = True
             PartO_CadastroTests.ComDialogos(Sub()
@@ -180,8 +180,8 @@ Public Class PartL_IndicadoresTests
         Dim strArquivo As String = IO.Path.Combine(strPasta, "ATENDIMENTOS_" & classPrincipal.GetConfig("aneel.codigo_distribuidora", "0000", "", "") & "_209911.csv")
         Try
             If IO.Directory.Exists(strPasta) Then IO.Directory.Delete(strPasta, True)
-            classMySQL.Executar("INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`, `nome_consumidor`, `id_uc`, `data_hora`) VALUES " &
-                                "(10021, 1, '10.01', 'I', 'Teste 10021', 10021, '2099-11-05 09:30:00'), (10022, 1, '10.01', 'F', 'Teste 10022', 10022, '2099-11-05 10:00:00'), (10023, 1, '10.01', 'I', 'Teste 10023', 10023, '2099-12-01 00:00:00')")
+            classMySQL.Executar("INSERT INTO `atendimento_comercial` (`id`, `protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`, `nome_consumidor`, `id_uc`, `data_hora`) VALUES " &
+                                "(10021, 10021, 1, '10.01', 'I', 'Teste 10021', 10021, '2099-11-05 09:30:00'), (10022, 10022, 1, '10.01', 'F', 'Teste 10022', 10022, '2099-11-05 10:00:00'), (10023, 10023, 1, '10.01', 'I', 'Teste 10023', 10023, '2099-12-01 00:00:00')")
             PartO_CadastroTests.ComDialogos(Sub()
                                                 Dim oExporta = PartO_CadastroTests.Abrir(Of frmAneelGerarAtendimentos)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresAneelExportaAntendimentos)
                                                 oExporta.dtpMesAno.Value = New Date(2099, 11, 1)
