@@ -31,6 +31,7 @@ Partial Public Class frmTransfLigacao
         CarregaComboConjunto()
         CarregaComboTensao()
         CarregaBanco(cmbBanco, "C")
+        classPrincipal.CarregaTabelaComboBox(cbAgrupamentos, "agrupamento", "id", "descricao", "", "id", "", "", False)
 
         ' pIdUC and IdUC hold the same value here.
         LocalizarUC(pIdUC)

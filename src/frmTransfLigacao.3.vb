@@ -446,7 +446,7 @@ Partial Public Class frmTransfLigacao
         Dim rst As New ADODB.Recordset
 
         cmbConjunto.Items.Clear()
-        If classMySQL.Consultar("SELECT `codigo` FROM `conjunto` ORDER BY `codigo`", rst, True, True) Then
+        If classMySQL.Consultar("SELECT `codigo` FROM `" & classPrincipal.strBD_FatWin & "`.`conjunto` ORDER BY `codigo`", rst, True, True) Then
             Do While Not rst.EOF
                 cmbConjunto.Items.Add(rst.Fields("codigo").Value.ToString)
                 rst.MoveNext()
@@ -533,9 +533,9 @@ Partial Public Class frmTransfLigacao
         GravarHistoricoOs("Titular anterior: " & txtCodConsAtual.Text & " - " & txtNomeConsAtual.Text & "  " & txtMotivo.Text, txtCodUC.Text, txtCodConsNovo.Text, 0, protocolo, subProtocolo, "0")
         SalvarAuditoria("uc", txtCodUC.Text, "O", protocolo, subProtocolo, codigoClassificacaoComercial, "")
 
-        classMySQL.ExecutarParametros("UPDATE `uc` SET `id_consumidor` = ?, `nome` = ?, `cpf_cnpj` = ?, `rg` = ?, `telefone` = ?, `fax` = ?, `celular` = ?, `dia_vencimento` = ?, `id_banco` = ?, " &
+        classMySQL.ExecutarParametros("UPDATE `uc` SET `id_consumidor` = ?, `nome` = ?, `cpf_cnpj` = ?, `rg` = ?, `telefone` = ?, `fax` = ?, `celular` = ?, `dia_vencimento` = ?, `id_banco` = ?, `id_classe` = ?, `id_agrupamento` = ?, `id_uc_agrupamento` = ?, " &
                                       "`id_endereco_entrega` = ?, `endereco_entrega` = ?, `numero_entrega` = ?, `complemento_entrega` = ?, `bairro_entrega` = ?, `distrito_entrega` = ?, `cidade_entrega` = ?, `uf_entrega` = ?, `cep_entrega` = ? WHERE `id` = ?",
-                                      txtCodConsNovo.Text, txtNomeConsNovo.Text, txtCPFConsNovo.Text, txtRgConsNovo.Text, txtTelefone.Text, txtFax.Text, txtCelular.Text, cmbDiaVencimento.Text, Val(Strings.Left(cmbBanco.Text, 5)),
+                                      txtCodConsNovo.Text, txtNomeConsNovo.Text, txtCPFConsNovo.Text, txtRgConsNovo.Text, txtTelefone.Text, txtFax.Text, txtCelular.Text, cmbDiaVencimento.Text, Val(Strings.Left(cmbBanco.Text, 5)), Val(Strings.Left(cmbClasse.Text, 4)), classPrincipal.GetValorComboBoxDDS(cbAgrupamentos, 0), Val(txtCodigoUcAgrupa.Text),
                                       Val(txtCodigoEnderecoEntrega.Text), txtEnderecoEntrega.Text, txtNumeroEntrega.Text, txtComplementoEntrega.Text, txtBairroEntrega.Text, txtDistritoEntrega.Text, txtMunicipioEntrega.Text, txtUFentrega.Text, txtCepEntrega.Text, txtCodUC.Text)
         classMySQL.ExecutarParametros("INSERT INTO `uc_transf` (`protocolo`, `id_uc`, `nome`, `id_consumidor`, `tipo_reg`) VALUES (?, ?, ?, ?, 'D')",
                                       protocolo, txtCodUC.Text, txtNomeConsNovo.Text, txtCodConsNovo.Text)
@@ -544,6 +544,122 @@ Partial Public Class frmTransfLigacao
         ConcluirOS(protocolo, "Concluída", "Aprovada", subProtocolo)
         txtProtocolo.Text = protocolo
         MsgBox("Transferência de titularidade salva!", vbInformation)
+        Relatorio.UI.modImpressao.ImprimirAutorizacaoTransferencia(txtCodUC.Text, protocolo, Me)
+        Relatorio.UI.modImpressao.ImprimirTranseferenciaTitularidade(protocolo, Me)
+    End Sub
+
+    ''' <summary>
+    ''' Public because the load-survey form calls it back by name once the survey is saved.
+    ''' </summary>
+    Public Sub AtualizaCarga()
+        Dim RS As ADODB.Recordset
+        Dim item As ListViewItem
+        Dim dblTotal As Double = 0
+
+        lvCarga.Items.Clear()
+        RS = classMySQL.ExecutarParametros("SELECT `carga_det`.* FROM `carga` INNER JOIN `carga_det` ON `carga_det`.`id` = `carga`.`id` WHERE `carga`.`id_uc` = ? ORDER BY `carga_det`.`descricao`", Val(txtCodUC.Text))
+        Do While Not RS.EOF
+            item = lvCarga.Items.Add(Format(RS.Fields("id_equipamento").Value, "00000"))
+            item.SubItems.Add(RS.Fields("descricao").Value.ToString)
+            item.SubItems.Add(RS.Fields("quantidade").Value.ToString)
+            item.SubItems.Add(Format(RS.Fields("potencia_unitario").Value, "#,##0.00"))
+            item.SubItems.Add(Format(RS.Fields("potencia_total").Value, "#,##0.00"))
+            dblTotal += RS.Fields("potencia_total").Value
+            RS.MoveNext()
+        Loop
+        txtTotalCarga.Text = Format(dblTotal, "#,##0.00")
+    End Sub
+
+    ''' <summary>Search callback: the unit whose invoices this unit's are grouped with.</summary>
+    Public Sub LocalizarUcAgrupa(ByVal pIdUc As Integer)
+        txtCodigoUcAgrupa.Text = pIdUc
+        txtNomeUcAgrupa.Text = classPrincipal.GetValorCampoTabela("nome", "uc", "`id` = " & pIdUc, "", True, "").ToString
+    End Sub
+
+    Private Sub frmTransfLigacao_Load(sender As Object, e As EventArgs) Handles Me.Load
+        AtualizaCarga()
+    End Sub
+
+    ''' <summary>
+    ''' The constructor opened the attendance with an "I" entry; leaving without saving closes it
+    ''' with the "F" entry that Salvar otherwise writes.
+    ''' </summary>
+    Private Sub frmTransfLigacao_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If txtProtocolo.Text = "" Then
+            InserirRegistro(protocolo, codigoClassificacaoComercial, "F", 0, 0, "", 0, "", 0, "", "")
+        End If
+        If Owner IsNot Nothing Then Owner.BringToFront()
+        Me.Dispose()
+    End Sub
+
+    Private Sub frmTransfLigacao_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.Control And e.KeyCode = Keys.S Then
+            e.SuppressKeyPress = True
+            btSalvar.PerformClick()
+        ElseIf e.KeyCode = Keys.Escape Then
+            e.SuppressKeyPress = True
+            btCancelar.PerformClick()
+        End If
+    End Sub
+
+    Private Sub btCancelar_Click(sender As Object, e As EventArgs) Handles btCancelar.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btCadastroCarga_Click(sender As Object, e As EventArgs) Handles btCadastroCarga.Click
+        If Not IsNumeric(txtCodUC.Text) Then
+            MsgBox("Informe a unidade consumidora!", vbExclamation)
+            Exit Sub
+        End If
+        ' The survey calls AtualizaCarga back by name when it closes.
+        Dim frm As New frmLevantamentoCarga(CDbl(txtCodUC.Text), "U", Me, "AtualizaCarga")
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btNovoConsumidor_Click(sender As Object, e As EventArgs) Handles btNovoConsumidor.Click
+        Dim frm As New Cadastro.UI.frmCadastroConsumidor(0, 0, "", "")
+        frm.ShowDialog(Me)
+    End Sub
+
+    Private Sub btPesquisarFatura_Click(sender As Object, e As EventArgs) Handles btPesquisarFatura.Click
+        If txtCodConsAtual.Text = "" Then
+            MsgBox("Informe a unidade consumidora!", vbExclamation)
+            Exit Sub
+        End If
+        LocalizarUCsComDivida()
+    End Sub
+
+    Private Sub btPesquisarUcAgrupa_Click(sender As Object, e As EventArgs) Handles btPesquisarUcAgrupa.Click
+        Cadastro.UI.modPesquisaSimples.PesquisarUnidadeConsumidora(Me, "LocalizarUcAgrupa", "")
+    End Sub
+
+    Private Sub btLimparUcAgrupa_Click(sender As Object, e As EventArgs) Handles btLimparUcAgrupa.Click
+        txtCodigoUcAgrupa.Clear()
+        txtNomeUcAgrupa.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' The classes are the billing database's tariff classes; for group B the chosen one is also
+    ''' the unit's tariff class, shown as LocalizarUC shows the stored one.
+    ''' </summary>
+    Private Sub cmbClasse_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbClasse.SelectedIndexChanged
+        If cmbClasse.SelectedIndex > -1 And cmbGrupo.Text = "Grupo B" Then
+            txtClasseTarifaria.Text = Format(Val(Strings.Left(cmbClasse.Text, 4)), "00000") & " / " & Mid(cmbClasse.Text, 8)
+        End If
+    End Sub
+
+    Private Sub txtTelefone_GotFocus(sender As Object, e As EventArgs) Handles txtTelefone.GotFocus, txtCelular.GotFocus, txtFax.GotFocus
+        ' Digits only while editing; LostFocus formats the number again.
+        sender.Text = classPrincipal.GetNumericFromString(sender.Text)
+        sender.SelectAll()
+    End Sub
+
+    Private Sub txtTelefone_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtTelefone.KeyPress, txtCelular.KeyPress, txtFax.KeyPress
+        classPrincipal.SomenteInteger(e.KeyChar, sender, False)
+    End Sub
+
+    Private Sub txtTelefone_LostFocus(sender As Object, e As EventArgs) Handles txtTelefone.LostFocus, txtCelular.LostFocus, txtFax.LostFocus
+        sender.Text = classPrincipal.FormatTelefone(sender.Text, "48")
     End Sub
 
 End Class

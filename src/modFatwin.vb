@@ -1150,7 +1150,7 @@ Module modFatwin
         Dim rst As New ADODB.Recordset
 
         cmb.Items.Clear()
-        If classMySQL.Consultar("SELECT `id`, `descricao` FROM `classe` ORDER BY `id`", rst, True, True) Then
+        If classMySQL.Consultar("SELECT `id`, `descricao` FROM `" & classPrincipal.strBD_FatWin & "`.`classe` ORDER BY `id`", rst, True, True) Then
             Do While Not rst.EOF
                 cmb.Items.Add(Format(rst.Fields("id").Value, "0000") & " - " & rst.Fields("descricao").Value.ToString)
                 rst.MoveNext()

@@ -15,5 +15,9 @@ CREATE TABLE IF NOT EXISTS `medidor` (
   `situacao` VARCHAR(150) NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `fase_ligacao` VARCHAR(150) NULL,
+  `numero_digitos` BIGINT NULL,
+  `const_kwh` DECIMAL(14,4) NULL DEFAULT 1,
+  `ultima_leitura_kwh` BIGINT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

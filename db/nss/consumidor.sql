@@ -30,5 +30,8 @@ CREATE TABLE IF NOT EXISTS `consumidor` (
   `data_cadastro` DATETIME NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `emissor_rg` VARCHAR(150) NULL,
+  `nacionalidade` VARCHAR(150) NULL,
+  `estado_civil` VARCHAR(150) NULL,
   PRIMARY KEY (`id`)
 );

@@ -27,5 +27,6 @@ CREATE TABLE IF NOT EXISTS `os` (
   `data_reprovacao` DATETIME NULL,
   `id_usuario` INT NOT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `data_agendamento` DATETIME NULL,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );
