@@ -38,6 +38,10 @@ Public Class PartE_LigacaoTests
                                              If TypeOf f Is frmSelecionarRegional Then CType(f, frmSelecionarRegional).btConfirmar.PerformClick()
                                              If TypeOf f Is frmSelecionaPostoAtendimento Then CType(f, frmSelecionaPostoAtendimento).btConfirmar.PerformClick()
                                              If f.GetType.Name = "MessageBoxForm" Then Responder(f)
+                                             If TypeOf f Is Cadastro.UI.frmCadastroLocalVotacao AndAlso f.Modal AndAlso CType(f, Cadastro.UI.frmCadastroLocalVotacao).txtLocal.Text = "" Then
+                                                 CType(f, Cadastro.UI.frmCadastroLocalVotacao).txtLocal.Text = "ESCOLA PARTE E"
+                                                 CType(f, Cadastro.UI.frmCadastroLocalVotacao).btSalvar.PerformClick()
+                                             End If
                                          Next
                                      End Sub
         tmrLogin.Start()
@@ -74,13 +78,40 @@ Public Class PartE_LigacaoTests
         Next
     End Sub
 
+    ''' <summary>The rows of the tests (ids and protocols 2001-2009), made again at each test start.</summary>
+    Private Shared Sub Limpar()
+        Sql("DELETE FROM `consumidor` WHERE `id` BETWEEN 2001 AND 2009 OR `nome` = 'PARTE RECLAMANTE'",
+            "DELETE FROM `reclamante` WHERE `id` BETWEEN 2001 AND 2009", "DELETE FROM `uc` WHERE `id` BETWEEN 2001 AND 2009",
+            "DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 2001 AND 2009", "DELETE FROM `uc_nova_ligacao` WHERE `protocolo` BETWEEN 2001 AND 2009",
+            "DELETE FROM `uc_transf` WHERE `protocolo` BETWEEN 2001 AND 2009", "DELETE FROM `os` WHERE `id` BETWEEN 2001 AND 2009",
+            "DELETE FROM `os_historico` WHERE `id_atendimento` BETWEEN 2001 AND 2009", "DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 2001 AND 2009",
+            "DELETE FROM `carga_det` WHERE `id` IN (SELECT `id` FROM `carga` WHERE `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009 OR `id` BETWEEN 2001 AND 2009)",
+            "DELETE FROM `carga` WHERE `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009 OR `id` BETWEEN 2001 AND 2009",
+            "DELETE FROM `carga_equipamento` WHERE `id` >= 2001", "DELETE FROM `eleicao_local` WHERE `id_consumidor` BETWEEN 2001 AND 2009",
+            "DELETE FROM `logra_rua` WHERE `id` = 2001", "DELETE FROM `cnae` WHERE `id` = 2001", "DELETE FROM `dia_vencimento` WHERE `id` = 2001",
+            "DELETE FROM `carga_motivo` WHERE `id` = 2001", "DELETE FROM `medidor_motivo` WHERE `id` = 2001",
+            "DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`classe` WHERE `id` IN (2001, 2002)", "DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `id` BETWEEN 2001 AND 2009")
+    End Sub
+
+    ''' <summary>Unit 2002 of consumer 2002 (holder), consumer 2003, class 2001, due day 10 and a load survey of 200 W.</summary>
+    Private Shared Sub CriarUnidade()
+        Limpar()
+        Sql("INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `email`, `consreg_fatwin`) VALUES (2002, 'PARTE TITULAR ANTIGO', '222', 'antigo@parte.e', '2002'), (2003, 'PARTE TITULAR NOVO', '333', '', '0')",
+            "INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `endereco`, `situacao`, `grupo`, `id_classe`, `dia_vencimento`, `unid_id_fatwin`, `id_medidor`, `tipo_fase`, `tipo_ligacao`, `regiao`) VALUES (2002, 2002, 'PARTE TITULAR ANTIGO', 'RUA PARTE E', 'L', 'B', 2001, 0, 2002, NULL, 'Monofásico', 'Aérea', 'Urbana')",
+            "INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`classe` (`id`, `codigo`, `descricao`) VALUES (2001, '2001', 'RESIDENCIAL PARTE E'), (2002, '2002', 'COMERCIAL PARTE E')",
+            "INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (2001, 10)",
+            "INSERT INTO `carga_equipamento` (`id`, `descricao`, `potencia`, `empresa`) VALUES (2001, 'PARTE E CHUVEIRO', 100, 1)",
+            "INSERT INTO `carga` (`id`, `id_uc`, `data`, `responsavel`) VALUES (2002, 2002, NOW(), 'PARTE E')",
+            "INSERT INTO `carga_det` (`id`, `id_equipamento`, `descricao`, `quantidade`, `potencia_unitario`, `potencia_total`) VALUES (2002, 2001, 'PARTE E CHUVEIRO', 2, 100, 200)")
+    End Sub
+
     <Fact>
     Public Sub NovaLigacao_ReclamanteViraConsumidorEAbreAOSDaUnidadePedida()
-        Sql("DELETE FROM `consumidor` WHERE `nome` = 'PARTE RECLAMANTE'",
-            "REPLACE INTO `reclamante` (`id`, `nome`, `cpf_cnpj`, `rg`, `endereco`, `cidade`) VALUES (2001, 'PARTE RECLAMANTE', '111.222.333-44', 'RG2001', 'RUA DO RECLAMANTE', 'CIDADE E')",
-            "REPLACE INTO `logra_rua` (`id`, `descricao`, `cep`, `descricao_bairro`, `descricao_distrito`, `descricao_municipio`, `descricao_uf`) VALUES (2001, 'RUA PARTE E', '88000-000', 'CENTRO', 'SEDE', 'CIDADE E', 'SC')",
-            "REPLACE INTO `" & classPrincipal.strBD_FatWin & "`.`classe` (`id`, `codigo`, `descricao`) VALUES (2001, '2001', 'RESIDENCIAL PARTE E')",
-            "REPLACE INTO `dia_vencimento` (`id`, `dia`) VALUES (2001, 10)")
+        Limpar()
+        Sql("INSERT INTO `reclamante` (`id`, `nome`, `cpf_cnpj`, `rg`, `endereco`, `cidade`) VALUES (2001, 'PARTE RECLAMANTE', '111.222.333-44', 'RG2001', 'RUA DO RECLAMANTE', 'CIDADE E')",
+            "INSERT INTO `logra_rua` (`id`, `descricao`, `cep`, `descricao_bairro`, `descricao_distrito`, `descricao_municipio`, `descricao_uf`) VALUES (2001, 'RUA PARTE E', '88000-000', 'CENTRO', 'SEDE', 'CIDADE E', 'SC')",
+            "INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`classe` (`id`, `codigo`, `descricao`) VALUES (2001, '2001', 'RESIDENCIAL PARTE E')",
+            "INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (2001, 10)")
         Dim frm As frmAtendimentoNovaLigacao = Nothing
         Dim strAntes As String = ""
         Try
@@ -96,18 +127,202 @@ Public Class PartE_LigacaoTests
                          Tecla(frm.cbClasse, Keys.Enter)
                          frm.cbFase.SelectedIndex = 1
                          frm.cbDataVencimento.SelectedIndex = frm.cbDataVencimento.FindStringExact("10")
+                         frm.dtpDataAgendamentoVistoria.Checked = True
                          frm.btSalvar.PerformClick()
                      End Sub)
-            Dim rs = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`id_consumidor`, `u`.`endereco`, `u`.`numero_entrega`, `u`.`id_classe`, `c`.`nome`, `os`.`id_class_comercial`, `os`.`uc_nova_ligacao` " &
-                                                   "FROM `uc_nova_ligacao` `u` INNER JOIN `consumidor` `c` ON `c`.`id` = `u`.`id_consumidor` INNER JOIN `os` ON `os`.`id` = `u`.`protocolo` WHERE `u`.`protocolo` = 2001")
+            Dim rs = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`endereco`, `u`.`numero_entrega`, `u`.`id_classe`, `c`.`nome`, GROUP_CONCAT(`os`.`id_class_comercial`, '/', `os`.`uc_nova_ligacao`, '/', `os`.`id_sub_parent` ORDER BY `os`.`id_sub`) AS `os` " &
+                                                   "FROM `uc_nova_ligacao` `u` INNER JOIN `consumidor` `c` ON `c`.`id` = `u`.`id_consumidor` INNER JOIN `os` ON `os`.`id` = `u`.`protocolo` WHERE `u`.`protocolo` = 2001 GROUP BY `u`.`id`")
             Assert.StartsWith("Informe os campos obrigatórios:", strAntes)
             Assert.EndsWith("|0", strAntes)
-            Assert.Equal("PARTE RECLAMANTE|RUA PARTE E|15|2001|30.01|" & rs.Fields("id").Value,
-                         String.Join("|", rs.Fields("nome").Value, rs.Fields("endereco").Value, rs.Fields("numero_entrega").Value, rs.Fields("id_classe").Value, rs.Fields("id_class_comercial").Value, rs.Fields("uc_nova_ligacao").Value))
-            Assert.Equal(frm.txtCodigoUC.Text, rs.Fields("id").Value.ToString)
+            Dim strUc As String = rs.Fields("id").Value.ToString
+            Assert.Equal(strUc, frm.txtCodigoUC.Text)
+            Assert.Equal("PARTE RECLAMANTE|RUA PARTE E|15|2001|30.01/" & strUc & "/0,30.01.01/" & strUc & "/1",
+                         String.Join("|", rs.Fields("nome").Value, rs.Fields("endereco").Value, rs.Fields("numero_entrega").Value, rs.Fields("id_classe").Value, rs.Fields("os").Value))
         Finally
-            Sql("DELETE FROM `consumidor` WHERE `nome` = 'PARTE RECLAMANTE'", "DELETE FROM `uc_nova_ligacao` WHERE `protocolo` = 2001",
-                "DELETE FROM `os` WHERE `id` = 2001", "DELETE FROM `os_historico` WHERE `id_atendimento` = 2001", "DELETE FROM `atendimento_comercial` WHERE `protocolo` = 2001")
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NovaLigacao_RegrasDaTela()
+        Limpar()
+        Sql("INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `consreg_fatwin`) VALUES (2004, 'PARTE CONSUMIDOR', '444', '2004')",
+            "INSERT INTO `cnae` (`id`, `codigo`, `descricao`) VALUES (2001, '4711-3/02', 'COMERCIO PARTE E')",
+            "INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `cons_id`, `numnf`, `mesano`, `flgst`, `datavenc`, `datapag`, `valortot`) VALUES " &
+            "(2001, 2004, 1, '01/2026', '', CURDATE() - INTERVAL 40 DAY, NULL, 50), (2002, 2004, 2, '02/2026', 'P', CURDATE() - INTERVAL 10 DAY, CURDATE(), 70), (2003, 2004, 3, '03/2026', '', CURDATE() + INTERVAL 5 DAY, NULL, 90)")
+        Dim strRegras As String = ""
+        Try
+            Executar(Sub(oPrincipal)
+                         Dim frm As New frmAtendimentoNovaLigacao("2009", "30.01", 2004, 0)
+                         frm.Show(oPrincipal)
+                         strRegras = frm.txtTipoSolicitante.Text & "|" & frm.txtQtdeFaturasAberto.Text & "|" & frm.txtTotalFaturaAberto.Text
+                         frm.cbFase.SelectedIndex = 1
+                         strRegras &= "|" & String.Join(",", frm.cbFaseLigacao.Items.Cast(Of String))
+                         frm.LocalizarCnae(2999)
+                         strRegras &= "|" & frm.txtIdCnae.Text & frm.txtCodigoCnae.Text
+                         frm.LocalizarCnae(2001)
+                         strRegras &= "|" & frm.txtCodigoCnae.Text
+                         frm.rbDoacaoAceito.PerformClick()
+                         frm.chkDoacaoKit.Checked = True
+                         frm.rbDoacaoNaoAceito.PerformClick()
+                         strRegras &= "|" & frm.chkDoacaoKit.Enabled & frm.chkDoacaoKit.Checked
+                         frm.cbClasse.Text = "sem classe"
+                         Tecla(frm.cbClasse, Keys.Enter)
+                         frm.txtLogradouroUc.Text = "RUA"
+                         frm.txtNumeroUc.Text = "1"
+                         frm.cbFase.SelectedIndex = 0
+                         frm.cbDataVencimento.Items.Add("10")
+                         frm.cbDataVencimento.SelectedIndex = 0
+                         frm.btSalvar.PerformClick()
+                         strRegras &= "|" & Mensagens.Last
+                         frm.btDocumentos.PerformClick()
+                         strRegras &= "|" & Mensagens.Last
+                         frm.btCancelar.PerformClick()
+                         strRegras &= "|" & frm.IsDisposed & Valor("SELECT GROUP_CONCAT(`evento` ORDER BY `sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = 2009")
+                     End Sub)
+        Finally
+            Limpar()
+        End Try
+        Assert.Equal("Consumidor|1|50.00|ABN,ACN,BCN,AB,AC,BC||4711-3/02|FalseFalse|Selecione a classe!|Salve a solicitação antes de imprimir os documentos!|TrueI,F", strRegras)
+    End Sub
+
+    <Fact>
+    Public Sub TransfLigacao_PassaAUnidadeAoNovoTitularComLocalDeVotacaoEImprime()
+        CriarUnidade()
+        Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `unid_id`, `cons_id`, `flgst`, `datavenc`, `datapag`, `valortot`) VALUES " &
+            "(2001, 2002, 2002, '', CURDATE() - INTERVAL 40 DAY, NULL, 30), (2002, 2002, 2002, 'R', CURDATE() - INTERVAL 70 DAY, CURDATE(), 20), (2003, 2002, 2002, 'P', CURDATE() - INTERVAL 10 DAY, CURDATE(), 70)")
+        Dim strTela As String = ""
+        Dim strRelatorios As String = ""
+        Try
+            Executar(Sub(oPrincipal)
+                         classPrincipal.cooperativa = True
+                         classPrincipal.cooperativa_localvotacao = True
+                         Dim frm As New frmTransfLigacao("2002", "30.12.01", 2002)
+                         frm.Show(oPrincipal)
+                         strTela = frm.txtNomeConsAtual.Text & "|" & frm.txtQtdeDivida.Text & "|" & frm.txtValorDivida.Text & "|" & frm.lvCarga.Items.Count & "|" & frm.txtTotalCarga.Text
+                         frm.LocalizarConsumidor(2003)
+                         frm.btSalvar.PerformClick()
+                         strTela &= "|" & Mensagens.Last
+                         frm.cmbDiaVencimento.SelectedIndex = frm.cmbDiaVencimento.FindStringExact("10")
+                         frm.cmbGrupo.SelectedIndex = 1
+                         frm.cmbClasse.SelectedIndex = frm.cmbClasse.FindString("2002 - ")
+                         frm.txtMotivo.Text = "VENDA DO IMOVEL"
+                         frm.btSalvar.PerformClick()
+                         strTela &= "|" & frm.txtClasseTarifaria.Text & "|" & Mensagens.Find(Function(m) m.StartsWith("Transf"))
+                         ' The two documents are shown, or (where the test host puts the program
+                         ' elsewhere than its report files) named in the missing-file message.
+                         strRelatorios = String.Join(",", Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Select(Function(f) f.Text).
+                                                              Concat(Mensagens.Where(Function(m) m.Contains(".rpt")).Select(Function(m) m.Split("`"c)(1))))
+                     End Sub)
+            Assert.Equal("PARTE TITULAR ANTIGO|1|50.00|1|200.00|Selecione o dia de vencimento da fatura!|02002 / COMERCIAL PARTE E|Transferência de titularidade salva!", strTela)
+            Assert.Matches("^(Autorização de Transferência|RelAutorizacaoTransferencia.rpt),(Transferência de Titularidade|RelTransferenciaTitularidade.rpt)$", strRelatorios)
+            Assert.Equal("2003|PARTE TITULAR NOVO|10|2002", Valor("SELECT CONCAT_WS('|', `id_consumidor`, `nome`, `dia_vencimento`, `id_classe`) FROM `uc` WHERE `id` = 2002"))
+            Assert.Equal("Concluída|2|1|ESCOLA PARTE E", Valor("SELECT CONCAT_WS('|', `status`, (SELECT COUNT(*) FROM `uc_auditoria` WHERE `protocolo` = 2002), (SELECT COUNT(*) FROM `uc_transf` WHERE `protocolo` = 2002 AND `id_consumidor` = 2003), " &
+                                                             "(SELECT `local` FROM `eleicao_local` WHERE `id_consumidor` = 2003)) FROM `os` WHERE `id` = 2002"))
+        Finally
+            classPrincipal.cooperativa = False
+            classPrincipal.cooperativa_localvotacao = False
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LevantamentoCarga_DoMenuCadastraEquipamentoEGravaACarga()
+        CriarUnidade()
+        Dim strTela As String = ""
+        Try
+            Executar(Sub(oPrincipal)
+                         oPrincipal.EquipamentosParaCargaInstaladaToolStripMenuItem.PerformClick()
+                         Dim frm As frmLevantamentoCarga = Application.OpenForms.OfType(Of frmLevantamentoCarga).Single
+                         frm.txtCodUC.Text = "2002"
+                         Tecla(frm.txtCodUC, Keys.Enter)
+                         strTela = frm.txtNomeUC.Text & "|" & frm.txtTotalW.Text
+                         frm.btCadastrarEquipamento.PerformClick()
+                         Dim frmEq As Cadastro.UI.frmCadastroEquipamento = Application.OpenForms.OfType(Of Cadastro.UI.frmCadastroEquipamento).Single
+                         frmEq.btSalvar.PerformClick()
+                         strTela &= "|" & Mensagens.Last.Split(vbLf)(0).Trim
+                         frmEq.txtDescricao.Text = "parte e forno"
+                         frmEq.txtPotencia.Text = "1500"
+                         frmEq.btSalvar.PerformClick()
+                         frmEq.Close()
+                         Dim itm As ListViewItem = frm.lvEquip.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "PARTE E FORNO")
+                         itm.Selected = True
+                         Tecla(frm.lvEquip, Keys.D3)
+                         strTela &= "|" & frm.txtTotalW.Text
+                         frm.btSalvar.PerformClick()
+                         strTela &= "|" & frm.IsDisposed
+                     End Sub)
+            Assert.Equal("PARTE TITULAR ANTIGO|200|Informe os campos obrigatórios:|4700|True", strTela)
+            Assert.Equal("0|2:200.00,3:4500.00", Valor("SELECT CONCAT((SELECT `empresa` FROM `carga_equipamento` WHERE `descricao` = 'PARTE E FORNO'), '|', GROUP_CONCAT(`quantidade`, ':', `potencia_total` ORDER BY `potencia_total`)) FROM `carga_det` WHERE `id` = 2002"))
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LocalVotacao_DoMenuCadastraOLocalDoConsumidor()
+        CriarUnidade()
+        Dim strTela As String = ""
+        Try
+            Executar(Sub(oPrincipal)
+                         oPrincipal.LocalVotacaoToolStripMenuItem.PerformClick()
+                         Dim frm As Cadastro.UI.frmCadastroLocalVotacao = Application.OpenForms.OfType(Of Cadastro.UI.frmCadastroLocalVotacao).Single
+                         frm.txtLocal.Text = "SALAO PARTE E"
+                         frm.btSalvar.PerformClick()
+                         strTela = Mensagens.Last.Split(vbLf)(1).Trim
+                         frm.LocalizarConsumidor(2003)
+                         frm.btSalvar.PerformClick()
+                         strTela &= "|" & frm.txtNomeConsumidor.Text & "|" & frm.lvLocais.Items.Cast(Of ListViewItem).Count(Function(i) i.SubItems(1).Text = "2003")
+                     End Sub)
+            Assert.Equal("- Consumidor|PARTE TITULAR NOVO|1", strTela)
+            Assert.Equal("SALAO PARTE E", Valor("SELECT `local` FROM `eleicao_local` WHERE `id_consumidor` = 2003"))
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AltCarga_AbreAOSComACargaDoLevantamento()
+        CriarUnidade()
+        Sql("INSERT INTO `carga_motivo` (`id`, `descricao`) VALUES (2001, 'PARTE E AUMENTO')")
+        Dim strTela As String = ""
+        Try
+            Executar(Sub(oPrincipal)
+                         Dim frm As New frmAtendimentoAltCarga("2004", "30.08", "", 2002, 2002, "U")
+                         frm.Show(oPrincipal)
+                         strTela = frm.txtKW.Text & "|" & frm.txtEmail.Text
+                         frm.cmbMotivo.SelectedIndex = frm.cmbMotivo.FindString("2001 - ")
+                         frm.btSalvar.PerformClick()
+                         strTela &= "|" & Mensagens.Last
+                         frm.cmbTipoFase.SelectedIndex = 0
+                         frm.btSalvar.PerformClick()
+                     End Sub)
+            Assert.Equal("0.2|antigo@parte.e|Selecione o tipo de fase!", strTela)
+            Assert.Equal("30.08|0.2|Monofásico|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `carga`, `tipo_fase`, `status`) FROM `os` WHERE `id` = 2004 AND `id_uc` = 2002"))
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Medidor_AbreAOSDeAfericao()
+        CriarUnidade()
+        Sql("INSERT INTO `medidor_motivo` (`id`, `descricao`, `tipo`) VALUES (2001, 'PARTE E AFERICAO', 'Aferição')")
+        Dim strTela As String = ""
+        Try
+            Executar(Sub(oPrincipal)
+                         Dim frm As New frmAtendimentoMedidor("2005", "30.07", "", 2002, 2002, "U")
+                         frm.Show(oPrincipal)
+                         frm.btSalvar.PerformClick()
+                         strTela = frm.Text & "|" & Mensagens.Last
+                         frm.cmbMotivo.SelectedIndex = frm.cmbMotivo.FindString("2001 - ")
+                         frm.btSalvar.PerformClick()
+                         strTela &= "|" & frm.IsDisposed
+                     End Sub)
+            Assert.Equal("30.07 - Aferição de Medidor|Selecione o Motivo!|True", strTela)
+            Assert.Equal("30.07|PARTE TITULAR ANTIGO|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `solicitante`, `status`) FROM `os` WHERE `id` = 2005 AND `id_uc` = 2002"))
+        Finally
+            Limpar()
         End Try
     End Sub
 
