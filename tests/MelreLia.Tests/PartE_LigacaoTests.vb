@@ -111,7 +111,8 @@ Public Class PartE_LigacaoTests
         Sql("INSERT INTO `reclamante` (`id`, `nome`, `cpf_cnpj`, `rg`, `endereco`, `cidade`) VALUES (2001, 'PARTE RECLAMANTE', '111.222.333-44', 'RG2001', 'RUA DO RECLAMANTE', 'CIDADE E')",
             "INSERT INTO `logra_rua` (`id`, `descricao`, `cep`, `descricao_bairro`, `descricao_distrito`, `descricao_municipio`, `descricao_uf`) VALUES (2001, 'RUA PARTE E', '88000-000', 'CENTRO', 'SEDE', 'CIDADE E', 'SC')",
             "INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`classe` (`id`, `codigo`, `descricao`) VALUES (2001, '2001', 'RESIDENCIAL PARTE E')",
-            "INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (2001, 10)")
+            "INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (2001, 10)",
+            "INSERT INTO `carga_equipamento` (`id`, `descricao`, `potencia`, `empresa`) VALUES (2001, 'PARTE E CHUVEIRO', 100, 1)")
         Dim frm As frmAtendimentoNovaLigacao = Nothing
         Dim strAntes As String = ""
         Try
@@ -128,15 +129,22 @@ Public Class PartE_LigacaoTests
                          frm.cbFase.SelectedIndex = 1
                          frm.cbDataVencimento.SelectedIndex = frm.cbDataVencimento.FindStringExact("10")
                          frm.dtpDataAgendamentoVistoria.Checked = True
+                         frm.TabControl1.SelectedTab = frm.tabCargaInstalada
+                         frm.btCadastroCarga.PerformClick()
+                         Dim frmCarga As frmLevantamentoCarga = Application.OpenForms.OfType(Of frmLevantamentoCarga).Single
+                         frmCarga.lvEquip.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "PARTE E CHUVEIRO").Selected = True
+                         Tecla(frmCarga.lvEquip, Keys.D4)
+                         frmCarga.btSalvar.PerformClick()
+                         strAntes &= "|" & frm.txtTotalCarga.Text
                          frm.btSalvar.PerformClick()
                      End Sub)
-            Dim rs = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`endereco`, `u`.`numero_entrega`, `u`.`id_classe`, `c`.`nome`, GROUP_CONCAT(`os`.`id_class_comercial`, '/', `os`.`uc_nova_ligacao`, '/', `os`.`id_sub_parent` ORDER BY `os`.`id_sub`) AS `os` " &
+            Dim rs = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`endereco`, `u`.`numero_entrega`, `u`.`id_classe`, `c`.`nome`, GROUP_CONCAT(`os`.`id_class_comercial`, '/', `os`.`uc_nova_ligacao`, '/', `os`.`id_sub_parent`, '/', `os`.`carga` ORDER BY `os`.`id_sub`) AS `os` " &
                                                    "FROM `uc_nova_ligacao` `u` INNER JOIN `consumidor` `c` ON `c`.`id` = `u`.`id_consumidor` INNER JOIN `os` ON `os`.`id` = `u`.`protocolo` WHERE `u`.`protocolo` = 2001 GROUP BY `u`.`id`")
             Assert.StartsWith("Informe os campos obrigatórios:", strAntes)
-            Assert.EndsWith("|0", strAntes)
+            Assert.EndsWith("|0|400.00", strAntes)
             Dim strUc As String = rs.Fields("id").Value.ToString
             Assert.Equal(strUc, frm.txtCodigoUC.Text)
-            Assert.Equal("PARTE RECLAMANTE|RUA PARTE E|15|2001|30.01/" & strUc & "/0,30.01.01/" & strUc & "/1",
+            Assert.Equal("PARTE RECLAMANTE|RUA PARTE E|15|2001|30.01/" & strUc & "/0/0.4,30.01.01/" & strUc & "/1/0.4",
                          String.Join("|", rs.Fields("nome").Value, rs.Fields("endereco").Value, rs.Fields("numero_entrega").Value, rs.Fields("id_classe").Value, rs.Fields("os").Value))
         Finally
             Limpar()
