@@ -148,7 +148,8 @@ Namespace Global.Apoio.UI
         End Sub
 
         Private Sub dtgResultado_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles dtgResultado.DoubleClick
-            RetornarResultado()
+            ' Depois do clique: a grade ainda usa a si mesma ao fim do duplo clique, e a pesquisa se fecha.
+            Me.BeginInvoke(New MethodInvoker(AddressOf RetornarResultado))
         End Sub
 
         Private Sub dtgResultado_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dtgResultado.KeyDown
