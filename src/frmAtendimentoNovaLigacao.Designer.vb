@@ -1042,7 +1042,7 @@ Partial Class frmAtendimentoNovaLigacao
         Me.GroupBox12.Location = New System.Drawing.Point(6, 294)
         Me.GroupBox12.Size = New System.Drawing.Size(300, 70)
         Me.GroupBox12.Name = "GroupBox12"
-        Me.GroupBox12.Text = "Informações"
+        Me.GroupBox12.Text = "Vencimento / Agendamento da Vistoria"
         '
         'Label44
         '
