@@ -28,7 +28,7 @@ Public Class PartE_LigacaoTests
                                           pPasso(oPrincipal)
                                       Finally
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                              If f IsNot oPrincipal Then f.Close()
+                                              If f IsNot oPrincipal AndAlso Not f.IsDisposed Then f.Close()
                                           Next
                                           oPrincipal.Close()
                                       End Try
@@ -55,7 +55,7 @@ Public Class PartE_LigacaoTests
         Dim fldTexto = pCaixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Mensagens.Add(If(fldTexto Is Nothing, pCaixa.Text, CStr(fldTexto.GetValue(pCaixa))))
         For Each bt As Button In pCaixa.Controls.OfType(Of Button)
-            If bt.DialogResult = DialogResult.Yes Or bt.DialogResult = DialogResult.OK Then
+            If {"Yes", "Sim", "OK"}.Contains(bt.Text.Replace("&", "")) Then
                 bt.PerformClick()
                 Exit Sub
             End If
@@ -78,13 +78,27 @@ Public Class PartE_LigacaoTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The customer service screen from the main menu, with the consumer (or unit) chosen from its
+    ''' search and the attendance started, as a user opens the requests of this part.
+    ''' </summary>
+    Private Shared Function AbrirAtendimento(ByVal oPrincipal As frmPrincipal, ByVal pIdConsumidor As Integer, ByVal pIdUc As Integer) As frmAtendimentoComercial
+        oPrincipal.MenuAtendimentoComercialAtendimento.PerformClick()
+        Dim frmAtend As frmAtendimentoComercial = Application.OpenForms.OfType(Of frmAtendimentoComercial).Single
+        If pIdUc > 0 Then frmAtend.Pesquisar(pIdUc, "`id_uc`", True) Else frmAtend.Pesquisar(pIdConsumidor, "`id_consumidor`", True)
+        frmAtend.SelecionarResultado()
+        frmAtend.btIniciarAtendimento.PerformClick()
+        Return frmAtend
+    End Function
+
     ''' <summary>The rows of the tests (ids and protocols 2001-2009), made again at each test start.</summary>
     Private Shared Sub Limpar()
-        Sql("DELETE FROM `consumidor` WHERE `id` BETWEEN 2001 AND 2009 OR `nome` = 'PARTE RECLAMANTE'",
+        Sql("DELETE FROM `atendimento_comercial` WHERE `protocolo` IN (SELECT * FROM (SELECT `protocolo` FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 2001 AND 2009 OR `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009) `p`)",
+            "DELETE FROM `consumidor` WHERE `id` BETWEEN 2001 AND 2009 OR `nome` = 'PARTE RECLAMANTE'",
             "DELETE FROM `reclamante` WHERE `id` BETWEEN 2001 AND 2009", "DELETE FROM `uc` WHERE `id` BETWEEN 2001 AND 2009",
-            "DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 2001 AND 2009", "DELETE FROM `uc_nova_ligacao` WHERE `protocolo` BETWEEN 2001 AND 2009",
-            "DELETE FROM `uc_transf` WHERE `protocolo` BETWEEN 2001 AND 2009", "DELETE FROM `os` WHERE `id` BETWEEN 2001 AND 2009",
-            "DELETE FROM `os_historico` WHERE `id_atendimento` BETWEEN 2001 AND 2009", "DELETE FROM `atendimento_comercial` WHERE `protocolo` BETWEEN 2001 AND 2009",
+            "DELETE FROM `uc_auditoria` WHERE `id` BETWEEN 2001 AND 2009", "DELETE FROM `uc_nova_ligacao` WHERE `protocolo` BETWEEN 2001 AND 2009",
+            "DELETE FROM `uc_transf` WHERE `id_uc` BETWEEN 2001 AND 2009", "DELETE FROM `os` WHERE `id` BETWEEN 2001 AND 2009 OR `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009",
+            "DELETE FROM `os_historico` WHERE `id_atendimento` BETWEEN 2001 AND 2009 OR `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009",
             "DELETE FROM `carga_det` WHERE `id` IN (SELECT `id` FROM `carga` WHERE `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009 OR `id` BETWEEN 2001 AND 2009)",
             "DELETE FROM `carga` WHERE `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009 OR `id` BETWEEN 2001 AND 2009",
             "DELETE FROM `carga_equipamento` WHERE `id` >= 2001", "DELETE FROM `eleicao_local` WHERE `id_consumidor` BETWEEN 2001 AND 2009",
@@ -161,8 +175,9 @@ Public Class PartE_LigacaoTests
         Dim strRegras As String = ""
         Try
             Executar(Sub(oPrincipal)
-                         Dim frm As New frmAtendimentoNovaLigacao("2009", "30.01", 2004, 0)
-                         frm.Show(oPrincipal)
+                         Dim frmAtend As frmAtendimentoComercial = AbrirAtendimento(oPrincipal, 2004, 0)
+                         frmAtend.mnuSolicitacaoServicos3001.PerformClick()
+                         Dim frm As frmAtendimentoNovaLigacao = frmAtend.OwnedForms.OfType(Of frmAtendimentoNovaLigacao).Single
                          strRegras = frm.txtTipoSolicitante.Text & "|" & frm.txtQtdeFaturasAberto.Text & "|" & frm.txtTotalFaturaAberto.Text
                          frm.cbFase.SelectedIndex = 1
                          strRegras &= "|" & String.Join(",", frm.cbFaseLigacao.Items.Cast(Of String))
@@ -186,7 +201,7 @@ Public Class PartE_LigacaoTests
                          frm.btDocumentos.PerformClick()
                          strRegras &= "|" & Mensagens.Last
                          frm.btCancelar.PerformClick()
-                         strRegras &= "|" & frm.IsDisposed & Valor("SELECT GROUP_CONCAT(`evento` ORDER BY `sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = 2009")
+                         strRegras &= "|" & frm.IsDisposed & Valor("SELECT GROUP_CONCAT(`evento` ORDER BY `sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = " & frm.txtProtocolo.Text & " AND `codigo_classificacao_comercial` = '30.01'")
                      End Sub)
         Finally
             Limpar()
@@ -205,8 +220,9 @@ Public Class PartE_LigacaoTests
             Executar(Sub(oPrincipal)
                          classPrincipal.cooperativa = True
                          classPrincipal.cooperativa_localvotacao = True
-                         Dim frm As New frmTransfLigacao("2002", "30.12.01", 2002)
-                         frm.Show(oPrincipal)
+                         Dim frmAtend As frmAtendimentoComercial = AbrirAtendimento(oPrincipal, 2002, 2002)
+                         frmAtend.mnuSolicitacaoServicos301201.PerformClick()
+                         Dim frm As frmTransfLigacao = frmAtend.OwnedForms.OfType(Of frmTransfLigacao).Single
                          strTela = frm.txtNomeConsAtual.Text & "|" & frm.txtQtdeDivida.Text & "|" & frm.txtValorDivida.Text & "|" & frm.lvCarga.Items.Count & "|" & frm.txtTotalCarga.Text
                          frm.LocalizarConsumidor(2003)
                          frm.btSalvar.PerformClick()
@@ -225,8 +241,8 @@ Public Class PartE_LigacaoTests
             Assert.Equal("PARTE TITULAR ANTIGO|1|50.00|1|200.00|Selecione o dia de vencimento da fatura!|02002 / COMERCIAL PARTE E|Transferência de titularidade salva!", strTela)
             Assert.Matches("^(Autorização de Transferência|RelAutorizacaoTransferencia.rpt),(Transferência de Titularidade|RelTransferenciaTitularidade.rpt)$", strRelatorios)
             Assert.Equal("2003|PARTE TITULAR NOVO|10|2002", Valor("SELECT CONCAT_WS('|', `id_consumidor`, `nome`, `dia_vencimento`, `id_classe`) FROM `uc` WHERE `id` = 2002"))
-            Assert.Equal("Concluída|2|1|ESCOLA PARTE E", Valor("SELECT CONCAT_WS('|', `status`, (SELECT COUNT(*) FROM `uc_auditoria` WHERE `protocolo` = 2002), (SELECT COUNT(*) FROM `uc_transf` WHERE `protocolo` = 2002 AND `id_consumidor` = 2003), " &
-                                                             "(SELECT `local` FROM `eleicao_local` WHERE `id_consumidor` = 2003)) FROM `os` WHERE `id` = 2002"))
+            Assert.Equal("Concluída|2|1|ESCOLA PARTE E", Valor("SELECT CONCAT_WS('|', `status`, (SELECT COUNT(*) FROM `uc_auditoria` WHERE `id` = 2002), (SELECT COUNT(*) FROM `uc_transf` WHERE `id_uc` = 2002 AND `id_consumidor` = 2003), " &
+                                                             "(SELECT `local` FROM `eleicao_local` WHERE `id_consumidor` = 2003)) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.12.01'"))
         Finally
             classPrincipal.cooperativa = False
             classPrincipal.cooperativa_localvotacao = False
@@ -296,8 +312,9 @@ Public Class PartE_LigacaoTests
         Dim strTela As String = ""
         Try
             Executar(Sub(oPrincipal)
-                         Dim frm As New frmAtendimentoAltCarga("2004", "30.08", "", 2002, 2002, "U")
-                         frm.Show(oPrincipal)
+                         Dim frmAtend As frmAtendimentoComercial = AbrirAtendimento(oPrincipal, 2002, 2002)
+                         frmAtend.mnuSolicitacaoServicos3008.PerformClick()
+                         Dim frm As frmAtendimentoAltCarga = frmAtend.OwnedForms.OfType(Of frmAtendimentoAltCarga).Single
                          strTela = frm.txtKW.Text & "|" & frm.txtEmail.Text
                          frm.cmbMotivo.SelectedIndex = frm.cmbMotivo.FindString("2001 - ")
                          frm.btSalvar.PerformClick()
@@ -306,7 +323,7 @@ Public Class PartE_LigacaoTests
                          frm.btSalvar.PerformClick()
                      End Sub)
             Assert.Equal("0.2|antigo@parte.e|Selecione o tipo de fase!", strTela)
-            Assert.Equal("30.08|0.2|Monofásico|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `carga`, `tipo_fase`, `status`) FROM `os` WHERE `id` = 2004 AND `id_uc` = 2002"))
+            Assert.Equal("30.08|0.2|Monofásico|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `carga`, `tipo_fase`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.08'"))
         Finally
             Limpar()
         End Try
@@ -319,8 +336,9 @@ Public Class PartE_LigacaoTests
         Dim strTela As String = ""
         Try
             Executar(Sub(oPrincipal)
-                         Dim frm As New frmAtendimentoMedidor("2005", "30.07", "", 2002, 2002, "U")
-                         frm.Show(oPrincipal)
+                         Dim frmAtend As frmAtendimentoComercial = AbrirAtendimento(oPrincipal, 2002, 2002)
+                         frmAtend.mnuSolicitacaoServicos3007.PerformClick()
+                         Dim frm As frmAtendimentoMedidor = frmAtend.OwnedForms.OfType(Of frmAtendimentoMedidor).Single
                          frm.btSalvar.PerformClick()
                          strTela = frm.Text & "|" & Mensagens.Last
                          frm.cmbMotivo.SelectedIndex = frm.cmbMotivo.FindString("2001 - ")
@@ -328,7 +346,7 @@ Public Class PartE_LigacaoTests
                          strTela &= "|" & frm.IsDisposed
                      End Sub)
             Assert.Equal("30.07 - Aferição de Medidor|Selecione o Motivo!|True", strTela)
-            Assert.Equal("30.07|PARTE TITULAR ANTIGO|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `solicitante`, `status`) FROM `os` WHERE `id` = 2005 AND `id_uc` = 2002"))
+            Assert.Equal("30.07|PARTE TITULAR ANTIGO|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `solicitante`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.07'"))
         Finally
             Limpar()
         End Try
