@@ -2114,7 +2114,7 @@ Partial Class frmAtendimentoNovaLigacao
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.KeyPreview = True
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frmAtendimentoNovaLigacao"
         Me.Text = "30.01 - Ligação Nova"
         Me.GroupBox3.ResumeLayout(False)

@@ -514,7 +514,10 @@ Partial Public Class frmAtendimentoNovaLigacao
     Private Sub cbClasse_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles cbClasse.KeyUp
         If isUpdatingSuggestions Then Exit Sub
         Select Case e.KeyCode
-            Case Keys.Up, Keys.Down, Keys.Enter, Keys.Escape
+            Case Keys.Enter
+                SelecionarClasseDigitada()
+                Exit Sub
+            Case Keys.Up, Keys.Down, Keys.Escape
                 Exit Sub
         End Select
         isUpdatingSuggestions = True
@@ -524,11 +527,16 @@ Partial Public Class frmAtendimentoNovaLigacao
     End Sub
 
     ''' <summary>Enter picks the first class whose text holds what was typed.</summary>
+    Private Sub SelecionarClasseDigitada()
+        If cbClasse.SelectedIndex > -1 Or cbClasse.Text = "" Then Exit Sub
+        Dim strItem As String = listaItens.FirstOrDefault(Function(i) i.IndexOf(cbClasse.Text, StringComparison.OrdinalIgnoreCase) > -1)
+        If strItem IsNot Nothing Then cbClasse.SelectedIndex = cbClasse.Items.IndexOf(strItem)
+    End Sub
+
     Private Sub cbClasse_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles cbClasse.KeyDown
-        If e.KeyCode = Keys.Enter And cbClasse.SelectedIndex = -1 And cbClasse.Text <> "" Then
+        If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
-            Dim strItem As String = listaItens.FirstOrDefault(Function(i) i.IndexOf(cbClasse.Text, StringComparison.OrdinalIgnoreCase) > -1)
-            If strItem IsNot Nothing Then cbClasse.SelectedIndex = cbClasse.Items.IndexOf(strItem)
+            SelecionarClasseDigitada()
         End If
     End Sub
 
