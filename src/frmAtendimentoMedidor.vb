@@ -116,7 +116,7 @@ Public Class frmAtendimentoMedidor
         ElseIf codigoClassificacaoComercial = "30.06" Then
             Text = "30.06 - Verificação de Leitura de Medidor"
         ElseIf codigoClassificacaoComercial = "30.10" Then
-            Text = "30.08 - Troca de Medidor"
+            Text = "30.10 - Troca de Medidor"
         End If
 
         ' Scheduling starts off, and the date is used only when chkData is checked.

@@ -335,6 +335,12 @@ Partial Public Class frmAtendimentoNovaLigacao
             MsgBox(strMsg, MsgBoxStyle.Exclamation, "Informação requerida")
             Exit Sub
         End If
+        If txtDataNascimento.Text <> "" And Not Date.TryParseExact(txtDataNascimento.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing) Then
+            MsgBox("Data de nascimento inválida! Informe no formato dd/mm/aaaa.", MsgBoxStyle.Exclamation)
+            TabControl1.SelectedTab = TabPageConsumidor
+            txtDataNascimento.Select()
+            Exit Sub
+        End If
         ' Text typed into the class box must have been matched to a class.
         If cbClasse.SelectedIndex = -1 Then
             MsgBox("Selecione a classe!", MsgBoxStyle.Exclamation)

@@ -196,6 +196,10 @@ Public Class PartE_LigacaoTests
                          frm.cbFase.SelectedIndex = 0
                          frm.cbDataVencimento.Items.Add("10")
                          frm.cbDataVencimento.SelectedIndex = 0
+                         frm.txtDataNascimento.Text = "31/02/1980"
+                         frm.btSalvar.PerformClick()
+                         strRegras &= "|" & Mensagens.Last.Split("!"c)(0)
+                         frm.txtDataNascimento.Text = "28/02/1980"
                          frm.btSalvar.PerformClick()
                          strRegras &= "|" & Mensagens.Last
                          frm.btDocumentos.PerformClick()
@@ -206,7 +210,7 @@ Public Class PartE_LigacaoTests
         Finally
             Limpar()
         End Try
-        Assert.Equal("Consumidor|1|50.00|ABN,ACN,BCN,AB,AC,BC||4711-3/02|FalseFalse|Selecione a classe!|Salve a solicitação antes de imprimir os documentos!|TrueI,F", strRegras)
+        Assert.Equal("Consumidor|1|50.00|ABN,ACN,BCN,AB,AC,BC||4711-3/02|FalseFalse|Data de nascimento inválida|Selecione a classe!|Salve a solicitação antes de imprimir os documentos!|TrueI,F", strRegras)
     End Sub
 
     <Fact>
