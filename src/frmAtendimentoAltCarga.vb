@@ -231,7 +231,7 @@ Public Class frmAtendimentoAltCarga
         Me.Enabled = False
         frm.Show(Me)
 
-        LocalizarConsumos(txtZLC.Text, lvConsumos, "Grupo " & txtGrupo.Text, txtMaiorConsumo.Text, txtMenorConsumo.Text, txtMediaConsumo.Text, txtCodigoUC.Text, 0, txtMeses.Text)
+        LocalizarConsumos(txtZLC.Text, lvConsumos, txtGrupo.Text, txtMaiorConsumo.Text, txtMenorConsumo.Text, txtMediaConsumo.Text, txtCodigoUC.Text, 0, txtMeses.Text)
 
         If lvConsumos.Items.Count > -1 Then
             Dim lctx(lvConsumos.Items.Count - 1) As String

@@ -312,7 +312,8 @@ Public Class PartE_LigacaoTests
     <Fact>
     Public Sub AltCarga_AbreAOSComACargaDoLevantamento()
         CriarUnidade()
-        Sql("INSERT INTO `carga_motivo` (`id`, `descricao`) VALUES (2001, 'PARTE E AUMENTO')")
+        Sql("INSERT INTO `carga_motivo` (`id`, `descricao`) VALUES (2001, 'PARTE E AUMENTO')",
+            "INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `unid_id`, `cons_id`, `grupo`, `flgst`, `mesano_ref`, `mesano`, `numnf`, `itensserv`, `ta`, `dataleit`, `dias`) VALUES (2001, 2002, 2002, 'B', '', '2026-11', '11/2026', 7, '', '', '2026-11-10', 30)")
         Dim strTela As String = ""
         Try
             Executar(Sub(oPrincipal)
@@ -320,13 +321,15 @@ Public Class PartE_LigacaoTests
                          frmAtend.mnuSolicitacaoServicos3008.PerformClick()
                          Dim frm As frmAtendimentoAltCarga = frmAtend.OwnedForms.OfType(Of frmAtendimentoAltCarga).Single
                          strTela = frm.txtKW.Text & "|" & frm.txtEmail.Text
+                         frm.btPesquisar.PerformClick()
+                         strTela &= "|" & frm.lvConsumos.Items.Count
                          frm.cmbMotivo.SelectedIndex = frm.cmbMotivo.FindString("2001 - ")
                          frm.btSalvar.PerformClick()
                          strTela &= "|" & Mensagens.Last
                          frm.cmbTipoFase.SelectedIndex = 0
                          frm.btSalvar.PerformClick()
                      End Sub)
-            Assert.Equal("0.2|antigo@parte.e|Selecione o tipo de fase!", strTela)
+            Assert.Equal("0.2|antigo@parte.e|1|Selecione o tipo de fase!", strTela)
             Assert.Equal("30.08|0.2|Monofásico|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `carga`, `tipo_fase`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.08'"))
         Finally
             Limpar()
