@@ -468,7 +468,7 @@ Partial Public Class frmAtendimentoComercial
         Dim frmServico As Form
         Select Case strCodigo
             Case "30.01"
-                frmServico = New frmAtendimentoNovaLigacao
+                frmServico = New frmAtendimentoNovaLigacao(protocolo, strCodigo, idConsumidor, idReclamante)
             Case "30.05"
                 frmServico = New frmAtendimentoFatura(protocolo, strCodigo, txtZlc.Text, idConsumidor, txtNomeConsumidor.Text, idUc, txtNomeUc.Text)
             Case "30.06", "30.07", "30.10"
