@@ -71,7 +71,6 @@ CREATE TABLE IF NOT EXISTS `uc` (
   `conjunto` VARCHAR(150) NULL,
   `tipo_ligacao` VARCHAR(150) NULL,
   `tensao` VARCHAR(150) NULL,
-  `descricao_classe` VARCHAR(150) NULL,
   `historico` TEXT NULL,
   `conjuge_fatura` INT NULL DEFAULT 0,
   `id_agrupamento` BIGINT NULL DEFAULT 0,
