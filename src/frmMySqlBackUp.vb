@@ -1,4 +1,6 @@
-' Placeholder: part N writes this screen.
+''' <summary>
+''' Ferramentas > Banco de dados > Backup: a mesma tela de backup dos bancos de dados (frmBackup).
+''' </summary>
 Public Class frmMySqlBackUp
-    Inherits System.Windows.Forms.Form
+    Inherits frmBackup
 End Class

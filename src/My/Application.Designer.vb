@@ -8,6 +8,8 @@ Namespace My
 
         Public Sub New()
             Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterAllFormsClose
+            ' Como no Windows, os programas chamados só pelo nome (mysqldump.exe, mysql.exe) são procurados primeiro na pasta do programa.
+            Environment.SetEnvironmentVariable("PATH", Me.Info.DirectoryPath & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()

@@ -1,0 +1,5 @@
+CREATE TABLE IF NOT EXISTS `tipo_medicao_aparelho` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `descricao` VARCHAR(150) NULL,
+  PRIMARY KEY (`id`)
+);

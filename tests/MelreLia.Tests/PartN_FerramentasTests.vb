@@ -1,0 +1,95 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports MelreLia
+Imports Modulos
+
+''' <summary>
+''' As ferramentas do menu principal (parte N), abertas como o menu as abre, sobre linhas com ids
+''' 12000-12999. Needs db/load.sh.
+''' </summary>
+Public Class PartN_FerramentasTests
+
+    ''' <summary>
+    ''' Responde as caixas de mensagem que aparecerem enquanto pAcao roda com o botão de índice
+    ''' pBotao (0: OK ou Sim) e devolve os textos delas, separados por "|".
+    ''' </summary>
+    Private Shared Function ResponderMensagens(ByVal pAcao As Action, Optional ByVal pBotao As Integer = 0) As String
+        Dim strMensagens As String = ""
+        Dim tmrMensagens As New Timer With {.Interval = 50}
+        AddHandler tmrMensagens.Tick, Sub()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                              If f.GetType.Name = "MessageBoxForm" Then
+                                                  Dim tipo As Type = f.GetType
+                                                  strMensagens &= CStr(tipo.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) & "|"
+                                                  CType(tipo.GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Button())(pBotao).PerformClick()
+                                              End If
+                                          Next
+                                      End Sub
+        tmrMensagens.Start()
+        Try
+            pAcao()
+        Finally
+            tmrMensagens.Dispose()
+        End Try
+        Return strMensagens
+    End Function
+
+    Private Shared Sub Executar(ByVal pSQL As String)
+        Assert.True(classMySQL.Executar(pSQL, False, False))
+    End Sub
+
+    Private Shared Function Valor(ByVal pSQL As String) As Object
+        Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros(pSQL)
+        Return If(rst.EOF, Nothing, rst.Fields(0).Value)
+    End Function
+
+    Private Shared Sub ApagarSuspensao()
+        Executar("DELETE FROM `os_cancelamento` WHERE `protocolo` IN (SELECT `id` FROM `os` WHERE `id_uc` = 12001)")
+        Executar("DELETE FROM `os_corte_nf` WHERE `id_uc` = 12001")
+        Executar("DELETE FROM `os_historico` WHERE `id_uc` = 12001")
+        Executar("DELETE FROM `os` WHERE `id_uc` = 12001")
+        Executar("DELETE FROM `uc` WHERE `id` = 12001")
+        Executar("DELETE FROM `consumidor` WHERE `id` = 12001")
+        Executar("DELETE FROM `fatwin`.`uc_faturamento` WHERE `id` = 12001")
+        Executar("DELETE FROM `fatwin`.`concorte` WHERE `unid_id` = 12001")
+    End Sub
+
+    <Fact>
+    Public Sub SuspensaoAutomatica_ListaGeraOSEBaixaAPaga()
+        Dim strCodigo As String = classPrincipal.GetConfig("cod.class.susp.inad", "")
+        ApagarSuspensao()
+        Executar("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (12001, 'PARTN CONSUMIDOR', 12001)")
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `unid_id_fatwin`, `situacao`, `regiao`) VALUES (12001, 12001, 'PARTN UNIDADE', '01201212001', 12001, 'L', 'U')")
+        Executar("INSERT INTO `fatwin`.`uc_faturamento` (`id`, `cons_id`, `nome`, `zona`, `livro`, `conta`, `rota`, `end`, `bairro`, `cidade`) VALUES (12001, 12001, 'PARTN UNIDADE', '01', '2012', '12001', '7', 'Rua N', 'Centro', 'Cidade N')")
+        Executar("INSERT INTO `fatwin`.`concorte` (`unid_id`, `cons_id`, `mesano`, `numnf`, `regnum`, `valor`, `datavenc`, `datareav`, `prazoreav`, `sit`) VALUES " &
+                 "(12001, 12001, DATE_FORMAT(NOW() - INTERVAL 40 DAY, '%m/%Y'), 12001, 1, 85.5, NOW() - INTERVAL 40 DAY, NOW() - INTERVAL 30 DAY, NOW() - INTERVAL 20 DAY, 'E')," &
+                 "(12001, 12001, DATE_FORMAT(NOW() - INTERVAL 100 DAY, '%m/%Y'), 12002, 1, 60, NOW() - INTERVAL 100 DAY, NOW() - INTERVAL 90 DAY, NOW() - INTERVAL 80 DAY, 'E')")
+        Dim frm As New frmSuspencaoAutomatica
+        frm.Show()
+        Try
+            frm.Pesquisar()
+            ' Só a fatura vencida há menos de 90 dias, com o reaviso vencido, entra na lista.
+            Dim itens = frm.Lvw_Resultado.Items.Cast(Of ListViewItem).Where(Function(i) i.Text = "12001").ToList
+            Assert.Equal(1, itens.Count)
+            Assert.Equal("01201212001|PARTN UNIDADE|12001|85,50|U|7", String.Join("|", {1, 2, 3, 9, 12, 13}.Select(Function(n) itens(0).SubItems(n).Text)))
+
+            For Each i As ListViewItem In frm.Lvw_Resultado.Items
+                i.Checked = i.Text = "12001"
+            Next
+            ResponderMensagens(Sub() frm.Tsp_Barra_Principal_Tsb_GerarOS.PerformClick())
+            Assert.Equal("PARTN UNIDADE|1", Valor("SELECT CONCAT(`solicitante`, '|', COUNT(*)) FROM `os` WHERE `id_uc` = 12001 AND `id_class_comercial` = '" & strCodigo & "' AND `data_cancelamento` IS NULL"))
+            Assert.Equal("12001|85.50", Valor("SELECT CONCAT(`numero_nf`, '|', `valor`) FROM `os_corte_nf` WHERE `id_uc` = 12001"))
+
+            ' Com a fatura paga, a baixa cancela a O.S.
+            Executar("UPDATE `fatwin`.`concorte` SET `sit` = 'P' WHERE `unid_id` = 12001 AND `numnf` = 12001")
+            Dim strMensagem As String = ResponderMensagens(Sub() frm.Tsp_Barra_Principal_Tsb_BaixarOS.PerformClick())
+            Assert.Equal("O.S. Canceladas com sucesso!|", strMensagem)
+            Assert.Equal("Cancelamento", Valor("SELECT `status` FROM `os` WHERE `id_uc` = 12001"))
+            Assert.Equal(1L, Valor("SELECT COUNT(*) FROM `os_cancelamento` WHERE `protocolo` IN (SELECT `id` FROM `os` WHERE `id_uc` = 12001)"))
+        Finally
+            frm.Close()
+            ApagarSuspensao()
+        End Try
+    End Sub
+
+End Class
