@@ -92,4 +92,103 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub BackupERestauracao_RodamOsClientesDoBanco()
+        Dim strPasta As String = IO.Path.Combine(IO.Path.GetTempPath, "partn_12000")
+        If IO.Directory.Exists(strPasta) Then IO.Directory.Delete(strPasta, True)
+        IO.Directory.CreateDirectory(strPasta)
+        Executar("REPLACE INTO `consumidor` (`id`, `nome`) VALUES (12002, 'PARTN ANTES')")
+        Dim frmDono As New Form
+        frmDono.Show()
+        Try
+            ' Ferramentas > Banco de dados > Backup grava o dump de cada banco na pasta escolhida.
+            Dim frm As New frmMySqlBackUp
+            frm.Show(frmDono)
+            frm.txtCaminhoBackup.Text = strPasta
+            Assert.Equal("Backup concluído com sucesso!|", ResponderMensagens(Sub() frm.btBackUp.PerformClick()))
+            frm.Close()
+            Dim strDump As String = IO.File.ReadAllText(IO.Directory.GetFiles(strPasta, "fatd_*.sql").Single)
+            Assert.Contains("CREATE TABLE `consumidor`", strDump)
+            Assert.Contains("'PARTN ANTES'", strDump)
+            Assert.Contains("CREATE TABLE `medidor`", IO.File.ReadAllText(IO.Directory.GetFiles(strPasta, "medicao_*.sql").Single))
+
+            ' A restauração passa o arquivo ao cliente mysql, no banco do programa.
+            Dim strArquivo As String = IO.Path.Combine(strPasta, "restaurar.sql")
+            IO.File.WriteAllText(strArquivo, "UPDATE `consumidor` SET `nome` = 'PARTN RESTAURADO' WHERE `id` = 12002;" & vbLf)
+            Dim frmRestore As New frmMySqlRestore
+            frmRestore.Show(frmDono)
+            frmRestore.txtArquivoSql.Text = strArquivo & ".nao"
+            Assert.StartsWith("O arquivo selecionado não pode ser lido.", ResponderMensagens(Sub() frmRestore.btRestaurar.PerformClick()))
+            Assert.Equal("PARTN ANTES", Valor("SELECT `nome` FROM `consumidor` WHERE `id` = 12002"))
+            frmRestore.txtArquivoSql.Text = strArquivo
+            Assert.Equal("Back-Up restaurado com sucesso!|", ResponderMensagens(Sub() frmRestore.btRestaurar.PerformClick()))
+            Assert.Equal("PARTN RESTAURADO", Valor("SELECT `nome` FROM `consumidor` WHERE `id` = 12002"))
+            frmRestore.Close()
+        Finally
+            frmDono.Close()
+            Executar("DELETE FROM `consumidor` WHERE `id` = 12002")
+            IO.Directory.Delete(strPasta, True)
+        End Try
+    End Sub
+
+    ''' <summary>Responde a caixa de nome de perfil, cada vez que ela abrir, com o nome seguinte de pNomes (vazio: cancela).</summary>
+    Private Shared Function NomearPerfil(ByVal ParamArray pNomes() As String) As Timer
+        Dim intVez As Integer = 0
+        Dim tmrEdicao As New Timer With {.Interval = 50}
+        AddHandler tmrEdicao.Tick, Sub()
+                                       Dim frmEdit As frmMySqlConfigEdit = Application.OpenForms.OfType(Of frmMySqlConfigEdit).FirstOrDefault
+                                       If frmEdit Is Nothing OrElse Not frmEdit.Visible OrElse intVez >= pNomes.Length Then Exit Sub
+                                       frmEdit.txtNome.Text = pNomes(intVez)
+                                       intVez += 1
+                                       If frmEdit.txtNome.Text = "" Then frmEdit.btCancelar.PerformClick() Else frmEdit.btConfirmar.PerformClick()
+                                   End Sub
+        tmrEdicao.Start()
+        Return tmrEdicao
+    End Function
+
+    <Fact>
+    Public Sub PerfisDeConexao_NovoRenomeiaGravaEExclui()
+        Dim strChave As String = "Software\New Service System\" & classPrincipal.strNomeSistema & "\conexoes"
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(strChave).DeleteValue("PARTN_12001", False)
+        Dim frmDono As New Form
+        frmDono.Show()
+        Dim frm As New frmMySqlConfig
+        frm.Show(frmDono)
+        Try
+            Using tmr As Timer = NomearPerfil("PARTN_12001")
+                frm.btNovo.PerformClick()
+            End Using
+            Assert.Equal("PARTN_12001", frm.lstPerfis.Text)
+            Assert.Equal(classPrincipal.mySqlHostName & "|" & classPrincipal.mySqlUserName, frm.txtServidor.Text & "|" & frm.txtUsuario.Text)
+
+            ' Renomear para um nome que já existe é recusado; a caixa fica aberta até ser cancelada.
+            Dim strMensagem As String = ""
+            Using tmr As Timer = NomearPerfil("PARTN_12001", "")
+                strMensagem = ResponderMensagens(Sub() frm.btRenomear.PerformClick())
+            End Using
+            Assert.Contains("Já existe um perfil com este nome!", strMensagem)
+
+            Using tmr As Timer = NomearPerfil("PARTN_12002")
+                frm.btRenomear.PerformClick()
+            End Using
+            Assert.Equal("PARTN_12002", frm.lstPerfis.Text)
+            Assert.False(frm.lstPerfis.Items.Contains("PARTN_12001"))
+
+            frm.txtServidor.Text = ""
+            Assert.Equal("Informe o servidor!|", ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
+            frm.txtServidor.Text = "127.0.0.1"
+            frm.txtPorta.Text = "3306"
+            ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Contains("Server=127.0.0.1", CStr(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(strChave).GetValue("PARTN_12002")))
+
+            ResponderMensagens(Sub() frm.btExcluir.PerformClick())
+            Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(strChave).GetValue("PARTN_12002"))
+        Finally
+            frm.Close()
+            frmDono.Close()
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey(strChave).DeleteValue("PARTN_12001", False)
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey(strChave).DeleteValue("PARTN_12002", False)
+        End Try
+    End Sub
+
 End Class
