@@ -50,4 +50,14 @@ Partial Public Class frmTestes
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents Button34 As Button
+
+    Private Sub Button24_Click(sender As Object, e As EventArgs) Handles Button24.Click
+        Dim frm As New frmEnvioEmail("Teste", "Teste de envio de e-mail.", "")
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btnNovoDanoEletricoSolicitacao_Click(sender As Object, e As EventArgs) Handles btnNovoDanoEletricoSolicitacao.Click
+        Dim frm As New frmNovoDanoEletricoSolicitacao
+        frm.Show(Me)
+    End Sub
 End Class

@@ -191,4 +191,80 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Servidor SMTP local de uma só conversa, numa thread: aceita a mensagem sem autenticação e
+    ''' devolve o que recebeu (comandos e dados).
+    ''' </summary>
+    Private Shared Function ServidorSmtp(ByRef pPorta As Integer) As Threading.Tasks.Task(Of String)
+        Dim tcpServidor As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        tcpServidor.Start()
+        pPorta = CType(tcpServidor.LocalEndpoint, Net.IPEndPoint).Port
+        Return Threading.Tasks.Task.Run(Function()
+                                            Dim sbRecebido As New Text.StringBuilder
+                                            Using cliente As Net.Sockets.TcpClient = tcpServidor.AcceptTcpClient, leitor As New IO.StreamReader(cliente.GetStream), escritor As New IO.StreamWriter(cliente.GetStream) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                escritor.WriteLine("220 localhost")
+                                                Dim bolDados As Boolean = False
+                                                Do
+                                                    Dim strLinha As String = leitor.ReadLine
+                                                    If strLinha Is Nothing Then Exit Do
+                                                    sbRecebido.AppendLine(strLinha)
+                                                    If bolDados Then
+                                                        If strLinha = "." Then bolDados = False : escritor.WriteLine("250 OK")
+                                                    ElseIf strLinha.StartsWith("DATA") Then
+                                                        bolDados = True : escritor.WriteLine("354 Fim com .")
+                                                    ElseIf strLinha.StartsWith("QUIT") Then
+                                                        escritor.WriteLine("221 Tchau") : Exit Do
+                                                    Else
+                                                        escritor.WriteLine("250 OK")
+                                                    End If
+                                                Loop
+                                            End Using
+                                            tcpServidor.Stop()
+                                            Return sbRecebido.ToString
+                                        End Function)
+    End Function
+
+    <Fact>
+    Public Sub EnvioEmail_DaTelaDeTestesEnviaAosColaboradoresMarcados()
+        Dim intPorta As Integer
+        Dim tskRecebido = ServidorSmtp(intPorta)
+        Executar("REPLACE INTO `" & classPrincipal.strBD_Veiculos & "`.`colaborador` (`id`, `nome`, `email`) VALUES (12001, 'PARTN COLABORADOR', 'partn12001@localhost')")
+        Executar("REPLACE INTO `configuracoes` (`nome`, `valor`) VALUES ('email.ServidorSMTP', '127.0.0.1'), ('email.ServidorPorta', '" & intPorta & "'), ('email.Endereco', 'melrelia@localhost')")
+        Dim frmTeste As New frmTestes
+        frmTeste.Show()
+        Try
+            frmTeste.Button24.PerformClick()
+            Dim frm As frmEnvioEmail = Application.OpenForms.OfType(Of frmEnvioEmail).Single
+            Dim itmColaborador As ListViewItem = frm.lvColaborador.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "12001")
+            Assert.Equal("Nenhum endereço foi selecionado para o envio.|", ResponderMensagens(Sub() frm.btEnviar.PerformClick()))
+            itmColaborador.Checked = True
+            frm.txtMensagem.Text = "Mensagem da parte N"
+            Assert.Equal("", ResponderMensagens(Sub() frm.btEnviar.PerformClick()))
+            Assert.True(tskRecebido.Wait(10000))
+            Assert.Contains("RCPT TO:<partn12001@localhost>", tskRecebido.Result)
+            Assert.Contains("Subject: LC [" & Format(classPrincipal.usuario.id, "000") & "-", tskRecebido.Result)
+            Assert.Contains("Mensagem da parte N", tskRecebido.Result)
+            frm.Close()
+        Finally
+            frmTeste.Close()
+            Executar("DELETE FROM `configuracoes` WHERE `nome` IN ('email.ServidorSMTP', 'email.ServidorPorta', 'email.Endereco')")
+            Executar("DELETE FROM `" & classPrincipal.strBD_Veiculos & "`.`colaborador` WHERE `id` = 12001")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Resultado_MostraUmaAbaPorConsulta()
+        ' Como o botão "Teste frmResultado" da tela de testes a abre.
+        Dim frm As New Apoio.UI.frmResultado("Janela dos Infernos", {"Classificação Comercial"}, {"SELECT * FROM `classificacao_comercial` "}, 800, 600, FormWindowState.Maximized)
+        frm.Show()
+        Try
+            Assert.Equal("Classificação Comercial", frm.tabResultado.TabPages(0).Text)
+            Dim dgvGrade As DataGridView = frm.tabResultado.TabPages(0).Controls.OfType(Of DataGridView).Single
+            Assert.Equal(CInt(Valor("SELECT COUNT(*) FROM `classificacao_comercial`")), dgvGrade.Rows.Count)
+            Assert.True(dgvGrade.Columns.Contains("descricao"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
 End Class
