@@ -31,5 +31,16 @@ CREATE TABLE IF NOT EXISTS `os` (
   `acao` TEXT NULL,
   `data_agendamento` DATETIME NULL,
   `nome` VARCHAR(150) NULL,
+  `data_projeto` DATETIME NULL,
+  `data_analise` DATETIME NULL,
+  `data_ocorrencia` DATETIME NULL,
+  `data_encaminhamento` DATETIME NULL,
+  `data_atend_liberado_inicio` DATETIME NULL,
+  `data_atend_alocacao` DATETIME NULL,
+  `data_atend_chegada` DATETIME NULL,
+  `data_atend_localizacao` DATETIME NULL,
+  `data_atend_desalocacao` DATETIME NULL,
+  `data_atend_fim_previsto` DATETIME NULL,
+  `data_atend_fim` DATETIME NULL,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );

@@ -7,7 +7,7 @@ CREATE TABLE IF NOT EXISTS `regional` (
   `bd_medicao` VARCHAR(64) NOT NULL DEFAULT 'medicao',
   `bd_veiculos` VARCHAR(64) NOT NULL DEFAULT 'veiculos',
   `bd_faturamento` VARCHAR(64) NOT NULL DEFAULT 'fatwin',
-  `bd_fatd` VARCHAR(64) NOT NULL DEFAULT 'fatd',
+  `bd_fatd` VARCHAR(64) NOT NULL DEFAULT 'nss',
   `bd_almox` VARCHAR(64) NOT NULL DEFAULT 'almox',
   `bd_vida` VARCHAR(64) NOT NULL DEFAULT 'vida',
   PRIMARY KEY (`id_empresa`)

@@ -24,7 +24,7 @@ Namespace Global.Modulos
         Public Shared strBD_Medicao As String = "medicao"
         Public Shared strBD_Veiculos As String = "veiculos"
         Public Shared strBD_Faturamento As String = "fatwin" ' O faturamento (parcelas, notas) fica no banco do FatWin.
-        Public Shared strBD_FatD As String = "fatd"
+        Public Shared strBD_FatD As String = "nss" ' O banco do programa (o backup o grava como fatd_...).
         Public Shared strBD_Almox As String = "almox"
         Public Shared strBD_Vida As String = "vida"
         Public Shared strBD_ArquivamentoEletronico As String = "ae"

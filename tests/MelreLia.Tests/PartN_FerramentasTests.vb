@@ -267,4 +267,42 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ExportacaoManobras_GravaAPlanilhaDoPeriodo()
+        Dim strArquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "partn_12010.xlsx")
+        If IO.File.Exists(strArquivo) Then IO.File.Delete(strArquivo)
+        Executar("DELETE FROM `os` WHERE `id_uc` = 12010")
+        Executar("DELETE FROM `os_conclusao_dec_fec` WHERE `protocolo` = 12010")
+        Executar("REPLACE INTO `uc` (`id`, `nome`, `zlc`, `regiao`, `id_un_seccionador`) VALUES (12010, 'PARTN MANOBRA', '01201212010', 'U', 12010)")
+        Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `data`, `data_atend_chegada`, `data_atend_fim_previsto`, `data_atend_fim`, `data_conclusao`) VALUES " &
+                 "(12010, 1, 12010, '200.01', CURDATE() + INTERVAL 8 HOUR, CURDATE() + INTERVAL 510 MINUTE, CURDATE() + INTERVAL 9 HOUR, CURDATE() + INTERVAL 550 MINUTE, CURDATE() + INTERVAL 9 HOUR)")
+        Executar("INSERT INTO `os_conclusao_dec_fec` (`protocolo`, `sub_protocolo`, `nome_dec_fec_causa`) VALUES (12010, 1, 'PARTN CAUSA')")
+        Dim frm As New frmExportacaoManobras
+        frm.Show()
+        Try
+            Dim dlgArquivo As SaveFileDialog = GetType(frmExportacaoManobras).GetField("SaveFileDialog1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)
+            Dim metExportar As Reflection.MethodInfo = GetType(frmExportacaoManobras).GetMethod("Exportar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            ' O que o botão Exportar faz depois que o arquivo é escolhido.
+            frm.dtpInicio.Value = Date.Today.AddYears(-5)
+            frm.dtpFim.Value = Date.Today.AddYears(-5)
+            Assert.Equal("Nenhum registro encontrado para o período selecionado.|", ResponderMensagens(Sub() metExportar.Invoke(frm, Nothing)))
+            frm.dtpInicio.Value = Date.Today
+            frm.dtpFim.Value = Date.Today
+            dlgArquivo.FileName = strArquivo
+            Assert.StartsWith("Exportação concluída com sucesso!", ResponderMensagens(Sub() metExportar.Invoke(frm, Nothing)))
+            Using fsArquivo As IO.FileStream = IO.File.OpenRead(strArquivo)
+                Dim wbPlanilha As New NPOI.XSSF.UserModel.XSSFWorkbook(fsArquivo)
+                Dim wsPlanilha = wbPlanilha.GetSheet("Relatório Manobras")
+                Dim linha = Enumerable.Range(1, wsPlanilha.LastRowNum).Select(Function(n) wsPlanilha.GetRow(n)).Single(Function(r) r.GetCell(2).ToString = "12010")
+                Assert.Equal("Chave|Tempo Manobra|Causa", String.Join("|", {1, 9, 27}.Select(Function(n) wsPlanilha.GetRow(0).GetCell(n).ToString)))
+                Assert.Equal("12010|01:00:00|PARTN CAUSA", String.Join("|", {1, 9, 27}.Select(Function(n) linha.GetCell(n).ToString)))
+            End Using
+        Finally
+            frm.Close()
+            Executar("DELETE FROM `os_conclusao_dec_fec` WHERE `protocolo` = 12010")
+            Executar("DELETE FROM `os` WHERE `id_uc` = 12010")
+            Executar("DELETE FROM `uc` WHERE `id` = 12010")
+        End Try
+    End Sub
+
 End Class
