@@ -305,4 +305,28 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TransferenciaLogradouro_PassaAsUnidadesParaOutraRua()
+        Executar("REPLACE INTO `logra_rua` (`id`, `descricao`) VALUES (12001, 'PARTN RUA A'), (12002, 'PARTN RUA B')")
+        Executar("REPLACE INTO `uc` (`id`, `nome`, `id_endereco`, `endereco`, `id_endereco_entrega`, `endereco_entrega`) VALUES " &
+                 "(12020, 'PARTN UC 1', 12001, 'PARTN RUA A', 0, NULL), (12021, 'PARTN UC 2', 12002, 'PARTN RUA B', 12001, 'PARTN RUA A')")
+        Dim frm As New frmFerramentasTransferenciaEndereco
+        frm.Show()
+        Try
+            frm.txtCodigoOrigem.Text = "12001"
+            frm.txtCodigoDestino.Text = "12999"
+            Assert.Equal("PARTN RUA A|", frm.lblDescricaoOrigem.Text & "|" & frm.lblDescricaoDestino.Text)
+            Assert.Equal("Informe o código do logradouro de destino!|", ResponderMensagens(Sub() frm.btTransferir.PerformClick()))
+            frm.txtCodigoDestino.Text = "12001"
+            Assert.Equal("O logradouro de destino deve ser outro!|", ResponderMensagens(Sub() frm.btTransferir.PerformClick()))
+            frm.txtCodigoDestino.Text = "12002"
+            Assert.EndsWith("2 unidade(s) consumidora(s) transferida(s).|", ResponderMensagens(Sub() frm.btTransferir.PerformClick()))
+            Assert.Equal("12002 PARTN RUA B 0 |12002 PARTN RUA B 12002 PARTN RUA B", Valor("SELECT GROUP_CONCAT(CONCAT_WS(' ', `id_endereco`, `endereco`, `id_endereco_entrega`, IFNULL(`endereco_entrega`, '')) ORDER BY `id` SEPARATOR '|') FROM `uc` WHERE `id` IN (12020, 12021)"))
+        Finally
+            frm.Close()
+            Executar("DELETE FROM `uc` WHERE `id` IN (12020, 12021)")
+            Executar("DELETE FROM `logra_rua` WHERE `id` IN (12001, 12002)")
+        End Try
+    End Sub
+
 End Class
