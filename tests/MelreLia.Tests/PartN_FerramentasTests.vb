@@ -329,4 +329,36 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ReligacaoAutomatica_GeraOSDaUnidadeSuspensaComFaturaPaga()
+        Dim strCodigo As String = classPrincipal.GetConfig("cod.class.susp.inad", "")
+        Dim strApagar As String() = {"DELETE FROM `os_historico` WHERE `id_uc` IN (12030, 12031)", "DELETE FROM `os_corte_nf` WHERE `id_uc` IN (12030, 12031)",
+                                     "DELETE FROM `os` WHERE `id_uc` IN (12030, 12031)", "DELETE FROM `uc` WHERE `id` IN (12030, 12031)",
+                                     "DELETE FROM `fatwin`.`concorte` WHERE `numnf` IN (12030, 12031)"}
+        Array.ForEach(strApagar, AddressOf Executar)
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `situacao`, `regiao`) VALUES (12030, 12030, 'PARTN RELIGA', '01201212030', 'C', 'U'), (12031, 12031, 'PARTN DEVENDO', '01201212031', 'C', 'U')")
+        Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `data`, `data_conclusao`) VALUES (12030, 1, 12030, '" & strCodigo & "', NOW(), NOW()), (12031, 1, 12031, '" & strCodigo & "', NOW(), NOW())")
+        Executar("INSERT INTO `os_corte_nf` (`id`, `id_sub`, `id_uc`, `numero_nf`, `mesano`) VALUES (12030, 1, 12030, 12030, '01/2026'), (12031, 1, 12031, 12031, '01/2026')")
+        Executar("INSERT INTO `fatwin`.`concorte` (`numnf`, `mesano`, `sit`) VALUES (12030, '01/2026', 'P'), (12031, '01/2026', 'E')")
+        Dim frm As New frmReligacaoAutomatica
+        frm.Show()
+        Try
+            frm.Pesquisar()
+            ' Só a unidade cujas faturas da suspensão estão pagas.
+            Dim strUnidades = Function() String.Join(",", frm.lvUnidades.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).Where(Function(t) t.StartsWith("1203")))
+            Assert.Equal("12030", strUnidades())
+            For Each i As ListViewItem In frm.lvUnidades.Items
+                i.Checked = i.Text = "12030"
+            Next
+            ResponderMensagens(Sub() frm.btGerarOS.PerformClick())
+            Assert.Equal("PARTN RELIGA|U|Aberta", Valor("SELECT CONCAT_WS('|', `solicitante`, `ti`, `status`) FROM `os` WHERE `id_uc` = 12030 AND `id_class_comercial` = '30.02.01'"))
+            ' Com a religação aberta, a unidade sai da lista.
+            frm.Pesquisar()
+            Assert.Equal("", strUnidades())
+        Finally
+            frm.Close()
+            Array.ForEach(strApagar, AddressOf Executar)
+        End Try
+    End Sub
+
 End Class
