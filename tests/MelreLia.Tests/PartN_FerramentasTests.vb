@@ -361,4 +361,22 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub EspelhoMedidor_MostraOsMedidoresDoNumero()
+        Executar("REPLACE INTO `" & classPrincipal.strBD_Medicao & "`.`medidor` (`id`, `numero`, `modelo`) VALUES (12001, 'PN12001', 'PARTN MODELO'), (12002, 'PN12002', 'PARTN MODELO')")
+        Dim frm As New frmEspelhoTabelaMedidor
+        frm.Show()
+        Try
+            frm.txtNumero.Text = "PN1200"
+            frm.btPesquisar.PerformClick()
+            Assert.Equal("PN12001|PN12002", String.Join("|", frm.dgvMedidores.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("numero").Value)))
+            frm.txtNumero.Text = "PN129"
+            frm.btPesquisar.PerformClick()
+            Assert.Equal("Registro(s): 0", frm.lblQuantidade.Text)
+        Finally
+            frm.Close()
+            Executar("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` IN (12001, 12002)")
+        End Try
+    End Sub
+
 End Class
