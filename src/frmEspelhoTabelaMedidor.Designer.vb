@@ -43,6 +43,7 @@ Partial Class frmEspelhoTabelaMedidor
         '
         'lblNumero
         '
+        Me.lblNumero.AutoSize = True
         Me.lblNumero.Location = New System.Drawing.Point(12, 13)
         Me.lblNumero.Name = "lblNumero"
         Me.lblNumero.Size = New System.Drawing.Size(110, 13)
@@ -70,6 +71,7 @@ Partial Class frmEspelhoTabelaMedidor
         '
         'lblQuantidade
         '
+        Me.lblQuantidade.AutoSize = True
         Me.lblQuantidade.Location = New System.Drawing.Point(456, 13)
         Me.lblQuantidade.Name = "lblQuantidade"
         Me.lblQuantidade.Size = New System.Drawing.Size(150, 13)

@@ -31,6 +31,7 @@ Partial Class frmFerramentasTransferenciaEndereco
         '
         'lblOrigem
         '
+        Me.lblOrigem.AutoSize = True
         Me.lblOrigem.Location = New System.Drawing.Point(12, 15)
         Me.lblOrigem.Name = "lblOrigem"
         Me.lblOrigem.Size = New System.Drawing.Size(110, 13)
@@ -44,12 +45,14 @@ Partial Class frmFerramentasTransferenciaEndereco
         '
         'lblDescricaoOrigem
         '
+        Me.lblDescricaoOrigem.AutoSize = True
         Me.lblDescricaoOrigem.Location = New System.Drawing.Point(194, 15)
         Me.lblDescricaoOrigem.Name = "lblDescricaoOrigem"
         Me.lblDescricaoOrigem.Size = New System.Drawing.Size(250, 13)
         '
         'lblDestino
         '
+        Me.lblDestino.AutoSize = True
         Me.lblDestino.Location = New System.Drawing.Point(12, 45)
         Me.lblDestino.Name = "lblDestino"
         Me.lblDestino.Size = New System.Drawing.Size(110, 13)
@@ -63,6 +66,7 @@ Partial Class frmFerramentasTransferenciaEndereco
         '
         'lblDescricaoDestino
         '
+        Me.lblDescricaoDestino.AutoSize = True
         Me.lblDescricaoDestino.Location = New System.Drawing.Point(194, 45)
         Me.lblDescricaoDestino.Name = "lblDescricaoDestino"
         Me.lblDescricaoDestino.Size = New System.Drawing.Size(250, 13)

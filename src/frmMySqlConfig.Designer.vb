@@ -43,45 +43,46 @@ Partial Class frmMySqlConfig
         '
         Me.lstPerfis.Location = New System.Drawing.Point(12, 12)
         Me.lstPerfis.Name = "lstPerfis"
-        Me.lstPerfis.Size = New System.Drawing.Size(160, 184)
+        Me.lstPerfis.Size = New System.Drawing.Size(180, 184)
         '
         'btNovo
         '
         Me.btNovo.Location = New System.Drawing.Point(12, 204)
         Me.btNovo.Name = "btNovo"
-        Me.btNovo.Size = New System.Drawing.Size(50, 23)
+        Me.btNovo.Size = New System.Drawing.Size(52, 23)
         Me.btNovo.Text = "Novo"
         '
         'btRenomear
         '
-        Me.btRenomear.Location = New System.Drawing.Point(66, 204)
+        Me.btRenomear.Location = New System.Drawing.Point(68, 204)
         Me.btRenomear.Name = "btRenomear"
-        Me.btRenomear.Size = New System.Drawing.Size(56, 23)
+        Me.btRenomear.Size = New System.Drawing.Size(70, 23)
         Me.btRenomear.Text = "Renomear"
         '
         'btExcluir
         '
-        Me.btExcluir.Location = New System.Drawing.Point(126, 204)
+        Me.btExcluir.Location = New System.Drawing.Point(142, 204)
         Me.btExcluir.Name = "btExcluir"
-        Me.btExcluir.Size = New System.Drawing.Size(46, 23)
+        Me.btExcluir.Size = New System.Drawing.Size(50, 23)
         Me.btExcluir.Text = "Excluir"
         '
         'btSalvar
         '
-        Me.btSalvar.Location = New System.Drawing.Point(258, 204)
+        Me.btSalvar.Location = New System.Drawing.Point(278, 204)
         Me.btSalvar.Name = "btSalvar"
         Me.btSalvar.Size = New System.Drawing.Size(75, 23)
         Me.btSalvar.Text = "Salvar"
         '
         'btFechar
         '
-        Me.btFechar.Location = New System.Drawing.Point(343, 204)
+        Me.btFechar.Location = New System.Drawing.Point(363, 204)
         Me.btFechar.Name = "btFechar"
         Me.btFechar.Size = New System.Drawing.Size(75, 23)
         Me.btFechar.Text = "Fechar"
         '
         'lblServidor
         '
+        Me.lblServidor.AutoSize = True
         Me.lblServidor.Location = New System.Drawing.Point(10, 24)
         Me.lblServidor.Name = "lblServidor"
         Me.lblServidor.Size = New System.Drawing.Size(70, 13)
@@ -97,6 +98,7 @@ Partial Class frmMySqlConfig
         '
         'lblPorta
         '
+        Me.lblPorta.AutoSize = True
         Me.lblPorta.Location = New System.Drawing.Point(10, 50)
         Me.lblPorta.Name = "lblPorta"
         Me.lblPorta.Size = New System.Drawing.Size(70, 13)
@@ -112,6 +114,7 @@ Partial Class frmMySqlConfig
         '
         'lblUsuario
         '
+        Me.lblUsuario.AutoSize = True
         Me.lblUsuario.Location = New System.Drawing.Point(10, 76)
         Me.lblUsuario.Name = "lblUsuario"
         Me.lblUsuario.Size = New System.Drawing.Size(70, 13)
@@ -127,6 +130,7 @@ Partial Class frmMySqlConfig
         '
         'lblSenha
         '
+        Me.lblSenha.AutoSize = True
         Me.lblSenha.Location = New System.Drawing.Point(10, 102)
         Me.lblSenha.Name = "lblSenha"
         Me.lblSenha.Size = New System.Drawing.Size(70, 13)
@@ -143,6 +147,7 @@ Partial Class frmMySqlConfig
         '
         'lblBanco
         '
+        Me.lblBanco.AutoSize = True
         Me.lblBanco.Location = New System.Drawing.Point(10, 128)
         Me.lblBanco.Name = "lblBanco"
         Me.lblBanco.Size = New System.Drawing.Size(70, 13)
@@ -158,14 +163,14 @@ Partial Class frmMySqlConfig
         '
         'gbConexao
         '
-        Me.gbConexao.Location = New System.Drawing.Point(184, 12)
+        Me.gbConexao.Location = New System.Drawing.Point(204, 12)
         Me.gbConexao.Name = "gbConexao"
         Me.gbConexao.Size = New System.Drawing.Size(244, 160)
         Me.gbConexao.Text = "Conexão"
         '
         'frmMySqlConfig
         '
-        Me.ClientSize = New System.Drawing.Size(440, 239)
+        Me.ClientSize = New System.Drawing.Size(460, 239)
         Me.Controls.Add(Me.lstPerfis)
         Me.Controls.Add(Me.btNovo)
         Me.Controls.Add(Me.btRenomear)
