@@ -379,4 +379,38 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ConfiguracoesProxy_GravaNoRegistroEReabreComOsDados()
+        Dim strChave As String = "HKEY_CURRENT_USER\Software\New Service System\" & classPrincipal.strNomeSistema & "\Proxy"
+        Dim strAnteriores As String() = {"ProxyAtivo", "ProxyHostname", "ProxyPort", "ProxyUsername", "ProxyPassword"}.Select(Function(n) CStr(Microsoft.Win32.Registry.GetValue(strChave, n, Nothing))).ToArray
+        Dim frmDono As New Form
+        frmDono.Show()
+        Try
+            Dim frm As New frmConfiguracoesProxy
+            frm.Show(frmDono)
+            frm.chkAtivarProxy.Checked = True
+            frm.txtHost.Text = ""
+            Assert.Equal("Por favor, digite o endereço do proxy!|", ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
+            frm.txtHost.Text = "proxy12000.localhost"
+            frm.txtPort.Text = "3128"
+            frm.txtUser.Text = "partn"
+            frm.txtPass.Text = "segredo12000"
+            Assert.Equal("Dados gravados com sucesso!|", ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
+            frm.Close()
+            Assert.NotEqual("segredo12000", CStr(Microsoft.Win32.Registry.GetValue(strChave, "ProxyPassword", "")))
+
+            frm = New frmConfiguracoesProxy
+            frm.Show(frmDono)
+            Assert.Equal("True|proxy12000.localhost|3128|partn|segredo12000", String.Join("|", {frm.chkAtivarProxy.Checked.ToString, frm.txtHost.Text, frm.txtPort.Text, frm.txtUser.Text, frm.txtPass.Text}))
+            frm.Close()
+        Finally
+            frmDono.Close()
+            Dim regProxy As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(strChave.Substring(18))
+            For n As Integer = 0 To strAnteriores.Length - 1
+                Dim strNome As String = {"ProxyAtivo", "ProxyHostname", "ProxyPort", "ProxyUsername", "ProxyPassword"}(n)
+                If strAnteriores(n) Is Nothing Then regProxy.DeleteValue(strNome, False) Else regProxy.SetValue(strNome, strAnteriores(n))
+            Next
+        End Try
+    End Sub
+
 End Class
