@@ -413,4 +413,23 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CadastroLogradouroPeloCep_AbreNoLogradouroOuNumNovoPreenchido()
+        Executar("REPLACE INTO `logra_rua` (`id`, `descricao`, `cep`) VALUES (12003, 'PARTN RUA CEP', '12000-003')")
+        Try
+            Dim frm As New Cep_Nss.Frm_Cadastro_Logradouro("12000-999", 0, "PARTN RUA NOVA")
+            frm.Show()
+            Dim txtCampos = frm.Controls.Find("txtdescricao", True).Concat(frm.Controls.Find("txtcep", True)).ToList
+            Assert.Equal("PARTN RUA NOVA|12000-999", String.Join("|", txtCampos.Select(Function(c) c.Text)))
+            frm.Close()
+            frm = New Cep_Nss.Frm_Cadastro_Logradouro("", 12003, "")
+            frm.Show()
+            txtCampos = frm.Controls.Find("txtdescricao", True).Concat(frm.Controls.Find("txtcep", True)).ToList
+            Assert.Equal("PARTN RUA CEP|12000-003", String.Join("|", txtCampos.Select(Function(c) c.Text)))
+            frm.Close()
+        Finally
+            Executar("DELETE FROM `logra_rua` WHERE `id` = 12003")
+        End Try
+    End Sub
+
 End Class
