@@ -51,6 +51,11 @@ Partial Public Class frmTestes
 
     Friend WithEvents Button34 As Button
 
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
+        Dim frm As New frmImportaMedidores
+        frm.Show(Me)
+    End Sub
+
     Private Sub Button24_Click(sender As Object, e As EventArgs) Handles Button24.Click
         Dim frm As New frmEnvioEmail("Teste", "Teste de envio de e-mail.", "")
         frm.Show(Me)

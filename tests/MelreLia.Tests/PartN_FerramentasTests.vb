@@ -432,4 +432,42 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    Private Shared Sub GravarPlanilha(ByVal pArquivo As String, ByVal ParamArray pLinhas()() As String)
+        Dim wbPlanilha As New NPOI.HSSF.UserModel.HSSFWorkbook
+        Dim wsPlanilha = wbPlanilha.CreateSheet("Medidores")
+        For intLinha As Integer = 0 To pLinhas.Length - 1
+            Dim rowLinha = wsPlanilha.CreateRow(intLinha)
+            For intColuna As Integer = 0 To pLinhas(intLinha).Length - 1
+                rowLinha.CreateCell(intColuna).SetCellValue(pLinhas(intLinha)(intColuna))
+            Next
+        Next
+        Using fsArquivo As IO.FileStream = IO.File.Create(pArquivo)
+            wbPlanilha.Write(fsArquivo)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportaMedidores_DaTelaDeTestesGravaOsNumerosNovos()
+        Dim strMedidor As String = "`" & classPrincipal.strBD_Medicao & "`.`medidor`"
+        Dim strArquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "partn_12000.xls")
+        Executar("DELETE FROM " & strMedidor & " WHERE `numero` LIKE 'PN1201%'")
+        Executar("INSERT INTO " & strMedidor & " (`id`, `numero`, `modelo`) VALUES (12012, 'PN12012', 'ANTIGO')")
+        Dim frmTeste As New frmTestes
+        frmTeste.Show()
+        Try
+            frmTeste.Button23.PerformClick()
+            Dim frm As frmImportaMedidores = Application.OpenForms.OfType(Of frmImportaMedidores).Single
+            GravarPlanilha(strArquivo, {"numero", "cor"}, {"PN12010", "azul"})
+            frm.txtArquivo.Text = strArquivo
+            Assert.Equal("A coluna ""cor"" da planilha não existe na tabela de medidores!|", ResponderMensagens(Sub() frm.btImportar.PerformClick()))
+            GravarPlanilha(strArquivo, {"numero", "modelo"}, {"PN12010", "M1"}, {"PN12011", "M2"}, {"PN12012", "NOVO"})
+            Assert.Equal("2 medidor(es) importado(s)." & vbNewLine & "1 já cadastrado(s).|", ResponderMensagens(Sub() frm.btImportar.PerformClick()))
+            Assert.Equal("PN12010 M1,PN12011 M2,PN12012 ANTIGO", Valor("SELECT GROUP_CONCAT(CONCAT(`numero`, ' ', `modelo`) ORDER BY `numero`) FROM " & strMedidor & " WHERE `numero` LIKE 'PN1201%'"))
+        Finally
+            frmTeste.Close()
+            Executar("DELETE FROM " & strMedidor & " WHERE `numero` LIKE 'PN1201%'")
+            IO.File.Delete(strArquivo)
+        End Try
+    End Sub
+
 End Class
