@@ -470,4 +470,24 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SolicitacaoMedidor_ContaAsOrdensAbertasQueInstalamMedidor()
+        Executar("DELETE FROM `os` WHERE `id_uc` = 12040")
+        Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `tipo_fase`, `data`, `data_conclusao`) VALUES " &
+                 "(12040, 1, 12040, '30.01', 'MONO', NOW(), NULL), (12040, 2, 12040, '30.10', 'TRI', NOW(), NULL), (12040, 3, 12040, '30.10', 'TRI', NOW(), NOW()), (12040, 4, 12040, '30.03', 'MONO', NOW(), NULL)")
+        Dim frm As New frmSolicitacaoMedidor
+        frm.Show()
+        Try
+            frm.dtpInicio.Value = Today.AddDays(1)
+            Assert.Equal("A data inicial não pode ser maior que a data final!|", ResponderMensagens(Sub() frm.btPesquisar.PerformClick()))
+            frm.dtpInicio.Value = Today
+            frm.btPesquisar.PerformClick()
+            Dim strOrdens = frm.dgvOrdens.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("UC").Value.ToString = "12040").Select(Function(r) r.Cells("Serviço").Value & " " & r.Cells("Fase").Value)
+            Assert.Equal("30.01 MONO|30.10 TRI", String.Join("|", strOrdens.OrderBy(Function(s) s)))
+        Finally
+            frm.Close()
+            Executar("DELETE FROM `os` WHERE `id_uc` = 12040")
+        End Try
+    End Sub
+
 End Class
