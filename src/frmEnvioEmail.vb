@@ -87,7 +87,7 @@ Public Class frmEnvioEmail
 
         Dim Senha As SecureString
 
-        Senha = classPrincipal.GetConfig("email.Senha", Nothing, "", "")
+        Senha = New NetworkCredential("", CStr(classPrincipal.GetConfig("email.Senha", "", "", ""))).SecurePassword
 
         ' Cria a mensagem
         Dim message As MailMessage = New MailMessage()

@@ -98,6 +98,8 @@ Public Class PartN_FerramentasTests
         If IO.Directory.Exists(strPasta) Then IO.Directory.Delete(strPasta, True)
         IO.Directory.CreateDirectory(strPasta)
         Executar("REPLACE INTO `consumidor` (`id`, `nome`) VALUES (12002, 'PARTN ANTES')")
+        Dim strChave As String = "HKEY_CURRENT_USER\Software\CalvaBex\" & classPrincipal.strNomeSistema
+        Dim strUltimoCaminho As String = CStr(Microsoft.Win32.Registry.GetValue(strChave, "sistema.backUp.ultimoCaminhoUtilizado", ""))
         Dim frmDono As New Form
         frmDono.Show()
         Try
@@ -127,6 +129,7 @@ Public Class PartN_FerramentasTests
         Finally
             frmDono.Close()
             Executar("DELETE FROM `consumidor` WHERE `id` = 12002")
+            Microsoft.Win32.Registry.SetValue(strChave, "sistema.backUp.ultimoCaminhoUtilizado", If(strUltimoCaminho, ""))
             IO.Directory.Delete(strPasta, True)
         End Try
     End Sub
@@ -229,7 +232,7 @@ Public Class PartN_FerramentasTests
         Dim intPorta As Integer
         Dim tskRecebido = ServidorSmtp(intPorta)
         Executar("REPLACE INTO `" & classPrincipal.strBD_Veiculos & "`.`colaborador` (`id`, `nome`, `email`) VALUES (12001, 'PARTN COLABORADOR', 'partn12001@localhost')")
-        Executar("REPLACE INTO `configuracoes` (`nome`, `valor`) VALUES ('email.ServidorSMTP', '127.0.0.1'), ('email.ServidorPorta', '" & intPorta & "'), ('email.Endereco', 'melrelia@localhost')")
+        Executar("REPLACE INTO `configuracoes` (`nome`, `valor`) VALUES ('email.ServidorSMTP', '127.0.0.1'), ('email.ServidorPorta', '" & intPorta & "'), ('email.Endereco', 'melrelia@localhost'), ('email.Senha', 'senha12000')")
         Dim frmTeste As New frmTestes
         frmTeste.Show()
         Try
@@ -247,7 +250,7 @@ Public Class PartN_FerramentasTests
             frm.Close()
         Finally
             frmTeste.Close()
-            Executar("DELETE FROM `configuracoes` WHERE `nome` IN ('email.ServidorSMTP', 'email.ServidorPorta', 'email.Endereco')")
+            Executar("DELETE FROM `configuracoes` WHERE `nome` IN ('email.ServidorSMTP', 'email.ServidorPorta', 'email.Endereco', 'email.Senha')")
             Executar("DELETE FROM `" & classPrincipal.strBD_Veiculos & "`.`colaborador` WHERE `id` = 12001")
         End Try
     End Sub
