@@ -11,5 +11,9 @@ CREATE TABLE IF NOT EXISTS `parcelamento` (
   `valor` DECIMAL(14,2) NULL DEFAULT 0,
   `anomes_fat` VARCHAR(6) NULL,
   `flg` VARCHAR(1) NOT NULL DEFAULT '',
+  `codigo` VARCHAR(20) NULL,
+  `data_referencia` DATE NULL,
+  `dt_cadastro` DATE NULL,
+  `referencia` VARCHAR(10) NULL,
   PRIMARY KEY (`id`)
 );

@@ -1,4 +1,4 @@
--- DEC/FEC cause of a concluded service order, read by frmExportacaoManobras.
+-- Origin, type, cause and detail (DEC/FEC) of a concluded switching order (os.id/os.id_sub).
 CREATE TABLE IF NOT EXISTS `os_conclusao_dec_fec` (
   `id` INT NOT NULL AUTO_INCREMENT,
   `protocolo` BIGINT NOT NULL DEFAULT 0,

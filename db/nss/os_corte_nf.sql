@@ -1,3 +1,4 @@
+-- Invoices (concorte numnf/mesano) that make up a suspension-for-debt order (os.id/os.id_sub).
 CREATE TABLE IF NOT EXISTS `os_corte_nf` (
   `sequencia` INT NOT NULL AUTO_INCREMENT,
   `id` BIGINT NOT NULL DEFAULT 0,

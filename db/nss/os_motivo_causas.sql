@@ -1,4 +1,4 @@
--- Cause reason of a concluded service order, read by frmExportacaoManobras.
+-- Sub-cause (motivo_causas) given at the conclusion of a switching order (os.id/os.id_sub).
 CREATE TABLE IF NOT EXISTS `os_motivo_causas` (
   `id` INT NOT NULL AUTO_INCREMENT,
   `protocolo` BIGINT NOT NULL DEFAULT 0,
