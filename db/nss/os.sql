@@ -35,5 +35,16 @@ CREATE TABLE IF NOT EXISTS `os` (
   `id_tipo_conclusao_os` INT NOT NULL DEFAULT 0,
   `data_prevista_religamento` DATETIME NULL,
   `ds_tipo_conclusao_os` VARCHAR(150) NULL,
+  `data_projeto` DATETIME NULL,
+  `data_analise` DATETIME NULL,
+  `data_ocorrencia` DATETIME NULL,
+  `data_encaminhamento` DATETIME NULL,
+  `data_atend_liberado_inicio` DATETIME NULL,
+  `data_atend_alocacao` DATETIME NULL,
+  `data_atend_chegada` DATETIME NULL,
+  `data_atend_localizacao` DATETIME NULL,
+  `data_atend_desalocacao` DATETIME NULL,
+  `data_atend_fim_previsto` DATETIME NULL,
+  `data_atend_fim` DATETIME NULL,
   UNIQUE KEY `id_id_sub` (`id`, `id_sub`)
 );
