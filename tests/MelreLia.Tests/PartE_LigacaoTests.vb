@@ -155,7 +155,7 @@ Public Class PartE_LigacaoTests
             Dim rs = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`endereco`, `u`.`numero_entrega`, `u`.`id_classe`, `c`.`nome`, GROUP_CONCAT(`os`.`id_class_comercial`, '/', `os`.`uc_nova_ligacao`, '/', `os`.`id_sub_parent`, '/', `os`.`carga` ORDER BY `os`.`id_sub`) AS `os` " &
                                                    "FROM `uc_nova_ligacao` `u` INNER JOIN `consumidor` `c` ON `c`.`id` = `u`.`id_consumidor` INNER JOIN `os` ON `os`.`id` = `u`.`protocolo` WHERE `u`.`protocolo` = 2001 GROUP BY `u`.`id`")
             Assert.StartsWith("Informe os campos obrigatórios:", strAntes)
-            Assert.EndsWith("|0|400.00", strAntes)
+            Assert.EndsWith("|0|400,00", strAntes)
             Dim strUc As String = rs.Fields("id").Value.ToString
             Assert.Equal(strUc, frm.txtCodigoUC.Text)
             Assert.Equal("PARTE RECLAMANTE|RUA PARTE E|15|2001|30.01/" & strUc & "/0/0.4,30.01.01/" & strUc & "/1/0.4",
@@ -210,7 +210,7 @@ Public Class PartE_LigacaoTests
         Finally
             Limpar()
         End Try
-        Assert.Equal("Consumidor|1|50.00|ABN,ACN,BCN,AB,AC,BC||4711-3/02|FalseFalse|Data de nascimento inválida|Selecione a classe!|Salve a solicitação antes de imprimir os documentos!|TrueI,F", strRegras)
+        Assert.Equal("Consumidor|1|50,00|ABN,ACN,BCN,AB,AC,BC||4711-3/02|FalseFalse|Data de nascimento inválida|Selecione a classe!|Salve a solicitação antes de imprimir os documentos!|TrueI,F", strRegras)
     End Sub
 
     <Fact>
@@ -242,7 +242,7 @@ Public Class PartE_LigacaoTests
                          strRelatorios = String.Join(",", Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Select(Function(f) f.Text).
                                                               Concat(Mensagens.Where(Function(m) m.Contains(".rpt")).Select(Function(m) m.Split("`"c)(1))))
                      End Sub)
-            Assert.Equal("PARTE TITULAR ANTIGO|1|50.00|1|200.00|Selecione o dia de vencimento da fatura!|02002 / COMERCIAL PARTE E|Transferência de titularidade salva!", strTela)
+            Assert.Equal("PARTE TITULAR ANTIGO|1|50,00|1|200,00|Selecione o dia de vencimento da fatura!|02002 / COMERCIAL PARTE E|Transferência de titularidade salva!", strTela)
             Assert.Matches("^(Autorização de Transferência|RelAutorizacaoTransferencia.rpt),(Transferência de Titularidade|RelTransferenciaTitularidade.rpt)$", strRelatorios)
             Assert.Equal("2003|PARTE TITULAR NOVO|10|2002", Valor("SELECT CONCAT_WS('|', `id_consumidor`, `nome`, `dia_vencimento`, `id_classe`) FROM `uc` WHERE `id` = 2002"))
             Assert.Equal("Concluída|2|1|ESCOLA PARTE E", Valor("SELECT CONCAT_WS('|', `status`, (SELECT COUNT(*) FROM `uc_auditoria` WHERE `id` = 2002), (SELECT COUNT(*) FROM `uc_transf` WHERE `id_uc` = 2002 AND `id_consumidor` = 2003), " &
@@ -329,7 +329,7 @@ Public Class PartE_LigacaoTests
                          frm.cmbTipoFase.SelectedIndex = 0
                          frm.btSalvar.PerformClick()
                      End Sub)
-            Assert.Equal("0.2|antigo@parte.e|1|Selecione o tipo de fase!", strTela)
+            Assert.Equal("0,2|antigo@parte.e|1|Selecione o tipo de fase!", strTela)
             Assert.Equal("30.08|0.2|Monofásico|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `carga`, `tipo_fase`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.08'"))
         Finally
             Limpar()
