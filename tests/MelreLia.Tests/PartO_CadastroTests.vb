@@ -99,6 +99,9 @@ Public Class PartO_CadastroTests
     <Fact>
     Public Sub UsuarioNovoEntraEOPerfilDeleEscondeOsMenusDesmarcados()
         Dim strResultado As String = ""
+        ' Sobras de uma execução interrompida.
+        classMySQL.Executar("DELETE FROM `permissao_menu` WHERE `descricao` = 'Perfil 8003'")
+        classMySQL.Executar("DELETE FROM `usuarios` WHERE `login` = 'teste_o8003'")
         Dim intLogins As Integer = 0
         Dim tmrLogin As New Timer With {.Interval = 100}
         AddHandler tmrLogin.Tick, Sub()
