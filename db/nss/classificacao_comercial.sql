@@ -11,5 +11,7 @@ CREATE TABLE IF NOT EXISTS `classificacao_comercial` (
   `anexoi` VARCHAR(150) NULL,
   `calc_der_fer` VARCHAR(150) NULL,
   `ouvidoria` VARCHAR(150) NULL,
+  `controle_movimentacao` TINYINT NOT NULL DEFAULT 0,
+  `cod_baixa` INT NOT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );
