@@ -130,4 +130,122 @@ Partial Public Class frmOrdemServicoVisualizacao
         frmImpAguarde.Close()
     End Sub
 
+#Region "Impressões e consultas da barra"
+    ''' <summary>A tabela da UC da OS: uc_nova_ligacao enquanto a UC não está ligada.</summary>
+    Private ReadOnly Property TabelaUC As String
+        Get
+            Return IIf(uc_nova_ligacao, "uc_nova_ligacao", "uc")
+        End Get
+    End Property
+
+    Private Sub btImpSolicitacao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpSolicitacao.Click, mnuImpLigacaoNova.Click, mnuDesligamentoPedido.Click, mnuDesligamentoProgramado.Click
+        modImpressao.ImprimeOS(os_id, id_uc, txtDescrSolicitacao.Text, txtMotivo.Text, Me, False, os_id_sub, TabelaUC, False, "")
+    End Sub
+
+    Private Sub btImpReclamacao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpReclamacao.Click, mnuReclamacaoTensaoFornec.Click
+        modImpressao.ImprimirReclamacao(Me, os_id, os_id_sub, False)
+    End Sub
+
+    Private Sub btImpCroqui_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpCroqui.Click, mnuCroquiOrdem.Click, mnuCroquiVerifiLeit.Click, mnuCroquiAfericaoMed.Click, mnuCroquiTrocaMed.Click
+        modImpressao.ImprimeCroquiOS(os_id, os_id_sub, id_uc, Me, False, TabelaUC)
+    End Sub
+
+    Private Sub btImpContratoNovaLigacao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpContratoNovaLigacao.Click, mnuContratoNovaLigacao.Click
+        modImpressao.ImprimirContratoNovaLigacao(Me, False, id_uc, TabelaUC, "consumidor")
+    End Sub
+
+    Private Sub btImpVistoria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpVistoria.Click, mnuVistoria.Click
+        modImpressao.ImprimeOS(os_id, id_uc, "Vistoria", txtDescrSolicitacao.Text, Me, False, os_id_sub, TabelaUC, False, "")
+    End Sub
+
+    Private Sub btImpAcompanhamento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpAcompanhamento.Click, mnuAcompTrocaMed.Click
+        modImpressao.ImprimirRegistroDeAcompanhamentoDeServicoDeTrocaDeMedidor(Me, id_uc, os_id, os_id_sub)
+    End Sub
+
+    Private Sub btImpCargaInstalada_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpCargaInstalada.Click
+        modImpressao.ImprimeCargaInstalada(os_id, id_uc, "Carga Instalada", txtDescrSolicitacao.Text, Me, False, os_id_sub, IIf(rbConsumidor.Checked, "Consumidor", "Reclamante"), TabelaUC)
+    End Sub
+
+    Private Sub btImpParcelamento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpParcelamento.Click
+        Dim idParcelamento As Double = classPrincipal.GetValorCampoTabela("id", "os_parcela", "protocolo=" & os_id, 0, True, "")
+        If idParcelamento > 0 Then
+            modImpressao.ImprimirConclusaoParcelamento(Me, idParcelamento, False)
+        Else
+            MsgBox("Esta OS não tem parcelamento!", MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
+        End If
+    End Sub
+
+    Private Sub btImpLaudoDanoEletrico_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpLaudoDanoEletrico.Click, mnuReclamacaoDanoEletrico.Click
+        Dim frm As New frmDanoEletricoLaudo(os_id, os_id_sub)
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btImpAnalisePerturbacaoPeriodo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImpAnalisePerturbacaoPeriodo.Click
+        Dim frm As New frmDanoEletricoAnalisePerturbacaoPeriodo(os_id, os_id_sub)
+        frm.Show(Me)
+    End Sub
+
+    Private Sub mnuVistoriaUnidadeConsumidora_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVistoriaUnidadeConsumidora.Click
+        Dim frm As New frmDanoEletricoVistoriaAUnidadeConsumidora(os_id, os_id_sub)
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btHistoricoOS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btHistoricoOS.Click
+        TabControl1.SelectedTab = TabPage2
+    End Sub
+
+    Private Sub btVerAgendamento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btVerAgendamento.Click
+        Dim frm As New frmOrdemServicoAgenda(os_id, os_id_sub)
+        frm.ShowDialog(Me)
+    End Sub
+
+    Private Sub btVerAlocacao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btVerAlocacao.Click
+        Dim frm As New frmOrdemServicoConsMovto(os_id, os_id_sub)
+        frm.ShowDialog(Me)
+    End Sub
+
+    ''' <summary>Mostra a data, o usuário e o motivo dos registros de pTabela (os_cancelamento ou os_reprovacao) da OS.</summary>
+    Private Sub MostrarMotivos(ByVal pTabela As String, ByVal pTitulo As String)
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `t`.`motivo`, `t`.`data_hora`, `u`.`nome` FROM `" & pTabela & "` `t` LEFT JOIN `usuarios` `u` ON `u`.`id` = `t`.`id_usuario` WHERE `t`.`protocolo` = ? AND `t`.`sub_protocolo` = ? ORDER BY `t`.`data_hora`", os_id, os_id_sub)
+        Dim strTexto As String = ""
+        Do Until rs.EOF
+            strTexto &= Format(rs.Fields("data_hora").Value, "dd/MM/yyyy HH:mm") & " - " & rs.Fields("nome").Value.ToString & vbCrLf & rs.Fields("motivo").Value.ToString & vbCrLf & vbCrLf
+            rs.MoveNext()
+        Loop
+        MsgBox(IIf(strTexto = "", "Nenhum registro de " & pTitulo.ToLower & " para esta OS.", strTexto), MsgBoxStyle.Information, pTitulo & " - OS " & os_id & "-" & os_id_sub)
+    End Sub
+
+    Private Sub btVerCancelamento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btVerCancelamento.Click
+        MostrarMotivos("os_cancelamento", "Cancelamento")
+    End Sub
+
+    Private Sub btVerReprovacao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btVerReprovação.Click
+        MostrarMotivos("os_reprovacao", "Reprovação")
+    End Sub
+
+    Private Sub btVerConclusao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btVerConclusao.Click
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `data`, `historico`, `justificativa` FROM `os_conclusao` WHERE `id` = ? AND `id_sub` = ? ORDER BY `sequencia` DESC", os_id, os_id_sub)
+        If rs.EOF Then
+            MsgBox("Esta OS não foi concluída.", MsgBoxStyle.Information, classPrincipal.strTituloMensagem)
+            Exit Sub
+        End If
+        txtHistoricoConclusao.Text = Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm") & " - " & rs.Fields("historico").Value.ToString
+        Txt_Os_Conclusao.Text = rs.Fields("justificativa").Value.ToString
+        TabControl1.SelectedTab = TabPage3
+    End Sub
+
+    ''' <summary>Grava a justificativa digitada no histórico da OS.</summary>
+    Private Sub btSalvar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btSalvar.Click
+        If txtJustificativa.Text.Trim = "" Then
+            MsgBox("Informe a justificativa!", MsgBoxStyle.Exclamation, "Informação requerida")
+            txtJustificativa.Select()
+            Exit Sub
+        End If
+        classPrincipal.GravarHistoricoOs("JUSTIFICATIVA: " & txtJustificativa.Text.Trim, id_uc, id_consumidor, 0, os_id, os_id_sub, IIf(uc_nova_ligacao, "1", "0"))
+        txtJustificativa.Clear()
+        LocalizarSolicitacao()
+        TabControl1.SelectedTab = TabPage2
+    End Sub
+#End Region
+
 End Class
