@@ -375,7 +375,7 @@ Public Class frmControleProjeto
 
     <DebuggerStepThrough()> _
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If GetActiveWindow = Handle Then
+        If Form.ActiveForm Is Me Then
             PintaPrazos()
         End If
     End Sub

@@ -225,7 +225,7 @@ Partial Public Class frmOrdemServico
     <DebuggerStepThrough>
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         ' Recoloring is skipped while another window is active.
-        If (GetActiveWindow() = Me.Handle) Then
+        If Form.ActiveForm Is Me Then
             If dtgResultado.Rows.Count > 0 Then
                 For i = 0 To dtgResultado.Rows.Count - 1
 

@@ -52,7 +52,7 @@ Public Class frmOrdemServicoProjetoLiberar
         Dim strSituacao As String = situacoes(cmbSituacao.SelectedIndex, 0)
         Dim strBD As String = classPrincipal.strBD_Almox.Replace("`", "")
         classMySQL.ExecutarParametros("UPDATE `" & strBD & "`.`orcamento_projeto` SET `status` = ?, `data_limite` = ?, `data_conclusao` = IF(? = 'PF', CURDATE(), NULL), `data_cancelamento` = IF(? = 'CA', CURDATE(), NULL) WHERE `id` = ?",
-                                      strSituacao, IIf(dtpLimite.Checked, dtpLimite.Value.Date, DBNull.Value), strSituacao, strSituacao, id_projeto)
+                                      strSituacao, IIf(dtpLimite.Checked, dtpLimite.Value.Date, Nothing), strSituacao, strSituacao, id_projeto)
         classMySQL.ExecutarParametros("INSERT INTO `" & strBD & "`.`orcamento_proj_obs` (`id_projeto`, `data`, `observacao`, `id_usuario`, `descricao_usuario`) VALUES (?, NOW(), ?, ?, ?)",
                                       id_projeto, cmbSituacao.Text & ": " & txtObservacao.Text, classPrincipal.usuario.id, classPrincipal.usuario.nome)
         Dim strHistorico As String = "PROJETO " & Format(id_projeto, "00000") & " - " & cmbSituacao.Text

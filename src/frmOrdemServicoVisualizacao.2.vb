@@ -81,7 +81,7 @@ Partial Public Class frmOrdemServicoVisualizacao
             For Each par As Object() In New Object()() {New Object() {txtDataSolicitacao, "data"}, New Object() {txtDataAgendamento, "data_agendamento"}, New Object() {txtDataAlocacao, "data_atend_alocacao"},
                                                          New Object() {txtDataChegada, "data_atend_chegada"}, New Object() {txtLocalizacao, "data_atend_localizacao"}, New Object() {txtDesalocacao, "data_atend_desalocacao"},
                                                          New Object() {txtConclusao, "data_conclusao"}, New Object() {txtCancelamento, "data_cancelamento"}, New Object() {txtReprovacao, "data_reprovacao"}}
-                CType(par(0), TextBox).Text = IIf(IsDBNull(rs.Fields(par(1)).Value), "", Format(rs.Fields(par(1)).Value, "dd/MM/yyyy HH:mm:ss"))
+                CType(par(0), TextBox).Text = If(IsDBNull(rs.Fields(par(1)).Value), "", Format(rs.Fields(par(1)).Value, "dd/MM/yyyy HH:mm:ss"))
             Next
         End If
 

@@ -168,7 +168,7 @@ Partial Public Class frmOrdensServicosEstorno
         txtNomeUC.Text = rs.Fields("nome_uc").Value.ToString
         txtZLC.Text = Modulos.classPrincipal.FormatZonaLivroConta(rs.Fields("zlc").Value)
         For Each par As Object() In New Object()() {New Object() {txtDtSolicitacao, "data"}, New Object() {txtDtConclusao, "data_conclusao"}, New Object() {txtDtCancelada, "data_cancelamento"}, New Object() {txtDtReprovacao, "data_reprovacao"}}
-            CType(par(0), TextBox).Text = IIf(IsDBNull(rs.Fields(par(1)).Value), "", Format(rs.Fields(par(1)).Value, "dd/MM/yyyy HH:mm:ss"))
+            CType(par(0), TextBox).Text = If(IsDBNull(rs.Fields(par(1)).Value), "", Format(rs.Fields(par(1)).Value, "dd/MM/yyyy HH:mm:ss"))
         Next
         dwgOrdensServicos.DataSource = Modulos.classPrincipal.Convert_Record_Set_To_DataTable(Modulos.classMySQL.ExecutarParametros(
             "SELECT `sequencia_os` AS `Seq.`, `id` AS `Protocolo`, `id_sub` AS `Sub`, `id_class_comercial` AS `Classif.`, `descr_class_comercial` AS `Descrição`, `status` AS `Estado`, `status_sub` AS `Situação`, " &

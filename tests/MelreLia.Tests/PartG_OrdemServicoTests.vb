@@ -45,4 +45,120 @@ Public Class PartG_OrdemServicoTests
         frm.Close()
     End Sub
 
+    ''' <summary>Runs pAcao while a timer closes every message box (Mono keeps its text in msgbox_text); returns their texts.</summary>
+    Private Shared Function ComMensagens(ByVal pAcao As Action) As List(Of String)
+        Dim lstTextos As New List(Of String)
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                     If f.GetType.Name = "MessageBoxForm" Then
+                                         lstTextos.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                         f.Close()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        pAcao()
+        tmr.Dispose()
+        Return lstTextos
+    End Function
+
+    Private Shared Function Valor(ByVal pSql As String) As Object
+        Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros(pSql)
+        Return IIf(rs.EOF, Nothing, rs.Fields(0).Value)
+    End Function
+
+    ''' <summary>Deadlines: working days skip weekends and holidays; hours and calendar days do not.</summary>
+    <Fact>
+    Public Sub GetDataLimite_DiasUteisPulamFimDeSemanaEFeriado()
+        Sql("DELETE FROM `feriado` WHERE `data` = '2030-01-08'", "INSERT INTO `feriado` (`data`, `descricao`) VALUES ('2030-01-08', 'PARTG')")
+        ' 2030-01-04 is a Friday: 3 working days skip Sat, Sun and the Tuesday holiday (Mon, Wed, Thu).
+        Assert.Equal(New Date(2030, 1, 10, 10, 0, 0), Valor("SELECT GetDataLimite('2030-01-04 10:00:00', 'DU', 3)"))
+        Assert.Equal(New Date(2030, 1, 7, 10, 0, 0), Valor("SELECT GetDataLimite('2030-01-04 10:00:00', 'DC', 3)"))
+        Assert.Equal(New Date(2030, 1, 4, 13, 0, 0), Valor("SELECT GetDataLimite('2030-01-04 10:00:00', 'HS', 3)"))
+        Sql("DELETE FROM `feriado` WHERE `data` = '2030-01-08'")
+    End Sub
+
+    ''' <summary>The order view: Salvar refuses an empty justification and writes a filled one to the history.</summary>
+    <Fact>
+    Public Sub Visualizacao_SalvarGravaJustificativaNoHistorico()
+        CriarOrdens()
+        Dim frmDono As New Form
+        frmDono.Show()
+        Dim frm As New frmOrdemServicoVisualizacao(4001, 1)
+        frm.Show(frmDono)
+        Assert.Equal("HIST 4001", frm.txtHistorico.Text)
+        Dim lstMensagens = ComMensagens(Sub() frm.btSalvar.PerformClick())
+        Assert.Contains(lstMensagens, Function(m) m.Contains("Informe a justificativa"))
+        frm.txtJustificativa.Text = "PARTG JUSTIFICA"
+        frm.btSalvar.PerformClick()
+        Assert.Equal("JUSTIFICATIVA: PARTG JUSTIFICA", frm.lvHistorico.Items(0).SubItems(2).Text)
+        frm.Close()
+        frmDono.Close()
+    End Sub
+
+    ''' <summary>Reversal: an open order is refused; a cancelled one reopens, loses its cancellation and is logged.</summary>
+    <Fact>
+    Public Sub Estorno_ReabreOrdemCanceladaERecusaAberta()
+        CriarOrdens()
+        Sql("DELETE FROM `os_cancelamento` WHERE `protocolo` = 4003", "DELETE FROM `os_estorno` WHERE `protocolo` BETWEEN 4000 AND 4999",
+            "INSERT INTO `os_cancelamento` (`protocolo`, `sub_protocolo`, `motivo`, `data_hora`) VALUES (4003, 1, 'PARTG', NOW())")
+        Dim frm As New frmOrdensServicosEstorno
+        frm.Show()
+        frm.txtProtocolo.Text = "4001"
+        frm.btnLocalizar.PerformClick()
+        frm.txtMotivo.Text = "PARTG ERRO"
+        Dim lstMensagens = ComMensagens(Sub() frm.tsbEstornar.PerformClick())
+        Assert.Contains(lstMensagens, Function(m) m.Contains("em aberto"))
+        frm.txtProtocolo.Text = "4003"
+        frm.txtProtocoloSub.Clear()
+        frm.btnLocalizar.PerformClick()
+        Assert.Equal("PARTG TRES", frm.txtNomeConsumidor.Text)
+        ComMensagens(Sub() frm.tsbEstornar.PerformClick())
+        Assert.Equal("Incluída", Valor("SELECT CONCAT(`status`, IFNULL(`data_cancelamento`, '')) FROM `os` WHERE `id` = 4003"))
+        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM `os_cancelamento` WHERE `protocolo` = 4003"))
+        Assert.Equal("Estornado PARTG ERRO", Valor("SELECT CONCAT(`evento`, ' ', `motivo`) FROM `os_estorno` WHERE `protocolo` = 4003"))
+        frm.Close()
+    End Sub
+
+    ''' <summary>A vehicle movement links the order, allocates it and, with the arrival, ends its attendance.</summary>
+    <Fact>
+    Public Sub MovtoVeiculo_VinculaEAlocaAOrdem()
+        CriarOrdens()
+        Dim strBD As String = classPrincipal.strBD_Veiculos
+        Sql("REPLACE INTO `" & strBD & "`.`veiculo` (`id`, `descricao`, `placa`, `indicativo`, `ativo`) VALUES (4001, 'PARTG CAMINHAO', 'PTG4001', 'G1', 1)",
+            "DELETE FROM `" & strBD & "`.`movto_veiculo` WHERE `id_veiculo` = 4001", "DELETE FROM `" & strBD & "`.`movto_veiculo_os` WHERE `protocolo` BETWEEN 4000 AND 4999")
+        Dim frm As New Veiculos.UI.frmMovtoVeiculo(4001, 1, Nothing, 0, "", True, 0)
+        frm.Show()
+        frm.cmbVeiculo.SelectedIndex = classPrincipal.GetSelectedIndexComboBoxDDS(frm.cmbVeiculo, 4001)
+        frm.txtKmSaida.Text = "100"
+        frm.dtpChegada.Checked = True
+        frm.dtpChegada.Value = frm.dtpSaida.Value.AddHours(1)
+        frm.txtKmChegada.Text = "90"
+        Dim lstMensagens = ComMensagens(Sub() frm.btSalvar.PerformClick())
+        Assert.Contains(lstMensagens, Function(m) m.Contains("anterior"))
+        frm.txtKmChegada.Text = "130"
+        frm.btSalvar.PerformClick()
+        Assert.Equal(DialogResult.OK, frm.DialogResult)
+        Assert.Equal("G1 4001", Valor("SELECT CONCAT(`m`.`indicativo`, ' ', `o`.`protocolo`) FROM `" & strBD & "`.`movto_veiculo` `m` JOIN `" & strBD & "`.`movto_veiculo_os` `o` ON `o`.`id_movto_veiculo` = `m`.`id` WHERE `m`.`id_veiculo` = 4001"))
+        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM `os` WHERE `id` = 4001 AND `data_atend_alocacao` IS NOT NULL AND `data_atend_fim` IS NOT NULL"))
+    End Sub
+
+    ''' <summary>Releasing a finished project takes the order out of "Em Projeto"; a pending one keeps it there.</summary>
+    <Fact>
+    Public Sub ProjetoLiberar_FinalizadoDevolveAOrdem()
+        CriarOrdens()
+        Dim strBD As String = classPrincipal.strBD_Almox
+        Sql("UPDATE `os` SET `status` = 'Em Projeto' WHERE `id` = 4001", "DELETE FROM `" & strBD & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 4000 AND 4999",
+            "INSERT INTO `" & strBD & "`.`orcamento_projeto` (`protocolo`, `protocolo_sub`, `descricao`, `status`) VALUES (4001, 1, 'PARTG PROJETO', 'PE')")
+        For Each strSituacao As String In {"EE", "PF"}
+            Dim frm As New frmOrdemServicoProjetoLiberar(4001, 1, "PE", "Em Projeto", Nothing)
+            frm.Show()
+            frm.cmbSituacao.SelectedIndex = frm.cmbSituacao.Items.Cast(Of String).ToList.FindIndex(Function(i) i.StartsWith(strSituacao))
+            frm.txtObservacao.Text = "PARTG " & strSituacao
+            frm.btSalvar.PerformClick()
+            Assert.Equal(strSituacao & IIf(strSituacao = "PF", "Incluída", "Em Projeto"), Valor("SELECT CONCAT(`p`.`status`, `os`.`status`) FROM `os` JOIN `" & strBD & "`.`orcamento_projeto` `p` ON `p`.`protocolo` = `os`.`id` WHERE `os`.`id` = 4001"))
+        Next
+    End Sub
+
 End Class

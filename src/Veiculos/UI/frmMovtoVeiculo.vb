@@ -55,8 +55,8 @@ Namespace Global.Veiculos.UI
                 Exit Sub
             End If
             Dim strBD As String = classPrincipal.strBD_Veiculos.Replace("`", "")
-            Dim objChegada As Object = IIf(dtpChegada.Checked, dtpChegada.Value, DBNull.Value)
-            Dim objKmChegada As Object = IIf(txtKmChegada.Text.Trim = "", DBNull.Value, Val(txtKmChegada.Text))
+            Dim objChegada As Object = IIf(dtpChegada.Checked, dtpChegada.Value, Nothing)
+            Dim objKmChegada As Object = IIf(txtKmChegada.Text.Trim = "", Nothing, Val(txtKmChegada.Text))
             Dim strIndicativo As String = classPrincipal.GetValorCampoTabela("`indicativo`", "`" & strBD & "`.`veiculo`", "`id` = " & Val(classPrincipal.GetValorComboBoxDDS(cmbVeiculo, 0)), "", False) & ""
             Dim objValores() As Object = {classPrincipal.GetValorComboBoxDDS(cmbVeiculo, 0), cmbVeiculo.Text, strIndicativo, Val(classPrincipal.GetValorComboBoxDDS(cmbColaborador, 0) & ""), cmbColaborador.Text,
                                           dtpSaida.Value, objChegada, Val(txtKmSaida.Text), objKmChegada, txtObservacao.Text, classPrincipal.usuario.id}
