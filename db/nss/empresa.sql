@@ -4,6 +4,7 @@ CREATE TABLE IF NOT EXISTS `empresa` (
   `cidade` VARCHAR(60) NOT NULL DEFAULT '',
   `cod_cidade` VARCHAR(10) NOT NULL DEFAULT '',
   `fone` VARCHAR(20) NOT NULL DEFAULT '',
+  `logotipo` BLOB NULL,
   PRIMARY KEY (`id_empresa`)
 );
 INSERT IGNORE INTO `empresa` (`id_empresa`) VALUES (1);

@@ -8,5 +8,9 @@ CREATE TABLE IF NOT EXISTS `colaborador` (
   `situacao` VARCHAR(150) NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `cpf` VARCHAR(20) NULL,
+  `rg` VARCHAR(20) NULL,
+  `descricao_setor` VARCHAR(100) NULL,
+  `profissao` VARCHAR(100) NULL,
   PRIMARY KEY (`id`)
 );

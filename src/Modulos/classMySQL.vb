@@ -95,6 +95,17 @@ Namespace Global.Modulos
         ''' <summary>Como FillDataGrid, pondo as colunas nomeadas em pOrdemColunas nessa ordem.</summary>
         Public Shared Function FillDataGrid_Os_Ordem(ByVal pSQL As String, ByVal pGrade As DataGridView, ByVal pOrdemColunas As List(Of String)) As Boolean
             If Not FillDataGrid(pSQL, pGrade) Then Return False
+            ' As colunas de bytes (os ícones de situação) são mostradas como imagens.
+            For Each dgcColuna As DataGridViewColumn In pGrade.Columns.Cast(Of DataGridViewColumn).ToList
+                If pGrade.RowCount > 0 AndAlso TypeOf pGrade.Rows(0).Cells(dgcColuna.Index).Value Is Byte() Then
+                    For Each drLinha As DataRow In CType(pGrade.DataSource, DataTable).Rows
+                        If TypeOf drLinha(dgcColuna.DataPropertyName) Is Byte() Then drLinha(dgcColuna.DataPropertyName) = Image.FromStream(New IO.MemoryStream(CType(drLinha(dgcColuna.DataPropertyName), Byte())))
+                    Next
+                    Dim intIndice As Integer = dgcColuna.Index
+                    pGrade.Columns.RemoveAt(intIndice)
+                    pGrade.Columns.Insert(intIndice, New DataGridViewImageColumn With {.Name = dgcColuna.Name, .HeaderText = dgcColuna.HeaderText, .DataPropertyName = dgcColuna.DataPropertyName, .Width = 24})
+                End If
+            Next
             For intPosicao As Integer = 0 To Math.Min(pOrdemColunas.Count, pGrade.Columns.Count) - 1
                 If pGrade.Columns.Contains(pOrdemColunas(intPosicao)) Then pGrade.Columns(pOrdemColunas(intPosicao)).DisplayIndex = intPosicao
             Next

@@ -217,11 +217,10 @@ Namespace Global.Modulos
         ''' <summary>As linhas do Recordset numa DataTable, com os nomes dos campos como colunas.</summary>
         Public Shared Function Convert_Record_Set_To_DataTable(ByVal pRecordset As ADODB.Recordset) As DataTable
             Dim dtTabela As New DataTable
-            If pRecordset.RecordCount > 0 Then pRecordset.MoveFirst()
-            ' Um campo de bytes (imagem) na primeira linha faz a coluna de imagem na grade.
             For intCampo As Integer = 0 To pRecordset.Fields.Count - 1
-                dtTabela.Columns.Add(pRecordset.Fields(intCampo).Name, If(Not pRecordset.EOF AndAlso TypeOf pRecordset.Fields(intCampo).Value Is Byte(), GetType(Byte()), GetType(Object)))
+                dtTabela.Columns.Add(pRecordset.Fields(intCampo).Name, GetType(Object))
             Next
+            If pRecordset.RecordCount > 0 Then pRecordset.MoveFirst()
             Do While Not pRecordset.EOF
                 Dim drLinha As DataRow = dtTabela.NewRow
                 For intCampo As Integer = 0 To pRecordset.Fields.Count - 1
