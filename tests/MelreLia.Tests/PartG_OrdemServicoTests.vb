@@ -144,21 +144,32 @@ Public Class PartG_OrdemServicoTests
         Assert.Equal(1L, Valor("SELECT COUNT(*) FROM `os` WHERE `id` = 4001 AND `data_atend_alocacao` IS NOT NULL AND `data_atend_fim` IS NOT NULL"))
     End Sub
 
-    ''' <summary>Releasing a finished project takes the order out of "Em Projeto"; a pending one keeps it there.</summary>
+    ''' <summary>
+    ''' Sending an order to a project puts it "Em Projeto" with a pending project; releasing the
+    ''' project in execution keeps it there, finishing it gives the order back.
+    ''' </summary>
     <Fact>
-    Public Sub ProjetoLiberar_FinalizadoDevolveAOrdem()
+    Public Sub Projeto_EnviarELiberarFinalizado()
         CriarOrdens()
         Dim strBD As String = classPrincipal.strBD_Almox
-        Sql("UPDATE `os` SET `status` = 'Em Projeto' WHERE `id` = 4001", "DELETE FROM `" & strBD & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 4000 AND 4999",
-            "INSERT INTO `" & strBD & "`.`orcamento_projeto` (`protocolo`, `protocolo_sub`, `descricao`, `status`) VALUES (4001, 1, 'PARTG PROJETO', 'PE')")
+        Sql("DELETE FROM `" & strBD & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 4000 AND 4999")
+        Dim frmDono As New Form
+        frmDono.Show()
+        Dim frmEnviar As New frmOrdemServicoProjeto(4001, 1, Nothing)
+        frmEnviar.Show(frmDono)
+        frmEnviar.txtDescricaoMotivo.Text = "PARTG PROJETO"
+        frmEnviar.btSalvar.PerformClick()
+        Dim strSql As String = "SELECT CONCAT(`p`.`status`, `os`.`status`) FROM `os` JOIN `" & strBD & "`.`orcamento_projeto` `p` ON `p`.`protocolo` = `os`.`id` WHERE `os`.`id` = 4001"
+        Assert.Equal("PEEm Projeto", Valor(strSql))
         For Each strSituacao As String In {"EE", "PF"}
             Dim frm As New frmOrdemServicoProjetoLiberar(4001, 1, "PE", "Em Projeto", Nothing)
             frm.Show()
             frm.cmbSituacao.SelectedIndex = frm.cmbSituacao.Items.Cast(Of String).ToList.FindIndex(Function(i) i.StartsWith(strSituacao))
             frm.txtObservacao.Text = "PARTG " & strSituacao
             frm.btSalvar.PerformClick()
-            Assert.Equal(strSituacao & IIf(strSituacao = "PF", "Incluída", "Em Projeto"), Valor("SELECT CONCAT(`p`.`status`, `os`.`status`) FROM `os` JOIN `" & strBD & "`.`orcamento_projeto` `p` ON `p`.`protocolo` = `os`.`id` WHERE `os`.`id` = 4001"))
+            Assert.Equal(strSituacao & IIf(strSituacao = "PF", "Incluída", "Em Projeto"), Valor(strSql))
         Next
+        frmDono.Close()
     End Sub
 
 End Class
