@@ -26,19 +26,18 @@ Partial Public Class frmOrdemServico
         If Consultar(sql_select, rs_os_multipla) Then
             If rs_os_multipla.RecordCount <> 0 Then
 
-                Dim dt As DataTable = New DataTable
-                Dim adapter_4 As New OleDb.OleDbDataAdapter
-                adapter_4.Fill(dt, rs_os_multipla)
+                ' OleDbDataAdapter cannot read this Recordset (it is no COM ADO object), so the rows are copied.
+                Dim dt As DataTable = Convert_Record_Set_To_DataTable(rs_os_multipla)
 
-                ' Field(Of Int64) requires the column to be a non-null 64-bit integer in every
+                ' Convert.ToInt64 requires the column to be a non-null integer in every
                 ' row.
-                Dim array_id_un_seccionador = (From row In dt Select row.Field(Of Int64)("id_un_seccionador")).Distinct
+                Dim array_id_un_seccionador = (From row In dt Select Convert.ToInt64(row("id_un_seccionador"))).Distinct
 
 
                 ' The alerta column is hidden whenever the query returns rows.
                 dtgResultado.Columns("alerta").Visible = False
 
-                For Each linha In (From linhaGrid As DataGridViewRow In dtgResultado.Rows Where array_id_un_seccionador.Contains(linhaGrid.Cells("id_un_seccionador").Value)).Select(Of DataGridViewRow)(Function(l) l) ' Show only id_un_seccionador in array_id_un_seccionador
+                For Each linha In (From linhaGrid As DataGridViewRow In dtgResultado.Rows Where array_id_un_seccionador.Contains(linhaGrid.Cells("Id_Seccionador").Value)).Select(Of DataGridViewRow)(Function(l) l) ' Show only id_un_seccionador in array_id_un_seccionador
 
                     linha.DefaultCellStyle.BackColor = Drawing.Color.Red
                 Next

@@ -68,6 +68,31 @@ Public Class PartG_OrdemServicoTests
         Return IIf(rs.EOF, Nothing, rs.Fields(0).Value)
     End Function
 
+    ''' <summary>
+    ''' The COD profile opens on sector 1 and paints red the orders on the seccionador of a unit
+    ''' with life-support equipment.
+    ''' </summary>
+    <Fact>
+    Public Sub Pesquisar_PerfilCODPintaOrdensDeConsumidorVital()
+        CriarOrdens()
+        Sql("UPDATE `classificacao_comercial` SET `id_setor` = 1 WHERE `id` = '30.4001'",
+            "UPDATE `uc` SET `aparelho_saude` = 1, `situacao` = 'L', `id_un_seccionador` = 4007 WHERE `id` = 4001")
+        classPrincipal.usuario.perfil_menus = CInt(Valor("SELECT `id_permissao` FROM `permissao_menu` WHERE `descricao` = 'COD'"))
+        Dim frm As New frmOrdemServico
+        Try
+            frm.Show()
+            frm.Pesquisar()
+            Dim dtg As DataGridView = CType(frm.Controls.Find("dtgResultado", True).Single, DataGridView)
+            Assert.Equal(4001L, CLng(dtg.Rows(0).Cells("Protocolo").Value))
+            Assert.Equal(1, dtg.RowCount)
+            Assert.Equal(Drawing.Color.Red, dtg.Rows(0).DefaultCellStyle.BackColor)
+            frm.Close()
+        Finally
+            classPrincipal.usuario.perfil_menus = 0
+            Sql("UPDATE `classificacao_comercial` SET `id_setor` = 0 WHERE `id` = '30.4001'", "UPDATE `uc` SET `aparelho_saude` = 0 WHERE `id` = 4001")
+        End Try
+    End Sub
+
     ''' <summary>Deadlines: working days skip weekends and holidays; hours and calendar days do not.</summary>
     <Fact>
     Public Sub GetDataLimite_DiasUteisPulamFimDeSemanaEFeriado()
