@@ -93,6 +93,130 @@ Public Class PartG_OrdemServicoTests
         End Try
     End Sub
 
+    ''' <summary>The screen that calls the cancellation and hears Pesquisar back.</summary>
+    Public Class FormPai
+        Inherits Form
+        Public Pesquisas As Integer
+        Public Sub Pesquisar()
+            Pesquisas += 1
+        End Sub
+    End Class
+
+    ''' <summary>Cancellation: the reason is required; then the order is cancelled and the caller searches again.</summary>
+    <Fact>
+    Public Sub Cancelamento_ExigeMotivoECancelaAOrdem()
+        CriarOrdens()
+        Sql("DELETE FROM `os_cancelamento` WHERE `protocolo` BETWEEN 4000 AND 4999")
+        Dim frmPai As New FormPai
+        frmPai.Show()
+        Dim frm As New frmOrdemServicoCancelamento(frmPai, 4001, 1, 4001, 4001)
+        frm.Show(frmPai)
+        Assert.Equal("SOL", frm.txtSolicitanteCancelamento.Text)
+        Assert.Contains(ComMensagens(Sub() frm.btSalvar.PerformClick()), Function(m) m.Contains("- Motivo"))
+        frm.txtMotivoCancelamento.Text = "PARTG DESISTIU"
+        frm.btSalvar.PerformClick()
+        Assert.Equal("Cancelamento PARTG DESISTIU", Valor("SELECT CONCAT(`os`.`status`, ' ', `c`.`motivo`) FROM `os` JOIN `os_cancelamento` `c` ON `c`.`protocolo` = `os`.`id` WHERE `os`.`id` = 4001 AND `os`.`data_cancelamento` IS NOT NULL"))
+        Assert.Equal(1, frmPai.Pesquisas)
+        frmPai.Close()
+    End Sub
+
+    ''' <summary>Scheduling: the estimated time is required; saving dates the order's scheduling and keeps a note.</summary>
+    <Fact>
+    Public Sub Agenda_ExigeTempoEAgendaAOrdem()
+        CriarOrdens()
+        Sql("DELETE FROM `os_agenda` WHERE `protocolo` BETWEEN 4000 AND 4999")
+        Dim frmDono As New Form
+        frmDono.Show()
+        Dim frm As New frmOrdemServicoAgenda(4001, 1)
+        frm.Show(frmDono)
+        frm.dtpData.Value = New Date(2030, 2, 1, 9, 30, 0)
+        Assert.Contains(ComMensagens(Sub() frm.btSalvar.PerformClick()), Function(m) m.Contains("tempo estimado"))
+        frm.txtTempo.Text = "2"
+        ComMensagens(Sub() frm.btSalvar.PerformClick())
+        frm.txtNotaServico.Text = "PARTG NOTA"
+        frm.btAddNotaServico.PerformClick()
+        Assert.Equal(New Date(2030, 2, 1, 9, 30, 0), Valor("SELECT `data_agendamento` FROM `os` WHERE `id` = 4001"))
+        Assert.Equal("PARTG NOTA", Valor("SELECT `n`.`descricao` FROM `os_agenda` `a` JOIN `os_agenda_notas` `n` ON `n`.`id_os_agenda` = `a`.`id` WHERE `a`.`protocolo` = 4001"))
+        Assert.Equal(1, frm.lvNotasServico.Items.Count)
+        frm.Close()
+        frmDono.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The order's registrations: material (quantity above zero), technical inspection (technician
+    ''' required), meter calibration, and the units a manoeuvre hits (unknown units refused), which
+    ''' the list's total of units without power counts.
+    ''' </summary>
+    <Fact>
+    Public Sub Registros_RequisicaoInspecaoAfericaoManobra()
+        CriarOrdens()
+        Dim intSeq As Integer = CInt(Valor("SELECT `sequencia_os` FROM `os` WHERE `id` = 4001"))
+        Sql("DELETE FROM `os_requisicao_material` WHERE `sequencia_os` = " & intSeq, "DELETE FROM `os_inspecao_tecnica` WHERE `protocolo` = 4001",
+            "DELETE FROM `os_afericao_medidor` WHERE `protocolo` = 4001", "DELETE FROM `os_falta_energia_ucs_atingidas` WHERE `protocolo` BETWEEN 4000 AND 4999",
+            "UPDATE `os` SET `id_class_comercial` = '200.01' WHERE `id` = 4002", "UPDATE `uc` SET `numero_medidor` = 'MG4001' WHERE `id` = 4001")
+
+        Dim frmReq As New frmRequisicaoMaterial(intSeq)
+        frmReq.Show()
+        frmReq.txtDescricao.Text = "CABO"
+        frmReq.txtQuantidade.Text = "0"
+        Assert.Contains(ComMensagens(Sub() frmReq.btAdicionar.PerformClick()), Function(m) m.Contains("maior que zero"))
+        frmReq.txtQuantidade.Text = "2,5"
+        frmReq.btAdicionar.PerformClick()
+        Assert.Equal(2.5, CDbl(frmReq.dtgItens.Rows(0).Cells("Qtde.").Value))
+        frmReq.Close()
+
+        Dim frmIns As New frmCadastroInspecaoTecnica(4001, 1, 4001)
+        frmIns.Show()
+        Assert.Contains(ComMensagens(Sub() frmIns.btSalvar.PerformClick()), Function(m) m.Contains("Técnico"))
+        frmIns.txtTecnico.Text = "JOAO"
+        frmIns.cmbSituacao.SelectedIndex = 1
+        ComMensagens(Sub() frmIns.btSalvar.PerformClick())
+        Assert.Equal("JOAO IRREGULAR", Valor("SELECT CONCAT(`tecnico`, ' ', `situacao`) FROM `os_inspecao_tecnica` WHERE `protocolo` = 4001"))
+
+        Dim frmAfe As New frmAfericaoMedidor(4001, 1)
+        frmAfe.Show()
+        Assert.Equal("MG4001", frmAfe.txtMedidor.Text)
+        frmAfe.txtLeitura.Text = "1234"
+        frmAfe.txtErro.Text = "-3,5"
+        frmAfe.cmbResultado.SelectedIndex = 1
+        ComMensagens(Sub() frmAfe.btSalvar.PerformClick())
+        Assert.Equal("-3.5 REPROVADO", Valor("SELECT CONCAT(`erro_percentual`, ' ', `resultado`) FROM `os_afericao_medidor` WHERE `protocolo` = 4001"))
+
+        Dim frmMan As New frmOrdemServico_Manobra(4002, 1, "")
+        frmMan.Show()
+        frmMan.txtCodigoUC.Text = "4999"
+        Assert.Contains(ComMensagens(Sub() frmMan.btAdicionar.PerformClick()), Function(m) m.Contains("não encontrada"))
+        frmMan.txtCodigoUC.Text = "4001"
+        frmMan.btAdicionar.PerformClick()
+        frmMan.btSalvar.PerformClick()
+        Assert.Equal("4001", Valor("SELECT `ucs_atingidas` FROM `os_falta_energia_ucs_atingidas` WHERE `protocolo` = 4002"))
+        Dim frmLista As New frmOrdemServico
+        frmLista.Show()
+        Assert.True(CInt(CType(frmLista.Controls.Find("txtTotal", True).Single, TextBox).Text) >= 1)
+        frmLista.Close()
+    End Sub
+
+    ''' <summary>Attendance information: all four times are required, in order; they are written on the order.</summary>
+    <Fact>
+    Public Sub MovtoVeiculoInfo_ExigeDatasEmOrdem()
+        CriarOrdens()
+        Dim frm As New Veiculos.UI.frmMovtoVeiculoInfo(4001, 1, classPrincipal.strBD_Veiculos, classPrincipal.strBancoDados, False, "", "30.4001")
+        frm.Show()
+        Assert.Contains(ComMensagens(Sub() frm.btSalvar.PerformClick()), Function(m) m.Contains("Informe a chegada"))
+        Dim datChegada As New Date(2030, 3, 1, 8, 0, 0)
+        For Each dtp As DateTimePicker In {frm.dtpChegada, frm.dtpLocalizacao, frm.dtpDesalocacao, frm.dtpFimPrevisto}
+            dtp.Checked = True
+        Next
+        frm.dtpChegada.Value = datChegada
+        frm.dtpLocalizacao.Value = datChegada.AddMinutes(-10)
+        frm.dtpDesalocacao.Value = datChegada.AddHours(1)
+        frm.dtpFimPrevisto.Value = datChegada.AddHours(2)
+        Assert.Contains(ComMensagens(Sub() frm.btSalvar.PerformClick()), Function(m) m.Contains("anterior"))
+        frm.dtpLocalizacao.Value = datChegada.AddMinutes(10)
+        frm.btSalvar.PerformClick()
+        Assert.Equal(datChegada.AddHours(1), Valor("SELECT `data_atend_desalocacao` FROM `os` WHERE `id` = 4001"))
+    End Sub
+
     ''' <summary>Deadlines: working days skip weekends and holidays; hours and calendar days do not.</summary>
     <Fact>
     Public Sub GetDataLimite_DiasUteisPulamFimDeSemanaEFeriado()
