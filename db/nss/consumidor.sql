@@ -30,5 +30,8 @@ CREATE TABLE IF NOT EXISTS `consumidor` (
   `data_cadastro` DATETIME NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `conta_corrente` VARCHAR(20) NULL,
+  `agencia` VARCHAR(10) NULL,
+  `id_banco` INT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

@@ -279,9 +279,10 @@ Namespace Global.Modulos
                 Dim intSub As Integer = CInt(classMySQL.ExecutarParametros("SELECT IFNULL(MAX(`id_sub`), 0) + 1 AS `id_sub` FROM `os` WHERE `id` = ?", pProtocolo).Fields("id_sub").Value)
                 Dim intPrazo As Integer = IIf(pDias > 0, pDias, MelreLia.modPrincipal.Prazo_Atendimento(pIdClassComercial, pTi))
                 Dim dteAbertura As Date = GetDataHoraMySQL()
-                classMySQL.ExecutarParametros("INSERT INTO `os` (`id`, `id_sub`, `id_sub_parent`, `id_consumidor`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `solicitante`, `historico`, `ti`, `carga`, `tipo_fase`, `id_motivo`, `descricao_motivo`, `prazo`, `id_posto_atendimento`, `ds_posto_atendimento`, `uc_nova_ligacao`, `status`, `data`, `id_usuario`, `data_hora_usuario`) " &
-                                              "VALUES (?, ?, ?, ?, ?, ?, (SELECT `descricao` FROM `classificacao_comercial` WHERE `id` = ? LIMIT 1), ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 'Aberta', ?, ?, ?)",
-                                              pProtocolo, intSub, pIdSubParent, pIdConsumidor, pIdUc, pIdClassComercial, pIdClassComercial, pSolicitante, pHistorico, pTi, pCarga, pTipoFase, pIdMotivo, pDescricaoMotivo, intPrazo, pIdPostoAtendimento, pDsPostoAtendimento, Val(pUcNovaLigacao), dteAbertura, usuario.id, dteAbertura)
+                classMySQL.ExecutarParametros("INSERT INTO `os` (`id`, `id_sub`, `id_sub_parent`, `id_consumidor`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `solicitante`, `historico`, `ti`, `carga`, `tipo_fase`, `id_motivo`, `descricao_motivo`, `prazo`, `id_posto_atendimento`, `ds_posto_atendimento`, `uc_nova_ligacao`, `status`, `data`, `id_usuario`, `data_hora_usuario`, `nome`) " &
+                                              "VALUES (?, ?, ?, ?, ?, ?, (SELECT `descricao` FROM `classificacao_comercial` WHERE `id` = ? LIMIT 1), ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 'Incluída', ?, ?, ?, " &
+                                              "(SELECT `nome` FROM `consumidor` WHERE `id` = ?))",
+                                              pProtocolo, intSub, pIdSubParent, pIdConsumidor, pIdUc, pIdClassComercial, pIdClassComercial, pSolicitante, pHistorico, pTi, pCarga, pTipoFase, pIdMotivo, pDescricaoMotivo, intPrazo, pIdPostoAtendimento, pDsPostoAtendimento, Val(pUcNovaLigacao), dteAbertura, usuario.id, dteAbertura, pIdConsumidor)
                 Return intSub
             Catch ex As Exception
                 GravaErro("Erro ao abrir a ordem de serviço " & pProtocolo & ": " & ex.Message, "")

@@ -217,6 +217,26 @@ Public Class PartG_OrdemServicoTests
         Assert.Equal(datChegada.AddHours(1), Valor("SELECT `data_atend_desalocacao` FROM `os` WHERE `id` = 4001"))
     End Sub
 
+    ''' <summary>
+    ''' Due date change: a day must be chosen; saving opens and concludes an order on the protocol,
+    ''' with the old day in its history, and gives the unit the new day.
+    ''' </summary>
+    <Fact>
+    Public Sub AlterarDataVencto_MudaODiaEConcluiAOrdem()
+        CriarOrdens()
+        Sql("DELETE FROM `dia_vencimento` WHERE `id` BETWEEN 4000 AND 4999", "INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (4001, 7), (4002, 21)",
+            "UPDATE `uc` SET `dia_vencimento` = 7 WHERE `id` = 4001", "REPLACE INTO `consumidor` (`id`, `nome`) VALUES (4001, 'PARTG CONSUMIDOR')")
+        Dim frm As New frmOrdemServicoAlterarDataVencto("4050", "30.4001", "", 4001, 4001, "U")
+        frm.Show()
+        Assert.Contains(ComMensagens(Sub() frm.btSalvar.PerformClick()), Function(m) m.Contains("Selecione o dia"))
+        frm.cmbDiaVencimento.SelectedItem = "21"
+        ComMensagens(Sub() frm.btSalvar.PerformClick())
+        Assert.Equal(21L, CLng(Valor("SELECT `dia_vencimento` FROM `uc` WHERE `id` = 4001")))
+        Assert.Equal("Concluída Aprovada PARTG CONSUMIDOR", Valor("SELECT CONCAT(`status`, ' ', `status_sub`, ' ', `nome`) FROM `os` WHERE `id` = 4050"))
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM `os_historico` WHERE `id_atendimento` = 4050 AND `historico` LIKE 'Vencimento anterior: 7%'")))
+        Sql("DELETE FROM `dia_vencimento` WHERE `id` BETWEEN 4000 AND 4999")
+    End Sub
+
     ''' <summary>Deadlines: working days skip weekends and holidays; hours and calendar days do not.</summary>
     <Fact>
     Public Sub GetDataLimite_DiasUteisPulamFimDeSemanaEFeriado()
