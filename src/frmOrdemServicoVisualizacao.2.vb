@@ -55,7 +55,7 @@ Partial Public Class frmOrdemServicoVisualizacao
     End Sub
 
     ''' <summary>
-    ''' Preenche a tela com a OS os_id-os_id_sub e o seu histórico, e guarda a UC, o consumidor e se a
+    ''' Preenche a tela com a OS os_id-os_id_sub, a sua UC e o seu histórico, e guarda a UC, o consumidor e se a
     ''' UC é de nova ligação, que as impressões usam.
     ''' </summary>
     Private Sub LocalizarSolicitacao()
@@ -83,6 +83,17 @@ Partial Public Class frmOrdemServicoVisualizacao
                                                          New Object() {txtConclusao, "data_conclusao"}, New Object() {txtCancelamento, "data_cancelamento"}, New Object() {txtReprovacao, "data_reprovacao"}}
                 CType(par(0), TextBox).Text = If(IsDBNull(rs.Fields(par(1)).Value), "", Format(rs.Fields(par(1)).Value, "dd/MM/yyyy HH:mm:ss"))
             Next
+        End If
+
+        ' O endereço, o medidor, o trafo e a rota, da UC ou da UC de nova ligação da OS.
+        rs = Modulos.classMySQL.ExecutarParametros("SELECT `u`.*, IFNULL((SELECT `descricao_transformador` FROM `" & Modulos.classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` = `u`.`id_medidor`), '') AS `trafo` FROM `" & IIf(uc_nova_ligacao, "uc_nova_ligacao", "uc") & "` `u` WHERE `u`.`id` = ?", id_uc)
+        If Not rs.EOF Then
+            For Each par As Object() In New Object()() {New Object() {txtEndereco, "endereco"}, New Object() {txtNumero, "numero"}, New Object() {txtComplemento, "complemento"}, New Object() {txtBairro, "bairro"},
+                                                         New Object() {txtMunicipio, "cidade"}, New Object() {txtUf, "uf"}, New Object() {txtCep, "cep"}, New Object() {txtRota, "rota"}, New Object() {txtSequencia, "sequencia"},
+                                                         New Object() {txtNumeroMedidor, "numero_medidor"}, New Object() {txtDescricaoTransformador, "trafo"}}
+                CType(par(0), Control).Text = rs.Fields(par(1)).Value.ToString
+            Next
+            TxtZonaLivroConta.Text = Modulos.classPrincipal.FormatZonaLivroConta(rs.Fields("zlc").Value)
         End If
 
         rs = Modulos.classMySQL.ExecutarParametros("SELECT `data`, `historico` FROM `os_historico` WHERE `id_atendimento` = ? ORDER BY `data` DESC", os_id)

@@ -256,7 +256,7 @@ Public Class PartG_OrdemServicoTests
         frmDono.Show()
         Dim frm As New frmOrdemServicoVisualizacao(4001, 1)
         frm.Show(frmDono)
-        Assert.Equal("HIST 4001", frm.txtHistorico.Text)
+        Assert.Equal("HIST 4001|RUA G|001.01.000001", frm.txtHistorico.Text & "|" & frm.txtEndereco.Text & "|" & frm.TxtZonaLivroConta.Text)
         Dim lstMensagens = ComMensagens(Sub() frm.btSalvar.PerformClick())
         Assert.Contains(lstMensagens, Function(m) m.Contains("Informe a justificativa"))
         frm.txtJustificativa.Text = "PARTG JUSTIFICA"
