@@ -1,4 +1,4 @@
--- The reasons (motivo_reprovacao) an order was reproved for, one row a reason.
+-- Reasons (motivo_reprovacao) ticked when an inspection order (os.id/os.id_sub) is reproved.
 CREATE TABLE IF NOT EXISTS `os_reprovacao_motivo` (
   `id` INT NOT NULL AUTO_INCREMENT,
   `protocolo` BIGINT NOT NULL DEFAULT 0,

@@ -61,5 +61,9 @@ CREATE TABLE IF NOT EXISTS `uc` (
   `data_desligamento` DATETIME NULL,
   `id_usuario` BIGINT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,
+  `tensao` VARCHAR(150) NULL,
+  `descricao_classe` VARCHAR(150) NULL,
+  `historico` TEXT NULL,
+  `conjuge_fatura` INT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );
