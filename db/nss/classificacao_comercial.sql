@@ -5,12 +5,14 @@ CREATE TABLE IF NOT EXISTS `classificacao_comercial` (
   `prazo_urbano` BIGINT NULL DEFAULT 0,
   `prazo_rural` BIGINT NULL DEFAULT 0,
   `prazo_uteis` BIGINT NULL DEFAULT 0,
-  `unidade` BIGINT NULL DEFAULT 0,
+  `unidade` VARCHAR(10) NULL,
   `id_setor` BIGINT NULL DEFAULT 0,
   `ds_setor` VARCHAR(150) NULL,
   `anexoi` VARCHAR(150) NULL,
   `calc_der_fer` VARCHAR(150) NULL,
   `ouvidoria` VARCHAR(150) NULL,
   `id_fatwin` VARCHAR(20) NULL,
+  `controle_movimentacao` TINYINT NOT NULL DEFAULT 0,
+  `cod_baixa` INT NOT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

@@ -35,5 +35,8 @@ CREATE TABLE IF NOT EXISTS `consumidor` (
   `estado_civil` VARCHAR(150) NULL,
   `conjuge` VARCHAR(150) NULL,
   `associado` BIGINT NULL DEFAULT 0,
+  `conta_corrente` VARCHAR(20) NULL,
+  `agencia` VARCHAR(10) NULL,
+  `id_banco` INT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

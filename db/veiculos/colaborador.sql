@@ -12,5 +12,7 @@ CREATE TABLE IF NOT EXISTS `colaborador` (
   `id_setor` INT NULL DEFAULT 0,
   `descricao_setor` VARCHAR(100) NULL,
   `ativo` TINYINT(1) NOT NULL DEFAULT 1,
+  `cpf` VARCHAR(20) NULL,
+  `rg` VARCHAR(20) NULL,
   PRIMARY KEY (`id`)
 );
