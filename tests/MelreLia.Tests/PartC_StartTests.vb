@@ -34,7 +34,7 @@ Public Class PartC_StartTests
                                      End Sub
         tmrLogin.Start()
         tmrDialogos.Start()
-        AppDomain.CurrentDomain.ExecuteAssembly(GetType(frmLogin).Assembly.Location)
+        ExecutarPrograma()
         tmrLogin.Dispose()
         tmrDialogos.Dispose()
     End Sub

@@ -46,7 +46,7 @@ Public Class PartE_LigacaoTests
                                      End Sub
         tmrLogin.Start()
         tmrDialogos.Start()
-        AppDomain.CurrentDomain.ExecuteAssembly(GetType(frmLogin).Assembly.Location)
+        ExecutarPrograma()
         tmrLogin.Dispose()
         tmrDialogos.Dispose()
     End Sub
@@ -330,7 +330,7 @@ Public Class PartE_LigacaoTests
                          frm.btSalvar.PerformClick()
                      End Sub)
             Assert.Equal("0,2|antigo@parte.e|1|Selecione o tipo de fase!", strTela)
-            Assert.Equal("30.08|0.2|Monofásico|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `carga`, `tipo_fase`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.08'"))
+            Assert.Equal("30.08|0.2|Monofásico|Incluída", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `carga`, `tipo_fase`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.08'"))
         Finally
             Limpar()
         End Try
@@ -353,7 +353,7 @@ Public Class PartE_LigacaoTests
                          strTela &= "|" & frm.IsDisposed
                      End Sub)
             Assert.Equal("30.07 - Aferição de Medidor|Selecione o Motivo!|True", strTela)
-            Assert.Equal("30.07|PARTE TITULAR ANTIGO|Aberta", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `solicitante`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.07'"))
+            Assert.Equal("30.07|PARTE TITULAR ANTIGO|Incluída", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `solicitante`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.07'"))
         Finally
             Limpar()
         End Try

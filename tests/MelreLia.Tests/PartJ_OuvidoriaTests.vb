@@ -88,7 +88,7 @@ Public Class PartJ_OuvidoriaTests
         Try
             tmrLogin.Start()
             tmrDialogos.Start()
-            AppDomain.CurrentDomain.ExecuteAssembly(GetType(frmLogin).Assembly.Location)
+            ExecutarPrograma()
         Finally
             tmrLogin.Dispose()
             tmrDialogos.Dispose()

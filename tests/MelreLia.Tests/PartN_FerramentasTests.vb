@@ -354,7 +354,7 @@ Public Class PartN_FerramentasTests
                 i.Checked = i.Text = "12030"
             Next
             ResponderMensagens(Sub() frm.btGerarOS.PerformClick())
-            Assert.Equal("PARTN RELIGA|U|Aberta", Valor("SELECT CONCAT_WS('|', `solicitante`, `ti`, `status`) FROM `os` WHERE `id_uc` = 12030 AND `id_class_comercial` = '30.02.01'"))
+            Assert.Equal("PARTN RELIGA|U|Incluída", Valor("SELECT CONCAT_WS('|', `solicitante`, `ti`, `status`) FROM `os` WHERE `id_uc` = 12030 AND `id_class_comercial` = '30.02.01'"))
             ' Com a religação aberta, a unidade sai da lista.
             frm.Pesquisar()
             Assert.Equal("", strUnidades())

@@ -136,7 +136,7 @@ Public Class PartO_CadastroTests
                                   End Sub
         Try
             tmrLogin.Start()
-            ComDialogos(Sub() AppDomain.CurrentDomain.ExecuteAssembly(GetType(frmLogin).Assembly.Location))
+            ComDialogos(Sub() ExecutarPrograma())
         Finally
             tmrLogin.Dispose()
             classMySQL.Executar("DELETE FROM `permissao_menu_det` WHERE `id_permissao` IN (SELECT `id_permissao` FROM `permissao_menu` WHERE `descricao` = 'Perfil 8003')")
