@@ -404,6 +404,9 @@ Partial Public Class frmOrdemServico
 
         If iint_Id_Setor_Filtro = 1 And Tsp_Filtros_Tsb_Em_Aberta.Checked = True Then
             Dim selectedRow As DataGridViewRow = dtgResultado.CurrentRow
+            ' Nor the row at the binding's position, which moves to the first row that stays.
+            Dim rowFica As DataGridViewRow = dtgResultado.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(row) row.Cells("os_filha").Value = "0")
+            If rowFica IsNot Nothing Then BindingContext(dtgResultado.DataSource).Position = rowFica.Index
 
             For Each row As DataGridViewRow In dtgResultado.Rows
                 ' Any row whose os_filha is not "0" is hidden, so only the top-level orders stay

@@ -341,4 +341,84 @@ Public Class PartG_OrdemServicoTests
         frmDono.Close()
     End Sub
 
+    ''' <summary>
+    ''' Four open outage orders (4101 to 4104, class 20.4101 of sector 1, the outage sector the list
+    ''' groups in), the setting that names the outage class and the sector's button.
+    ''' </summary>
+    Private Shared Sub CriarOrdensFaltaEnergia()
+        Sql("DELETE FROM `ordem_servico_agrupamento` WHERE `protocolo_mae` BETWEEN 4000 AND 4999",
+            "REPLACE INTO `classificacao_comercial` (`id`, `descricao`, `prazo_urbano`, `prazo_rural`, `id_setor`) VALUES ('20.4101', 'PARTG FALTA ENERGIA', 5, 10, 1)",
+            "REPLACE INTO `configuracoes` (`nome`, `valor`) VALUES ('cod.class.falta.energ', '20.4101')",
+            "INSERT IGNORE INTO `setor_clas_comercial` (`id`, `descricao`) VALUES (1, 'PARTG FALTA ENERGIA')",
+            "DELETE FROM `os` WHERE `id` BETWEEN 4101 AND 4104",
+            "INSERT INTO `os` (`id`, `id_sub`, `id_consumidor`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `nome`, `solicitante`, `historico`, `ti`, `prazo`, `status`, `data`) " &
+            "SELECT 4100 + `n`, 1, 4001, 4001, '20.4101', 'PARTG FALTA ENERGIA', CONCAT('PARTG FALTA ', `n`), 'SOL', 'SEM LUZ', 'U', 5, 'Incluída', NOW() FROM (SELECT 1 `n` UNION SELECT 2 UNION SELECT 3 UNION SELECT 4) `t`")
+    End Sub
+
+    ''' <summary>The order list on the outage sector, as its button opens it.</summary>
+    Private Shared Function AbrirSetorFaltaEnergia() As frmOrdemServico
+        Dim frm As New frmOrdemServico
+        frm.Show()
+        frm.Tsp_Setores.Items.OfType(Of ToolStripButton).Single(Function(b) b.ToolTipText = "1").PerformClick()
+        Return frm
+    End Function
+
+    Private Shared Function Linha(ByVal pDtg As DataGridView, ByVal pProtocolo As Long) As Integer
+        Return pDtg.Rows.Cast(Of DataGridViewRow).Single(Function(r) CLng(r.Cells("Protocolo").Value) = pProtocolo).Index
+    End Function
+
+    ''' <summary>
+    ''' Grouping: the mother order's menu shows the add icons, two orders are added and one of them
+    ''' removed again, the accept icon saves the group; the mother then opens the grouping screen.
+    ''' </summary>
+    <Fact>
+    Public Sub Agrupamento_AgrupaOrdensNaMaeEAbreOAgrupamento()
+        CriarOrdensFaltaEnergia()
+        Dim frm As frmOrdemServico = AbrirSetorFaltaEnergia()
+        Dim dtg As DataGridView = CType(frm.Controls.Find("dtgResultado", True).Single, DataGridView)
+        Dim metClique As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim clicar = Sub(pProtocolo As Long) metClique.Invoke(dtg, {New DataGridViewCellEventArgs(0, Linha(dtg, pProtocolo))})
+
+        ' Right-click on the mother order, then its menu item "Agrupar OS's".
+        Dim rctCelula As Drawing.Rectangle = dtg.GetCellDisplayRectangle(1, Linha(dtg, 4101), False)
+        Cursor.Position = dtg.PointToScreen(New Drawing.Point(rctCelula.X + 5, rctCelula.Y + 5))
+        GetType(DataGridView).GetMethod("OnCellMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dtg, {New DataGridViewCellMouseEventArgs(1, Linha(dtg, 4101), 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))})
+        CType(GetType(frmOrdemServico).GetField("menu_os_agrupa_os", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), ToolStripMenuItem).PerformClick()
+
+        For Each lngProtocolo As Long In {4102, 4103, 4103, 4104}
+            clicar(lngProtocolo)
+        Next
+        ' Painted, as the user sees them before clicking accept.
+        dtg.Refresh()
+        clicar(4101)
+        Assert.Equal("4102-1 4104-1", Valor("SELECT GROUP_CONCAT(`protocolo_agrupado`, '-', `sub_agrupado` ORDER BY `protocolo_agrupado` SEPARATOR ' ') FROM `ordem_servico_agrupamento` WHERE `protocolo_mae` = 4101 AND `sub_mae` = 1"))
+        Dim strAgrupadas As String = ""
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As frmOrdemServicoAgrupaOS In Application.OpenForms.OfType(Of frmOrdemServicoAgrupaOS).ToList
+                                     strAgrupadas = String.Join(" ", CType(f.Controls.Find("dgvAgrupadas", True).Single, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Protocolo").Value))
+                                     f.Close()
+                                 Next
+                             End Sub
+        tmr.Start()
+        clicar(4101)
+        tmr.Dispose()
+        Assert.Equal("4102 4104", strAgrupadas)
+        frm.Close()
+    End Sub
+
+    ''' <summary>A grouped order is hidden from the list, and the mother order cannot be cancelled.</summary>
+    <Fact>
+    Public Sub Agrupamento_EscondeAgrupadaERecusaCancelarAMae()
+        CriarOrdensFaltaEnergia()
+        Sql("INSERT INTO `ordem_servico_agrupamento` (`protocolo_mae`, `sub_mae`, `protocolo_agrupado`, `sub_agrupado`) VALUES (4101, 1, 4102, 1)")
+        Dim frm As frmOrdemServico = AbrirSetorFaltaEnergia()
+        Dim dtg As DataGridView = CType(frm.Controls.Find("dtgResultado", True).Single, DataGridView)
+        Assert.False(dtg.Rows(Linha(dtg, 4102)).Visible)
+        dtg.CurrentCell = dtg.Rows(Linha(dtg, 4101)).Cells("Protocolo")
+        Assert.Contains(ComMensagens(Sub() frm.tspCancelamentoOS.PerformClick()), Function(m) m.Contains("cancelar OS's mãe"))
+        Assert.False(Application.OpenForms.OfType(Of frmOrdemServicoCancelamento).Any)
+        frm.Close()
+    End Sub
+
 End Class
