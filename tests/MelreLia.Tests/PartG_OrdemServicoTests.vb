@@ -5,14 +5,42 @@ Imports Modulos
 
 ''' <summary>
 ''' The service-order screens on rows of part G's range (protocols and ids 4000-4999; classes
-''' 30.4001 and 20.4001). Needs db/load.sh.
+''' 30.4001, 20.4001 and 20.4101), deleted after each test. Needs db/load.sh.
 ''' </summary>
 Public Class PartG_OrdemServicoTests
+    Implements IDisposable
 
     Private Shared Sub Sql(ByVal ParamArray pComandos() As String)
         For Each strComando As String In pComandos
             Assert.True(classMySQL.Executar(strComando, False, False), strComando)
         Next
+    End Sub
+
+    ''' <summary>After each test: the rows of part G's range, in every table the tests and the screens wrote.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim strAlmox As String = classPrincipal.strBD_Almox
+        Dim strVeiculos As String = classPrincipal.strBD_Veiculos
+        Sql("DELETE FROM `os_agenda_notas` WHERE `id_os_agenda` IN (SELECT `id` FROM `os_agenda` WHERE `protocolo` BETWEEN 4000 AND 4999)",
+            "DELETE FROM `os_requisicao_material` WHERE `sequencia_os` IN (SELECT `sequencia_os` FROM `os` WHERE `id` BETWEEN 4000 AND 4999)",
+            "DELETE FROM `" & strAlmox & "`.`orcamento_proj_obs` WHERE `id_projeto` IN (SELECT `id` FROM `" & strAlmox & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 4000 AND 4999)",
+            "DELETE FROM `" & strAlmox & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 4000 AND 4999",
+            "DELETE FROM `" & strVeiculos & "`.`movto_veiculo_os` WHERE `protocolo` BETWEEN 4000 AND 4999",
+            "DELETE FROM `" & strVeiculos & "`.`movto_veiculo` WHERE `id_veiculo` = 4001",
+            "DELETE FROM `" & strVeiculos & "`.`veiculo` WHERE `id` = 4001")
+        For Each strTabela As String In {"os_agenda", "os_cancelamento", "os_inspecao_tecnica", "os_afericao_medidor", "os_falta_energia_ucs_atingidas", "os_estorno", "os_reprovacao", "os_reprovacao_motivo", "uc_auditoria", "atendimento_comercial"}
+            Sql("DELETE FROM `" & strTabela & "` WHERE `protocolo` BETWEEN 4000 AND 4999")
+        Next
+        Sql("DELETE FROM `ordem_servico_agrupamento` WHERE `protocolo_mae` BETWEEN 4000 AND 4999",
+            "DELETE FROM `os_conclusao` WHERE `id` BETWEEN 4000 AND 4999",
+            "DELETE FROM `os_historico` WHERE `id_atendimento` BETWEEN 4000 AND 4999",
+            "DELETE FROM `os` WHERE `id` BETWEEN 4000 AND 4999",
+            "DELETE FROM `classificacao_comercial` WHERE `id` IN ('30.4001', '20.4001', '20.4101')",
+            "DELETE FROM `uc` WHERE `id` = 4001",
+            "DELETE FROM `consumidor` WHERE `id` = 4001",
+            "DELETE FROM `dia_vencimento` WHERE `id` BETWEEN 4000 AND 4999",
+            "DELETE FROM `feriado` WHERE `data` = '2030-01-08' AND `descricao` = 'PARTG'",
+            "DELETE FROM `configuracoes` WHERE `nome` = 'cod.class.falta.energ' AND `valor` = '20.4101'",
+            "DELETE FROM `setor_clas_comercial` WHERE `id` = 1 AND `descricao` = 'PARTG FALTA ENERGIA'")
     End Sub
 
     ''' <summary>Two open orders (4001 on uc 4001, 4002 on reclamante) and one cancelled (4003).</summary>
