@@ -404,7 +404,8 @@ Partial Public Class frmOrdemServico
 
         If iint_Id_Setor_Filtro = 1 And Tsp_Filtros_Tsb_Em_Aberta.Checked = True Then
             Dim selectedRow As DataGridViewRow = dtgResultado.CurrentRow
-            ' Nor the row at the binding's position, which moves to the first row that stays.
+            ' Nor will it hide the row at the binding's position, so that position moves to the
+            ' first row that stays visible.
             Dim rowFica As DataGridViewRow = dtgResultado.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(row) row.Cells("os_filha").Value = "0")
             If rowFica IsNot Nothing Then BindingContext(dtgResultado.DataSource).Position = rowFica.Index
 
