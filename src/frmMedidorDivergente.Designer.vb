@@ -133,7 +133,6 @@ Partial Class frmMedidorDivergente
         Me.grpMedidor.Controls.Add(Me.Label11)
         Me.grpMedidor.Controls.Add(Me.Label10)
         Me.grpMedidor.Controls.Add(Me.Label9)
-        Me.grpMedidor.Enabled = False
         Me.grpMedidor.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.grpMedidor.Location = New System.Drawing.Point(12, 57)
         Me.grpMedidor.Name = "grpMedidor"

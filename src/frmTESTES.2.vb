@@ -22,4 +22,14 @@ Partial Public Class frmTestes
     End Sub
 
 
+    Private Sub btnArrumaMatricula_Click(sender As Object, e As EventArgs) Handles btnArrumaMatricula.Click
+        Dim frm As New frmConsumidorDePara
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btnMedidoresUnidadesConsumidoras_Click(sender As Object, e As EventArgs) Handles btnMedidoresUnidadesConsumidoras.Click
+        Dim frm As New frmMedidorDivergente(20130815163134, 2, 4201, 0, 0)
+        frm.Show(Me)
+    End Sub
+
 End Class

@@ -13,7 +13,7 @@ Public Class PartN_FerramentasTests
     ''' Responde as caixas de mensagem que aparecerem enquanto pAcao roda com o botão de índice
     ''' pBotao (0: OK ou Sim) e devolve os textos delas, separados por "|".
     ''' </summary>
-    Private Shared Function ResponderMensagens(ByVal pAcao As Action, Optional ByVal pBotao As Integer = 0) As String
+    Friend Shared Function ResponderMensagens(ByVal pAcao As Action, Optional ByVal pBotao As Integer = 0) As String
         Dim strMensagens As String = ""
         Dim tmrMensagens As New Timer With {.Interval = 50}
         AddHandler tmrMensagens.Tick, Sub()
@@ -34,11 +34,11 @@ Public Class PartN_FerramentasTests
         Return strMensagens
     End Function
 
-    Private Shared Sub Executar(ByVal pSQL As String)
+    Friend Shared Sub Executar(ByVal pSQL As String)
         Assert.True(classMySQL.Executar(pSQL, False, False))
     End Sub
 
-    Private Shared Function Valor(ByVal pSQL As String) As Object
+    Friend Shared Function Valor(ByVal pSQL As String) As Object
         Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros(pSQL)
         Return If(rst.EOF, Nothing, rst.Fields(0).Value)
     End Function
