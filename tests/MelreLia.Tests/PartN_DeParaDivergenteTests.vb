@@ -79,8 +79,9 @@ Public Class PartN_DeParaDivergenteTests
     Public Sub ConsumidorDePara_CodigoNaoNumericoNaoCarregaEFatWinIgualFicaComoEsta()
         ApagarConsumidores()
         CriarHomonimos(12502, 12503, 12502)
+        Dim frmDono As New Form
         Dim frm As New frmConsumidorDePara
-        frm.Show(New Form)
+        frm.Show(frmDono)
         Try
             Informar(frm.txtConsumidorDe, "12502A")
             Assert.Equal("|0", frm.txtConsRegDe.Text & "|" & frm.dgvTabelasDe.Rows.Count)
@@ -91,7 +92,8 @@ Public Class PartN_DeParaDivergenteTests
             Assert.Equal("12503|12502|12502|1", Valor("SELECT CONCAT_WS('|', (SELECT `id_consumidor` FROM `uc` WHERE `id` = 12502), (SELECT `cons_id` FROM `fatwin`.`taxas` WHERE `unid_id` = 12502), " &
                                                    "(SELECT `cons_id` FROM `fatwin`.`hist_cons` WHERE `cons_id` IN (12502, 12503)), (SELECT COUNT(*) FROM `fatwin`.`consum` WHERE `consreg` = 12502))"))
         Finally
-            frm.Owner.Close()
+            frm.Close()
+            frmDono.Dispose()
             ApagarConsumidores()
         End Try
     End Sub
