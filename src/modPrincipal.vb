@@ -824,7 +824,7 @@ Module modPrincipal
         End If
 
         datData = datData.AddMonths(1)
-        datDataFim = datDataFim.AddMonths(1)
+        datDataFim = datData.AddMonths(1).AddDays(-1)
         strMesAnoReferencia = Format(datData, "MM/yyyy")
 
         'Insere Taxa de Distribuição

@@ -5,6 +5,7 @@ CREATE TABLE IF NOT EXISTS `empresa` (
   `cod_cidade` VARCHAR(10) NOT NULL DEFAULT '',
   `fone` VARCHAR(20) NOT NULL DEFAULT '',
   `logotipo` BLOB NULL,
+  `razao_social` VARCHAR(150) NOT NULL DEFAULT '',
   PRIMARY KEY (`id_empresa`)
 );
 INSERT IGNORE INTO `empresa` (`id_empresa`) VALUES (1);

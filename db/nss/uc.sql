@@ -82,5 +82,6 @@ CREATE TABLE IF NOT EXISTS `uc` (
   `vencimento_prox_mes` TINYINT(1) NOT NULL DEFAULT 0,
   `isento_iluminacao` TINYINT(1) NOT NULL DEFAULT 0,
   `aliquota_diferente` TINYINT(1) NOT NULL DEFAULT 0,
+  `tipo` CHAR(1) NULL,
   PRIMARY KEY (`id`)
 );

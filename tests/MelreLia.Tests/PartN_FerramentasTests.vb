@@ -493,4 +493,123 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
+    ''' <summary>As linhas 12100 das tentativas da tela de testes; pCriar: cria de novo.</summary>
+    Private Shared Sub LinhasTelaDeTestes(ByVal pCriar As Boolean)
+        For Each strTabela As String In {"consumidor", "uc", "reclamante", "uc_nova_ligacao"}
+            Executar("DELETE FROM `" & strTabela & "` WHERE `id` = 12100")
+        Next
+        Executar("DELETE FROM `convenios_taxas_diversos` WHERE `id_uc` = 12100 OR `id_codigo` IN ('12101', '12102')")
+        Executar("DELETE FROM `os` WHERE `id` = 12100")
+        Executar("DELETE FROM `ordem_servico_agrupamento` WHERE `protocolo_mae` = 12100")
+        Executar("DELETE FROM `configuracoes` WHERE `nome` IN ('cooperativa.CapitalSocial.Geração.Fatwin.codigo', 'cooperativa.CapitalSocial.Distribuição.Fatwin.codigo', " &
+                 "'cooperativa.CapitalSocial.Geração.PF', 'cooperativa.CapitalSocial.Distribuição.PF', 'cooperativa.CapitalSocial.Geração.PJ')")
+        If Not pCriar Then Exit Sub
+        Executar("INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `matricula`, `data_cadastro`) VALUES (12100, 'PARTN SOCIO', '121.000.000-00', 12100, NOW())")
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `situacao`, `rota`, `sequencia`, `numero_medidor`, `tipo`) VALUES (12100, 12100, 'PARTN UC 12100', '01201212100', 'L', '0012', 1, 'PN12100', 'F')")
+        Executar("INSERT INTO `reclamante` (`id`, `nome`, `cpf_cnpj`, `cidade`) VALUES (12100, 'PARTN RECLAMANTE', '121.000.000-01', 'CIDADE N')")
+        Executar("INSERT INTO `uc_nova_ligacao` (`id`, `nome`, `doacao`, `protocolo`) VALUES (12100, 'PARTN DOADOR', 'S', 12100)")
+        Executar("INSERT INTO `convenios_taxas_diversos` (`id_uc`, `id_codigo`, `descricao`, `valor`) VALUES (12100, '903012100', 'PARTN CONVENIO', 25.5)")
+        Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_consumidor`, `id_class_comercial`, `solicitante`, `data`) VALUES (12100, 1, 12100, 12100, '20.08', 'PARTN SOLICITANTE', NOW())")
+        Executar("INSERT INTO `ordem_servico_agrupamento` (`protocolo_mae`, `sub_mae`, `protocolo_agrupado`, `sub_agrupado`) VALUES (12100, 1, 12101, 1), (12100, 1, 12102, 1)")
+    End Sub
+
+    ''' <summary>O texto do relatório aberto por último (pTitulo), que fecha.</summary>
+    Private Shared Function TextoRelatorio(ByVal pTitulo As String) As String
+        Dim frmRel As Apoio.UI.frmRelatorio = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last
+        Assert.Equal(pTitulo, frmRel.Text)
+        Dim strArquivo As String = IO.Path.GetTempFileName
+        frmRel.cryRpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.Text, strArquivo)
+        frmRel.Close()
+        Dim strTexto As String = IO.File.ReadAllText(strArquivo)
+        IO.File.Delete(strArquivo)
+        Return strTexto
+    End Function
+
+    <Fact>
+    Public Sub TelaDeTestes_ImprimePesquisaEAbreAsTelasDosSeusBotoes()
+        LinhasTelaDeTestes(True)
+        Dim oPrincipal As New frmPrincipal
+        Dim frm As frmTestes = PartO_CadastroTests.Abrir(Of frmTestes)(oPrincipal, oPrincipal.TestesToolStripMenuItem)
+        Try
+            Assert.Equal("|", frm.tsslblPerc.Text & "|" & frm.tsslblInfo.Text)
+            Assert.InRange(CDbl(ResponderMensagens(Sub() frm.Button25.PerformClick()).TrimEnd("|"c)), DateAndTime.Timer - 60, DateAndTime.Timer)
+
+            frm.Button26.PerformClick()
+            Assert.Contains("PARTN DOADOR", TextoRelatorio("Termo de Doação de Materiais"))
+            frm.Button27.PerformClick()
+            Assert.Matches("01201212100 \| PARTN SOCIO .*\| 25,50 \|.*903012100 \| PARTN CONVENIO", TextoRelatorio("PEDIDO DE AUTORIZAÇÃO"))
+            ' Imp UC está desabilitado no designer: roda o que o botão faz.
+            Dim metImpUC As Reflection.MethodInfo = GetType(frmTestes).GetMethod("Button11_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            frm.txtCodigoUC.Text = "12199"
+            Assert.Equal("Sem registros para imprimir!|", ResponderMensagens(Sub() metImpUC.Invoke(frm, {frm.Button11, EventArgs.Empty})))
+            frm.txtCodigoUC.Text = "12100"
+            metImpUC.Invoke(frm, {frm.Button11, EventArgs.Empty})
+            Assert.Contains("PARTN UC 12100", TextoRelatorio("Unidade Consumidora 12100"))
+
+            ' A pesquisa com UNION lista consumidores e reclamantes e devolve o escolhido.
+            frm.Button29.PerformClick()
+            Dim frmPesquisa As Apoio.UI.frmPesquisaSimples = frm.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples).Single
+            frmPesquisa.txtCriterios.Text = "121.000.000-0"
+            frmPesquisa.btPesquisar.PerformClick()
+            Assert.Equal("PARTN RECLAMANTE R CIDADE N|PARTN SOCIO C ", String.Join("|", frmPesquisa.dtgResultado.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value & " " & r.Cells(12).Value & " " & r.Cells(10).Value)))
+            frmPesquisa.dtgResultado.CurrentCell = frmPesquisa.dtgResultado.Rows(0).Cells(0)
+            Assert.Equal("Reclamante 12100 - PARTN RECLAMANTE - 121.000.000-01|", ResponderMensagens(Sub()
+                                                                                                      frmPesquisa.RetornarResultado()
+                                                                                                      Application.DoEvents()
+                                                                                                  End Sub))
+
+            frm.Button30.PerformClick()
+            Dim frmAgrupa As Apoio.UI.frmResultado = Application.OpenForms.OfType(Of Apoio.UI.frmResultado).Last
+            Dim dgvAgrupa As DataGridView = frmAgrupa.tabResultado.TabPages(0).Controls.OfType(Of DataGridView).Single
+            Assert.Equal("2", dgvAgrupa.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("protocolo_mae").Value.ToString = "12100").Cells("agrupadas").Value.ToString)
+            frmAgrupa.Close()
+
+            ' Novo Dano Elétrico abre a reclamação da ordem informada.
+            Assert.Equal("Ordem de serviço 0-0 não localizada.|", ResponderMensagens(Sub() frm.btnNovoDanoEletrico.PerformClick()))
+            frm.TextBox1.Text = "12100"
+            frm.TextBox2.Text = "1"
+            frm.btnNovoDanoEletrico.PerformClick()
+            Dim frmDano As frmOrdemServicoVisualizacaoDanoEletrico = Application.OpenForms.OfType(Of frmOrdemServicoVisualizacaoDanoEletrico).Last
+            Assert.Equal("PARTN SOLICITANTE", frmDano.txtSolicitante.Text)
+        Finally
+            For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(t) TypeOf t Is frmOrdemServicoVisualizacaoDanoEletrico OrElse TypeOf t Is Apoio.UI.frmResultado).ToList
+                f.Dispose()
+            Next
+            frm.Close()
+            oPrincipal.Dispose()
+            LinhasTelaDeTestes(False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TelaDeTestes_LancaOCapitalSocialEGravaOXmlDeLeitura()
+        LinhasTelaDeTestes(True)
+        Executar("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('cooperativa.CapitalSocial.Geração.Fatwin.codigo', '12101'), ('cooperativa.CapitalSocial.Distribuição.Fatwin.codigo', '12102'), " &
+                 "('cooperativa.CapitalSocial.Geração.PF', '10'), ('cooperativa.CapitalSocial.Distribuição.PF', '5,5'), ('cooperativa.CapitalSocial.Geração.PJ', '99')")
+        Dim strPasta As String = IO.Path.Combine(IO.Path.GetTempPath, "partn_12100")
+        IO.Directory.CreateDirectory(strPasta)
+        Dim frm As New frmTestes
+        frm.Show()
+        Try
+            ' Cada sócio novo recebe o capital social uma vez, no mês seguinte ao do faturamento.
+            Dim datMes As Date = CDate("01/" & classPrincipal.GetConfig("mes.ano.faturamento", "", classPrincipal.strBD_FatWin)).AddMonths(1)
+            Assert.Equal("Concluído!|", ResponderMensagens(Sub() frm.btnInsereCapitalSocial.PerformClick()))
+            ResponderMensagens(Sub() frm.btnInsereCapitalSocial.PerformClick())
+            Assert.Equal("12101 10.00 " & Format(datMes, "MM/yyyy") & " " & Format(datMes.AddMonths(1).AddDays(-1), "yyyy-MM-dd") & "|12102 5.50",
+                         Valor("SELECT GROUP_CONCAT(CONCAT_WS(' ', `id_codigo`, `valor`, IF(`id_codigo` = '12101', CONCAT_WS(' ', `referencia`, `data_termino`), NULL)) ORDER BY `id_codigo` SEPARATOR '|') FROM `convenios_taxas_diversos` WHERE `id_uc` = 12100 AND `id_codigo` IN ('12101', '12102')"))
+            Assert.Equal("100%", frm.tsslblPerc.Text)
+
+            ' O que XML APP Leitura faz depois que a pasta é escolhida.
+            Dim metGravar As Reflection.MethodInfo = GetType(frmTestes).GetMethod("GravarXmlAppLeitura", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.EndsWith("app_leitura.xml"" gravado!|", ResponderMensagens(Sub() metGravar.Invoke(frm, {strPasta})))
+            Dim xmlLeitura As New Xml.XmlDocument
+            xmlLeitura.Load(IO.Path.Combine(strPasta, "app_leitura.xml"))
+            Assert.Equal("01201212100 0012 1 PN12100", String.Join(" ", {"zlc", "rota", "sequencia", "numero_medidor"}.Select(Function(n) xmlLeitura.SelectSingleNode("/leitura/uc[id='12100']/" & n).InnerText)))
+        Finally
+            frm.Close()
+            LinhasTelaDeTestes(False)
+            IO.Directory.Delete(strPasta, True)
+        End Try
+    End Sub
+
 End Class
