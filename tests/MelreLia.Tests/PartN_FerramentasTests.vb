@@ -501,6 +501,7 @@ Public Class PartN_FerramentasTests
         Executar("DELETE FROM `convenios_taxas_diversos` WHERE `id_uc` = 12100 OR `id_codigo` IN ('12101', '12102')")
         Executar("DELETE FROM `os` WHERE `id` = 12100")
         Executar("DELETE FROM `ordem_servico_agrupamento` WHERE `protocolo_mae` = 12100")
+        Executar("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`tipo_padrao_medicao` WHERE `id` = 12100")
         Executar("DELETE FROM `configuracoes` WHERE `nome` IN ('cooperativa.CapitalSocial.Geração.Fatwin.codigo', 'cooperativa.CapitalSocial.Distribuição.Fatwin.codigo', " &
                  "'cooperativa.CapitalSocial.Geração.PF', 'cooperativa.CapitalSocial.Distribuição.PF', 'cooperativa.CapitalSocial.Geração.PJ')")
         If Not pCriar Then Exit Sub
@@ -510,6 +511,7 @@ Public Class PartN_FerramentasTests
         Executar("INSERT INTO `uc_nova_ligacao` (`id`, `nome`, `doacao`, `protocolo`) VALUES (12100, 'PARTN DOADOR', 'S', 12100)")
         Executar("INSERT INTO `convenios_taxas_diversos` (`id_uc`, `id_codigo`, `descricao`, `valor`) VALUES (12100, '903012100', 'PARTN CONVENIO', 25.5)")
         Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_consumidor`, `id_class_comercial`, `solicitante`, `data`) VALUES (12100, 1, 12100, 12100, '20.08', 'PARTN SOLICITANTE', NOW())")
+        Executar("INSERT INTO `" & classPrincipal.strBD_Medicao & "`.`tipo_padrao_medicao` (`id`, `descricao`) VALUES (12100, 'PARTN PADRAO')")
         Executar("INSERT INTO `ordem_servico_agrupamento` (`protocolo_mae`, `sub_mae`, `protocolo_agrupado`, `sub_agrupado`) VALUES (12100, 1, 12101, 1), (12100, 1, 12102, 1)")
     End Sub
 
@@ -558,11 +560,13 @@ Public Class PartN_FerramentasTests
                                                                                                       Application.DoEvents()
                                                                                                   End Sub))
 
-            frm.Button30.PerformClick()
-            Dim frmAgrupa As Apoio.UI.frmResultado = Application.OpenForms.OfType(Of Apoio.UI.frmResultado).Last
-            Dim dgvAgrupa As DataGridView = frmAgrupa.tabResultado.TabPages(0).Controls.OfType(Of DataGridView).Single
-            Assert.Equal("2", dgvAgrupa.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("protocolo_mae").Value.ToString = "12100").Cells("agrupadas").Value.ToString)
-            frmAgrupa.Close()
+            ' temp_agrupa e Imp Padronizacao mostram as suas linhas numa janela de resultado.
+            Dim dgvResultado = Function(pBotao As Button) As DataGridView
+                                   pBotao.PerformClick()
+                                   Return Application.OpenForms.OfType(Of Apoio.UI.frmResultado).Last.tabResultado.TabPages(0).Controls.OfType(Of DataGridView).Single
+                               End Function
+            Assert.Equal("2", dgvResultado(frm.Button30).Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("protocolo_mae").Value.ToString = "12100").Cells("agrupadas").Value.ToString)
+            Assert.Contains("PARTN PADRAO", dgvResultado(frm.Button28).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("descricao").Value.ToString))
 
             ' Novo Dano Elétrico abre a reclamação da ordem informada.
             Assert.Equal("Ordem de serviço 0-0 não localizada.|", ResponderMensagens(Sub() frm.btnNovoDanoEletrico.PerformClick()))
