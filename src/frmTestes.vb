@@ -67,7 +67,7 @@ Partial Public Class frmTestes
     End Sub
 
     ''' <summary>
-    ''' Sem processamento em curso, a barra de status fica zerada (o designer a deixa em "100%").
+    ''' With no processing under way the status strip is cleared (the designer leaves it at "100%").
     ''' </summary>
     Private Sub frmTestes_Load(sender As Object, e As EventArgs) Handles Me.Load, Me.Leave
         pgb.Value = pgb.Minimum
@@ -97,12 +97,12 @@ Partial Public Class frmTestes
     End Sub
 
     Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
-        ' Timer: os segundos passados desde a meia-noite.
+        ' Timer: the seconds since midnight.
         MsgBox(Math.Round(DateAndTime.Timer, 2), MsgBoxStyle.OkOnly)
     End Sub
 
     Private Sub Button26_Click(sender As Object, e As EventArgs) Handles Button26.Click
-        ' O termo da última ligação nova que aceitou a doação (Button13 imprime uma fixa).
+        ' The term of the latest new connection that accepted the donation (Button13 prints a fixed one).
         Dim rsC As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT nome, cpf_cnpj cpf, rg, endereco, cidade, bairro, cep, telefone, protocolo FROM uc_nova_ligacao WHERE doacao = ? ORDER BY id DESC LIMIT 1", "S")
         If rsC.RecordCount = 0 Then
             MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
@@ -124,7 +124,7 @@ Partial Public Class frmTestes
     End Sub
 
     Private Sub Button27_Click(sender As Object, e As EventArgs) Handles Button27.Click
-        ' A autorização de débito do último convênio lançado, com a unidade e o consumidor dele.
+        ' The debit authorization of the latest agreement, with its unit and consumer.
         Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT u.zlc, c.nome, u.endereco, u.numero, u.bairro, u.complemento, u.cidade, u.uf, u.cep, c.cpf_cnpj, c.rg, t.valor, " &
                                                                    "t.data_inicio AS dt_inicio, t.data_termino AS dt_fim, t.referencia, t.situacao, t.id_codigo AS codigo, t.descricao " &
                                                                    "FROM convenios_taxas_diversos t LEFT JOIN uc u ON u.id = t.id_uc LEFT JOIN consumidor c ON c.id = u.id_consumidor " &
@@ -159,14 +159,14 @@ Partial Public Class frmTestes
     End Sub
 
     ''' <summary>
-    ''' Chamado pela pesquisa de Button29 (por nome, por isso público) com a linha escolhida.
+    ''' Called by Button29's search (by name, hence Public) with the chosen row.
     ''' </summary>
     Public Sub LocalizarConsumidor(pId As Object, pNome As Object, pCpfCnpj As Object, pRg As Object, pMatricula As Object, pEndereco As Object, pNumero As Object, pCep As Object, pBairro As Object, pDistrito As Object, pMunicipio As Object, pUf As Object, pTipo As Object)
         MsgBox(IIf(pTipo = "R", "Reclamante ", "Consumidor ") & pId & " - " & pNome & " - " & pCpfCnpj, MsgBoxStyle.Information)
     End Sub
 
     Private Sub Button30_Click(sender As Object, e As EventArgs) Handles Button30.Click
-        ' temp_agrupa: as ordens agrupadas, contadas por ordem mãe, numa tabela temporária da conexão.
+        ' temp_agrupa: the grouped orders counted by mother order, in a temporary table of the connection.
         classMySQL.Executar("DROP TEMPORARY TABLE IF EXISTS `temp_agrupa`", True, True, 0)
         classMySQL.Executar("CREATE TEMPORARY TABLE `temp_agrupa` SELECT `protocolo_mae`, `sub_mae`, COUNT(*) AS `agrupadas` FROM `ordem_servico_agrupamento` GROUP BY `protocolo_mae`, `sub_mae`", True, True, 0)
         Dim novo As New Apoio.UI.frmResultado("temp_agrupa", {"Agrupamentos"}, {"SELECT * FROM `temp_agrupa` ORDER BY `protocolo_mae`, `sub_mae`"}, 800, 600, FormWindowState.Normal)
@@ -174,7 +174,7 @@ Partial Public Class frmTestes
     End Sub
 
     Private Sub btnInsereCapitalSocial_Click(sender As Object, e As EventArgs) Handles btnInsereCapitalSocial.Click
-        ' O capital social das unidades dos sócios novos que ainda não o têm lançado.
+        ' The share capital of the new members' units that don't have it charged yet.
         Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`id_consumidor`, `c`.`consreg_fatwin` FROM `uc` `u` INNER JOIN `consumidor` `c` ON `c`.`id` = `u`.`id_consumidor` ORDER BY `u`.`id`")
         BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, rst.RecordCount)
         Do Until rst.EOF
@@ -188,7 +188,7 @@ Partial Public Class frmTestes
     End Sub
 
     Private Sub btnNovoDanoEletrico_Click(sender As Object, e As EventArgs) Handles btnNovoDanoEletrico.Click
-        ' A reclamação de dano elétrico da ordem em TextBox1 (protocolo) e TextBox2 (sub-protocolo), como Button34.
+        ' The electrical-damage claim of the order in TextBox1 (protocol) and TextBox2 (sub-protocol), as Button34.
         Dim frm As New frmOrdemServicoVisualizacaoDanoEletrico(Val(TextBox1.Text), Val(TextBox2.Text))
         frm.Show(Me)
     End Sub
@@ -199,8 +199,8 @@ Partial Public Class frmTestes
     End Sub
 
     ''' <summary>
-    ''' Grava em pPasta o app_leitura.xml: as unidades ligadas na ordem de leitura (rota e sequência),
-    ''' com o medidor de cada uma.
+    ''' Writes app_leitura.xml into pPasta: the connected units in reading order (route and sequence),
+    ''' each with its meter.
     ''' </summary>
     Private Sub GravarXmlAppLeitura(ByVal pPasta As String)
         Dim rst As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `id`, `zlc`, `nome`, `endereco`, `numero`, `complemento`, `bairro`, `cidade`, `rota`, `sequencia`, `numero_medidor` FROM `uc` WHERE `situacao` = ? ORDER BY `rota`, `sequencia`, `id`", "L")
