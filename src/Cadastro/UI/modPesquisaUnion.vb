@@ -13,7 +13,7 @@ Namespace Global.Cadastro.UI
         ''' </summary>
         Public Sub PesquisarConsumidorReclamante(ByVal pFormOrigem As Form, ByVal pMetodoOrigem As String, ByVal pTabelaConsumidor As String, ByVal pTabelaReclamante As String, ByVal pCriterioConsumidor As String, ByVal pCriterioReclamante As String, ByVal pParametroRetorno As Object)
             Dim strColunas As String = "`id`, `nome`, `cpf_cnpj`, `rg`, `matricula`, `endereco`, `numero`, `cep`, `bairro`, `distrito`, `municipio`, `uf`, "
-            ' O reclamante não tem matrícula nem distrito, e guarda o município em `cidade`.
+            ' The complainant has no member number or district, and keeps the municipality in `cidade`.
             Dim strColunasReclamante As String = "`id`, `nome`, `cpf_cnpj`, `rg`, '' AS `matricula`, `endereco`, `numero`, `cep`, `bairro`, '' AS `distrito`, `cidade` AS `municipio`, `uf`, "
             Dim vPesquisa As New Apoio.UI.frmPesquisaSimples
             vPesquisa.p0TituloJanelaPesquisa = "Pesquisar Consumidores e Reclamantes"
