@@ -182,7 +182,6 @@ Public Class PartF_FaturaTests
         CriarFaturas()
         ' Group B, single phase: fee 904000006 + 1.
         Executar("INSERT INTO " & strFat & "`codigos` (`num`, `descri`, `valor`, `datanova`) VALUES ('9040000061', 'PARTF SEGUNDA VIA', '3,50', '2026-01-01')")
-        Executar("INSERT IGNORE INTO " & strFat & "`configuracoes` (`nome`, `valor`) VALUES ('mes.ano.faturamento', '02/2026')")
         Dim datJanela As Date = classPrincipal.GetMesFaturamentoAberto().AddMonths(1)
         Dim oDono As New Form
         oDono.Show()
