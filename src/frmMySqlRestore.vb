@@ -69,6 +69,7 @@ Public Class frmMySqlRestore
             proc.WaitForExit()
         End Using
         frmAguarde.Close()
+        Me.Enabled = True
 
     End Sub
 

@@ -125,6 +125,7 @@ Public Class PartN_FerramentasTests
             frmRestore.txtArquivoSql.Text = strArquivo
             Assert.Equal("Back-Up restaurado com sucesso!|", ResponderMensagens(Sub() frmRestore.btRestaurar.PerformClick()))
             Assert.Equal("PARTN RESTAURADO", Valor("SELECT `nome` FROM `consumidor` WHERE `id` = 12002"))
+            Assert.True(frmRestore.Enabled)
             frmRestore.Close()
         Finally
             frmDono.Close()
