@@ -25,12 +25,25 @@ Public Class PartL_IndicadoresTests
                                             oInicio.txtMesAno.Text = "112099"
                                             oInicio.btAbrir.PerformClick()
                                         End Sub
+        ' The XML export asks for the file in Mono's save dialog: its name box gets strArquivo, then Save.
+        Dim strArquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "partl_10001.xml")
+        Dim tmrArquivo As New Timer With {.Interval = 100}
+        AddHandler tmrArquivo.Tick, Sub()
+                                        Dim oDialogo As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "DialogForm" AndAlso f.Visible)
+                                        If oDialogo Is Nothing Then Exit Sub
+                                        Dim flgCampo As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                        Dim oSalvar As Object = oDialogo.GetType.GetField("owner", flgCampo).GetValue(oDialogo)
+                                        CType(GetType(FileDialog).GetField("fileNameComboBox", flgCampo).GetValue(oSalvar), ComboBox).Text = strArquivo
+                                        CType(GetType(FileDialog).GetField("openSaveButton", flgCampo).GetValue(oSalvar), Button).PerformClick()
+                                    End Sub
         Try
             If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 1 WHERE `id` IN (" & strAbertas & ")")
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `id_antigo`, `zona`, `livro`, `conta`, `nome`) VALUES (10001, 10001, '100', '01', '010001', 'UC 10001')")
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `numnf`, `anomes_fat`, `flgmedfat`, `itensserv`) " &
                                 "VALUES (10001, 10001, 10001, '100', '01', '010001', 'B', '01B1', 10001, '209911', 'N', '01B1011201?0.5$;0302010090?100$;')")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`conjunto` (`id`, `codigo`, `nome`) VALUES (10001, '10001', 'Conjunto 10001')")
             tmrCompetencia.Start()
+            tmrArquivo.Start()
             PartO_CadastroTests.bolConfirmar = True
             PartO_CadastroTests.ComDialogos(Sub()
                                                 PartO_CadastroTests.bolConfirmar = True
@@ -64,6 +77,11 @@ Public Class PartL_IndicadoresTests
                                                 For Each oRelatorio In Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).ToList
                                                     oRelatorio.Close()
                                                 Next
+                                                PartO_CadastroTests.intMensagens = 0
+                                                oCalculo.btXml.PerformClick()
+                                                Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                                                Assert.Contains("<codigo_conjunto>10001</codigo_conjunto>", IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetTempPath, "partl_10001_S02.xml")))
+                                                Assert.Equal("0,75", Valor("SELECT `valor` FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001"))
                                                 oCalculo.Close()
 
                                                 Dim oConsulta = PartO_CadastroTests.Abrir(Of FrmConsultaDRP_DRC)(oPrincipal, oPrincipal.ConsultaToolStripMenuItem)
@@ -74,20 +92,26 @@ Public Class PartL_IndicadoresTests
 
                                                 PartO_CadastroTests.bolConfirmar = True
                                                 Dim oFechamento = PartO_CadastroTests.Abrir(Of FrmFechamentoDrpDrc)(oPrincipal, oPrincipal.menuFechamentoDrpDrcToolStripMenuItem1)
-                                                Dim oLinha As DataGridViewRow = oFechamento.dgvCompetencias.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = "209911")
+                                                Dim oLinha As DataGridViewRow = oFechamento.dgvCompetencias.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = "209912")
                                                 oFechamento.dgvCompetencias.CurrentCell = oLinha.Cells(0)
                                                 oFechamento.btFecharCompetencia.PerformClick()
-                                                Assert.Equal("1", Valor("SELECT `fechado` FROM `fechamento_competencia` WHERE `ano_mes` = 209911"))
+                                                Assert.Equal("1|1", Valor("SELECT GROUP_CONCAT(`fechado` ORDER BY `ano_mes` SEPARATOR '|') FROM `fechamento_competencia` WHERE `ano_mes` IN (209911, 209912)"))
                                                 Assert.Equal(0, oFechamento.dgvCompetencias.Rows.Count)
                                                 oFechamento.Close()
                                             End Sub)
         Finally
             tmrCompetencia.Dispose()
+            tmrArquivo.Dispose()
+            For Each strSufixo In {"_S01.xml", "_S02.xml"}
+                IO.File.Delete(IO.Path.Combine(IO.Path.GetTempPath, "partl_10001" & strSufixo))
+            Next
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`conjunto` WHERE `id` = 10001")
             classMySQL.Executar("DELETE FROM `drp_drc` WHERE `codigo_uc` = '10001'")
             classMySQL.Executar("DELETE FROM `drp_drc_impressao` WHERE `ano_mes` = 209911")
             classMySQL.Executar("DELETE FROM `drp_drc_metas` WHERE `data_cadastro` = '2099-11-30'")
             classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `unid_id` = 10001")
-            classMySQL.Executar("DELETE FROM `fechamento_competencia` WHERE `ano_mes` = 209911")
+            classMySQL.Executar("DELETE FROM `fechamento_competencia` WHERE `ano_mes` IN (209911, 209912)")
             classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 10001")
             If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 0 WHERE `id` IN (" & strAbertas & ")")
             oPrincipal.Dispose()
