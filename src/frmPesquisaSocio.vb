@@ -154,9 +154,8 @@ Public Class frmPesquisaSocio
                     mSQL += "AND " & col & "LIKE('%" & txtCriterios.Text.Replace("\", "\\").Replace("'", "''") & "%')" & vbNewLine
                 End If
             Else
-                mSQL += " AND "
                 For Each word In spt
-                    mSQL += "("
+                    mSQL += " AND ("
                     For Each columnFilter In p8ColunasFiltro
                         mSQL += columnFilter & " LIKE('%" & word & "%') OR "
                     Next
