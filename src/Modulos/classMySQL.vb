@@ -113,18 +113,17 @@ Namespace Global.Modulos
         End Function
 
         ''' <summary>
-        ''' Como FillDataGrid, com uma primeira coluna de imagem da situação da linha (L, D, C, I
-        ''' nas imagens 0 a 3 da lista).
+        ''' Como FillDataGrid, mostrando a primeira coluna da consulta como imagem: o valor é o índice
+        ''' da imagem na lista (acima da última, a última).
         ''' </summary>
         Public Shared Function FillDataGridNovo(ByVal pSQL As String, ByVal pGrade As DataGridView, ByVal pImagens As ImageList) As Boolean
             If Not FillDataGrid(pSQL, pGrade) Then Return False
-            If Not pGrade.Columns.Contains("situacao") Then Return True
-            pGrade.Columns.Insert(0, New DataGridViewImageColumn With {.Name = "img_situacao", .HeaderText = "", .Width = 24})
-            For Each dgrLinha As DataGridViewRow In pGrade.Rows
-                Dim strSituacao As String = Convert.ToString(dgrLinha.Cells("situacao").Value).Trim.ToUpper
-                Dim intImagem As Integer = IIf(strSituacao = "", -1, "LDCI".IndexOf(Left(strSituacao, 1)))
-                If intImagem >= 0 And intImagem < pImagens.Images.Count Then dgrLinha.Cells(0).Value = pImagens.Images(intImagem)
+            For Each drLinha As DataRow In CType(pGrade.DataSource, DataTable).Rows
+                drLinha(0) = pImagens.Images(Math.Min(Convert.ToInt32(drLinha(0)), pImagens.Images.Count - 1))
             Next
+            Dim strColuna As String = pGrade.Columns(0).DataPropertyName
+            pGrade.Columns.RemoveAt(0)
+            pGrade.Columns.Insert(0, New DataGridViewImageColumn With {.Name = "img_situacao", .HeaderText = "", .DataPropertyName = strColuna, .Width = 24})
             Return True
         End Function
 

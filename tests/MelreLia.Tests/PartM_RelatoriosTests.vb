@@ -215,6 +215,12 @@ Public Class PartM_RelatoriosTests
                          Assert.Equal("Resultado da Pesquisa (2 registros encontrados)", oSocios.GroupBox2.Text)
                          oSocios.btnRpt.PerformClick()
                          Assert.Contains("Ex socio 11002", Relatorio("Relação de Sócios"))
+                         oSocios.cmbFiltrarPor.SelectedIndex = 0
+                         oSocios.txtCriterios.Text = "Socio 11001 "
+                         oSocios.btPesquisar.PerformClick()
+                         Assert.Equal("Resultado da Pesquisa (1 registro encontrado)", oSocios.GroupBox2.Text)
+                         Dim dtgSocios = CType(oSocios.Controls.Find("dtgResultado", True).Single, DataGridView)
+                         Assert.Equal("Socio 11001", dtgSocios.Rows(0).Cells(dtgSocios.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Nome Consumidor").Index).Value)
                          oSocios.Close()
 
                          Dim oVotacao = PartO_CadastroTests.Abrir(Of frmRelSocioVotacao)(oPrincipal, oPrincipal.FolhaDeVotaçãoToolStripMenuItem)
