@@ -450,7 +450,7 @@ Partial Public Class frmAtendimentoComercial
         Dim intSub As Integer = RegistrarOS(strCodigo, "")
         If intSub = 0 Then Exit Sub
         ' As classificações marcadas para a ouvidoria abrem a reclamação de ouvidoria sobre a OS aberta.
-        If Valor("SELECT `ouvidoria` FROM `classificacao_comercial` WHERE `id` = ?", strCodigo) = "S" Then
+        If Valor("SELECT `ouvidoria` FROM `classificacao_comercial` WHERE `id` = ?", strCodigo) = "1" Then
             Dim frmOuvidoria As New frmReclamacaoOuvidoria(0, True, "PE", "ND")
             frmOuvidoria.Show(Me)
             frmOuvidoria.LocalizarConsumidor(idConsumidor)

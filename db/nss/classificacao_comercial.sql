@@ -14,5 +14,8 @@ CREATE TABLE IF NOT EXISTS `classificacao_comercial` (
   `id_fatwin` VARCHAR(20) NULL,
   `controle_movimentacao` TINYINT NOT NULL DEFAULT 0,
   `cod_baixa` INT NOT NULL DEFAULT 0,
+  `historico` VARCHAR(255) NULL,
+  `imprime_os_automatica` TINYINT NOT NULL DEFAULT 0,
+  `imprime_aviso_automatico` TINYINT NOT NULL DEFAULT 0,
   PRIMARY KEY (`id`)
 );

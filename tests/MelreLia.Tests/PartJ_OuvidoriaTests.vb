@@ -291,7 +291,7 @@ Public Class PartJ_OuvidoriaTests
     <Fact>
     Public Sub AtendimentoComercialAbreAReclamacaoSobreAOrdemAberta()
         Dim strDados As String = ""
-        classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`, `ouvidoria`) VALUES ('20.16', 'Reclamacao J ouvidoria', 'S')", False, False)
+        classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`, `ouvidoria`) VALUES ('20.16', 'Reclamacao J ouvidoria', 1)", False, False)
         classMySQL.Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `regiao`, `situacao`) VALUES (7000, 7000, 'Consumidor J', '00101007000', 'U', 'L')", False, False)
         Executar(Sub(oPrincipal)
                      oPrincipal.MenuAtendimentoComercialAtendimento.PerformClick()

@@ -257,6 +257,52 @@ Public Class PartO_CadastroTests
 
 
     ''' <summary>
+    ''' A sector (refused once without its description) and two classes registered from the menus
+    ''' give the order list its sector button and class menus; orders of both classes list under the
+    ''' sector with the class's description, sector and urban deadline.
+    ''' </summary>
+    <Fact>
+    Public Sub SetorEClassesCadastradosListamAsOrdensNoSetor()
+        Dim oPrincipal As New frmPrincipal
+        Try
+            ComDialogos(Sub()
+                            Dim oSetores = Abrir(Of Cadastro.UI.FrmCadastroSetores)(oPrincipal, oPrincipal.SetoresToolStripMenuItem)
+                            intMensagens = 0
+                            oSetores.btSalvar.PerformClick()
+                            Assert.Equal(1, intMensagens)
+                            Preencher(oSetores, "descricao", "Setor 8010")
+                            oSetores.btSalvar.PerformClick()
+                            oSetores.Close()
+                            Dim oClasses = Abrir(Of Cadastro.UI.frmCadastroTipoAtendimento)(oPrincipal, oPrincipal.mnuTipoAtendimento)
+                            For Each strId As String In {"20.8010", "30.8010"}
+                                oClasses.btNovo.PerformClick()
+                                Preencher(oClasses, "id", strId)
+                                Preencher(oClasses, "descricao", "Classe " & strId)
+                                Preencher(oClasses, "prazo_urbano", "3")
+                                Preencher(oClasses, "id_setor", "Setor 8010")
+                                oClasses.btSalvar.PerformClick()
+                                classPrincipal.AbrirOS(CDbl(strId.Substring(0, 2)) + 8000, 0, strId, "Sol 8010", "", 0, "U", 0, "", 0, "", 0, 0, 0, "")
+                            Next
+                            oClasses.Close()
+                        End Sub)
+            Dim frm As New frmOrdemServico
+            frm.Show()
+            Assert.Contains("20.8010 - Classe 20.8010", frm.mnuReclamacao.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+            Assert.Contains("30.8010 - Classe 30.8010", frm.mnuSolicitacaoServicos.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+            frm.Tsp_Setores.Items.OfType(Of ToolStripButton).Single(Function(b) b.Text = "Setor 8010").PerformClick()
+            Dim dtg As DataGridView = CType(frm.Controls.Find("dtgResultado", True).Single, DataGridView)
+            Assert.Equal({"8020|Classe 20.8010|Setor 8010|3", "8030|Classe 30.8010|Setor 8010|3"},
+                         dtg.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells("Protocolo").Value, r.Cells("Descrição Sol. Serviço").Value, r.Cells("Setor").Value, r.Cells("Prazo").Value)).OrderBy(Function(l) l).ToArray)
+            frm.Close()
+        Finally
+            classMySQL.Executar("DELETE FROM `os` WHERE `id` IN (8020, 8030)")
+            classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` IN ('20.8010', '30.8010')")
+            classMySQL.Executar("DELETE FROM `setor_clas_comercial` WHERE `descricao` = 'Setor 8010'")
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Clicks each menu item of a new main window and returns the items whose screen did not open as
     ''' a registration screen, and the listing errors logged meanwhile (empty when all listed).
     ''' </summary>

@@ -1,11 +1,11 @@
 Namespace Global.Cadastro.UI
 
-    ''' <summary>Cadastro dos setores (setor) dos colaboradores.</summary>
+    ''' <summary>Cadastro dos setores das classificações comerciais (setor_clas_comercial): os botões de setor da lista de ordens de serviço.</summary>
     Public Class FrmCadastroSetores
         Inherits frmCadastroPadrao
 
         Public Sub New()
-            Configurar("Setores", "", "setor", "id", "`descricao`")
+            Configurar("Setores", "", "setor_clas_comercial", "id", "`descricao`")
             AdicionarCampo("descricao", "Descrição", True)
         End Sub
 

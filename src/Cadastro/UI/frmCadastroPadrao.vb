@@ -66,7 +66,7 @@ Namespace Global.Cadastro.UI
                 Case "L", "C"
                     ctlCampo = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
                 Case Else
-                    ctlCampo = New TextBox With {.UseSystemPasswordChar = (pTipo = "S"), .Multiline = (pTipo = "M"), .Height = IIf(pTipo = "M", 60, 20), .ScrollBars = IIf(pTipo = "M", ScrollBars.Vertical, ScrollBars.None)}
+                    ctlCampo = New TextBox With {.PasswordChar = IIf(pTipo = "S", "*"c, ChrW(0)), .Multiline = (pTipo = "M"), .Height = IIf(pTipo = "M", 60, 20), .ScrollBars = IIf(pTipo = "M", ScrollBars.Vertical, ScrollBars.None)}
             End Select
             ctlCampo.Name = "txt" & pColuna
             ctlCampo.AccessibleDescription = pTitulo
