@@ -272,18 +272,18 @@ Namespace Global.Modulos
 
         ''' <summary>
         ''' Abre a ordem de serviço no protocolo, com o próximo sub-protocolo dele, e retorna esse
-        ''' sub-protocolo (0 se falhar). Sem pDias, o prazo é o da classificação comercial. A carga vem
-        ''' como número ou já no formato do SQL (SetDoubleMySql).
+        ''' sub-protocolo (0 se falhar). Sem pDias, o prazo é o da classificação comercial, na unidade dela. A
+        ''' carga vem como número ou já no formato do SQL (SetDoubleMySql).
         ''' </summary>
         Public Shared Function AbrirOS(ByVal pProtocolo As Double, ByVal pIdConsumidor As Integer, ByVal pIdClassComercial As String, ByVal pSolicitante As String, ByVal pHistorico As String, ByVal pIdUc As Integer, ByVal pTi As String, ByVal pCarga As Object, ByVal pTipoFase As String, ByVal pIdMotivo As Integer, ByVal pDescricaoMotivo As String, ByVal pIdSubParent As Integer, ByVal pDias As Integer, ByVal pIdPostoAtendimento As Integer, ByVal pDsPostoAtendimento As String, Optional ByVal pUcNovaLigacao As String = "") As Integer
             Try
                 Dim intSub As Integer = CInt(classMySQL.ExecutarParametros("SELECT IFNULL(MAX(`id_sub`), 0) + 1 AS `id_sub` FROM `os` WHERE `id` = ?", pProtocolo).Fields("id_sub").Value)
                 Dim intPrazo As Integer = IIf(pDias > 0, pDias, MelreLia.modPrincipal.Prazo_Atendimento(pIdClassComercial, pTi))
                 Dim dteAbertura As Date = GetDataHoraMySQL()
-                classMySQL.ExecutarParametros("INSERT INTO `os` (`id`, `id_sub`, `id_sub_parent`, `id_consumidor`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `solicitante`, `historico`, `ti`, `carga`, `tipo_fase`, `id_motivo`, `descricao_motivo`, `prazo`, `id_posto_atendimento`, `ds_posto_atendimento`, `uc_nova_ligacao`, `status`, `data`, `id_usuario`, `data_hora_usuario`, `nome`) " &
-                                              "VALUES (?, ?, ?, ?, ?, ?, (SELECT `descricao` FROM `classificacao_comercial` WHERE `id` = ? LIMIT 1), ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 'Incluída', ?, ?, ?, " &
+                classMySQL.ExecutarParametros("INSERT INTO `os` (`id`, `id_sub`, `id_sub_parent`, `id_consumidor`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `solicitante`, `historico`, `ti`, `carga`, `tipo_fase`, `id_motivo`, `descricao_motivo`, `prazo`, `unidade`, `id_posto_atendimento`, `ds_posto_atendimento`, `uc_nova_ligacao`, `status`, `data`, `id_usuario`, `data_hora_usuario`, `nome`) " &
+                                              "VALUES (?, ?, ?, ?, ?, ?, (SELECT `descricao` FROM `classificacao_comercial` WHERE `id` = ? LIMIT 1), ?, ?, ?, ?, ?, ?, ?, ?, (SELECT `unidade` FROM `classificacao_comercial` WHERE `id` = ? LIMIT 1), ?, ?, ?, 'Incluída', ?, ?, ?, " &
                                               "(SELECT `nome` FROM `consumidor` WHERE `id` = ?))",
-                                              pProtocolo, intSub, pIdSubParent, pIdConsumidor, pIdUc, pIdClassComercial, pIdClassComercial, pSolicitante, pHistorico, pTi, If(TypeOf pCarga Is String, Double.Parse(pCarga, CultureInfo.InvariantCulture), CDbl(pCarga)), pTipoFase, pIdMotivo, pDescricaoMotivo, intPrazo, pIdPostoAtendimento, pDsPostoAtendimento, Val(pUcNovaLigacao), dteAbertura, usuario.id, dteAbertura, pIdConsumidor)
+                                              pProtocolo, intSub, pIdSubParent, pIdConsumidor, pIdUc, pIdClassComercial, pIdClassComercial, pSolicitante, pHistorico, pTi, If(TypeOf pCarga Is String, Double.Parse(pCarga, CultureInfo.InvariantCulture), CDbl(pCarga)), pTipoFase, pIdMotivo, pDescricaoMotivo, intPrazo, pIdClassComercial, pIdPostoAtendimento, pDsPostoAtendimento, Val(pUcNovaLigacao), dteAbertura, usuario.id, dteAbertura, pIdConsumidor)
                 Return intSub
             Catch ex As Exception
                 GravaErro("Erro ao abrir a ordem de serviço " & pProtocolo & ": " & ex.Message, "")

@@ -279,6 +279,7 @@ Public Class PartO_CadastroTests
                                 Preencher(oClasses, "id", strId)
                                 Preencher(oClasses, "descricao", "Classe " & strId)
                                 Preencher(oClasses, "prazo_urbano", "3")
+                                Preencher(oClasses, "unidade", IIf(strId = "30.8010", "horas", "dias"))
                                 Preencher(oClasses, "id_setor", "Setor 8010")
                                 oClasses.btSalvar.PerformClick()
                                 classPrincipal.AbrirOS(CDbl(strId.Substring(0, 2)) + 8000, 0, strId, "Sol 8010", "", 0, "U", 0, "", 0, "", 0, 0, 0, "")
@@ -291,8 +292,8 @@ Public Class PartO_CadastroTests
             Assert.Contains("30.8010 - Classe 30.8010", frm.mnuSolicitacaoServicos.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
             frm.Tsp_Setores.Items.OfType(Of ToolStripButton).Single(Function(b) b.Text = "Setor 8010").PerformClick()
             Dim dtg As DataGridView = CType(frm.Controls.Find("dtgResultado", True).Single, DataGridView)
-            Assert.Equal({"8020|Classe 20.8010|Setor 8010|3", "8030|Classe 30.8010|Setor 8010|3"},
-                         dtg.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells("Protocolo").Value, r.Cells("Descrição Sol. Serviço").Value, r.Cells("Setor").Value, r.Cells("Prazo").Value)).OrderBy(Function(l) l).ToArray)
+            Assert.Equal({"8020|Classe 20.8010|Setor 8010|3|dias", "8030|Classe 30.8010|Setor 8010|3|horas"},
+                         dtg.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells("Protocolo").Value, r.Cells("Descrição Sol. Serviço").Value, r.Cells("Setor").Value, r.Cells("Prazo").Value, r.Cells("Unidade").Value)).OrderBy(Function(l) l).ToArray)
             frm.Close()
         Finally
             classMySQL.Executar("DELETE FROM `os` WHERE `id` IN (8020, 8030)")
