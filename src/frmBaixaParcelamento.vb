@@ -213,6 +213,8 @@ Public Class frmBaixaParcelamento
 
         dgvParcelas.Columns.Add(column_Image_Baixa)
         dgvParcelas.Columns.Add(column_Image_Estorno)
+        ' The rows grow to fit their font: Mono draws no text that is taller than its row.
+        dgvParcelas.AutoResizeRows()
 
         ' Sorting is turned off so the grid keeps the installment number order from the query.
         For Each coluna As DataGridViewColumn In dgvParcelas.Columns

@@ -449,13 +449,20 @@ Partial Public Class frmConveniosTaxasDiversos
         End If
     End Sub
 
-    ''' <summary>Exclui o lançamento escolhido: ele fica na lista como removido.</summary>
+    ''' <summary>
+    ''' Exclui o lançamento escolhido: ele fica na lista como removido, e o seu convênio no
+    ''' faturamento, gravado por btSalvar_Click, também.
+    ''' </summary>
     Private Sub btExcluir_Click(sender As Object, e As EventArgs) Handles btExcluirConvenio.Click, btExcluirTaxa.Click, btExcluirDiverso.Click, btExcluirDevolucao.Click
         Dim oAba As Aba = AbaDe(sender)
         If oAba.Lista.SelectedItems.Count <> 1 Then
             MsgBox("Selecione o lançamento a excluir!", MsgBoxStyle.Exclamation)
         ElseIf MsgBox("Confirma a exclusão do lançamento " & oAba.Lista.SelectedItems(0).SubItems(2).Text & "?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             classMySQL.ExecutarParametros("UPDATE `convenios_taxas_diversos` SET `situacao` = 'Removido', `id_usuario` = ?, `data_hora_usuario` = NOW() WHERE `id` = ?", usuario.id, oAba.Lista.SelectedItems(0).Text)
+            If integracao_fatwin = "S" Then
+                classMySQL.ExecutarParametros("UPDATE `" & classPrincipal.strBD_FatWin & "`.`convenios` SET `sit` = 'Removido' WHERE CONCAT(`zona`, `livro`, `conta`) = ? AND `unid_id` = ? AND `sit` = 'Novo' AND (`convenio`, `dt_ini`, `dt_fim`) IN (SELECT `id_codigo`, `data_inicio`, `data_termino` FROM `convenios_taxas_diversos` WHERE `id` = ?) LIMIT 1",
+                                              txtZlc.Text.Replace(".", ""), Val(txtUnidIdFatwin.Text), oAba.Lista.SelectedItems(0).Text)
+            End If
             CarregarLista(oAba)
         End If
     End Sub

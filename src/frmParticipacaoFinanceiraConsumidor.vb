@@ -67,10 +67,10 @@ Public Class frmParticipacaoFinanceiraConsumidor
     End Sub
 
     Private Sub btPesquisarConsumidor_Click(sender As Object, e As EventArgs) Handles btPesquisarConsumidor.Click
-        Cadastro.UI.modPesquisaSimples.PesquisarConsumidor(Me, "RetornoPesquisaConsumidor", "`consumidor`", "", Nothing)
+        Cadastro.UI.modPesquisaSimples.PesquisarConsumidor(Me, "RetornoPesquisaConsumidor", "`consumidor`", "", True)
     End Sub
 
-    Public Sub RetornoPesquisaConsumidor(ByVal pIdConsumidor As Object)
+    Public Sub RetornoPesquisaConsumidor(ByVal pIdConsumidor As Object, Optional ByVal pParametroRetorno As Object = Nothing)
         txtIdConsumidor.Text = pIdConsumidor.ToString
         txtNomeConsumidor.Text = classPrincipal.GetValorCampoTabela("nome", "consumidor", "id = " & Val(pIdConsumidor), "", True, "")
     End Sub

@@ -44,6 +44,7 @@ Public Class PartK_ParcelamentoConveniosTests
         Executar("REPLACE INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `unid_id_fatwin`, `situacao`, `grupo`, `cidade`) VALUES (9001, 9001, 'PARTK UNIDADE', '00100009001', 9001, 'L', 'B', 'Cidade K')")
         Executar("REPLACE INTO `" & classPrincipal.strBD_FatWin & "`.`codigos` (`num`, `descri`, `valor`) VALUES ('9030009001', 'PARTK CONVENIO', '12,50'), ('9040009001', 'PARTK TAXA', '7,00')")
         Executar("DELETE FROM `convenios_taxas_diversos` WHERE `id_uc` = 9001")
+        Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 9001")
     End Sub
 
     <Fact>
@@ -78,6 +79,8 @@ Public Class PartK_ParcelamentoConveniosTests
             Assert.Equal("PARTK CONVENIO (Removido)", frm.lvConvenios.Items(0).SubItems(2).Text)
             Assert.Equal(Drawing.Color.OrangeRed, frm.lvConvenios.Items(0).BackColor)
             Assert.Equal(FormatNumber(0, 2), frm.txtValorTotalConvenios.Text)
+            ' O faturamento deixa de cobrar o convênio removido, e só ele.
+            Assert.Equal("9030009001 Removido,9040009001 Novo", classPrincipal.GetValorCampoTabela("GROUP_CONCAT(`convenio`, ' ', `sit` ORDER BY `convenio`)", classPrincipal.strBD_FatWin & ".convenios", "unid_id = 9001", "", True, "").ToString)
         Finally
             frm.Close()
         End Try
@@ -114,6 +117,8 @@ Public Class PartK_ParcelamentoConveniosTests
             Dim dgvParcelas As DataGridView = frmBaixa.Controls.Find("dgvParcelas", True).OfType(Of DataGridView).Single
             Assert.Equal("PARTK CONSUMIDOR", frmBaixa.txt_UC_Nome.Text)
             Assert.Equal(2, dgvParcelas.Rows.Count)
+            ' Sob o Mono, o texto mais alto do que a linha não aparece.
+            Assert.True(dgvParcelas.Rows(0).Height >= dgvParcelas.Rows(0).GetPreferredHeight(0, DataGridViewAutoSizeRowMode.AllCells, True))
 
             Dim frmBaixaParcela As New frmBaixa_Parcela(dgvParcelas.Rows(0), "CarregaParcelas")
             frmBaixaParcela.Show(frmBaixa)
@@ -191,18 +196,26 @@ Public Class PartK_ParcelamentoConveniosTests
     Public Sub ParticipacaoFinanceira_GravaDoConsumidorERecusaParticipacaoMaiorQueOrcado()
         PrepararUnidade()
         Executar("DELETE FROM `" & classPrincipal.strBD_Vida & "`.`participacao_financeira` WHERE `consumidor` = 9001")
-        Dim frm As New frmParticipacaoFinanceiraConsumidor(9001, 9001, "PARTK CONSUMIDOR", "Rede rural", Nothing)
+        ' Como o botão da barra de ferramentas a abre: sem consumidor, escolhido pela pesquisa.
+        Dim frm As New frmParticipacaoFinanceiraConsumidor(0, 0, "teste", "teste", Nothing)
         frm.Show()
         Try
+            frm.btPesquisarConsumidor.PerformClick()
+            Dim frmPesquisa As Apoio.UI.frmPesquisaSimples = frm.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples).Single
+            frmPesquisa.txtCriterios.Text = "PARTK CONSUMIDOR"
+            frmPesquisa.btPesquisar.PerformClick()
+            frmPesquisa.RetornarResultado()
+            Assert.Equal("9001|PARTK CONSUMIDOR", frm.txtIdConsumidor.Text & "|" & frm.txtNomeConsumidor.Text)
+            frm.txtDescricao.Text = "Rede rural"
             frm.txtNumProtocolo.Text = "9009003"
             frm.txtValorOrcado.Text = "1000,00"
             frm.txtValorParticipacao.Text = "1500,00"
             Assert.Contains("maior do que o valor orçado", ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
             frm.txtValorParticipacao.Text = "400,00"
             frm.btSalvar.PerformClick()
-            Assert.Equal(1, frm.dgvParticipacoes.Rows.Count)
-            Assert.Equal("Rede rural", frm.dgvParticipacoes.Rows(0).Cells("Descrição").Value.ToString)
-            Assert.Equal(400D, CDec(frm.dgvParticipacoes.Rows(0).Cells("Valor Participação").Value))
+            Dim dgrGravada As DataGridViewRow = frm.dgvParticipacoes.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Consumidor").Value.ToString = "9001")
+            Assert.Equal("Rede rural", dgrGravada.Cells("Descrição").Value.ToString)
+            Assert.Equal(400D, CDec(dgrGravada.Cells("Valor Participação").Value))
         Finally
             frm.Close()
         End Try

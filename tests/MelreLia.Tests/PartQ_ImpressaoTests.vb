@@ -178,6 +178,7 @@ Public Class PartQ_ImpressaoTests
 
                          modImpressao.ImprimirConclusaoParcelamento(Nothing, 13001, False)
                          strTexto = Relatorio("Conclusão de Parcelamento de Dívidas")
+                         Assert.Contains("30.12.09 - Parcelamento de Dívidas | Protocolo: 13001-1", strTexto)
                          Assert.Contains("13001 | 1 | 13001 | 13013013001 |  | 120,00 | 100,00 | 2 |", strTexto)
                          Assert.Contains("13001 | 03/2001 | 120,00", strTexto)
                          Assert.Contains("2 | 50,00", strTexto)

@@ -178,10 +178,11 @@ Namespace Relatorio.UI
 
 #Region "Parcelamento e suspensões"
         Public Sub ImprimirConclusaoParcelamento(ByVal pFormOrigem As Form, ByVal pIdParcela As Double, ByVal pFecharFormOrigem As Boolean)
-            Dim cryRpt As ReportDocument = CarregarRelatorio("relParcelamentoConclusao", Consultar("SELECT `protocolo`, `sub_protocolo`, `os`.`id_uc`, `zlc`, `os`.`nome`, `valor_total_divida`, `valor_parcelado`, `quantidade_parcelas`, `os`.`id_usuario`, `os`.`data_hora_usuario`, " &
-                                                                                                   "(SELECT `nome` FROM `usuarios` WHERE `usuarios`.`id` = `os`.`id_usuario`) AS nome_usuario, `os`.`data` AS data_solicitacao, `data_conclusao` " &
-                                                                                                   "FROM `os_parcela`, `os` WHERE `protocolo` = `os`.`id` AND `sub_protocolo` = `os`.`id_sub` AND `os_parcela`.`id` = ?", pIdParcela),
-                                                             "30.12.09 - Parcelamento de Dívidas", "Protocolo: -")
+            Dim rstDados As ADODB.Recordset = Consultar("SELECT `protocolo`, `sub_protocolo`, `os`.`id_uc`, `zlc`, `os`.`nome`, `valor_total_divida`, `valor_parcelado`, `quantidade_parcelas`, `os`.`id_usuario`, `os`.`data_hora_usuario`, " &
+                                                        "(SELECT `nome` FROM `usuarios` WHERE `usuarios`.`id` = `os`.`id_usuario`) AS nome_usuario, `os`.`data` AS data_solicitacao, `data_conclusao` " &
+                                                        "FROM `os_parcela`, `os` WHERE `protocolo` = `os`.`id` AND `sub_protocolo` = `os`.`id_sub` AND `os_parcela`.`id` = ?", pIdParcela)
+            Dim cryRpt As ReportDocument = CarregarRelatorio("relParcelamentoConclusao", rstDados, "30.12.09 - Parcelamento de Dívidas",
+                                                             If(rstDados Is Nothing OrElse rstDados.EOF, "", "Protocolo: " & rstDados.Fields("protocolo").Value.ToString & "-" & rstDados.Fields("sub_protocolo").Value.ToString))
             If cryRpt Is Nothing Then Exit Sub
             cryRpt.Subreports("relParcelamentoConclusaoNF").SetDataSource(Consultar("SELECT * FROM `os_parcela_nf` WHERE `id_parcela` = ?", pIdParcela))
             cryRpt.Subreports("relParcalementoConclusaoParc").SetDataSource(Consultar("SELECT `numero_parcela` parcela, `valor` FROM `os_parcela_det` WHERE `id_parcela` = ?", pIdParcela))
