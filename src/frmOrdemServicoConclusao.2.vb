@@ -25,7 +25,7 @@ Partial Public Class frmOrdemServicoConclusao
     ' OS vinculadas: as da lista de protocolos do seccionador (sSeccs, ex. "( '1', '2' )") com a
     ' mesma classificação, ainda não concluídas. As colunas 1 e 3 levam protocolo e sub-protocolo.
     lvOS.Items.Clear()
-    For Each id As String In Replace(Replace(Replace(sSeccs & "", "(", ""), ")", ""), "'", "").Split(",")
+    For Each id As String In (sSeccs & "").Replace("(", "").Replace(")", "").Replace("'", "").Split(",")
       If id.Trim <> "" Then
         Dim rs As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `id`, `id_sub`, `descr_class_comercial` FROM `os` WHERE `id` = ? AND `id_class_comercial` = ? AND `status` <> 'Concluída'", id.Trim, txtCodigoComercial.Text)
         Do While Not rs.EOF

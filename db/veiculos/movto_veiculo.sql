@@ -11,6 +11,7 @@ CREATE TABLE IF NOT EXISTS `movto_veiculo` (
   `km_saida` DOUBLE NULL,
   `km_chegada` DOUBLE NULL,
   `observacao` TEXT NULL,
+  `data_atend_desalocacao` DATETIME NULL,
   `data_cancelamento` DATETIME NULL,
   `id_usuario` INT NOT NULL DEFAULT 0,
   `data_hora_usuario` DATETIME NULL,

@@ -90,9 +90,22 @@ Public Class PartH_ConclusaoTests
                                       "VALUES (?, ?, ?, 5001, 5001, 'PARTH UC', ?, ?, 'SOLICITANTE', 2, 'Incluída', NOW() - INTERVAL 1 DAY, 1)", PROTOCOLO, pSub, pSubParent, pClasse, "CLASSE " & pClasse)
     End Sub
 
+    ''' <summary>
+    ''' Abre a tela como frmOrdemServico, sem mensagem nem exceção (a do Load chega em
+    ''' Application.ThreadException, que no programa o encerra).
+    ''' </summary>
     Private Function Abrir(Of T As Form)(ByVal frm As T) As T
-        frm.Show()
-        Application.DoEvents()
+        Dim lstErros As New List(Of String)
+        Dim intMensagens As Integer = lstMensagens.Count
+        Dim hndErro As Threading.ThreadExceptionEventHandler = Sub(s, e) lstErros.Add(e.Exception.Message)
+        AddHandler Application.ThreadException, hndErro
+        Try
+            frm.Show()
+            Application.DoEvents()
+        Finally
+            RemoveHandler Application.ThreadException, hndErro
+        End Try
+        Assert.Empty(lstErros.Concat(lstMensagens.Skip(intMensagens)))
         Return frm
     End Function
 
