@@ -659,7 +659,7 @@ Public Class frmOrdemServicoConclusaoSuspensaoInadimplemcia
                         SQL &= ", `medidor_lacre` = '" & SetStringMySql(txtLacreMedidor.Text, False) & "'" & vbNewLine
                         SQL &= ", `medidor_lacre_caixa` = '" & SetStringMySql(txtLacreCaixa.Text, False) & "'" & vbNewLine
                         SQL &= ", `medidor_outros_lacres` = '" & SetStringMySql(txtOutrosLacres.Text, False) & "'" & vbNewLine
-                        SQL &= ", `ultima_leitura_faturada` = '" & SetStringMySql(txtUltLeitFat.Text, False) & "'"
+                        SQL &= ", `ultima_leitura_faturada` = '" & SetDoubleMySql(txtUltLeitFat.Text) & "'"
 
                     End If
 

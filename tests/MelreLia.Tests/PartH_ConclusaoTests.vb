@@ -315,8 +315,8 @@ Public Class PartH_ConclusaoTests
 
     <Fact>
     Public Sub SuspensaoPorInadimplenciaCortaAUnidadeEAsFaturas()
-        Sql("UPDATE `uc` SET `situacao` = 'L' WHERE `id` = 5001")
-        Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `zona`, `livro`, `conta`, `situacao`) VALUES (5001, '500', '10', '005001', 'L')")
+        Sql("UPDATE `uc` SET `situacao` = 'L', `unid_id_fatwin` = 5001 WHERE `id` = 5001")
+        Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `zona`, `livro`, `conta`, `situacao`, `ultleit`) VALUES (5001, '500', '10', '005001', 'L', 1250.5)")
         Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`concorte` (`id`, `numnf`, `mesano`, `sit`) VALUES (5001, 5001, '11/2026', 'A')")
         Sql("INSERT INTO `os_corte_nf` (`id`, `id_sub`, `id_uc`, `numero_nf`, `mesano`) VALUES (5001, 14, 5001, 5001, '11/2026')")
         Sql("INSERT INTO `" & classPrincipal.strBD_Veiculos & "`.`colaborador` (`id`, `nome`, `ativo`) VALUES (5001, 'ELETRICISTA PARTH', 1)")
@@ -335,6 +335,7 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("C|1260", Valor("SELECT CONCAT(`situacao`, '|', `ult_leit_corte`) FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 5001"))
         Assert.Equal("C|1260", Valor("SELECT CONCAT(`sit`, '|', `leitura`) FROM `" & classPrincipal.strBD_FatWin & "`.`concorte` WHERE `id` = 5001"))
         Assert.Equal("ELETRICISTA PARTH", Valor("SELECT `nome` FROM `os_conclusao_colaborador` WHERE `id` = 5001 AND `id_sub` = 14"))
+        Assert.Equal("1250.50", Valor("SELECT CONCAT(`ultima_leitura_faturada`) FROM `os_conclusao` WHERE `id` = 5001 AND `id_sub` = 14"))
     End Sub
 
     <Fact>
