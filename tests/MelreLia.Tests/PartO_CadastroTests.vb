@@ -259,7 +259,7 @@ Public Class PartO_CadastroTests
     ''' <summary>
     ''' A sector (refused once without its description) and two classes registered from the menus
     ''' give the order list its sector button and class menus; orders of both classes list under the
-    ''' sector with the class's description, sector and urban deadline.
+    ''' sector with the class's description, sector and urban deadline in its unit.
     ''' </summary>
     <Fact>
     Public Sub SetorEClassesCadastradosListamAsOrdensNoSetor()
