@@ -52,7 +52,7 @@ Public Class frmImportaMedidores
         For intLinha As Integer = 1 To wsPlanilha.Rows.Count - 1
             Dim objValores As New List(Of Object)
             For intColuna As Integer = 0 To lstColunas.Count - 1
-                objValores.Add(If(wsPlanilha.Cells(intLinha, intColuna).Value, "").ToString.Trim)
+                objValores.Add(Convert.ToString(If(wsPlanilha.Cells(intLinha, intColuna).Value, ""), Globalization.CultureInfo.InvariantCulture).Trim)
             Next
             Dim strNumero As String = objValores(lstColunas.IndexOf("numero"))
             If strNumero = "" Then Continue For

@@ -436,13 +436,13 @@ Public Class PartN_FerramentasTests
         End Try
     End Sub
 
-    Private Shared Sub GravarPlanilha(ByVal pArquivo As String, ByVal ParamArray pLinhas()() As String)
+    Private Shared Sub GravarPlanilha(ByVal pArquivo As String, ByVal ParamArray pLinhas()() As Object)
         Dim wbPlanilha As New NPOI.HSSF.UserModel.HSSFWorkbook
         Dim wsPlanilha = wbPlanilha.CreateSheet("Medidores")
         For intLinha As Integer = 0 To pLinhas.Length - 1
             Dim rowLinha = wsPlanilha.CreateRow(intLinha)
             For intColuna As Integer = 0 To pLinhas(intLinha).Length - 1
-                rowLinha.CreateCell(intColuna).SetCellValue(pLinhas(intLinha)(intColuna))
+                If TypeOf pLinhas(intLinha)(intColuna) Is Double Then rowLinha.CreateCell(intColuna).SetCellValue(CDbl(pLinhas(intLinha)(intColuna))) Else rowLinha.CreateCell(intColuna).SetCellValue(CStr(pLinhas(intLinha)(intColuna)))
             Next
         Next
         Using fsArquivo As IO.FileStream = IO.File.Create(pArquivo)
@@ -464,9 +464,9 @@ Public Class PartN_FerramentasTests
             GravarPlanilha(strArquivo, {"numero", "cor"}, {"PN12010", "azul"})
             frm.txtArquivo.Text = strArquivo
             Assert.Equal("A coluna ""cor"" da planilha não existe na tabela de medidores!|", ResponderMensagens(Sub() frm.btImportar.PerformClick()))
-            GravarPlanilha(strArquivo, {"numero", "modelo"}, {"PN12010", "M1"}, {"PN12011", "M2"}, {"PN12012", "NOVO"})
+            GravarPlanilha(strArquivo, {"numero", "modelo", "const_kwh"}, {"PN12010", "M1", 1.5}, {"PN12011", "M2", 2.0}, {"PN12012", "NOVO", 1.0})
             Assert.Equal("2 medidor(es) importado(s)." & vbNewLine & "1 já cadastrado(s).|", ResponderMensagens(Sub() frm.btImportar.PerformClick()))
-            Assert.Equal("PN12010 M1,PN12011 M2,PN12012 ANTIGO", Valor("SELECT GROUP_CONCAT(CONCAT(`numero`, ' ', `modelo`) ORDER BY `numero`) FROM " & strMedidor & " WHERE `numero` LIKE 'PN1201%'"))
+            Assert.Equal("PN12010 M1 1.5,PN12011 M2 2,PN12012 ANTIGO 1", Valor("SELECT GROUP_CONCAT(CONCAT(`numero`, ' ', `modelo`, ' ', `const_kwh`) ORDER BY `numero`) FROM " & strMedidor & " WHERE `numero` LIKE 'PN1201%'"))
         Finally
             frmTeste.Close()
             Executar("DELETE FROM " & strMedidor & " WHERE `numero` LIKE 'PN1201%'")
