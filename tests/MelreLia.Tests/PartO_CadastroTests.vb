@@ -259,7 +259,8 @@ Public Class PartO_CadastroTests
     ''' <summary>
     ''' A sector (refused once without its description) and two classes registered from the menus
     ''' give the order list its sector button and class menus; orders of both classes list under the
-    ''' sector with the class's description, sector and urban deadline in its unit.
+    ''' sector with the class's description, sector and urban deadline in its unit. A staff member
+    ''' saved with the sector keeps it, and the staff search shows it.
     ''' </summary>
     <Fact>
     Public Sub SetorEClassesCadastradosListamAsOrdensNoSetor()
@@ -273,6 +274,11 @@ Public Class PartO_CadastroTests
                             Preencher(oSetores, "descricao", "Setor 8010")
                             oSetores.btSalvar.PerformClick()
                             oSetores.Close()
+                            Dim oColaboradores = Abrir(Of Cadastro.UI.frmCadastroColaborador)(oPrincipal, oPrincipal.MenuCadastrosColaborador)
+                            Preencher(oColaboradores, "nome", "Colaborador 31001")
+                            Preencher(oColaboradores, "id_setor", "Setor 8010")
+                            oColaboradores.btSalvar.PerformClick()
+                            oColaboradores.Close()
                             Dim oClasses = Abrir(Of Cadastro.UI.frmCadastroTipoAtendimento)(oPrincipal, oPrincipal.mnuTipoAtendimento)
                             For Each strId As String In {"20.8010", "30.8010"}
                                 oClasses.btNovo.PerformClick()
@@ -295,7 +301,17 @@ Public Class PartO_CadastroTests
             Assert.Equal({"8020|Classe 20.8010|Setor 8010|3|dias", "8030|Classe 30.8010|Setor 8010|3|horas"},
                          dtg.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells("Protocolo").Value, r.Cells("Descrição Sol. Serviço").Value, r.Cells("Setor").Value, r.Cells("Prazo").Value, r.Cells("Unidade").Value)).OrderBy(Function(l) l).ToArray)
             frm.Close()
+            Assert.Equal("1|Setor 8010", Valor("SELECT CONCAT(c.`id_setor` = s.`id`, '|', c.`descricao_setor`) FROM `" & classPrincipal.strBD_Veiculos & "`.`colaborador` c, `setor_clas_comercial` s WHERE c.`nome` = 'Colaborador 31001' AND s.`descricao` = 'Setor 8010'"))
+            Dim frmOrigem As New Form
+            frmOrigem.Show()
+            modPesquisa.PesquisarColaborador(frmOrigem, "")
+            Dim frmPesquisa = frmOrigem.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples).Single
+            frmPesquisa.txtCriterios.Text = "Colaborador 31001"
+            frmPesquisa.btPesquisar.PerformClick()
+            Assert.Equal("Setor 8010", frmPesquisa.dtgResultado.Rows(0).Cells(2).Value)
+            frmOrigem.Close()
         Finally
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_Veiculos & "`.`colaborador` WHERE `nome` = 'Colaborador 31001'")
             classMySQL.Executar("DELETE FROM `os` WHERE `id` IN (8020, 8030)")
             classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` IN ('20.8010', '30.8010')")
             classMySQL.Executar("DELETE FROM `setor_clas_comercial` WHERE `descricao` = 'Setor 8010'")
@@ -305,23 +321,26 @@ Public Class PartO_CadastroTests
 
     ''' <summary>
     ''' Clicks each menu item of a new main window and returns the items whose screen did not open as
-    ''' a registration screen, and the listing errors logged meanwhile (empty when all listed).
+    ''' a registration screen, or showed a message or logged an error while opening (empty when none).
     ''' </summary>
     Friend Shared Function TelasQueNaoListam(ByVal pItens As Func(Of frmPrincipal, ToolStripMenuItem())) As String
         Dim oPrincipal As New frmPrincipal
         Dim strErros As String = ""
-        Dim strUltimoErro As String = Valor("SELECT IFNULL(MAX(`id`), 0) FROM `log_erro`")
         Try
             ComDialogos(Sub()
                             For Each oItem As ToolStripMenuItem In pItens(oPrincipal)
                                 Dim intTelas As Integer = Application.OpenForms.Count
+                                intMensagens = 0
+                                Valor("SELECT LAST_INSERT_ID(0)")
                                 oItem.PerformClick()
                                 Dim oTela As Form = Application.OpenForms(Application.OpenForms.Count - 1)
                                 If Application.OpenForms.Count <> intTelas + 1 Or Not TypeOf oTela Is Cadastro.UI.frmCadastroPadrao Then strErros &= oItem.Name & " não abriu; "
+                                ' LAST_INSERT_ID is this session's: the log_erro row this screen wrote, not another process's.
+                                If intMensagens > 0 Or Valor("SELECT LAST_INSERT_ID()") <> "0" Then strErros &= oItem.Name & ": " & Valor("SELECT `descricao` FROM `log_erro` WHERE `id` = LAST_INSERT_ID()") & "; "
                                 oTela.Close()
                             Next
                         End Sub)
-            Return strErros & Valor("SELECT GROUP_CONCAT(`descricao`) FROM `log_erro` WHERE `descricao` LIKE 'Erro ao listar%' AND `id` > " & strUltimoErro)
+            Return strErros
         Finally
             oPrincipal.Dispose()
         End Try

@@ -8,7 +8,7 @@ Namespace Global.Cadastro.UI
             Configurar("Cadastro de Colaboradores", classPrincipal.strBD_Veiculos, "colaborador", "id", "`nome`")
             AdicionarCampo("nome", "Nome", True)
             AdicionarCampo("profissao", "Profissão")
-            AdicionarCombo("id_setor", "Setor", "", "setor", "descricao_setor")
+            AdicionarCombo("id_setor", "Setor", "", "setor_clas_comercial", "descricao_setor")
             AdicionarCampo("telefone", "Telefone")
             AdicionarCampo("email", "E-mail")
             AdicionarCampo("ativo", "Ativo", False, "B")
