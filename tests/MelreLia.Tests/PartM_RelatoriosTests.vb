@@ -182,6 +182,8 @@ Public Class PartM_RelatoriosTests
     <Fact>
     Public Sub SociosAchadosPelaMatriculaSaemNasFichasNaPesquisaENaListaDePresenca()
         Cadastros()
+        classMySQL.Executar("INSERT INTO " & strFatWin & "`nf` (`zona`, `livro`, `conta`, `flgst`, `anomes_fat`, `numnf`, `datavenc`, `valortot`) VALUES " &
+                            "('110', '11', '011001', '', '" & (Now.Year - 1) & "11', 11001, NOW(), 10), ('110', '11', '011001', '', '" & (Now.Year - 1) & "12', 11002, NOW(), 20)")
         ComPrincipal(Sub(oPrincipal)
                          Dim oFicha = PartO_CadastroTests.Abrir(Of frmRelFichaSocio)(oPrincipal, oPrincipal.FichaToolStripMenuItem)
                          oFicha.btPesquisar.PerformClick()
@@ -209,24 +211,39 @@ Public Class PartM_RelatoriosTests
                          oMatricula.Close()
 
                          Dim oSocios = PartO_CadastroTests.Abrir(Of frmPesquisaSocio)(oPrincipal, oPrincipal.PesquisaSóciosToolStripMenuItem)
+                         ' The open-invoice count picks the image; blank placeholders get a colour each here.
+                         oSocios.ImageList1.Images.Clear()
+                         For Each corImagem In {Drawing.Color.Red, Drawing.Color.Lime, Drawing.Color.Blue}
+                             Dim bmpImagem As New Drawing.Bitmap(16, 16)
+                             Drawing.Graphics.FromImage(bmpImagem).Clear(corImagem)
+                             oSocios.ImageList1.Images.Add(bmpImagem)
+                         Next
+                         Dim dtgSocios = CType(oSocios.Controls.Find("dtgResultado", True).Single, DataGridView)
+                         Dim Faturas = Function(pLinha As DataGridViewRow) CType(pLinha.Cells(0).Value, Drawing.Bitmap).GetPixel(8, 8).Name & "|" & String.Join("|", Enumerable.Range(27, 4).Select(Function(i) Convert.ToString(pLinha.Cells(i).Value) <> ""))
                          oSocios.cmbFiltrarPor.SelectedIndex = 1
                          oSocios.txtCriterios.Text = "11002"
                          oSocios.btPesquisar.PerformClick()
                          Assert.Equal("Resultado da Pesquisa (2 registros encontrados)", oSocios.GroupBox2.Text)
+                         Assert.All(dtgSocios.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("ffff0000|False|False|False|False", Faturas(r)))
                          oSocios.btnRpt.PerformClick()
                          Assert.Contains("Ex socio 11002", Relatorio("Relação de Sócios"))
                          oSocios.cmbFiltrarPor.SelectedIndex = 0
                          oSocios.txtCriterios.Text = "Socio 11001 "
                          oSocios.btPesquisar.PerformClick()
                          Assert.Equal("Resultado da Pesquisa (1 registro encontrado)", oSocios.GroupBox2.Text)
-                         Dim dtgSocios = CType(oSocios.Controls.Find("dtgResultado", True).Single, DataGridView)
                          Assert.Equal("Socio 11001", dtgSocios.Rows(0).Cells(dtgSocios.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Nome Consumidor").Index).Value)
+                         Assert.Equal("ff0000ff|True|True|True|True", Faturas(dtgSocios.Rows(0)))
                          oSocios.Close()
 
                          Dim oVotacao = PartO_CadastroTests.Abrir(Of frmRelSocioVotacao)(oPrincipal, oPrincipal.FolhaDeVotaçãoToolStripMenuItem)
                          oVotacao.chkListarRestrito.Checked = True
                          oVotacao.btImprimir.PerformClick()
                          Assert.Contains("Socio 11001", Relatorio("Lista de Presença"))
+                         oVotacao.chkListarRestrito.Checked = False
+                         oVotacao.btImprimir.PerformClick()
+                         Dim strEmDia As String = Relatorio("Lista de Presença")
+                         Assert.DoesNotContain("Socio 11001", strEmDia)
+                         Assert.Contains("Ex socio 11002", strEmDia)
                          oVotacao.Close()
 
                          Dim oAssociados = PartO_CadastroTests.Abrir(Of frmAssociados)(oPrincipal, oPrincipal.AssociadosToolStripMenuItem)
