@@ -52,7 +52,8 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
     ''' <summary>
     ''' Conclui a OS na data de dtpConclusao. Reprovada, grava o motivo em os_reprovacao; aprovada,
-    ''' grava na UC a fase, as fases de ligação e, quando marcados, o novo medidor e o novo ramal.
+    ''' grava na UC a fase, as fases de ligação e, quando marcados, o novo medidor e o novo ramal;
+    ''' o medidor retirado fica vago, o novo instalado (ambos em rel_medidores) e o ramal trocado desativado.
     ''' </summary>
     Private Sub ConcluirOs(ByVal aprovada As Boolean, ByVal motivo As String)
         Dim strData As String = Format(dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss")
@@ -85,8 +86,25 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
                 Dim medidor_retirado As Long = classPrincipal.GetValorCampoTabela("id_medidor", "uc", "`id` = " & uc, 0, True, "")
                 classMySQL.ExecutarParametros("UPDATE `uc` SET `id_medidor` = ?, `numero_medidor` = ? WHERE `id` = ?", txtCodigoMedidor.Text, txtNrMedidor.Text, uc)
                 classPrincipal.GravarHistoricoOs("Medidor Código " & medidor_retirado & " retirado com a leitura " & txtUltimaLeitura.Text & "; medidor Código " & txtCodigoMedidor.Text & " instalado com a leitura " & txtMedidorLeitura.Text & ".", uc, consumidor, reclamante, protocolo, sub_protocolo, nova_ligacao)
+                ' O medidor retirado fica vago ('V') com a última leitura; o novo, instalado ('I') com a leitura da instalação
+                For Each med In {(medidor_retirado, "V", txtUltimaLeitura.Text, -1), (CLng(txtCodigoMedidor.Text), "I", txtMedidorLeitura.Text, 1)}
+                    classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.medidor", med.Item1, "O", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
+                    Dim rsMedidor As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `descricao_tipo_fase`, `descricao_tipo_medidor` FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` WHERE `id` = ?", med.Item1)
+                    classMySQL.ExecutarParametros("UPDATE `" & classPrincipal.strBD_Medicao & "`.`medidor` SET `situacao` = ?, `ultima_leitura_kwh` = ? WHERE `id` = ?", med.Item2, classPrincipal.SetDoubleMySql(med.Item3), med.Item1)
+                    classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.medidor", med.Item1, "U", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
+                    SalvarRelMedidores(protocolo, sub_protocolo, med.Item1, uc, consumidor, med.Item4, rsMedidor.Fields("descricao_tipo_fase").Value & "", rsMedidor.Fields("descricao_tipo_medidor").Value & "", txtCodigoComercial.Text, txtDescrCodComercial.Text, txtTI.Text, dtpConclusao.Value)
+                Next
             End If
-            If chkRetiradaRamal.Checked Then classMySQL.ExecutarParametros("UPDATE `uc` SET `id_ramal` = ? WHERE `id` = ?", txtCodigoRamal.Text, uc)
+            If chkRetiradaRamal.Checked Then
+                ' O ramal substituído fica desativado ('D') na data da conclusão
+                Dim ramal_retirado As Long = classPrincipal.GetValorCampoTabela("id_ramal", "uc", "`id` = " & uc, 0, True, "")
+                classMySQL.ExecutarParametros("UPDATE `uc` SET `id_ramal` = ? WHERE `id` = ?", txtCodigoRamal.Text, uc)
+                If ramal_retirado <> Val(txtCodigoRamal.Text) Then
+                    classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", ramal_retirado, "O", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
+                    classMySQL.ExecutarParametros("UPDATE `" & classPrincipal.strBD_Medicao & "`.`ramal` SET `situacao` = 'D', `data_desativacao` = ? WHERE `id` = ?", strData, ramal_retirado)
+                    classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", ramal_retirado, "U", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
+                End If
+            End If
         End If
 
         Me.Close()

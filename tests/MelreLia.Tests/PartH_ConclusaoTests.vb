@@ -50,6 +50,8 @@ Public Class PartH_ConclusaoTests
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_conclusao_dec_fec` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `" & classPrincipal.strBD_FatD & "`.`os_motivo_causas` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`medidor_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
+        Sql("DELETE FROM `" & classPrincipal.strBD_Medicao & "`.`ramal_auditoria` WHERE `protocolo` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `uc` WHERE `id` BETWEEN 5000 AND 5999 OR `nome` = 'PARTH NOVA LIGACAO'")
         Sql("DELETE FROM `uc_nova_ligacao` WHERE `id` BETWEEN 5000 AND 5999")
         Sql("DELETE FROM `consumidor` WHERE `id` BETWEEN 5000 AND 5999")
@@ -162,6 +164,8 @@ Public Class PartH_ConclusaoTests
         CriarOs(4, "30.10")
         Dim frm = Abrir(New frmOrdemServicoConclusaoTrocaMedidor(PROTOCOLO, 4))
         frm.dtpConclusao.Value = Now
+        frm.btConcluir.PerformClick()
+        Assert.Contains("selecione o medidor instalado", lstMensagens.Last)
         frm.LocalizarMedidor(5002)
         Assert.Equal("M5002", frm.txtNrMedidor.Text)
         Sql("INSERT INTO `uc` (`id`, `nome`, `zlc`, `id_medidor`) VALUES (5002, 'PARTH OUTRA UC', '50010005002', 5002)")
@@ -184,6 +188,8 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("Concluída/Aprovada", SituacaoOs(4))
         Assert.Equal("5002|M5002|M|A", Valor("SELECT CONCAT(`id_medidor`, '|', `numero_medidor`, '|', `tipo_fase`, '|', `fase_ligacao`) FROM `uc` WHERE `id` = 5001"))
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM `os_historico` WHERE `id_atendimento` = 5001 AND `historico` LIKE 'Medidor Código 5001 retirado com a leitura 1300;%'"))
+        Assert.Equal("5001|V|1300,5002|I|10", Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `id`, `situacao`, `ultima_leitura_kwh`) ORDER BY `id`) FROM " & strMedicao & ".`medidor` WHERE `id` IN (5001, 5002)"))
+        Assert.Equal("5001|-1,5002|1", Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `id_medidor`, `quantidade`) ORDER BY `quantidade`) FROM `rel_medidores` WHERE `id` = 5001 AND `id_sub` = 4 AND `id_uc` = 5001"))
     End Sub
 
     <Fact>
@@ -202,6 +208,7 @@ Public Class PartH_ConclusaoTests
         frm.btConcluir.PerformClick()
         Assert.Equal("Concluída/Aprovada", SituacaoOs(5))
         Assert.Equal("5002|5001|B", Valor("SELECT CONCAT(`id_ramal`, '|', `id_medidor`, '|', `tipo_fase`) FROM `uc` WHERE `id` = 5001"))
+        Assert.Equal("5001|D|1,5002|A|0", Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `id`, `situacao`, `data_desativacao` IS NOT NULL) ORDER BY `id`) FROM " & strMedicao & ".`ramal` WHERE `id` IN (5001, 5002)"))
     End Sub
 
     <Fact>
