@@ -215,7 +215,10 @@ Public Class PartM_RelatoriosTests
                          oSocios.ImageList1.Images.Clear()
                          For Each corImagem In {Drawing.Color.Red, Drawing.Color.Lime, Drawing.Color.Blue}
                              Dim bmpImagem As New Drawing.Bitmap(16, 16)
-                             Drawing.Graphics.FromImage(bmpImagem).Clear(corImagem)
+                             ' Disposed here: under Mono a Graphics finalized after its Bitmap can corrupt libgdiplus's heap.
+                             Using grImagem = Drawing.Graphics.FromImage(bmpImagem)
+                                 grImagem.Clear(corImagem)
+                             End Using
                              oSocios.ImageList1.Images.Add(bmpImagem)
                          Next
                          Dim dtgSocios = CType(oSocios.Controls.Find("dtgResultado", True).Single, DataGridView)
