@@ -396,6 +396,8 @@ Public Class PartH_ConclusaoTests
             Assert.Equal("P", Valor("SELECT `sit` FROM `" & classPrincipal.strBD_FatWin & "`.`concorte` WHERE `id` = 5001"))
             Assert.Equal("2", Valor("SELECT COUNT(`data_referencia_faturamento`) FROM `os_parcela_det` WHERE `id_parcela` = 5001"))
             Assert.Equal("F|341", Valor("SELECT CONCAT(`tipo_parcela`, '|', (SELECT `id_banco` FROM `os_parcela_nf` WHERE `id_parcela` = 5001)) FROM `os_parcela` WHERE `id` = 5001"))
+            ' The conclusion prints its installments; that report window closes with the test.
+            Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last.Close()
             frm.Close()
         Finally
             If blnMesCriado Then Sql("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`configuracoes` WHERE `nome` = 'mes.ano.faturamento'")
