@@ -21,6 +21,9 @@ Public Class FrmCalculoDRP_DRC
     ''' </summary>
     Private contadorRes As Double
 
+    ' Set by salvarFaturamentoConvenio: False when a credit insert did not succeed.
+    Private convenioSalvo As Boolean
+
     ''' <summary>
     ''' Carregar regras iniciais para a tela
     ''' </summary>
@@ -230,6 +233,7 @@ Public Class FrmCalculoDRP_DRC
                     rs1.MoveNext()
                 End While
             End If
+            rs1.Close()
         End If
 
         ' Escrever Total
@@ -333,15 +337,19 @@ Public Class FrmCalculoDRP_DRC
 
         Me.Enabled = False
 
-        ' Habilitar Botão XML
-        btXml.Enabled = True
+        Try
+            ' Realizar cálculos
+            Call calcular()
 
-        ' Realizar cálculos
-        Call calcular()
+            ' Habilitar Botão XML
+            btXml.Enabled = txtMesAno.Text.Length > 0
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Enabled = True
 
-        Me.Enabled = True
-
-        frm.Close()
+            frm.Close()
+        End Try
     End Sub
 
     Private Sub btFechar_Click(sender As System.Object, e As System.EventArgs) Handles btFechar.Click
@@ -438,10 +446,10 @@ Public Class FrmCalculoDRP_DRC
             Exit Sub
         End If
 
-        ' The dialog returns a full path, so this branch runs whenever a file was chosen. Both
-        ' names are built by inserting a suffix before the last dot: "C:\envio\a.xml" gives
+        ' When the chosen file name differs from the default one, both names are built by
+        ' inserting a suffix before the last dot: "C:\envio\a.xml" gives
         ' "C:\envio\a_S01.xml" and "C:\envio\a_S02.xml".
-        If fileName_s01 <> diretorio Then
+        If fileName_s01 <> Path.GetFileName(diretorio) Then
             ' Quebra fileName
             Dim typeFile As String = diretorio
 
@@ -457,6 +465,9 @@ Public Class FrmCalculoDRP_DRC
             ' Redefinir nome 
             fileName_s01 = nomeArquivo + "_S01." + extensaoArquivo
             fileName_s02 = nomeArquivo + "_S02." + extensaoArquivo
+        Else
+            fileName_s01 = diretorio
+            fileName_s02 = Path.Combine(Path.GetDirectoryName(diretorio), fileName_s02)
         End If
 
         'carrega os valores da tabela
@@ -483,20 +494,21 @@ Public Class FrmCalculoDRP_DRC
                 t.codigo_UC = IIf(IsDBNull(rs1!codigo_uc), 0, rs1!codigo_uc)
                 t.sigla_indice = "DRP"
                 ' A decimal comma is turned into a point, e.g. "1,25" becomes "1.25".
-                t.valor_indicador = IIf(IsDBNull(rs1!drp_indicador), 0, Replace(rs1!drp_indicador, ",", "."))
+                t.valor_indicador = If(IsDBNull(rs1!drp_indicador.Value), CObj(0), Replace(rs1!drp_indicador.Value, ",", "."))
                 ' ano_mes is yyyymm, so "202403" gives period "03" and year "2024".
                 t.periodo_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 5, 2))
                 t.ano_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 1, 4))
                 t2.codigo_conjunto = " "
                 t2.codigo_UC = IIf(IsDBNull(rs1!codigo_uc), 0, rs1!codigo_uc)
                 t2.sigla_indice = "DRC"
-                t2.valor_indicador = IIf(IsDBNull(rs1!drc_indicador), 0, Replace(rs1!drc_indicador, ",", "."))
+                t2.valor_indicador = If(IsDBNull(rs1!drc_indicador.Value), CObj(0), Replace(rs1!drc_indicador.Value, ",", "."))
                 t2.periodo_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 5, 2))
                 t2.ano_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 1, 4))
                 listaIndicadores.Add(t)
                 listaIndicadores.Add(t2)
                 rs1.MoveNext()
             End While
+            rs1.Close()
 
             'salva o XML
             Call GeraArquivoXMLDRP(listaIndicadores, fileName_s01, "S01")
@@ -508,6 +520,7 @@ Public Class FrmCalculoDRP_DRC
             ' which still hold the period being closed. abrirCompetencia then derives the next
             ' period from that same txtMesAno value.
             salvarFaturamentoConvenio()
+            If Not convenioSalvo Then Exit Sub
 
             'FECHAR COMPETENCIA
             fecharCompetencia()
@@ -538,6 +551,7 @@ Public Class FrmCalculoDRP_DRC
         strSQL = "Select `codigo` FROM `conjunto` limit 1 "
         If classMySQL.Consultar(strSQL, rs, True, True) Then
             codigo_conjunto = IIf(IsDBNull(rs!codigo), 0, rs!codigo)
+            rs.Close()
         End If
         ' The total comes from the last calculation or saved load on this screen.
         contadorRes = Math.Round(contadorRes, 2)
@@ -792,6 +806,7 @@ Public Class FrmCalculoDRP_DRC
     Private Sub salvarFaturamentoConvenio()
         ' Every credit row is posted against this fixed agreement account.
         Dim contaConvenio As String = "9070000040"
+        convenioSalvo = True
 
         Dim status As String = "NOVO"
 
@@ -873,6 +888,7 @@ Public Class FrmCalculoDRP_DRC
                     If Not classMySQL.Executar(strSQL, True, True, 0) Then
                         MsgBox("Problemas ao salvar os registros na tabela convênio.", vbOKOnly + vbExclamation, "Processo cancelado")
                         ' Stops at the first failed insert. Rows inserted before it remain.
+                        convenioSalvo = False
                         Exit Sub
                     End If
                 End If
@@ -920,6 +936,11 @@ Public Class FrmCalculoDRP_DRC
 
     Private Sub imprimirDRP_DRC()
         Dim rptDoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        If txtMesAno.Text.Length <= 0 Then
+            MsgBox("Deve selecionar uma competência para realizar os calculos.", vbCritical + vbOKOnly, "MelreLia")
+            txtMesAno.Focus()
+            Exit Sub
+        End If
         Dim frm As New Apoio.UI.frmAguarde("Aguarde a impressão")
         frm.Show(Me)
 
@@ -1197,6 +1218,7 @@ Public Class FrmCalculoDRP_DRC
                 btXml.Enabled = True
 
             End If
+            rs1.Close()
         End If
 
     End Sub
