@@ -10,6 +10,8 @@ Public Class classNotificacaoOuvidoria
 
    Private iFormularioOrigem As System.Windows.Forms.Form
 
+   Private iIdsEncaminhamentoListados As New System.Collections.Generic.List(Of String)
+
    Public Sub New(pFormOwner As Form)
 
       ' Must be set before InicializaComponentes, which reads the owner's location to line this
@@ -88,6 +90,8 @@ Public Class classNotificacaoOuvidoria
                      irtCaixaTexto.Text &=
                         "Obs: " & IIf(IsDBNull(.Fields("observacao").Value), "", .Fields("observacao").Value)
 
+                     iIdsEncaminhamentoListados.Add(CStr(.Fields("id_encaminhamento").Value))
+
                      ' The separator goes only between records, never after the last one.
                      .MoveNext()
                      If Not .EOF Then
@@ -108,8 +112,10 @@ Public Class classNotificacaoOuvidoria
    End Sub
 
    Sub EventoFormulario_Fechado(sender As Object, e As FormClosedEventArgs)
-      ' The clock is read again, so a forwarding that fell due while the alert was open is also
-      ' counted and postponed, although it was not shown.
+      ' Only the forwardings listed when the alert opened are counted and postponed; the clock is
+      ' read again for the new reminder time.
+      If iIdsEncaminhamentoListados.Count = 0 Then Exit Sub
+
       Dim lAgoraTempoAtual As DateTime = Modulos.classPrincipal.GetDataHoraMySQL()
 
       Dim lSTR_COMANDO_SQL As String = ""
@@ -133,8 +139,9 @@ Public Class classNotificacaoOuvidoria
       lSTR_COMANDO_SQL &= "                FROM `ouvidoria_usuario_setor` "
       lSTR_COMANDO_SQL &= "               WHERE `ouvidoria_usuario_setor`.`id_ouvidoria_usuario` = " & Modulos.classPrincipal.usuario.id & " "
       lSTR_COMANDO_SQL &= "                 AND `ouvidoria_usuario_setor`.`id_ouvidoria_setor` = `ouvidoria_encaminhamento`.`id_ouvidoria_setor`) "
+      lSTR_COMANDO_SQL &= "   AND FIND_IN_SET(`ouvidoria_encaminhamento`.`id`, ?) > 0 "
 
-      Modulos.classMySQL.Executar(lSTR_COMANDO_SQL, True, True, 0)
+      Modulos.classMySQL.ExecutarParametros(lSTR_COMANDO_SQL, String.Join(",", iIdsEncaminhamentoListados.ToArray()))
    End Sub
 
 End Class
