@@ -82,6 +82,8 @@ Public Class clsItemData
 
             dt = Modulos.classPrincipal.Convert_Record_Set_To_DataTable(rst)
 
+        Else
+            Exit Sub
         End If
 
         Dim psTemApoio As Boolean = dt.Columns.Contains("Apoio")
