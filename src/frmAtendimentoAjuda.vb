@@ -22,8 +22,7 @@ Public Class frmAtendimentoAjuda
     ''' </summary>
     Private Sub frmAtendimentoAjuda_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
 
-        Dim varFontN As New Font("Segoe UI", 9, FontStyle.Bold)
-        Dim varFont As New Font("Segoe UI", 9)
+        Using varFontN As New Font("Segoe UI", 9, FontStyle.Bold), varFont As New Font("Segoe UI", 9)
 
         e.Graphics.Clear(Color.White)
 
@@ -40,6 +39,7 @@ Public Class frmAtendimentoAjuda
             e.Graphics.DrawString("Desativado", varFont, Brushes.Black, 30, 125)
             e.Graphics.DrawString("Sem.U.C", varFont, Brushes.Black, 30, 145)
         End With
+        End Using
 
     End Sub
 
