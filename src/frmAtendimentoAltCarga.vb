@@ -360,7 +360,7 @@ Public Class frmAtendimentoAltCarga
                 ' The OS document needs a unit, so it is skipped when id_uc is not positive.
                 If Not id_uc <= 0 Then
 
-                    Relatorio.UI.modImpressao.ImprimeOS(protocolo, id_uc, UCase("Alteração de Carga"), "30.08 - 30.08 - Alteração de Carga", Me, True, idRegistro, "uc", False, "")
+                    Relatorio.UI.modImpressao.ImprimeOS(protocolo, id_uc, UCase("Alteração de Carga"), "30.08 - 30.08 - Alteração de Carga", Me, True, subProtocolo, "uc", False, "")
 
                 End If
             End If
