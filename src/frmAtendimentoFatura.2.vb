@@ -112,7 +112,15 @@ Partial Public Class frmAtendimentoFatura
     Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
         BuscarConsumos()
 
-        modFatwin.LocalizarFaturas(zlc, cons_id, unid_id, grupo, IIf(nome_uc.Trim = "", nome_consumidor, nome_uc), lvFaturasAberto, lvFaturasPagas, lvFaturasReserva, lvFaturasAbertoOutrasUC, lvRefaturadas, txtTotalAberto.Text, txtQuantFatAberto.Text, txtVencimentoAntigo.Text, txtTotalAbertoOutras.Text, txtQuantFatAbertoOutras.Text, txtVencimentoAntigoOutras.Text, nudMesesConsumo.Value, txtTotalReserva.Text, 0)
+        modFatwin.LocalizarFaturas(zlc, cons_id, unid_id, grupo, IIf(nome_uc.Trim = "", nome_consumidor, nome_uc), lvFaturasAberto, lvFaturasPagas, lvFaturasReserva, lvFaturasAbertoOutrasUC, lvRefaturadas, txtTotalAberto.Text, txtQuantFatAberto.Text, txtVencimentoAntigo.Text, txtTotalAbertoOutras.Text, txtQuantFatAbertoOutras.Text, txtVencimentoAntigoOutras.Text, nudMesesConsumo.Value, txtTotalReserva.Text, txtQuantFatAbertoOutrasReserva.Text)
+
+        txtQuantFatAbertoOutrasReserva.Text = Convert.ToDouble(txtQuantFatAbertoOutrasReserva.Text) + Convert.ToDouble(txtQuantFatAberto.Text) + Convert.ToDouble(txtQuantFatAbertoOutras.Text)
+        txtTotalAbertoReserva.Text = Convert.ToDouble(txtTotalAberto.Text) + Convert.ToDouble(txtTotalAbertoOutras.Text) + Convert.ToDouble(txtTotalReserva.Text)
+
+        txtTotalAberto.Text = Format(txtTotalAberto.Text, "Standard")
+        txtTotalAbertoOutras.Text = Format(txtTotalAbertoOutras.Text, "Standard")
+        txtTotalReserva.Text = Format(txtTotalReserva.Text, "Standard")
+        txtTotalAbertoReserva.Text = Format(txtTotalAbertoReserva.Text, "Standard")
 
     End Sub
 
@@ -138,10 +146,10 @@ Partial Public Class frmAtendimentoFatura
     End Sub
 
     Private Sub ImprimeFatura(ByVal tipo As String)
+        Dim form As New Apoio.UI.frmAguarde
         Try
             If txtSolicitante.Text.Length > 0 Then
                 Dim descricao As String = ""
-                Dim form As New Apoio.UI.frmAguarde
                 Dim fatura_reserva As Boolean = False
                 Dim fatura, mes_ano, mes_ano_fat As String
                 Dim grupo_fatura, EnviaEmail As String
@@ -223,6 +231,7 @@ Partial Public Class frmAtendimentoFatura
             End If
 
         Catch ex As Exception
+            If form.Visible Then form.Close()
             MsgBox(ex.Message, vbExclamation, strTituloMensagem)
         End Try
     End Sub
