@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Diagnostics
 Imports System.Text.RegularExpressions
 Imports Modulos.classPrincipal
 
@@ -22,6 +23,17 @@ Public Class frmBackup
         ' becomes "C:\dir\\".
         s = Regex.Replace(s, "(\\+)$", "$1$1")
         Return """" + s + """"
+    End Function
+
+    'Executa o mysqldump da pasta do sistema, aguarda o término e indica se terminou sem erro
+    Private Function ExecutarDump(ByVal argumentos As String) As Boolean
+        Dim psi As New ProcessStartInfo(My.Application.Info.DirectoryPath + "\mysqldump.exe", argumentos)
+        psi.UseShellExecute = False
+        psi.CreateNoWindow = True
+        Using p As Process = Process.Start(psi)
+            p.WaitForExit()
+            Return p.ExitCode = 0
+        End Using
     End Function
 
     Private Sub btBackUp_Click(sender As Object, e As EventArgs) Handles btBackUp.Click
@@ -54,24 +66,36 @@ Public Class frmBackup
         Dim StrShell As String = ""
         ' Paint reads intBancoAtual: 1 to 3 mark the database being dumped, 4 marks all done.
         intBancoAtual = 1
-        ' Refresh repaints now, since Shell below blocks the UI thread until mysqldump exits.
+        ' Refresh repaints now, since the dump below blocks the UI thread until mysqldump exits.
         Me.Refresh()
         'Realizando o back-up do Arquivamento Eletrônico
-        StrShell = "mysqldump.exe -h " + ArgumentoSeguro(mySqlHostName) + " -P " + ArgumentoSeguro(mySqlPort) + " -u " + ArgumentoSeguro(mySqlUserName) + " -p" + ArgumentoSeguro(mySqlPassWord) + " -R --skip-lock-tables " + ArgumentoSeguro(strBD_ArquivamentoEletronico) + " --result-file=" + ArgumentoSeguro(txtCaminhoBackup.Text + "\ae_" + LCase(strNomeEmpresa) + "_" + Format(GetDataHoraMySQL(), "yyyyMMdd") + "_" + Format(GetDataHoraMySQL(), "HHmmss") + ".sql")
-        ' Wait=True makes the three dumps run one after another, in the same order as the rows.
-        Shell(StrShell, AppWinStyle.Hide, True)
+        StrShell = "-h " + ArgumentoSeguro(mySqlHostName) + " -P " + ArgumentoSeguro(mySqlPort) + " -u " + ArgumentoSeguro(mySqlUserName) + " -p" + ArgumentoSeguro(mySqlPassWord) + " -R --skip-lock-tables " + ArgumentoSeguro(strBD_ArquivamentoEletronico) + " --result-file=" + ArgumentoSeguro(txtCaminhoBackup.Text + "\ae_" + LCase(strNomeEmpresa) + "_" + Format(GetDataHoraMySQL(), "yyyyMMdd_HHmmss") + ".sql")
+        ' Waiting for each exit makes the three dumps run one after another, in the same order as the rows.
+        If Not ExecutarDump(StrShell) Then
+            A.Close()
+            MsgBox("Falha ao realizar o backup de " + strBancoArquiv + "!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
 
         intBancoAtual = 2
         Me.Refresh()
         'Realizando o back-up do Fatd
-        StrShell = "mysqldump.exe -h " + ArgumentoSeguro(mySqlHostName) + " -P " + ArgumentoSeguro(mySqlPort) + " -u " + ArgumentoSeguro(mySqlUserName) + " -p" + ArgumentoSeguro(mySqlPassWord) + " -R --skip-lock-tables " + ArgumentoSeguro(mySqlDataBase) + " --result-file=" + ArgumentoSeguro(txtCaminhoBackup.Text + "\fatd_" + LCase(strNomeEmpresa) + "_" + Format(GetDataHoraMySQL(), "yyyyMMdd") + "_" + Format(GetDataHoraMySQL(), "HHmmss") + ".sql")
-        Shell(StrShell, AppWinStyle.Hide, True)
+        StrShell = "-h " + ArgumentoSeguro(mySqlHostName) + " -P " + ArgumentoSeguro(mySqlPort) + " -u " + ArgumentoSeguro(mySqlUserName) + " -p" + ArgumentoSeguro(mySqlPassWord) + " -R --skip-lock-tables " + ArgumentoSeguro(mySqlDataBase) + " --result-file=" + ArgumentoSeguro(txtCaminhoBackup.Text + "\fatd_" + LCase(strNomeEmpresa) + "_" + Format(GetDataHoraMySQL(), "yyyyMMdd_HHmmss") + ".sql")
+        If Not ExecutarDump(StrShell) Then
+            A.Close()
+            MsgBox("Falha ao realizar o backup de " + strBancoMelreLia + "!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
 
         intBancoAtual = 3
         Me.Refresh()
         'Realizando o back-up do Medicão
-        StrShell = "mysqldump.exe -h " + ArgumentoSeguro(mySqlHostName) + " -P " + ArgumentoSeguro(mySqlPort) + " -u " + ArgumentoSeguro(mySqlUserName) + " -p" + ArgumentoSeguro(mySqlPassWord) + " -R --skip-lock-tables " + ArgumentoSeguro(strBD_Medicao) + " --result-file=" + ArgumentoSeguro(txtCaminhoBackup.Text + "\medicao_" + LCase(strNomeEmpresa) + "_" + Format(GetDataHoraMySQL(), "yyyyMMdd") + "_" + Format(GetDataHoraMySQL(), "HHmmss") + ".sql")
-        Shell(StrShell, AppWinStyle.Hide, True)
+        StrShell = "-h " + ArgumentoSeguro(mySqlHostName) + " -P " + ArgumentoSeguro(mySqlPort) + " -u " + ArgumentoSeguro(mySqlUserName) + " -p" + ArgumentoSeguro(mySqlPassWord) + " -R --skip-lock-tables " + ArgumentoSeguro(strBD_Medicao) + " --result-file=" + ArgumentoSeguro(txtCaminhoBackup.Text + "\medicao_" + LCase(strNomeEmpresa) + "_" + Format(GetDataHoraMySQL(), "yyyyMMdd_HHmmss") + ".sql")
+        If Not ExecutarDump(StrShell) Then
+            A.Close()
+            MsgBox("Falha ao realizar o backup de " + strBancoMedicao + "!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
 
         ' 4 shows all three rows as done before the wait window closes.
         intBancoAtual = 4
@@ -85,6 +109,7 @@ Public Class frmBackup
     End Sub
 
     Private Sub frmBackup_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        myFont.Dispose()
         ' Assumes the form was shown with an owner; Owner is Nothing otherwise.
         Me.Owner.BringToFront()
         Me.Dispose()

@@ -1,0 +1,2 @@
+-- The Arquivamento Eletrônico database (classPrincipal.strBD_ArquivamentoEletronico). No screen reads its
+-- tables; it only has to exist, because the backup (frmBackup) dumps it beside the other two databases.
