@@ -330,6 +330,8 @@ Public Class frmBaixaParcelamento
         e.Graphics.DrawString("Sem Diferença", sFont, Brushes.Black, x + 30, y + 192)
         e.Graphics.DrawImage(imglistStatus.Images(4), x + 10, y + 210)
         e.Graphics.DrawString("Em Aberto", sFont, Brushes.Black, x + 30, y + 212)
+        lFont.Dispose()
+        sFont.Dispose()
     End Sub
 
     Private Sub dgvParcelas_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvParcelas.CellContentClick
@@ -427,10 +429,9 @@ Public Class frmBaixaParcelamento
             lstrSQL &= "   AND `nf`.`flgst` NOT IN ('C');"
 
             If classMySQL.Consultar(lstrSQL, lrst_Lista, True, True) = True Then
-                If lrst_Lista.RecordCount > 0 Then
-                    Return True
-                End If
-                Return False
+                Dim lbln_Em_Arrecadacao As Boolean = lrst_Lista.RecordCount > 0
+                If lrst_Lista.State = 1 Then lrst_Lista.Close()
+                Return lbln_Em_Arrecadacao
             End If
             ' A failed query also returns True, so reversal is blocked whenever the check cannot
             ' run.
