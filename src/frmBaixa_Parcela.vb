@@ -139,6 +139,7 @@ Public Class frmBaixa_Parcela
 
             Return True
         Catch ex As Exception
+            MessageBox.Show("Erro ao realizar a baixa da parcela: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
 
