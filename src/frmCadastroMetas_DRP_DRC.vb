@@ -102,7 +102,9 @@ Public Class frmCadastroMetas_DRP_DRC
             End If
             ' Val keeps only the leading numeric part of the stored id text.
             Dim sql As String = "delete from drp_drc_metas where id =" & Str(Val(txtCodigoPrincipal.Text))
-            Executar(sql, True, True, 0)
+            If Executar(sql, True, True, 0) = False Then
+                Exit Sub
+            End If
             MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
             ' Clearing the id means a second delete needs a new row selection.
             txtCodigoPrincipal.Text = ""
