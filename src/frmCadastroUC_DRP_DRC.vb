@@ -265,16 +265,21 @@ Public Class frmCadastroUC_DRP_DRC
     Private Sub btExcluir_Click(sender As Object, e As EventArgs) Handles btExcluir.Click
         If dgvApuracao.Rows.Count > 0 Then
             Dim strUC As String
+            Dim strAnoMesAnterior As String = txtAnoMesPrincipal.Text
 
             ' Hidden column 0 holds the numeric ano_mes, which goes unquoted into the DELETE.
             txtAnoMesPrincipal.Text = dgvApuracao.Item(0, dgvApuracao.CurrentRow.Index).Value
             strUC = dgvApuracao.Item(2, dgvApuracao.CurrentRow.Index).Value
             If MsgBox("Deseja realmente excluir esse registro - UC " & strUC & " ?", vbQuestion + vbYesNo, "Excluir") = vbNo Then
+                txtAnoMesPrincipal.Text = strAnoMesAnterior
                 Exit Sub
             End If
             Dim sql As String
             sql = "delete from drp_drc where ano_mes =" & txtAnoMesPrincipal.Text & " and codigo_uc = '" & EscaparTexto(strUC) & "'"
-            Executar(sql, True, True, 0)
+            If Not Executar(sql, True, True, 0) Then
+                txtAnoMesPrincipal.Text = strAnoMesAnterior
+                Exit Sub
+            End If
             MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
             carregarRegistros()
             limparCampos()
@@ -292,8 +297,8 @@ Public Class frmCadastroUC_DRP_DRC
             ' "032024", which updadeRegistro uses as the key.
             txtMesAno.Text = dgvApuracao.Item(1, dgvApuracao.CurrentRow.Index).Value 'mes_ano_formatado
             txtCodigoUC.Text = dgvApuracao.Item(2, dgvApuracao.CurrentRow.Index).Value 'codigo_uc
-            txtValorDRP.Text = dgvApuracao.Item(3, dgvApuracao.CurrentRow.Index).Value 'drp_indicador
-            txtValorDRC.Text = dgvApuracao.Item(4, dgvApuracao.CurrentRow.Index).Value 'drc_indicador
+            txtValorDRP.Text = Replace(CStr(dgvApuracao.Item(3, dgvApuracao.CurrentRow.Index).Value), CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, "") 'drp_indicador
+            txtValorDRC.Text = Replace(CStr(dgvApuracao.Item(4, dgvApuracao.CurrentRow.Index).Value), CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, "") 'drc_indicador
             ' Both key fields stay locked while editing, so the UPDATE hits the same ano_mes and
             ' codigo_uc the row was loaded with.
             txtCodigoUC.Enabled = False
@@ -431,6 +436,7 @@ Public Class frmCadastroUC_DRP_DRC
             classMySQL.Executar(strSQL, True, True, 0)
 
             arquivoCSV = New System.IO.StreamReader(strArquivo, System.Text.Encoding.UTF8)
+            Try
 
             linha = 1
 
@@ -496,6 +502,14 @@ Public Class frmCadastroUC_DRP_DRC
                 linha = linha + 1
 
             Loop
+            Catch ex As Exception
+                Me.Enabled = True
+                frm.Close()
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Importação")
+                Exit Sub
+            Finally
+                arquivoCSV.Close()
+            End Try
 
             Me.Enabled = True
             frm.Close()
