@@ -82,6 +82,10 @@ Public Class frmConsumidorDePara
 
 		' All statements below run on this one connection with schema-qualified names. A single
 		' COMMIT or ROLLBACK therefore covers both databases.
+		If Not IsNumeric(txtConsumidorDe.Text) OrElse Not IsNumeric(txtConsumidorPara.Text) OrElse CLng(txtConsumidorDe.Text) = CLng(txtConsumidorPara.Text) Then
+			MsgBox("Informe consumidores válidos e diferentes.", MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
+			Exit Sub
+		End If
 		classMySQL.dbConnection.Execute("START TRANSACTION")
 
 		With dgvTabelasDe
@@ -91,7 +95,7 @@ Public Class frmConsumidorDePara
 				lstrCampo = .Item("campo", f).Value
 
 				'Atualiza dados da base atual
-				lblnRetorno = UpdateConsumidor(classPrincipal.mySqlDataBase, lstrTabela, lstrCampo, txtConsumidorDe.Text, txtConsumidorPara.Text, IIf(f < .Rows.Count - 1, True, False), False)
+				lblnRetorno = UpdateConsumidor(classPrincipal.mySqlDataBase, lstrTabela, lstrCampo, txtConsumidorDe.Text, txtConsumidorPara.Text, IIf(lstrTabela <> "consumidor" And lstrTabela <> "consumidor_auditoria", True, False), False)
 				If Not lblnRetorno Then
 					' Jumps to the last index so Next ends the loop. lblnRetorno stays False,
 					' which leads to the rollback.
@@ -102,8 +106,8 @@ Public Class frmConsumidorDePara
 
 		If lblnRetorno Then
 			' FatWin rows are left alone when both customers share the same consreg value,
-			' including both being 0.
-			If txtConsRegDe.Text <> txtConsRegPara.Text Then
+			' including both being 0, and when the source has no consreg (0).
+			If txtConsRegDe.Text <> txtConsRegPara.Text AndAlso Val(txtConsRegDe.Text) <> 0 Then
 				With dgvFatWinDe
 					For f As Integer = 0 To .Rows.Count - 1
 
@@ -119,7 +123,7 @@ Public Class frmConsumidorDePara
 						End If
 
 						'Atualiza registros no FatWin
-						lblnRetorno = UpdateConsumidor(classPrincipal.strBD_FatWin, lstrTabela, lstrCampo, txtConsRegDe.Text, txtConsRegPara.Text, IIf(f < .Rows.Count - 1, True, False), lblnAux)
+						lblnRetorno = UpdateConsumidor(classPrincipal.strBD_FatWin, lstrTabela, lstrCampo, txtConsRegDe.Text, txtConsRegPara.Text, lblnAux, lblnAux)
 						If Not lblnRetorno Then
 							f = .Rows.Count - 1
 						End If
@@ -218,8 +222,10 @@ Public Class frmConsumidorDePara
 		lstrSql = "SELECT * "
 		lstrSql &= "  FROM `consumidor` "
 		lstrSql &= " WHERE `id` = " & alngIdConsumidorLc & " "
-		' If no row is found, the label and the consreg box keep their previous text, and FatWin
+		' If no row is found, the label is cleared, the consreg box shows 0, and FatWin
 		' is searched for id 0.
+		alblConsumidor.Text = ""
+		atxtConsReg.Text = ilngConsFatWin
 		If classMySQL.Consultar(lstrSql, lAdoRs, True, True) Then
 			With lAdoRs
 				If .State = adStateOpen Then
@@ -363,11 +369,11 @@ Public Class frmConsumidorDePara
 
 		With dgvHomonimos
 			For f As Integer = 0 To .RowCount - 1
-				lngMatricula = .Item("matricula", f).Value
+				lngMatricula = IIf(IsDBNull(.Item("matricula", f).Value), 0, .Item("matricula", f).Value)
 				lngIdConsumidor = .Item("id", f).Value
-				lngConsFatWin = .Item("consreg_fatwin", f).Value
+				lngConsFatWin = IIf(IsDBNull(.Item("consreg_fatwin", f).Value), 0, .Item("consreg_fatwin", f).Value)
 
-				lstrNome = .Item("nome", f).Value
+				lstrNome = IIf(IsDBNull(.Item("nome", f).Value), "", .Item("nome", f).Value)
 				lstrCpfCnpj = IIf(IsDBNull(.Item("cpf_cnpj", f).Value), "", .Item("cpf_cnpj", f).Value)
 				lstrRg = IIf(IsDBNull(.Item("rg", f).Value), "", .Item("rg", f).Value)
 				lstrIe = IIf(IsDBNull(.Item("ie", f).Value), "", .Item("ie", f).Value)
@@ -415,13 +421,16 @@ Public Class frmConsumidorDePara
 		End With
 
 		'Define caminho de gravação
-		fbdAux.ShowDialog()
-		' An empty SelectedPath produces a file path rooted at the current drive.
-		istrCaminho = fbdAux.SelectedPath
+		If fbdAux.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+			istrCaminho = fbdAux.SelectedPath
+		Else
+			istrCaminho = ""
+		End If
+		' An empty path means no folder was chosen and the export is skipped.
 	End Sub
 
 	Private Sub btnExporta_Click(sender As Object, e As EventArgs) Handles btnExporta.Click
 		DefineCabecalhoExcel()
-		ExportaExcel()
+		If istrCaminho <> "" Then ExportaExcel()
 	End Sub
 End Class
