@@ -186,11 +186,12 @@ Public Class frmControleParcelamento
 
         'define comando SQL
         Dim strQuery As String = ""
-        ' Uses the database server's clock, so the overdue cut-off does not depend on the
-        ' workstation date.
-        Dim dteDataBanco As Date = GetDataHoraMySQL()
 
         Try
+
+            ' Uses the database server's clock, so the overdue cut-off does not depend on the
+            ' workstation date.
+            Dim dteDataBanco As Date = GetDataHoraMySQL()
 
             ' The S, P and V columns only reserve room for icons that PintaPrazos draws. Every
             ' alias here is looked up by name in Alinhamento_Colunas, PintaPrazos and
@@ -288,13 +289,13 @@ Public Class frmControleParcelamento
 
             Next
 
-            ' Removes the trailing " OR " (4 characters) and closes the group, padding with four
-            ' spaces.
-            strFiltros = Strings.Left(strFiltros, strFiltros.Length - 4) & ")    "
+            ' Removes the trailing " OR " (4 characters) and closes the group, followed by " AND"
+            ' (4 characters).
+            strFiltros = Strings.Left(strFiltros, strFiltros.Length - 4) & ") AND"
 
         Next
 
-        ' Removes the four-space pad after the last group. The pad width must stay equal to the 4
+        ' Removes the " AND" after the last group. Its width must stay equal to the 4
         ' characters cut here.
         strFiltros = Strings.Left(strFiltros, strFiltros.Length - 4) & " "
         Return strFiltros
