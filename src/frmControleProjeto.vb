@@ -206,6 +206,10 @@ Public Class frmControleProjeto
                     End If
             End Select
         Next
+        Dim intPosStatus As Integer = instrSQL.IndexOf("AND `orcamento_projeto`")
+        If intPosStatus >= 0 Then
+            instrSQL = instrSQL.Substring(0, intPosStatus) & "AND (" & instrSQL.Substring(intPosStatus + 4).Replace("AND `orcamento_projeto`", "OR `orcamento_projeto`") & ") "
+        End If
         Return instrSQL
     End Function
 
@@ -213,6 +217,7 @@ Public Class frmControleProjeto
     Private Sub PintaPrazos()
         On Error Resume Next
         Dim dataHora As Date = GetDataHoraMySQL()
+        Dim dataHoje As Date = dataHora.Date
         ' Declaração das Variáveis 
         Dim inInicio As Date
         Dim instrInicio As String = ""
@@ -245,7 +250,7 @@ Public Class frmControleProjeto
                 instrCanceladoTMP = IIf(String.IsNullOrEmpty(objLinha.Cells("Cancelado").Value.ToString), "", objLinha.Cells("Cancelado").Value.ToString)
                 instrSituacao = IIf(String.IsNullOrEmpty(objLinha.Cells("Situação").Value.ToString), "PE", objLinha.Cells("Situação").Value.ToString)
                 instrCodigoUC = IIf(String.IsNullOrEmpty(objLinha.Cells("Cód UC").Value.ToString), "", objLinha.Cells("Cód UC").Value.ToString)
-                inInicio = IIf(IsDate(objLinha.Cells("Data/Hora").Value), objLinha.Cells("Data/Hora").Value, "01/01/1900")
+                inInicio = IIf(IsDate(objLinha.Cells("Solicitado").Value), objLinha.Cells("Solicitado").Value, "01/01/1900")
                 dataInicio = IIf(IsDate(instrInicioTMP), instrInicioTMP, inInicio)
                 dataLimite = IIf(IsDate(instrLimiteTMP), instrLimiteTMP, dataInicio)
                 If instrLimiteTMP = "" Then
@@ -253,9 +258,9 @@ Public Class frmControleProjeto
                     dataLimite = DateAdd(DateInterval.Day, 120, dataLimite)
                 End If
                 ' Define prazo de 2 dias entre Limite e Sugestão
-                dataSugestao = DateAdd(DateInterval.Day, 2, dataLimite)
+                dataSugestao = DateAdd(DateInterval.Day, -2, dataLimite)
 
-                dataHora = Convert.ToDateTime(Format(dataHora, "dd/MM/yyyy"))
+                dataHora = dataHoje
 
                 dataEntrega = IIf(IsDate(instrDataConclusaoTMP), instrDataConclusaoTMP, "01/01/1900")
 
@@ -273,8 +278,8 @@ Public Class frmControleProjeto
                 If dataLimite < dataHora Then
                     objLinha.Cells("P").Value = imglistStatus.Images(0)
                     objLinha.Cells("P").ToolTipText = "Fora do Prazo"
-                ElseIf dataSugestao = dataHora Then
-                    objLinha.Cells("P").Value = imglistStatus.Images(2)
+                ElseIf dataSugestao <= dataHora Then
+                    objLinha.Cells("P").Value = imglistStatus.Images(1)
                     objLinha.Cells("P").ToolTipText = "Terminando o prazo"
                 Else
                     objLinha.Cells("P").Value = imglistStatus.Images(2)
@@ -478,6 +483,8 @@ Public Class frmControleProjeto
         e.Graphics.DrawString("Executado", fonteLegenda, Brushes.Black, intLeft_c3 + 135, intLinha_1 + 2)
         e.Graphics.DrawImage(imglistStatus.Images(3), intLeft_c3 + 120, intLinha_2)
         e.Graphics.DrawString("Projeto Finalizado", fonteLegenda, Brushes.Black, intLeft_c3 + 135, intLinha_2 + 2)
+        fonteTituloLegenda.Dispose()
+        fonteLegenda.Dispose()
     End Sub
 
 
