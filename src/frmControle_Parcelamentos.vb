@@ -162,7 +162,7 @@ Public Class frmControle_Parcelamentos
             For Each campo As String In colunas_filtro
                 strFiltro += campo & " LIKE('%" & linha & "%') OR "
             Next
-            strFiltro = Strings.Left(strFiltro, strFiltro.Length - 4) & ")    "
+            strFiltro = Strings.Left(strFiltro, strFiltro.Length - 4) & ") OR "
         Next
         strFiltro = Strings.Left(strFiltro, strFiltro.Length - 4) & " "
         Return strFiltro
@@ -216,10 +216,10 @@ Public Class frmControle_Parcelamentos
 
         For Each linha As DataGridViewRow In dgvParcelamentos.Rows
 
-            If linha.Displayed And String.IsNullOrEmpty(linha.Cells("S").Value.ToString) Then
+            If linha.Displayed AndAlso Not linha.IsNewRow AndAlso String.IsNullOrEmpty(Convert.ToString(linha.Cells("S").Value)) Then
 
-                situacao_os = IIf(String.IsNullOrEmpty(linha.Cells("Situação OS.").Value.ToString), "", linha.Cells("Situação OS.").Value.ToString)
-                situacao_os_sub = IIf(String.IsNullOrEmpty(linha.Cells("Situação Sub OS.").Value.ToString), "", linha.Cells("Situação Sub OS.").Value.ToString)
+                situacao_os = IIf(String.IsNullOrEmpty(Convert.ToString(linha.Cells("Situação OS.").Value)), "", Convert.ToString(linha.Cells("Situação OS.").Value))
+                situacao_os_sub = IIf(String.IsNullOrEmpty(Convert.ToString(linha.Cells("Situação Sub OS.").Value)), "", Convert.ToString(linha.Cells("Situação Sub OS.").Value))
                 If situacao_os = "Incluída" Then 'OS - incluída
                     linha.Cells("S").Value = imglistStatus.Images(7)
                     linha.Cells("S").ToolTipText = "Ordem de Serviço Incluída"
@@ -244,9 +244,9 @@ Public Class frmControle_Parcelamentos
                 End If
 
                 'Parcelas vencidas e não vencidas - Sistema antigo e novo
-                strValor = IIf(String.IsNullOrEmpty(linha.Cells("Qtd. Parc. Vencidas").Value.ToString), "", linha.Cells("Qtd. Parc. Vencidas").Value.ToString)
+                strValor = IIf(String.IsNullOrEmpty(Convert.ToString(linha.Cells("Qtd. Parc. Vencidas").Value)), "", Convert.ToString(linha.Cells("Qtd. Parc. Vencidas").Value))
                 qtd_parc_vencidas = IIf(IsNumeric(strValor), strValor, 0)
-                strValor = IIf(String.IsNullOrEmpty(linha.Cells("Qtd. Parc. a Vencer").Value.ToString), "", linha.Cells("Qtd. Parc. a Vencer").Value.ToString)
+                strValor = IIf(String.IsNullOrEmpty(Convert.ToString(linha.Cells("Qtd. Parc. a Vencer").Value)), "", Convert.ToString(linha.Cells("Qtd. Parc. a Vencer").Value))
                 qtd_parc_nao_vencidas = IIf(IsNumeric(strValor), strValor, 0)
 
                 If (qtd_parc_vencidas + qtd_parc_nao_vencidas) > 0 Then
