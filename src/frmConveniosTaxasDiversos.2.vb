@@ -109,6 +109,7 @@ Partial Public Class frmConveniosTaxasDiversos
                     objRPT.Load(My.Application.Info.DirectoryPath & "\rel\AutorizacaoDebito.rpt")
                 Catch exp As Exception
                     MsgBox("Não foi possível localizar o arquivo `\rel\AutorizacaoDebito.rpt`!", MsgBoxStyle.Critical)
+                    rst.Close()
                     Return
                 End Try
 
