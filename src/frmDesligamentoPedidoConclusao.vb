@@ -9,6 +9,7 @@ Public Class frmDesligamentoPedidoConclusao
     Private retirarMedidorRamal As Boolean
     Private retirarMedidor As Boolean
     Private retirarRamal As Boolean
+    Private possuiUc As Boolean = False
 
     Sub New(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer)
         InitializeComponent()
@@ -136,6 +137,7 @@ Public Class frmDesligamentoPedidoConclusao
                 txtMotivo.Text = rsTemp("descricao_motivo").Value.ToString
 
                 If Not IsDBNull(rsTemp("id_uc").Value) Then
+                    possuiUc = True
                     lblVar.Text = "Código UC:"
                     txtCodigoVar.Text = rsTemp("id_uc").Value
                 Else
@@ -324,6 +326,11 @@ Public Class frmDesligamentoPedidoConclusao
             Return 'aborta a conclusao
         End If
 
+        If aprovada And Not possuiUc Then
+            MsgBox("Esta OS não possui unidade consumidora e não pode ser concluída.", MsgBoxStyle.Exclamation, "Atenção")
+            Return 'aborta a conclusao
+        End If
+
         Dim sSQL As String = ""
         Dim id_ramal As Double = classPrincipal.GetValorCampoTabela("id_ramal", "uc", "id=" & txtCodigoVar.Text, 0, True, "")
 
@@ -407,11 +414,11 @@ Public Class frmDesligamentoPedidoConclusao
                     sSQL = sSQL & "`situacao` = 'V' "
                     sSQL = sSQL & "WHERE `id` = " & txtCodigoMedidor.Text & " "
 
-                    ' Gera auditoria final - MEDIDOR
-                    classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.medidor", txtCodigoMedidor.Text, "U", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
-
                     ' Executa string de atualização
                     classMySQL.Executar(sSQL, True, True, 0)
+
+                    ' Gera auditoria final - MEDIDOR
+                    classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.medidor", txtCodigoMedidor.Text, "U", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
 
                     ' Grava Historico da OS - Medidor Retirado
                     classPrincipal.GravarHistoricoOs("Medidor Código " & txtCodigoMedidor.Text & " retirado.", CInt(txtCodigoVar.Text), classPrincipal.GetValorCampoTabela("id_consumidor", "uc", "id=" & txtCodigoVar.Text, 0, True, ""), 0, txtCodigo.Text, CInt(txtSubCodigo.Text), "0")
@@ -433,7 +440,11 @@ Public Class frmDesligamentoPedidoConclusao
                     sSQL = sSQL & "WHERE `id` = " & id_ramal & " "
 
                     ' Executa string de atualização
-                    classMySQL.Executar(sSQL, True, True, 0)
+                    If Not classMySQL.Executar(sSQL, True, True, 0) Then
+                        MsgBox("Ocorreu um erro ao atualizar o ramal!", MsgBoxStyle.Critical)
+                        Me.Close()
+                        Return
+                    End If
 
                     ' Gera auditoria final - RAMAL
                     classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", id_ramal, "U", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
@@ -456,7 +467,11 @@ Public Class frmDesligamentoPedidoConclusao
                     sSQL = sSQL & "`data_desligamento` = '" & Format(dtpDataConclusao.Value, "yyyy-MM-dd") & "' "
                     sSQL = sSQL & "WHERE `id` = " & txtCodigoVar.Text & " "
 
-                    classMySQL.Executar(sSQL, True, True, 0)
+                    If Not classMySQL.Executar(sSQL, True, True, 0) Then
+                        MsgBox("Ocorreu um erro ao atualizar a UC!", MsgBoxStyle.Critical)
+                        Me.Close()
+                        Return
+                    End If
 
                     ' Gera auditoria final - UC
                     classPrincipal.SalvarAuditoria("uc", txtCodigoVar.Text, "U", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
@@ -481,7 +496,11 @@ Public Class frmDesligamentoPedidoConclusao
                     sSQL = sSQL & "`data_desligamento` = '" & Format(dtpDataConclusao.Value, "yyyy-MM-dd") & "' "
                     sSQL = sSQL & "WHERE `id` = " & txtCodigoVar.Text & " "
 
-                    classMySQL.Executar(sSQL, True, True, 0)
+                    If Not classMySQL.Executar(sSQL, True, True, 0) Then
+                        MsgBox("Ocorreu um erro ao atualizar a UC!", MsgBoxStyle.Critical)
+                        Me.Close()
+                        Return
+                    End If
 
                     ' Gera auditoria final - UC
                     classPrincipal.SalvarAuditoria("uc", txtCodigoVar.Text, "U", protocolo, sub_protocolo, txtCodigoComercial.Text, "")
