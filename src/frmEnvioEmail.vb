@@ -108,19 +108,13 @@ Public Class frmEnvioEmail
         ' Dados da mensagem (Assunto e conteúdo)
         message.Subject = "LC" & " [" & Format(classPrincipal.usuario.id, "000") & "-" & classPrincipal.usuario.nome & "] - " & Assunto
 
-        For Each end1 As String In sEnd
-            ' A malformed address throws here, outside the Try below, so the error leaves the
-            ' click handler.
-            message.To.Add(New MailAddress(end1))
-        Next
-
         If CaminhoArquivoAnexo IsNot Nothing AndAlso Not IsDBNull(CaminhoArquivoAnexo) Then
             message.Attachments.Clear()
             message.Attachments.Add(New System.Net.Mail.Attachment(CaminhoArquivoAnexo, NomeAnexo, Nothing))
         End If
 
-        ' The body is sent as HTML, so line breaks typed in the box are not shown as breaks.
-        message.IsBodyHtml = True
+        ' The body is sent as plain text, so line breaks typed in the box are kept.
+        message.IsBodyHtml = False
         message.Body = Me.txtMensagem.Text
 
         Dim aguarde As New frmAguarde
@@ -130,11 +124,19 @@ Public Class frmEnvioEmail
         aguarde.Show(Me)
 
         Try
+            For Each end1 As String In sEnd
+                ' A malformed address throws here, inside the Try, so the error is shown to the user.
+                message.To.Add(New MailAddress(end1))
+            Next
             smtp.Send(message)
         Catch ex As Exception
             MsgBox("Erro ao enviar email: " & vbCrLf & vbCrLf & ex.Message, vbOKOnly + vbExclamation, "Erro")
         Finally
             aguarde.Close()
+            ' The attachment stream belongs to the caller and is kept for another send.
+            message.Attachments.Clear()
+            message.Dispose()
+            smtp.Dispose()
         End Try
 
     End Sub
