@@ -127,9 +127,9 @@ Public Class frmExportacaoManobras
             strSQL &= "        TIMESTAMPDIFF(MINUTE, `os`.`data`, `os`.`data_atend_fim_previsto`) / 60 AS `tempo_manobra` "
             strSQL &= "    FROM " & strBD_FatD & ".`os` "
             strSQL &= "    LEFT JOIN " & strBD_FatD & ".`uc` ON `os`.`id_uc` = `uc`.`id` "
-            ' The start bound is 00:00:01, so an order opened exactly at midnight on the first day
-            ' is left out. The end bound includes the whole last day.
-            strSQL &= "    WHERE `os`.`data` BETWEEN '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' "
+            ' The start bound is 00:00:00, so an order opened exactly at midnight on the first day
+            ' is included. The end bound includes the whole last day.
+            strSQL &= "    WHERE `os`.`data` BETWEEN '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' "
             strSQL &= "      AND '" & Format(Convert.ToDateTime(dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "' "
             ' Only orders of commercial class '200.01' are counted.
             strSQL &= "      AND `id_class_comercial` = '200.01' "
@@ -231,6 +231,7 @@ Public Class frmExportacaoManobras
         Finally
             ' Also runs after Exit Sub. The IsDisposed check skips a form that was already closed.
             If Not msgAguarde.IsDisposed Then msgAguarde.Close()
+            If (rsTemp.State And ObjectStateEnum.adStateOpen) <> 0 Then rsTemp.Close()
         End Try
     End Sub
 
