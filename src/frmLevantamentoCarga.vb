@@ -4,6 +4,7 @@ Public Class frmLevantamentoCarga
     Private pTipo As String = ""
     Private form_origem As Form = Nothing
     Private istr_Metodo_AtualizaCarga As String = ""
+    Private pSalvou As Boolean = False
 
     Public Sub New(ByVal _pId As Double, ByVal _pTipo As String, Optional ByVal pFormOrigem As Form = Nothing, Optional ByVal pMetodo_AtualizaCarga As String = Nothing)
 
@@ -22,7 +23,7 @@ Public Class frmLevantamentoCarga
             'Chama o metodo passado por parâmetro, para atualizar o form de origem(NovaLigacao ou AlteraCarga)
             CallByName(form_origem, istr_Metodo_AtualizaCarga, CallType.Method)
         End If
-        Owner.BringToFront()
+        If Owner IsNot Nothing Then Owner.BringToFront()
         Me.Dispose()
 
     End Sub
@@ -373,6 +374,8 @@ Public Class frmLevantamentoCarga
         Dim sqlstr As String
         Dim rs As ADODB.Recordset
 
+        pSalvou = False
+
         ' VALIDAÇÕES
         If txtResponsavel.Text = "" Then
             MsgBox("Por favor, digite o nome do responsável pelo levantamento de carga!", MsgBoxStyle.Exclamation)
@@ -435,7 +438,7 @@ Public Class frmLevantamentoCarga
                 ' INSERE AS LINHAS
                 For Each itm As ListViewItem In lvEquip.Items
 
-                    If Convert.ToInt32(itm.SubItems(2).Text) > 0 Then ' VAI SALVAR SOMENTE OS EQUIPAMENTOS QUE TIVEREM QUANTIDADE MAIOR QUE ZERO
+                    If Val(itm.SubItems(2).Text) > 0 Then ' VAI SALVAR SOMENTE OS EQUIPAMENTOS QUE TIVEREM QUANTIDADE MAIOR QUE ZERO
 
                         sqlstr = "INSERT INTO `carga_det` SET "
                         sqlstr += "`id` = " & txtCodigoCarga.Text & ", "
@@ -453,10 +456,12 @@ Public Class frmLevantamentoCarga
 
                 Next
 
+                pSalvou = True
+
             End If
 
             ' SE FOR INSERT ...
-            If txtCodigoCarga.Text = "" Then
+            If pSalvou AndAlso txtCodigoCarga.Text = "" Then
                 txtCodigoCarga.Text = Modulos.classPrincipal.GetLastInsertID("carga")
                 ' CARREGA LISTA DE EQUIPAMENTOS
                 LocalizarEquipamentos(txtCodigoCarga.Text)
@@ -472,9 +477,12 @@ Public Class frmLevantamentoCarga
     Private Sub SomarList()
 
         Dim soma As Double = 0
+        Dim valor As Double = 0
 
         For Each itm As ListViewItem In lvEquip.Items
-            soma += Convert.ToDouble(itm.SubItems(4).Text)
+            If Double.TryParse(itm.SubItems(4).Text, valor) Then
+                soma += valor
+            End If
         Next
 
         txtTotalW.Text = soma
@@ -613,7 +621,7 @@ Public Class frmLevantamentoCarga
             Salvar(True)
 
             ' FECHA TELA FORM
-            Me.Close()
+            If pSalvou Then Me.Close()
 
         End If
 
