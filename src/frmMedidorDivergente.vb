@@ -45,6 +45,11 @@ Public Class frmMedidorDivergente
             Exit Sub
         End If
 
+        If Not IsNumeric(txtCodigoMedidor.Text) Then
+            MsgBox("O código do medidor deve ser numérico.", MsgBoxStyle.Exclamation, "Informação inválida.")
+            Exit Sub
+        End If
+
         Dim strSQL As String = ""
 
         ' The old row for this consumer unit, protocol and sub-protocol is deleted before the
@@ -83,6 +88,8 @@ Public Class frmMedidorDivergente
         txtTipoPadraoMedicao.Text = ""
         txtConstante.Text = ""
         txtCorrente.Text = ""
+        txtCodigoTransformador.Text = ""
+        txtDisjuntor.Text = ""
         txtObs.Text = ""
     End Sub
 
