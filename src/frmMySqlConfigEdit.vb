@@ -61,10 +61,12 @@ Public Class frmMySqlConfigEdit
         If Not RegConexoes Is Nothing Then
             arrConexoes = RegConexoes.GetValueNames
             For Each nome As String In arrConexoes
-                If nome = txtNome.Text Then
+                If nome = txtNome.Text.Trim Then
+                    RegConexoes.Close()
                     Return True
                 End If
             Next
+            RegConexoes.Close()
         End If
 
         Return False
