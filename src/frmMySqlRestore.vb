@@ -4,6 +4,8 @@ Imports Modulos.classPrincipal
 
 Public Class frmMySqlRestore
 
+    Private restauracaoOk As Boolean
+
     Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
@@ -26,7 +28,11 @@ Public Class frmMySqlRestore
 
         Else
             restaurar()
-            MsgBox("Back-Up restaurado com sucesso!", MsgBoxStyle.Information)
+            If restauracaoOk Then
+                MsgBox("Back-Up restaurado com sucesso!", MsgBoxStyle.Information)
+            Else
+                MsgBox("Não foi possível restaurar o Back-Up.", MsgBoxStyle.Critical)
+            End If
         End If
 
     End Sub
@@ -54,6 +60,7 @@ Public Class frmMySqlRestore
         psi.RedirectStandardInput = True
 
         Using proc As Process = Process.Start(psi)
+            Dim falhaLeitura As Boolean = False
             Try
                 Using arquivo As FileStream = File.OpenRead(txtArquivoSql.Text)
                     ' Copying to the base stream passes the file bytes unchanged, skipping the
@@ -64,9 +71,15 @@ Public Class frmMySqlRestore
                 ' never returns.
                 proc.StandardInput.Close()
             Catch ex As IOException
+                falhaLeitura = True
+                Try
+                    proc.StandardInput.Close()
+                Catch
+                End Try
             End Try
             ' This blocks the UI thread until mysql exits, and the form stays disabled meanwhile.
             proc.WaitForExit()
+            restauracaoOk = Not falhaLeitura AndAlso proc.ExitCode = 0
         End Using
         frmAguarde.Close()
         Me.Enabled = True
