@@ -170,6 +170,7 @@ Partial Public Class frmOrdemServico
                 perfilUsuarioCOD = CInt(Rst.Fields("id_permissao").Value.ToString())
             End If
         End If
+        If Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
 
         If Me.Owner IsNot Nothing Then
             Me.Icon = Me.Owner.Icon
@@ -265,11 +266,11 @@ Partial Public Class frmOrdemServico
 
                             Tsp_Setores.Items.Add(tsb)
 
+                            .MoveNext()
+
                             If Not .EOF Then
                                 Me.Tsp_Setores.Items.Add(New ToolStripSeparator())
                             End If
-
-                            .MoveNext()
                         Loop
                         .Close()
                     End If
@@ -280,6 +281,7 @@ Partial Public Class frmOrdemServico
         Catch ex As Exception
             MessageBox.Show("Erro na consulta" & vbCrLf & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            If rstOS IsNot Nothing AndAlso rstOS.State = ADODB.ObjectStateEnum.adStateOpen Then rstOS.Close()
             rstOS = Nothing
         End Try
     End Sub
@@ -306,6 +308,7 @@ Partial Public Class frmOrdemServico
                 End If
             End If
         End If
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
     End Sub
 
     Private Sub InicarThread()
