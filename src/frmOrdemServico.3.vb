@@ -323,12 +323,12 @@ Partial Public Class frmOrdemServico
                 adicionaCorLinhaGrid()
 
                 'Classes com prazo 0 destacar a linha e emitir alerta
-                Dim Linhas_Alertar As Boolean = dtgResultado.Rows.OfType(Of DataGridViewRow)().Any(Function(row) CBool(row.Cells("Cód Class. Comer.").Value = GetConfig("cod.class.falta.energ")) AndAlso
+                Dim Linhas_Alertar As Boolean = dtgResultado.Rows.OfType(Of DataGridViewRow)().Any(Function(row) CBool(Convert.ToString(row.Cells("Cód Class. Comer.").Value) = GetConfig("cod.class.falta.energ")) AndAlso
                             row.Cells("alerta").Value IsNot Nothing AndAlso
                             Not Convert.ToBoolean(row.Cells("alerta").Value))
 
 
-                Dim Possui_OS_Colorida As Boolean = dtgResultado.Rows.OfType(Of DataGridViewRow)().Any(Function(row) CBool(row.Cells("Cód Class. Comer.").Value = GetConfig("cod.class.falta.energ")) AndAlso
+                Dim Possui_OS_Colorida As Boolean = dtgResultado.Rows.OfType(Of DataGridViewRow)().Any(Function(row) CBool(Convert.ToString(row.Cells("Cód Class. Comer.").Value) = GetConfig("cod.class.falta.energ")) AndAlso
                         row.DefaultCellStyle.BackColor = Color.Red AndAlso
                         row.Cells("alerta").Value IsNot Nothing AndAlso
                         Not Convert.ToBoolean(row.Cells("alerta").Value))
@@ -363,7 +363,7 @@ Partial Public Class frmOrdemServico
                                   Where (dgvRow.DefaultCellStyle.BackColor = Color.Red AndAlso
                                          dgvRow.Cells("alerta").Value IsNot Nothing AndAlso
                                          Not Convert.ToBoolean(dgvRow.Cells("alerta").Value))
-                                  Select Convert.ToInt32(dgvRow.Cells("id_bairro").Value)).ToList
+                                  Select If(IsDBNull(dgvRow.Cells("id_bairro").Value), 0, Convert.ToInt32(dgvRow.Cells("id_bairro").Value))).ToList
 
                     Lista_Seccionador = (From dgvRow As DataGridViewRow In dtgResultado.Rows
                               Where (dgvRow.DefaultCellStyle.BackColor = Color.Red AndAlso
