@@ -187,6 +187,9 @@ Partial Public Class frmOrdemServico
                     End While
                 End If
             End With
+
+            'fECHAR rs
+            If rsMon.State = ADODB.ObjectStateEnum.adStateOpen Then rsMon.Close()
         End If
     End Sub
 
