@@ -209,7 +209,7 @@ Partial Public Class frmOrdemServico
                     End If
                 Case "02"
                     ' 3 Cód. 30.02 Cadastrar Leitura
-                    Select Case arrayCodClass(2)
+                    Select Case If(arrayCodClass.Length > 2, arrayCodClass(2), "")
                         Case "01", "02"
                             Dim frmLeitura As New frmOrdemServicoConclusaoReligacao(protocolo, sub_numero)
                             frmLeitura.Show(Me)
