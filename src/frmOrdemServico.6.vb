@@ -460,8 +460,11 @@ Partial Public Class frmOrdemServico
             Tsp_Filtros_Tsb_Ordem_Servico.Checked = False
             Tsp_Filtros_Tsb_Reclamacoes.Checked = False
         Else
-            ' Unchecking "Todas" falls back to "Em Aberta" rather than leaving no status filter.
-            Tsp_Filtros_Tsb_Em_Aberta.Checked = True
+            ' Unchecking "Todas" falls back to "Em Aberta" when no finished-state filter is checked,
+            ' rather than leaving no status filter.
+            If Not (Tsp_Filtros_Tsb_Concluidas.Checked Or Tsp_Filtros_Tsb_Reprovadas.Checked Or Tsp_Filtros_Tsb_Canceladas.Checked) Then
+                Tsp_Filtros_Tsb_Em_Aberta.Checked = True
+            End If
         End If
     End Sub
 
