@@ -206,6 +206,7 @@ Partial Public Class frmOrdemServico
                 If DatasNaoPreenchidas = True Then Exit Do
                 rst.MoveNext()
             Loop
+            rst.Close()
         Else
             DatasNaoPreenchidas = False
         End If
@@ -243,10 +244,11 @@ Partial Public Class frmOrdemServico
 
         If Consultar(strSql, rst, True, True) Then
             If rst.RecordCount = 0 Then
-                Return True
+                MovimentacoesVeiculosCompleta = True
             Else
-                Return False
+                MovimentacoesVeiculosCompleta = False
             End If
+            rst.Close()
         Else
             Return False
         End If
