@@ -74,9 +74,10 @@ Public Class frmOrdemServicoAgenda
                 Case Else
 
             End Select
+
+            Owner.BringToFront()
         End If
 
-        Owner.BringToFront()
         Me.Dispose()
     End Sub
 
@@ -396,6 +397,7 @@ Public Class frmOrdemServicoAgenda
 
             If txtCodigoPrincipal.Text = "" Then
                 txtCodigoPrincipal.Text = Format(GetLastInsertID("`os_agenda`"), "00000")
+                ctrlDataHoraAgendamento = dtpData.Value
 
                 GravarHistoricoOs("SERVIÇO AGENDADO PARA O DIA " & Format(dtpData.Value, "dd/MM/yyyy") & " ÀS " & Format(dtpData.Value, "HH:mm:ss") & " - PROTOCOLO " & protocolo & "-" & sub_protocolo, id_uc, id_consumidor, id_reclamante, protocolo.ToString, sub_protocolo)
             Else
@@ -589,6 +591,8 @@ Public Class frmOrdemServicoAgenda
                 ctrlDataHoraAgendamento = objRs.Fields("data_hora").Value
 
                 txtCodigoPrincipal.Text = pIdAgendamento
+                protocolo = objRs.Fields("protocolo").Value.ToString
+                sub_protocolo = CInt(objRs.Fields("sub_protocolo").Value)
                 dtpData.Value = objRs.Fields("data_hora").Value
                 txtTempo.Text = objRs.Fields("tempo").Value
                 LocalizarOS(objRs.Fields("protocolo").Value, objRs.Fields("sub_protocolo").Value)
@@ -818,7 +822,10 @@ Public Class frmOrdemServicoAgenda
         If txtCodigoPrincipal.Text <> "" Then
             If MsgBox("Tem certeza de que deseja excluir o agendamento selecionado?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 qrySql = "DELETE FROM os_agenda WHERE id = " & txtCodigoPrincipal.Text
-                Executar(qrySql)
+                If Not Executar(qrySql) Then
+                    MsgBox("Ocorreu um erro ao excluir o agendamento!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
 
                 qrySql = "DELETE FROM os_agenda_equipe WHERE id_os_agenda = " & txtCodigoPrincipal.Text
                 Executar(qrySql)
@@ -830,6 +837,7 @@ Public Class frmOrdemServicoAgenda
                 Executar(qrySql)
 
                 MsgBox("Agendamento excluído!", MsgBoxStyle.Information)
+                txtCodigoPrincipal.Clear()
             End If
         End If
     End Sub
