@@ -61,5 +61,7 @@ Public Class frmOrdemServicoAjuda
     e.Graphics.DrawString(" - Com alocação de Equipe.", font, Brushes.Black, 20, 260)
     e.Graphics.DrawString(" - Liberação para Operação.", font, Brushes.Black, 20, 280)
 
+    bold.Dispose()
+    font.Dispose()
   End Sub
 End Class
