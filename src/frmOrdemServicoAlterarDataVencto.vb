@@ -114,8 +114,10 @@ Public Class frmOrdemServicoAlterarDataVencto
                     txtEmail.Text = ctrlContatoEmail
                     txtFax.Text = ctrlContatoFax
                     txtTelefone.Text = ctrlContatoTelefone
+                    rstC.Close()
                 End If
             End If
+            rst.Close()
         End If
     End Sub
 
