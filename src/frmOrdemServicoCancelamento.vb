@@ -69,7 +69,7 @@ Public Class frmOrdemServicoCancelamento
                 txtSolicitante.Text = rs_acao.Fields("solicitante").Value.ToString
                 txtSolicitanteCancelamento.Text = rs_acao.Fields("solicitante").Value.ToString
 
-                txtNovaligacao.Text = rs_acao.Fields("uc_nova_ligacao").Value
+                txtNovaligacao.Text = rs_acao.Fields("uc_nova_ligacao").Value.ToString
 
                 If (IsDBNull(rs_acao.Fields("data").Value)) Then
                     txtDataOs.Text = ""
@@ -98,6 +98,8 @@ Public Class frmOrdemServicoCancelamento
             End If
 
             txtMotivoCancelamento.Focus()
+
+            rs_acao.Close()
 
         End If
     End Sub
@@ -157,8 +159,8 @@ Public Class frmOrdemServicoCancelamento
 
     End Sub
 
-    Private Sub txtHoraSaidaLostFocus(sender As Object, e As System.EventArgs) Handles txtHora.GotFocus
-        If Len(Trim(Replace(txtHora.Text, ":", ""))) < 5 Then
+    Private Sub txtHoraSaidaLostFocus(sender As Object, e As System.EventArgs) Handles txtHora.LostFocus
+        If Len(Trim(Replace(txtHora.Text, ":", ""))) < 4 Then
             txtHora.Text = classPrincipal.BuscarHoraAtual()
         End If
     End Sub
