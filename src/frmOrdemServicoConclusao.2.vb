@@ -197,6 +197,7 @@ Partial Public Class frmOrdemServicoConclusao
           ConcluirOs(True)
           rrs.MoveNext()
         Loop
+        rrs.Close()
       End If
 
     ElseIf txtCodigoComercial.Text = "200.01" And conclui_agrupamento = False And bConcluirTodos = False Then
@@ -248,6 +249,7 @@ Partial Public Class frmOrdemServicoConclusao
           ConcluirOs(False)
           rrs.MoveNext()
         Loop
+        rrs.Close()
       End If
 
     Else
@@ -270,7 +272,7 @@ Partial Public Class frmOrdemServicoConclusao
           ' For 30.01.01 this form does not call ConcluirOs itself; CLng throws if protocolo is
           ' not numeric.
           Dim frmNovo As New frmOrdemServicoConclusaoMotivoReprovacao(CLng(protocolo), sub_protocolo, txtCodigoComercial.Text, txtDescrCodComercial.Text, iIdUC, iCliente, iReclamante)
-          frmNovo.Show(Me)
+          frmNovo.ShowDialog(Me)
         Else
           ConcluirOs(False)
           sConcluiManobra(protocolo, sub_protocolo)
