@@ -71,7 +71,11 @@ Public Class frmOrdemServicoConclusaoMotivoReprovacao
 					' unquoted and is stored as the number 42.
 					sql += "`id_motivo` = " & item.SubItems.Item(0).Text & ", "
 					sql += "`descricao_motivo` = '" & item.SubItems.Item(1).Text.Replace("\", "\\").Replace("'", "''") & "' "
-					classMySQL.Executar(sql)
+					If Not classMySQL.Executar(sql) Then
+						MsgBox("Ocorreu um erro ao gravar o(s) motivo(s) da reprovação!" & vbNewLine & vbNewLine &
+						       "A operação será cancelada.", MsgBoxStyle.Exclamation)
+						Exit Sub
+					End If
 					classPrincipal.GravarHistoricoOs("{" & CStr(Me.protocolo) & "-" & CStr(Me.sub_protocolo) & "} " & Me.id_class_comercial & "-" & ds_class_comercial & ": " & item.SubItems.Item(0).Text & " - " & item.SubItems.Item(1).Text, CInt(Me.id_uc), CInt(Me.id_consumidor), CInt(Me.id_reclamante), CStr(Me.protocolo), Me.sub_protocolo, CStr(codigo_solicitante))
 				Next
 
