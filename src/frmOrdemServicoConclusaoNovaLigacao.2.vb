@@ -40,6 +40,10 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
 
         End If
 
+        If rst.State = 1 Then
+            rst.Close()
+        End If
+
     End Sub
 
     Private Sub CarregaZLC()
