@@ -109,6 +109,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
             iint_Quantidade_Parcelas = GetValorCampoTabela("quantidade_parcelas", "os_parcela", "id=" & idbl_Id_Parcela, 1, True, "")
             strTipoParcela = GetValorCampoTabela("tipo_parcela", "os_parcela", "protocolo=" & idbl_Protocolo & " and sub_protocolo=" & iint_Sub_Protocolo, 0, True, "")
             txt_Nome_Titular_Cartao.Text = GetValorCampoTabela("titular_cartao", "os_parcela", "protocolo=" & idbl_Protocolo & " and sub_protocolo=" & iint_Sub_Protocolo, 0, True, "")
+            txt_Numero_Cartao.Text = GetValorCampoTabela("numero_cartao", "os_parcela", "protocolo=" & idbl_Protocolo & " and sub_protocolo=" & iint_Sub_Protocolo, "", True, "")
             If strTipoParcela = "C" Then
                 rbTipo_Parcela_Cartao.Checked = True
                 'PEGA A CONFIG DO BANCO DE CARTÃO
@@ -177,7 +178,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
                                 strZlc = IIf(IsDBNull(obj_Recordset.Fields.Item("zlc").Value), "", obj_Recordset.Fields.Item("zlc").Value)
                                 strRota = IIf(IsDBNull(obj_Recordset.Fields.Item("rota").Value), "", obj_Recordset.Fields.Item("rota").Value)
                                 strSequencia = IIf(IsDBNull(obj_Recordset.Fields.Item("sequencia").Value), "", obj_Recordset.Fields.Item("sequencia").Value)
-                                int_Id_Cons_Fatwin = GetValorCampoTabela("`cons_id`", strBD_FatWin & ".`nf`", "`numnf` = " & dblNF & " AND `mesano` = '" & SetStringMySql(strMesAno, False) & "'", "", True, "")
+                                If strBD_FatWin <> "" Then int_Id_Cons_Fatwin = GetValorCampoTabela("`cons_id`", strBD_FatWin & ".`nf`", "`numnf` = " & dblNF & " AND `mesano` = '" & SetStringMySql(strMesAno, False) & "'", 0, True, "") Else int_Id_Cons_Fatwin = 0
                                 strNomeLote = GetValorCampoTabela("`nome`", "`consumidor`", "`consreg_fatwin` = " & int_Id_Cons_Fatwin, "", True, "")
 
                                 If Not blnExiste Then blnExiste = (strSituacao.Trim = "P")
@@ -462,7 +463,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
         int_Id_Uc = GetValorCampoTabela("`id_uc`", "`os`", "`id` = " & idbl_Protocolo & " AND `id_sub` = " & iint_Sub_Protocolo, 0, True, "")
         iint_Id_Consumidor = GetValorCampoTabela("`id_consumidor`", "`os`", "`id` = " & idbl_Protocolo & " AND `id_sub` = " & iint_Sub_Protocolo, 0, True, "")
         int_Id_Usuario_Solicitante = GetValorCampoTabela("`id_reclamante`", "`os`", "`id` = " & idbl_Protocolo & " AND `id_sub` = " & iint_Sub_Protocolo, 0, True, "")
-        obj_usuario_cadastro_uc = GetValorCampoTabela("`id_consumidor`", "`uc`", "`id` = " & txtCodigoUC.Text, 0, True, "")
+        obj_usuario_cadastro_uc = GetValorCampoTabela("`id_consumidor`", "`uc`", "`id` = " & int_Id_Uc, 0, True, "")
         If blnZerarData Then dtpConclusao.Value = CDate("01/" & Month(dtpConclusao.Value) & "/" & Year(dtpConclusao.Value))
         'Como não podemos alterar a data da conclusão da ordem de ser. por causa do campo > mas só podemos alterar a data da referencia de faturamento
         dtpFaturamento.Value = CDate("01/" & Month(dtpFaturamento.Value) & "/" & Year(dtpFaturamento.Value))
