@@ -108,7 +108,7 @@ Public Class frmOrdemServicoConclusaoTipo
         '
         Sql = "UPDATE `os` SET "
         Sql = Sql & "`id_tipo_conclusao_os` = " & GetValorComboBoxDDS(Me.cmbTipoConclusaoOs, 0) & ", "
-        Sql = Sql & "`ds_tipo_conclusao_os` = '" & (GetValorComboBoxDDS(Me.cmbTipoConclusaoOs, 1)).ToString.Replace("'", "\'") & "' "
+        Sql = Sql & "`ds_tipo_conclusao_os` = '" & (GetValorComboBoxDDS(Me.cmbTipoConclusaoOs, 1)).ToString.Replace("\", "\\").Replace("'", "\'") & "' "
         Sql = Sql & "WHERE `id` = '" & Replace(Replace(protocolo, "\", "\\"), "'", "\'") & "' "
         Sql = Sql & "AND `id_sub` = " & sub_protocolo & " "
         '
