@@ -184,17 +184,17 @@ Public Class frmOrdemServicoConclusaoVistoria
                     Exit Sub
                 End If
 
-                ' Counts Saturdays (Weekday 1), Sundays (Weekday 7) and holidays from the
-                ' conclusion date through conclusion plus prazo days, inclusive. It subtracts them
-                ' from prazo, with a floor of 0. Example: prazo 5 and a Friday conclusion cover
-                ' Fri through Wed, 6 days with 2 weekend days, giving 3.
+                ' Counts Saturdays (Weekday 1), Sundays (Weekday 7) and holidays from the day
+                ' after the opening date through the conclusion date, inclusive. It subtracts them
+                ' from the days in that span, with a floor of 0. Example: opened on a Friday and
+                ' concluded the next Wednesday, 5 days with 2 weekend days, giving 3.
                 If IsNumeric(txtPrazo.Text) And txtPrazo.Text <> "0" Then
                     ' txtPrazo.Text is empty when prazo is null, so IsNumeric skips the count. "0"
                     ' is excluded explicitly.
-                    nDiasUteis = txtPrazo.Text
-                    dtDataVencto = dtpConclusao.Value.Date
+                    nDiasUteis = DateDiff(DateInterval.Day, Convert.ToDateTime(txtDataSolicitacao.Text).Date, dtpConclusao.Value.Date)
+                    dtDataVencto = Convert.ToDateTime(txtDataSolicitacao.Text).Date.AddDays(1)
                     qtdeDiasNaoUteis = 0
-                    While dtDataVencto.Date <= (dtpConclusao.Value.Date.AddDays(txtPrazo.Text))
+                    While dtDataVencto.Date <= dtpConclusao.Value.Date
                         If Weekday(dtDataVencto.Date) = 1 Then
                             qtdeDiasNaoUteis += 1
                         ElseIf Weekday(dtDataVencto.Date) = 7 Then
@@ -236,10 +236,10 @@ Public Class frmOrdemServicoConclusaoVistoria
             Dim qtdeDiasNaoUteis As Integer
 
             If IsNumeric(txtPrazo.Text) And txtPrazo.Text <> "0" Then
-                nDiasUteis = txtPrazo.Text
-                dtDataVencto = dtpConclusao.Value.Date
+                nDiasUteis = DateDiff(DateInterval.Day, Convert.ToDateTime(txtDataSolicitacao.Text).Date, dtpConclusao.Value.Date)
+                dtDataVencto = Convert.ToDateTime(txtDataSolicitacao.Text).Date.AddDays(1)
                 qtdeDiasNaoUteis = 0
-                While dtDataVencto.Date <= (dtpConclusao.Value.Date.AddDays(txtPrazo.Text))
+                While dtDataVencto.Date <= dtpConclusao.Value.Date
                     If Weekday(dtDataVencto.Date) = 1 Then
                         qtdeDiasNaoUteis += 1
                     ElseIf Weekday(dtDataVencto.Date) = 7 Then
@@ -414,7 +414,7 @@ Public Class frmOrdemServicoConclusaoVistoria
                                 strQtdeVist = "oitava"
 
                             Case 8
-                                strQtdeVist = "nova"
+                                strQtdeVist = "nona"
 
                             Case 9
                                 strQtdeVist = "décima"
