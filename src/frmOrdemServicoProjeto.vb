@@ -100,6 +100,7 @@ Public Class frmOrdemServicoProjeto
                         lvHistorico.Items(lvHistorico.Items.Count - 1).SubItems.Add(Rst2.Fields("historico").Value.ToString)
                         Rst2.MoveNext()
                     Loop
+                    Rst2.Close()
                 End If
             End If
             Rst.Close()
@@ -124,6 +125,7 @@ Public Class frmOrdemServicoProjeto
                 txtDescricaoMotivo.Enabled = True
                 btSalvar.Enabled = True
             End If
+            Rst.Close()
         End If
     End Sub
 
@@ -138,7 +140,7 @@ Public Class frmOrdemServicoProjeto
         Dim dtProjeto As Date = GetDataHoraMySQL()
         ' Finds the open inspection child (class 30.01.01, not concluded, cancelled or rejected)
         ' under this sub-order. It yields 0 when there is none, and the rejection rows and update
-        ' below then use sub 0.
+        ' below are then skipped.
         Dim sub_protocolo_reprovada As Integer = CInt(GetValorCampoTabela("`id_sub`", "`os`", "`id` = " & os_id & " AND `id_sub_parent` = " & os_id_sub & " AND `id_class_comercial` = '30.01.01' AND `data_conclusao` IS NULL AND `data_cancelamento` IS NULL AND `data_reprovacao` IS NULL", 0))
         Dim uc_nova_ligacao As Integer = GetValorCampoTabela("`uc_nova_ligacao`", "`os`", "`id` = " & os_id & " AND `id_sub` = " & os_id_sub, 0)
 
@@ -156,7 +158,7 @@ Public Class frmOrdemServicoProjeto
             strSQL += "nome_usuario='" & SetStringMySql(usuario.nome) & "'"
 
             '-- Verifica se o projeto foi gravado com sucesso
-            If classMySQL.Executar(strSQL) Then
+            If ExecutarObrigatorio(strSQL) Then
                 ' The project row is committed on its own, before the remaining steps, so the
                 ' ROLLBACK in the Catch cannot undo it. The explicit DELETE there exists to remove
                 ' it.
@@ -165,8 +167,8 @@ Public Class frmOrdemServicoProjeto
                 id_projeto = GetLastInsertID(classPrincipal.strBD_Almox & ".orcamento_projeto")
 
                 ' The second transaction wraps every step below. Each step runs only when the
-                ' previous Executar returned True. A False result ends the chain without an
-                ' exception, and whatever already ran is still committed below.
+                ' previous Executar returned True. A False result raises an exception, and the
+                ' Catch below rolls back whatever already ran.
                 classMySQL.Executar("START TRANSACTION")
 
                 '-- Grava a observação na movimentação do projeto
@@ -178,7 +180,7 @@ Public Class frmOrdemServicoProjeto
                 strSQL += "descricao_usuario='" & SetStringMySql(usuario.nome) & "'"
 
                 '-- Verifica se a observação foi gravada com sucesso
-                If classMySQL.Executar(strSQL) Then
+                If ExecutarObrigatorio(strSQL) Then
                     strSQL = "insert into os_historico set "
                     strSQL += "historico='OS ENVIADA PARA PROJETO',"
                     strSQL += "data='" & Format(dtProjeto, "yyyy-MM-dd HH:mm:ss") & "',"
@@ -190,9 +192,9 @@ Public Class frmOrdemServicoProjeto
                     strSQL += "data_hora_usuario='" & Format(dtProjeto, "yyyy-MM-dd HH:mm:ss") & "'"
 
                     '-- Verifica se foi cadastrado no histórico da Ordem de Serviço
-                    If classMySQL.Executar(strSQL) Then
+                    If ExecutarObrigatorio(strSQL) Then
                         '-- Grava o novo status e data de alteração da ordem de serviço
-                        If classMySQL.Executar("update os set status='Em Projeto',data_projeto='" & Format(dtProjeto, "yyyy-MM-dd HH:mm:ss") & "' where id=" & os_id & " and id_sub=" & os_id_sub) Then
+                        If ExecutarObrigatorio("update os set status='Em Projeto',data_projeto='" & Format(dtProjeto, "yyyy-MM-dd HH:mm:ss") & "' where id=" & os_id & " and id_sub=" & os_id_sub) Then
 
                             strSQL = "INSERT INTO `os_reprovacao_motivo` SET "
                             strSQL += "`protocolo` = " & os_id & ", "
@@ -200,7 +202,7 @@ Public Class frmOrdemServicoProjeto
                             strSQL += "`id_motivo` = 15, "
                             strSQL += "`descricao_motivo` = 'Outros' "
 
-                            If classMySQL.Executar(strSQL) Then
+                            If sub_protocolo_reprovada <> 0 AndAlso ExecutarObrigatorio(strSQL) Then
                                 strSQL = "UPDATE `os` SET "
                                 strSQL += "`data_conclusao` = '" & Format(dtProjeto, "yyyy-MM-dd HH:mm:ss") & "', "
                                 strSQL += "`data_reprovacao` = '" & Format(dtProjeto, "yyyy-MM-dd HH:mm:ss") & "', "
@@ -209,7 +211,7 @@ Public Class frmOrdemServicoProjeto
                                 strSQL += "WHERE `id` = " & os_id & " "
                                 strSQL += "AND `id_sub` = " & sub_protocolo_reprovada & " "
 
-                                If classMySQL.Executar(strSQL) Then
+                                If ExecutarObrigatorio(strSQL) Then
                                     strSQL = "INSERT "
                                     strSQL += "INTO `os_reprovacao` SET "
                                     strSQL += "`protocolo` = " & os_id & ", "
@@ -222,7 +224,7 @@ Public Class frmOrdemServicoProjeto
                                     strSQL += "`data_hora_usuario` = `data_hora`, "
                                     strSQL += "`id_usuario` = " & usuario.id & " "
 
-                                    If classMySQL.Executar(strSQL) Then
+                                    If ExecutarObrigatorio(strSQL) Then
                                         ' Logs the conclusion against the child sub-order, while
                                         ' the history at the end is logged against the parent.
                                         GravarHistoricoOs("{" & os_id & "-" & sub_protocolo_reprovada & "} 30.01.01-Vistoria: " & "ORDEM DE SERVIÇO CONCLUÍDA C/ REPROVAÇÃO", id_uc, id_consumidor, id_reclamante, os_id, sub_protocolo_reprovada, uc_nova_ligacao)
@@ -240,30 +242,33 @@ Public Class frmOrdemServicoProjeto
                                         strSQL += "`data_hora_usuario` = `data`, "
                                         strSQL += "`id_usuario` = " & usuario.id & " "
 
-                                        ' The result of this last insert is not checked.
-                                        classMySQL.Executar(strSQL)
+                                        ' The result of this last insert is checked as well.
+                                        ExecutarObrigatorio(strSQL)
                                     End If
                                 End If
                             End If
                         End If
                     End If
                 End If
-                ' Runs whenever the project insert succeeded, even if the chain above stopped part
-                ' way.
+                ' Runs once the project insert and the chain above have completed.
                 GravarHistoricoOs("ENVIADO PARA PROJETO", id_uc, id_consumidor, id_reclamante, os_id, os_id_sub, uc_nova_ligacao)
             End If
 
-            ' When the project insert returns False, this commits the transaction opened at the
-            ' start, and the form still closes.
+            ' Commits the second transaction, then closes the form.
             classMySQL.Executar("COMMIT")
             Me.Close()
         Catch ex As Exception
             MsgBox("Erro: " & ex.Message, vbExclamation, strTituloMensagem)
-            ' Undoes only the second transaction. The DELETE removes every project with this
+            ' Undoes only the transaction still open. The DELETE removes every project with this
             ' protocolo and protocolo_sub pair, not only the one just inserted.
             classMySQL.Executar("ROLLBACK")
             '-- Apaga o projeto do BD almoxarifado
             classMySQL.Executar("DELETE FROM " & classPrincipal.strBD_Almox & ".orcamento_projeto WHERE protocolo = " & os_id & " AND protocolo_sub=" & os_id_sub)
         End Try
     End Sub
+
+    Private Function ExecutarObrigatorio(ByVal pSQL As String) As Boolean
+        If Not classMySQL.Executar(pSQL) Then Throw New Exception("Falha ao gravar os dados.")
+        Return True
+    End Function
 End Class
