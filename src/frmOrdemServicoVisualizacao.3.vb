@@ -86,6 +86,7 @@ Partial Public Class frmOrdemServicoVisualizacao
                               DirectoryPath & "\rel\RelTermoOcorrenciaInspecao.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `RelTermoOcorrenciaInspecao.rpt`!", 16)
+                    Rst.Close()
                     frmImpAguarde.Close()
                     Exit Sub
                 End Try
