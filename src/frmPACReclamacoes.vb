@@ -53,9 +53,9 @@ Public Class frmPACReclamacoes
 
         ' This is a two-character prefix test, so '200.01' passes it along with the '20.xx' codes.
         sSQL += "where left(trim(os.id_class_comercial),2) = 20 "
-        ' The range runs from 00:00:01 on the start date to 23:59:59 on the end date, so every day
+        ' The range runs from 00:00:00 on the start date to 23:59:59 on the end date, so every day
         ' picked is covered through its last second.
-        sSQL += "and os.data  between '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' and '" & Format(Convert.ToDateTime(dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
+        sSQL += "and os.data  between '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' and '" & Format(Convert.ToDateTime(dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
         ' Keeps only orders with a completion date, so only closed orders are exported.
         sSQL += " AND os.data_conclusao <>'' "
 
