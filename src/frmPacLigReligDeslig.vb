@@ -109,7 +109,7 @@ Public Class frmPacLigReligDeslig
             ef.Worksheets(0).Cells(0, 12).Value = "Fase"
 
             ef.Worksheets(0).Cells(0, 13).Style.Font.Weight = GemBox.Spreadsheet.ExcelFont.BoldWeight
-            ef.Worksheets(0).Cells(0, 13).Value = "Finalizada"
+            ef.Worksheets(0).Cells(0, 13).Value = "Situação"
 
             ef.Worksheets(0).Cells(0, 14).Style.Font.Weight = GemBox.Spreadsheet.ExcelFont.BoldWeight
             ef.Worksheets(0).Cells(0, 14).Value = "Valor (R$)"
@@ -151,6 +151,7 @@ Public Class frmPacLigReligDeslig
                 ef.Worksheets(0).Cells(rs.AbsolutePosition.ToString, 18).Value = rs.Fields(18).Value
                 rs.MoveNext()
             Loop
+            rs.Close()
 
             With ef.Worksheets(0)
                 ' Columns are autofitted only after all rows are written, so the widths fit the
