@@ -55,6 +55,8 @@ Public Class frmPesquisaAuditoria
             End If
         End If
 
+        If rsTables.State <> ADODB.ObjectStateEnum.adStateClosed Then rsTables.Close()
+
     End Sub
 
 End Class
