@@ -44,6 +44,7 @@ Partial Public Class frmPrincipal
                                rsMenu.Fields("habilitado").Value)
                 rsMenu.MoveNext()
             End While
+            rsMenu.Close()
         End If
     End Sub
     'PESQUISAR MENU ABAIXO DESABILITAR
@@ -428,9 +429,8 @@ Partial Public Class frmPrincipal
         MenuAtendimentoComercialAtendimento.PerformClick()
     End Sub
     Private Sub btOrdemServico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btOrdemServico.Click
-        Dim oFrm As frmOrdemServico
-        oFrm = New frmOrdemServico
-        oFrm.Show(Me)
+        ' Goes through the menu item, like the service button, so it follows the item's permission.
+        OrdensDeServiçoToolStripMenuItem.PerformClick()
     End Sub
 
 #End Region
@@ -717,16 +717,19 @@ Partial Public Class frmPrincipal
         ' opens. It is restarted at the end.
         Me.TimerAtendimentoTelefonico.Enabled = False
         ' The presence of this file in the application directory signals an incoming call. It is
-        ' deleted after the form opens, so one signal opens exactly one screen.
-        If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & pArquivoAtendimentoTelefonico) Then
-            ' Each call opens a new instance with pAtendimentoTelefonico set to "1". This instance
-            ' is separate from the shared default instance that the menu option reuses.
-            Dim frmAtend As New frmAtendimentoComercial
-            frmAtend.pAtendimentoTelefonico = "1"
-            frmAtend.Show(Me)
-            Kill(My.Application.Info.DirectoryPath & "\" & pArquivoAtendimentoTelefonico)
-        End If
-        Me.TimerAtendimentoTelefonico.Enabled = True
+        ' deleted before the form opens, so one signal opens exactly one screen.
+        Try
+            If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & pArquivoAtendimentoTelefonico) Then
+                Kill(My.Application.Info.DirectoryPath & "\" & pArquivoAtendimentoTelefonico)
+                ' Each call opens a new instance with pAtendimentoTelefonico set to "1". This instance
+                ' is separate from the shared default instance that the menu option reuses.
+                Dim frmAtend As New frmAtendimentoComercial
+                frmAtend.pAtendimentoTelefonico = "1"
+                frmAtend.Show(Me)
+            End If
+        Finally
+            Me.TimerAtendimentoTelefonico.Enabled = True
+        End Try
     End Sub
 
 #End Region
