@@ -134,6 +134,7 @@ Public Class frmReclamacaoEdit
                 MsgBox("Ocorreu um problema e o registro da reclamação não foi alterado!" & vbNewLine & vbNewLine & "Registros afetados: " & affectedRows, MsgBoxStyle.Exclamation)
             End If
         Else
+            Rollback()
             MsgBox("Ocorreu um erro ao atualizar as informações!", MsgBoxStyle.Exclamation)
         End If
         txtReclamacao.Select()
