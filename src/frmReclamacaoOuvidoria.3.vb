@@ -162,9 +162,9 @@ Partial Public Class frmReclamacaoOuvidoria
             MsgBox("O registro da Ouvidoria foi gravado com sucesso!", MsgBoxStyle.Information)
             If rbtSemProtocoloNivelUm.Checked Then
                 ' "PE" and "ND" match the status_sub and status_enc just written for the
-                ' complaint.
+                ' complaint. It opens under this form's owner, since this form closes right after.
                 Dim freclamacaoouvidroencaminhamento As New MelreLia.frmReclamacaoOuvidoriaEncaminhamento(llOuvidoria, "PE", "ND", 1, "ABRIR RECLAMAÇÃO NÍVEL UM.")
-                freclamacaoouvidroencaminhamento.Show(Me)
+                freclamacaoouvidroencaminhamento.Show(Me.Owner)
             End If
             ' Closing goes through the toolbar button, the same path as a user close.
             tsbFechar.PerformClick()
@@ -233,6 +233,7 @@ Partial Public Class frmReclamacaoOuvidoria
                 Call Salvar(ldtAtual)
             End If
         Catch ex As Exception
+            MsgBox("Erro " & ex.Message.ToString, MsgBoxStyle.Critical, strTituloMensagem)
         End Try
     End Sub
 

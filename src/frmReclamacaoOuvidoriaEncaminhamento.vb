@@ -27,14 +27,6 @@ Public Class frmReclamacaoOuvidoriaEncaminhamento
     End Sub
 
     Private Sub frmReclamacaoOuvidoriaEncaminhamento_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' The complaint screen opens this one and closes itself at once, which closes its owned
-        ' forms too: the same forwarding opens again under the complaint screen's owner.
-        If TypeOf Owner Is frmReclamacaoOuvidoria Then
-            Dim frmEncaminhamento As New frmReclamacaoOuvidoriaEncaminhamento(ilngIdOuvidoria, istrStatusSub, istrStatusEnc, iintNivel, txtObservacao.Text)
-            frmEncaminhamento.Show(Owner.Owner)
-            BeginInvoke(New MethodInvoker(AddressOf Close))
-            Exit Sub
-        End If
         Icon = Owner.Icon
 
         txtProtocolo.Text = GetValorCampoTabela("CONCAT(`protocolo`, '/', `protocolo_sub`)", "`ouvidoria`", "`id` = " & ilngIdOuvidoria, "", True, "")
