@@ -59,7 +59,7 @@ Partial Public Class frmReclamacaoOuvidoria
         PesquisaAtendimentoComercial_AjustarColunas()
 
         DataHoraTermino = GetDataHoraMySQL()
-        iBarraEstado_Rotulo(1).Text = "Tempo: " & Format((DataHoraTermino.Ticks - DataHoraInicio.Ticks) / TimeSpan.TicksPerMillisecond, "00:00:00:000")
+        iBarraEstado_Rotulo(1).Text = "Tempo: " & New Date(DataHoraTermino.Ticks - DataHoraInicio.Ticks).ToString("HH\:mm\:ss\:fff")
 
         frmAguarde.Close()
         If pDataGridView.RowCount > 0 Then
