@@ -145,7 +145,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
                             If lintIDEncaminhamento > 0 Then
                                 ' The type, date and text shown for this forwarding come from the
                                 ' next control row, not from the row that was forwarded. If there
-                                ' is no next row, values from the previous pair remain. The loop
+                                ' is no next row, the type and text are left blank. The loop
                                 ' does not skip that next row, so it is checked for a forwarding
                                 ' of its own too.
                                 .MoveNext()
@@ -153,6 +153,10 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
                                     lstrTipo = IIf(IsDBNull(.Fields("descricao_ouvidoria_controle_tipos").Value) = True, "", .Fields("descricao_ouvidoria_controle_tipos").Value)
                                     ldtmDataMovimento = IIf(IsDBNull(.Fields("data_movimento").Value) = True, "01/01/1900 00:00:00", .Fields("data_movimento").Value)
                                     lstrMotivo = IIf(IsDBNull(.Fields("motivo").Value) = True, "", .Fields("motivo").Value)
+                                Else
+                                    lstrTipo = ""
+                                    ldtmDataMovimento = "01/01/1900 00:00:00"
+                                    lstrMotivo = ""
                                 End If
 
                                 ' The separator goes only between entries, so the first entry
