@@ -81,13 +81,24 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
         Try
 
-            ' Only the exact combinations listed here update the buttons. Any other style leaves
-            ' them as they were.
+            ' Each combination of bold, italic, underline and strikeout sets the four buttons.
             Select Case Me.richtbTextoEncerramento.SelectionFont.Style
 
                 Case (FontStyle.Bold)
 
                     RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, False, False)
+
+                Case (FontStyle.Bold Or FontStyle.Underline)
+
+                    RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, True, False)
+
+                Case (FontStyle.Bold Or FontStyle.Strikeout)
+
+                    RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, False, True)
+
+                Case (FontStyle.Bold Or FontStyle.Underline Or FontStyle.Strikeout)
+
+                    RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, True, True)
 
                 Case (FontStyle.Bold Or FontStyle.Italic)
 
@@ -405,8 +416,9 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
     Handles tspbBarraFerramentasTextoRealce.Click
 
         If Me.richtbTextoEncerramento.CanSelect Then
-            cdgCores.ShowDialog()
-            Me.richtbTextoEncerramento.SelectionBackColor = cdgCores.Color
+            If cdgCores.ShowDialog() = DialogResult.OK Then
+                Me.richtbTextoEncerramento.SelectionBackColor = cdgCores.Color
+            End If
         End If
 
     End Sub
@@ -415,8 +427,9 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
     Handles tspbBarraFerramentasTextoCor.Click
 
         If Me.richtbTextoEncerramento.CanSelect Then
-            cdgCores.ShowDialog()
-            Me.richtbTextoEncerramento.SelectionColor = cdgCores.Color
+            If cdgCores.ShowDialog() = DialogResult.OK Then
+                Me.richtbTextoEncerramento.SelectionColor = cdgCores.Color
+            End If
         End If
 
     End Sub
@@ -425,14 +438,17 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
     Handles tsbImprimir.Click
 
         Dim frmAguarde As New Apoio.UI.frmAguarde
-        ' The wait form is shown without blocking and is closed once the print call returns.
+        ' The wait form is shown without blocking and is closed once the print call ends.
         frmAguarde.Show(Me)
+        Try
 
         ' False is passed through to ImprimirReclamacaoOuvidoria together with this complaint's
         ' id.
         Call Relatorio.UI.modImpressao.ImprimirReclamacaoOuvidoria(Me, Me.ilngIdOuvidoria, False)
 
-        frmAguarde.Close()
+        Finally
+            frmAguarde.Close()
+        End Try
 
     End Sub
 
