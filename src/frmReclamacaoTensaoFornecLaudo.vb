@@ -62,6 +62,7 @@ Public Class frmReclamacaoTensaoFornecLaudo
                     rst.MoveNext()
                 End While
             End If
+            rst.Close()
         End If
     End Sub
 
@@ -122,9 +123,10 @@ Public Class frmReclamacaoTensaoFornecLaudo
             vQuery += " where id=" & txtCodigoLaudo.Text
         End If
 
-        If classMySQL.Executar(vQuery, True, True, 0) Then
-            Salvar = True
+        If Not classMySQL.Executar(vQuery, True, True, 0) Then
+            Return False
         End If
+        Salvar = True
         Microsoft.VisualBasic.MsgBox("Laudo gravado com sucesso.", MsgBoxStyle.Information, "Salvo.")
 
         If txtCodigoLaudo.Text.Length <= 0 Then
@@ -189,8 +191,10 @@ Public Class frmReclamacaoTensaoFornecLaudo
                             Microsoft.VisualBasic.MsgBox("Erro ao selecionar dados da OS: " & ex.ToString, MsgBoxStyle.Exclamation, "Atenção")
                         End Try
                     End If
+                    rstOs.Close()
                 End If
             End If
+            rst.Close()
         End If
         If txtCodigoComercial.Text = "30.12.11" Then
             rbProcedente.Enabled = False
@@ -319,7 +323,7 @@ Public Class frmReclamacaoTensaoFornecLaudo
             If MsgBox("Deseja excluir a linha selecionada?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
                 vQuery = "delete from laudo_tensao_det where id=" & txtCodigoLaudoTensaoDet.Text
                 classMySQL.Executar(vQuery, True, True, 0)
-                For Each item In ltTensao.Items
+                For Each item In ltTensao.SelectedItems
                     If item.SubItems(5).Text = txtCodigoLaudoTensaoDet.Text Then
                         item.Remove()
                     End If
@@ -347,6 +351,8 @@ Public Class frmReclamacaoTensaoFornecLaudo
                 If Not Salvar() Then
                     Return
                 End If
+            Else
+                Return
             End If
         End If
         vQuery = ""
@@ -385,7 +391,7 @@ Public Class frmReclamacaoTensaoFornecLaudo
             item.SubItems.Add(txtLeituraTensao.Text)
             item.SubItems.Add(txtEficiencia.Text)
             item.SubItems.Add(txtCodigoPadraoTensao.Text)
-            item.SubItems.Add(txtCodigoLaudoTensaoDet.Text)
+            item.SubItems.Add(GetLastInsertID("laudo_tensao_det"))
         End If
         txtCodigoLaudoTensaoDet.Text = ""
         txtCodigoPadraoTensao.Text = ""
@@ -406,13 +412,16 @@ Public Class frmReclamacaoTensaoFornecLaudo
     Private Sub btCancelar_Click(sender As System.Object, e As System.EventArgs) Handles btCancelar.Click
         Dim vQuery As String
 
+        If txtCodigoLaudo.Text.Length <= 0 Then Return
+        If MsgBox("Deseja excluir o laudo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") <> MsgBoxResult.Yes Then Return
+
         'primeiro exclui as linhas de detalhes do laudo
         vQuery = "delete from laudo_tensao_det where id_laudo=" & txtCodigoLaudo.Text
-        classMySQL.Executar(vQuery, True, True, 0)
+        If Not classMySQL.Executar(vQuery, True, True, 0) Then Return
 
         'segundo exclui as informações do laudo
         vQuery = "delete from laudo_tensao where id=" & txtCodigoLaudo.Text
-        classMySQL.Executar(vQuery, True, True, 0)
+        If Not classMySQL.Executar(vQuery, True, True, 0) Then Return
         MsgBox("Laudo excluído com sucesso", MsgBoxStyle.Information, "Mensagem do Sistema")
         btNovo.PerformClick()
     End Sub
