@@ -36,7 +36,7 @@ Public Class frmRegistraCorteConsulta
 
         ' Dates go into the SQL as yyyy-MM-dd so they don't depend on regional settings, and the
         ' end bound 23:59:59 takes in the whole final day.
-        sSql = "SELECT CONCAT(`zona`,'.', `livro`, '.', `conta`) 'Z.L.C.', `nome` 'Nome', `datacorte` 'Corte', `leitura` 'Leitura'   FROM " & strBD_FatWin & ".`concorte`  WHERE `datacorte` BETWEEN '" & Format(dtpIni.Value.Date, "yyyy-MM-dd") & " 00:00:01'" & _
+        sSql = "SELECT CONCAT(`zona`,'.', `livro`, '.', `conta`) 'Z.L.C.', `nome` 'Nome', `datacorte` 'Corte', `leitura` 'Leitura'   FROM " & strBD_FatWin & ".`concorte`  WHERE `datacorte` BETWEEN '" & Format(dtpIni.Value.Date, "yyyy-MM-dd") & " 00:00:00'" & _
                "                        AND '" & Format(dtpFim.Value.Date, "yyyy-MM-dd") & " 23:59:59' "
         Try
             FillDataGrid(sSql, dwgReavisos)
