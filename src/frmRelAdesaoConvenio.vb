@@ -14,7 +14,12 @@ Public Class frmRelAdesaoConvenio
             MsgBox("A data inicial não pode ser maior do que a data final!", MsgBoxStyle.Exclamation)
             dtpDataInicial.Select()
         Else
-            Imprimir()
+            btImprimir.Enabled = False
+            Try
+                Imprimir()
+            Finally
+                btImprimir.Enabled = True
+            End Try
         End If
     End Sub
 
@@ -182,6 +187,9 @@ Public Class frmRelAdesaoConvenio
                 Try
                     cryRpt.Load(My.Application.Info.DirectoryPath & "\rel\repConvenio.rpt")
                 Catch ex As Exception
+                    If Not frmAguarde.IsDisposed Then
+                        frmAguarde.Close()
+                    End If
                     MsgBox("Não foi possível localizar o arquivo `repConvenio.rpt`!", MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
