@@ -70,11 +70,14 @@ Public Class frmRelFichaMatricula
         mSQL += "WHERE `id` = " & pId & " "
 
         If Consultar(mSQL, mRst, True, True) Then
-            ' When no row matches, the previous code and name are left as they were.
+            ' When no row matches, the code and name are cleared.
             If mRst.RecordCount > 0 Then
                 ' An id of 42 is shown as "00042", which CInt reads back as 42.
                 txtCodigo.Text = Format(pId, "00000")
                 txtNome.Text = mRst.Fields("nome").Value.ToString
+            Else
+                txtCodigo.Clear()
+                txtNome.Clear()
             End If
 
             mRst.Close()
