@@ -63,7 +63,10 @@ Public Class frmRelFichaSocio
             If Me.txtMatricula.Text.Trim.Length > 0 Then
                 ' The trimmed text is converted to Double here, and only Enter on non-blank text
                 ' triggers the lookup.
-                Localizar(Me.txtMatricula.Text.Trim)
+                Dim valorMatricula As Double
+                If Double.TryParse(Me.txtMatricula.Text.Trim, valorMatricula) Then
+                    Localizar(valorMatricula)
+                End If
             End If
         End If
     End Sub
