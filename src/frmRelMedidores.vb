@@ -33,7 +33,7 @@ Public Class frmRelMedidores
                           "(Select * FROM uc) uc  " &
                           "Set rm.ti = uc.regiao  " &
                           "WHERE rm.`id_consumidor` = uc.`id_consumidor` And rm.`id_medidor` = uc.`id_medidor`" &
-                          " AND data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:01") & "' and '" & Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' ", True, True, 0)
+                          " AND data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' ", True, True, 0)
         End If
 
         ' Copies each order's consumer unit into rel_medidores across all rows, not just the
@@ -45,9 +45,9 @@ Public Class frmRelMedidores
 
         strSql = "SELECT rm.*, med.`numero`, med.`id_almox`, uc.`zlc` FROM rel_medidores rm, `" & strBD_Medicao & "`.`medidor` med, uc"
         strSql = strSql & " WHERE rm.`id_medidor` = med.`id` AND rm.`id_uc` = uc.`id`"
-        ' The period runs from one second past midnight of the start day to the last second of the
+        ' The period runs from midnight of the start day to the last second of the
         ' end day.
-        strSql = strSql & " AND data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:01") & "' and '" & Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' ORDER BY data"
+        strSql = strSql & " AND data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' ORDER BY data"
         If classMySQL.Consultar(strSql, rst, True, True) Then
             If rst.RecordCount > 0 Then
                 Try
@@ -57,6 +57,7 @@ Public Class frmRelMedidores
                     rst.Close()
                     Me.Enabled = True
                     frm.Close()
+                    cryRptRel.Dispose()
                     Exit Sub
                 End Try
                 cryRptRel.SetDataSource(rst)
@@ -65,7 +66,7 @@ Public Class frmRelMedidores
 
                 ' The total counts rel_medidores rows in the period without the meter and unit
                 ' joins, so it can differ from the rows listed.
-                cryRptRel.SetParameterValue("pQuantidadeTotal", GetValorCampoTabela("COUNT(*)", "rel_medidores", "data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:01") & "' and '" & Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' ORDER BY data", "0", True, ""))
+                cryRptRel.SetParameterValue("pQuantidadeTotal", GetValorCampoTabela("COUNT(*)", "rel_medidores", "data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "'", "0", True, ""))
                 cryRptRel.SetParameterValue("pDetalhado", IIf(chkDetalhado.Checked, "1", "0"))
 
                 Dim frmR As New frmRelatorio
@@ -74,9 +75,11 @@ Public Class frmRelMedidores
                 frmR.Show(Me)
             Else
                 MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
+                cryRptRel.Dispose()
             End If
         Else
             MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            cryRptRel.Dispose()
         End If
         rst.Close()
         Me.Enabled = True
