@@ -115,7 +115,7 @@ Public Class frmRelOS
             where &= "data_conclusao"
         End If
 
-        where &= " between '" & Format(Convert.ToDateTime(dtpDataInicial.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' and '" & Format(Convert.ToDateTime(dtpDataFinal.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
+        where &= " between '" & Format(Convert.ToDateTime(dtpDataInicial.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' and '" & Format(Convert.ToDateTime(dtpDataFinal.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
 
         'where: Filtra pelo Tipo de Atendimento
 
