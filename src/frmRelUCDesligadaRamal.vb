@@ -67,6 +67,8 @@ Public Class frmRelUCDesligadaRamal
                         Tabela.MoveNext()
                     Loop
                     btGerarOS.Enabled = True
+                Else
+                    lblRegistros.Text = "(0) Registro(s) encontrado(s)."
                 End If
                 Tabela.Close()
             End If
@@ -94,6 +96,7 @@ Public Class frmRelUCDesligadaRamal
                     VerificaOSRetiradaRamal = CDbl(wTable.Fields("sequencia_os").Value)
                 End If
             End If
+            wTable.Close()
         End If
     End Function
 
@@ -121,19 +124,22 @@ Public Class frmRelUCDesligadaRamal
                 If classMySQL.Consultar(wSQL, wTable, True, True) Then
                     If wTable.RecordCount > 0 Then
                         'iniciar evento atendimento
-                        classPrincipal.AbrirOS(CStr(IniciarAtendimento(False)),
-                                CInt(wTable.Fields("id_consumidor").Value.ToString),
-                                "30.12.04",
-                                wTable.Fields("nome").Value.ToString,
-                                "RETIRADA DE RAMAL GERADA PELO SISTEMA",
-                                CInt(item.SubItems(0).Text),
-                                wTable.Fields("regiao").Value.ToString, 0, "", 0, "", 0, 0, CInt(classPrincipal.usuario.id_posto_atendimento), classPrincipal.usuario.ds_posto_atendimento, "")
-                        ' Writing the new number into Seq makes later runs skip this row.
-                        novoID = classPrincipal.GetLastInsertID("os")
-                        item.SubItems(6).Text = Format(novoID, "00000")
-                        item.Checked = False
-                        item.BackColor = Color.ForestGreen
-                        cont += 1
+                        Dim protocolo As Double = IniciarAtendimento(True)
+                        If protocolo > 0 Then
+                            classPrincipal.AbrirOS(CStr(protocolo),
+                                    CInt(wTable.Fields("id_consumidor").Value.ToString),
+                                    "30.12.04",
+                                    wTable.Fields("nome").Value.ToString,
+                                    "RETIRADA DE RAMAL GERADA PELO SISTEMA",
+                                    CInt(item.SubItems(0).Text),
+                                    wTable.Fields("regiao").Value.ToString, 0, "", 0, "", 0, 0, CInt(classPrincipal.usuario.id_posto_atendimento), classPrincipal.usuario.ds_posto_atendimento, "")
+                            ' Writing the new number into Seq makes later runs skip this row.
+                            novoID = classPrincipal.GetLastInsertID("os")
+                            item.SubItems(6).Text = Format(novoID, "00000")
+                            item.Checked = False
+                            item.BackColor = Color.ForestGreen
+                            cont += 1
+                        End If
                     End If
                     wTable.Close()
                 End If
