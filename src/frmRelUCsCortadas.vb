@@ -97,8 +97,8 @@ Public Class frmRelUCsCortadas
         Dim dataInicial As String = ""
         Dim dataFinal As String = ""
 
-        ' The all-zero values that the Leave handlers write count as blank. Only the parts that
-        ' are actually filled are concatenated, so "012", "00", "000345" gives "012000345".
+        ' The all-zero values that the Leave handlers write count as blank. Parts are concatenated
+        ' in order up to the first blank one, so "012", "00", "000345" gives "012".
         If Not String.IsNullOrEmpty(txtZona.Text) Or Not String.IsNullOrEmpty(txtLivro.Text) Or Not String.IsNullOrEmpty(txtConta.Text) Then
             Dim z As String = ""
             Dim l As String = ""
@@ -107,10 +107,10 @@ Public Class frmRelUCsCortadas
             If Not String.IsNullOrEmpty(txtZona.Text) And txtZona.Text <> "000" Then
                 z = txtZona.Text
             End If
-            If Not String.IsNullOrEmpty(txtLivro.Text) And txtLivro.Text <> "00" Then
+            If z <> "" And Not String.IsNullOrEmpty(txtLivro.Text) And txtLivro.Text <> "00" Then
                 l = txtLivro.Text
             End If
-            If Not String.IsNullOrEmpty(txtConta.Text) And txtConta.Text <> "000000" Then
+            If l <> "" And Not String.IsNullOrEmpty(txtConta.Text) And txtConta.Text <> "000000" Then
                 c = txtConta.Text
             End If
 
