@@ -117,9 +117,9 @@ Public Class frmRelatorioAnexo1Reclamacao
     Private Sub tsbExportarXml_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbExportarXml.Click
         Dim enviado As Integer
 
-        ' This test has no ano_mes filter. The confirmation therefore appears only while no month
-        ' has ever been exported; after that, z_Gera_Xml runs straight away.
-        enviado = IIf(VerificaRegistroTabela("xml_gerado", strBD_MelreLia & ".`anexoi_os`", "`xml_gerado`= 1"), 1, 0)
+        ' This test is filtered by ano_mes. The confirmation therefore appears while the selected
+        ' month has not been exported; after that, z_Gera_Xml runs straight away.
+        enviado = IIf(VerificaRegistroTabela("xml_gerado", strBD_MelreLia & ".`anexoi_os`", "`xml_gerado`= 1 AND `ano_mes` = " & Format(dtpMesAno.Value, "yyyyMM")), 1, 0)
 
         If enviado = 0 Then
             If MessageBox.Show("Você está preste a gerar o arquivo XML." & vbNewLine & vbNewLine & _
@@ -1139,7 +1139,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim dblPrazo As Double = 0
         Dim xls As New ExcelFile
         Dim caminhoCsv As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsv", "")
-        Dim strNomeCsv As String = "Reclamacao_" & Format(GetDataHoraMySQL(), "yyyyMMddhhmmss") & ".csv"
+        Dim strNomeCsv As String = "Reclamacao_" & Format(GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"
         Dim strDirCsv As String = ""
         Dim intLinha As Integer = 0
 
