@@ -128,9 +128,11 @@ Public Class frmRelatorioAnexo3OS
 
                 Dim frmOrdemServicoVisualizacao As New frmOrdemServicoVisualizacao(ilngProtocolo, iintProtocolo_sub)
                 Call frmOrdemServicoVisualizacao.ShowDialog(Me)
+                Call frmOrdemServicoVisualizacao.Dispose()
             Else
                 Dim frmOrdemServicoVisualizacaoDanoEletrico As New frmOrdemServicoVisualizacaoDanoEletrico(ilngProtocolo, iintProtocolo_sub)
                 Call frmOrdemServicoVisualizacaoDanoEletrico.ShowDialog(Me)
+                Call frmOrdemServicoVisualizacaoDanoEletrico.Dispose()
 
             End If
 
