@@ -51,9 +51,11 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                     End If
                 End With
             End If
-            frm.Close()
         Catch ex As Exception
             MessageBox.Show("Erro: " & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Sub
 
