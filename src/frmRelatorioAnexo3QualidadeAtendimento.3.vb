@@ -80,6 +80,10 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                 If .State = 1 Then
                     If .RecordCount > 0 Then
                         Call CriaCabecalhoCsv()
+                        If pCaminhoCsv = "" Then
+                            .Close()
+                            Exit Sub
+                        End If
 
                         Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, objReg.RecordCount)
                         While Not .EOF

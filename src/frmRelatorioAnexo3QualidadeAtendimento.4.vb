@@ -33,6 +33,11 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
             ' CriaCabecalhoCsv must run before any row is written, because it creates exc_arq.
             pintLinha = 1
             CriaCabecalhoCsv()
+            If pCaminhoCsv = "" Then
+                booExportar = False
+                frm.Close()
+                Exit Sub
+            End If
         End If
 
         If Not booExportar Then
@@ -145,6 +150,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                         cryRpt.Load(My.Application.Info.DirectoryPath & "\rel\RelQualidadeAtendimento.rpt")
                     Catch exc As Exception
                         MsgBox("Não foi possível localizar o arquivo `RelQualidadeAtendimento.rpt`!" & exc.Message, MsgBoxStyle.Critical)
+                        rst.Close()
                         ' The wait window is closed before leaving. Otherwise it would stay open
                         ' over the form.
                         frm.Close()
@@ -366,12 +372,14 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         ' The file name carries the server time to the second, so two exports within the same
         ' second write to the same file.
         pNomeArquivo = "QualidadeAtendimento_" & Format(classPrincipal.GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"
-        ' The dialog result is not checked. After Cancel, SelectedPath keeps its preset value, so
-        ' the export still goes to that folder, or to the drive root when the path is empty.
-        sfd.ShowDialog()
+        ' After Cancel the path is left empty and nothing is stored, so the export is abandoned.
+        If sfd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            pCaminhoCsv = ""
+            Exit Sub
+        End If
         pCaminhoCsv = sfd.SelectedPath
 
-        ' SetValue creates the key if it is missing. The path is stored even after Cancel.
+        ' SetValue creates the key if it is missing.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pCaminhoCsv)
     End Sub
 
