@@ -88,6 +88,7 @@ Public Class frmRelatorioBanco
                     cr.Load(My.Application.Info.DirectoryPath & "\rel\banco.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `banco.rpt`!", MsgBoxStyle.Critical)
+                    cr.Dispose()
                     rsConsulta.Close()
                     Me.Enabled = True
                     fAguarde.Close()
@@ -104,9 +105,11 @@ Public Class frmRelatorioBanco
                 fImprimir.Show(Me)
             Else
                 MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
+                cr.Dispose()
             End If
         Else
             MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            cr.Dispose()
         End If
 
         rsConsulta.Close()
