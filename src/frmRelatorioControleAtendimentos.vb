@@ -98,8 +98,7 @@ Public Class frmRelatorioControleAtendimentos
 
     ''' <summary>
     ''' Fills the list with top-level classifications (ids without a dot) for the chosen origin.
-    ''' GetFiltroLista maps item positions back to prefixes, so the list must hold them in the order
-    ''' 10, 20, ... 200.
+    ''' GetFiltroLista maps each item's icon index back to its prefix.
     ''' </summary>
     Private Sub CarregaListaTiposAtendimento()
 
@@ -283,7 +282,7 @@ Public Class frmRelatorioControleAtendimentos
     End Sub
 
     ''' <summary>
-    ''' Returns the id prefix for the selected list item, chosen by its position, or an empty string
+    ''' Returns the id prefix for the selected list item, chosen by its icon index, or an empty string
     ''' when nothing is selected. '200' has no trailing dot because it already has three characters.
     ''' </summary>
     Private Function GetFiltroLista() As String
@@ -293,7 +292,7 @@ Public Class frmRelatorioControleAtendimentos
         With Me.lsvTiposAnexoI
             For i As Integer = 0 To .Items.Count - 1
                 If .Items(i).Selected Then
-                    Select Case i
+                    Select Case .Items(i).ImageIndex
                         Case 0
                             lstrFiltro = "10."
                         Case 1
@@ -462,8 +461,7 @@ Public Class frmRelatorioControleAtendimentos
                                             llngQtdConcluidaD += 1
                                             ' These are the hours from opening to conclusion,
                                             ' rounded to 2 places: 5400 s gives 1.5. ldblValorFer
-                                            ' is not cleared at a group break, so it keeps summing
-                                            ' across classifications for the whole run.
+                                            ' is cleared at each group break.
                                             ldblPrazoMedioProcedente = modImpressaoFatwin.Arredondar(DateDiff("S", ldteDataRecebimento, ldteDataConclusao) / 3600, 2)
                                             ldblValorFer += ldblPrazoMedioProcedente
                                         End If
@@ -504,6 +502,7 @@ Public Class frmRelatorioControleAtendimentos
                                         ldblPrazoMedioProcedenteTotal02 = 0
                                         ldblValorDer = 0
                                         ldblPrazoMedioProcedente = 0
+                                        ldblValorFer = 0
                                     End If
                                 Loop
                             End If
@@ -649,7 +648,8 @@ Public Class frmRelatorioControleAtendimentos
                                             End If
 
                                             ldteDatas = ldteDataRecebimento.Date
-                                            Do While Not ldteDatas > ldteDataConclusaoAux
+                                            llngQtdDiasUteis = 0
+                                            Do While Not ldteDatas > ldteDataConclusao.Date
                                                 ' With Sunday as the first day, Weekday returns 1
                                                 ' for Sunday and 7 for Saturday, so only weekdays
                                                 ' that are not holidays add to the count.
@@ -695,12 +695,15 @@ Public Class frmRelatorioControleAtendimentos
                                             ldblValorDer = 0
                                         End If
                                         ' Same positional mapping as in the block above:
-                                        ' prazo_med_proced gets the hours of the last procedente
-                                        ' item, valor_der the hours total and valor_fer the count
+                                        ' prazo_med_proced gets the mean hours of the procedente
+                                        ' items, valor_der the hours total and valor_fer the count
                                         ' per thousand consumers.
-                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, ldblPrazoMedioProcedente, ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
+                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, modImpressaoFatwin.Arredondar(If(llngQtdConcluidaP > 0, ldblPrazoMedioProcedenteTotal / llngQtdConcluidaP, 0), 2), ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
                                         'Zera variaveis
                                         llngQtdConcluidaP = 0
+                                        llngQtdConcluidaD = 0
+                                        llngQtdConcluidaI = 0
+                                        ldblPrazoMedioProcedente = 0
                                         llngQtdRecebidaD = 0
                                         ldblPrazoMedioProcedenteTotal = 0
                                         llngQtdDiasUteis = 0
@@ -808,6 +811,8 @@ Public Class frmRelatorioControleAtendimentos
                                         lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, ldblPrazoMedioProcedente, ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
                                         'Zera variaveis
                                         llngQtdConcluidaP = 0
+                                        llngQtdConcluidaD = 0
+                                        llngQtdConcluidaI = 0
                                         llngQtdRecebidaD = 0
                                         ldblPrazoMedioProcedenteTotal = 0
                                         llngQtdDiasUteis = 0
@@ -936,7 +941,7 @@ Public Class frmRelatorioControleAtendimentos
             Segundo = Mid(astrIdClasComercial, pos1 + 1, 2)
             Terceiro = Mid(astrIdClasComercial, pos2 + 1, 2)
         Else
-            Segundo = Microsoft.VisualBasic.Right(astrIdClasComercial, pos1 + 1)
+            Segundo = If(pos1 > 0, Mid(astrIdClasComercial, pos1 + 1, 2), "0")
             Terceiro = 0
         End If
 
@@ -1037,6 +1042,8 @@ Public Class frmRelatorioControleAtendimentos
                                 lintIdE = CLng(IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value))
                                 llngQtdDentroPrazoE = CLng(IIf(IsDBNull(.Fields("qtde_dentro_prazo").Value), 0, .Fields("qtde_dentro_prazo").Value))
                                 llngQtdForaPrazoE = CLng(IIf(IsDBNull(.Fields("qtde_forado_prazo").Value), 0, .Fields("qtde_forado_prazo").Value))
+                                ldblPercDentroPrazoE = 0.0
+                                ldblPercForaPrazoE = 0.0
                                 If (llngQtdDentroPrazoE > 0) Then
                                     ldblPercDentroPrazoE = modImpressaoFatwin.Arredondar(CDbl(llngQtdDentroPrazoE) / CDbl(llngQtdTotal) * 100, 2)
                                 End If
