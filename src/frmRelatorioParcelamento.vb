@@ -68,9 +68,9 @@ Public Class frmRelatorioParcelamento
         'Select 1-Analitico , 2-SINTETICO
     sSql =  " SELECT DISTINCT "
 
-    ' Only the detailed view selects these per-installment columns. In the summary view DISTINCT
-    ' then works on totals and flag alone, so rows whose values all match are merged into one,
-    ' even when they come from different agreements.
+    ' Only the detailed view selects these per-installment columns. The summary view selects the
+    ' agreement id alone, so DISTINCT merges only rows whose values all match within one
+    ' agreement.
     If rdbAnalitico.Checked  Then
         sSql +=  "os_parcela.id,"
         sSql +=  "os_parcela.zlc,"
@@ -78,6 +78,8 @@ Public Class frmRelatorioParcelamento
         sSql +=  "os_parcela.quantidade_parcelas QTDPARCELAS,"
         sSql +=  "os_parcela_det.numero_parcela NUMPARCELA,"
         sSql +=  "os_parcela_det.valor VALORPARCELA,"
+    Else
+        sSql +=  "os_parcela.id,"
     End If
 
     sSql +=  "os_parcela.valor_total_divida VALORFATURA,"
@@ -113,8 +115,8 @@ Public Class frmRelatorioParcelamento
     sSql +=  "AND os_parcela_det.numero_parcela = parcelamento.numero_parcela "
     ' WHERE 1 = 1 lets every optional filter begin with AND.
     sSql +=  " WHERE 1 = 1 "
-        ' An empty box adds no filter. The Leave handlers pad the text, so a box the user has left
-        ' is never empty.
+        ' An empty box adds no filter. The Leave handlers pad only a box that holds text, so an
+        ' empty box stays empty.
         If txtZona.Text <> "" Then
             sSql += "AND  parcelamento.zona = '" & EscaparSql(txtZona.Text) & "'"
         End If
@@ -139,6 +141,9 @@ Public Class frmRelatorioParcelamento
 
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `RelParcelamento.rpt`!", MsgBoxStyle.Critical)
+                    rsConsulta.Close()
+                    Me.Enabled = True
+                    frmAguarde.Close()
                     Exit Sub
                 End Try
 
@@ -175,9 +180,9 @@ Public Class frmRelatorioParcelamento
     txtZona.Text = ""
     txtLivro.Text = ""
     txtConta.Text = ""
-    txtZona.Enabled = True
-    txtLivro.Enabled = True
-    txtConta.Enabled = True
+    txtZona.Enabled = rdbAnalitico.Checked
+    txtLivro.Enabled = rdbAnalitico.Checked
+    txtConta.Enabled = rdbAnalitico.Checked
 
     End Sub
 
@@ -220,9 +225,9 @@ Public Class frmRelatorioParcelamento
     Private Sub txtZona_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtZona.Leave
         Try
             With txtZona
-                ' An empty box becomes "000" and "7" becomes "007", matching MaxLength 3.
+                ' An empty box stays empty and "7" becomes "007", matching MaxLength 3.
                 ' Non-numeric text throws, the message box appears, and the text stays as typed.
-                .Text = Format(Convert.ToInt64(IIf(String.IsNullOrEmpty(.Text), "0", .Text)), "000")
+                If Not String.IsNullOrEmpty(.Text) Then .Text = Format(Convert.ToInt64(.Text), "000")
                 .Refresh()
             End With
         Catch excep As Exception
@@ -245,7 +250,7 @@ Public Class frmRelatorioParcelamento
         Try
             With txtLivro
                 ' Padded to two digits, matching MaxLength 2, so "5" becomes "05".
-                .Text = Format(Convert.ToInt64(IIf(String.IsNullOrEmpty(.Text), "0", .Text)), "00")
+                If Not String.IsNullOrEmpty(.Text) Then .Text = Format(Convert.ToInt64(.Text), "00")
                 .Refresh()
             End With
         Catch excep As Exception
@@ -268,7 +273,7 @@ Public Class frmRelatorioParcelamento
         Try
             With txtConta
                 ' Padded to six digits, matching MaxLength 6, so "123" becomes "000123".
-                .Text = Format(Convert.ToInt64(IIf(String.IsNullOrEmpty(.Text), "0", .Text)), "000000")
+                If Not String.IsNullOrEmpty(.Text) Then .Text = Format(Convert.ToInt64(.Text), "000000")
                 .Refresh()
             End With
         Catch excep As Exception
