@@ -144,10 +144,10 @@ Public Class frmRelatorioUnidadeConsumidora
         sSQL += "GROUP BY `rota` "
         sSQL += "ORDER BY `rota` "
 
+        Me.cbxRota.Items.Add("TODAS")
         ' consulta DataBase
         If Modulos.classMySQL.Consultar(sSQL, rsRotas, True, True) Then
             If rsRotas.RecordCount > 0 Then
-                Me.cbxRota.Items.Add("TODAS")
                 Do While rsRotas.EOF = False
                     ' Pads each route to four digits, e.g. 7 becomes "0007". The same text is used
                     ' in the filter and in the report header.
@@ -203,9 +203,13 @@ Public Class frmRelatorioUnidadeConsumidora
             End If
         End If
 
-        txtCodigoUC.Select()
-        txtCodigoUC.SelectAll()
+        If Not bSaindoCodigoUC Then
+            txtCodigoUC.Select()
+            txtCodigoUC.SelectAll()
+        End If
     End Sub
+
+    Private bSaindoCodigoUC As Boolean = False
 
     Private Sub txtCodigoUC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoUC.KeyDown
         If e.KeyCode = Keys.Enter Then
@@ -221,7 +225,12 @@ Public Class frmRelatorioUnidadeConsumidora
         If txtCodigoUC.Text = "" Then
             txtNomeUC.Clear()
         Else
-            Call LocalizarUC(txtCodigoUC.Text)
+            bSaindoCodigoUC = True
+            Try
+                Call LocalizarUC(txtCodigoUC.Text)
+            Finally
+                bSaindoCodigoUC = False
+            End Try
         End If
     End Sub
 
