@@ -341,6 +341,7 @@ Public Class frmSuspencaoAutomatica
 
         Catch ex As Exception
             blnModoPesquisa = False
+            Lvw_Resultado.ListViewItemSorter = Lvw_Column_Sorter
             MessageBox.Show("Erro na consulta" & vbNewLine & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             rst = Nothing
@@ -529,18 +530,18 @@ Public Class frmSuspencaoAutomatica
                 With rst
                     If .State = 1 Then
                         If .RecordCount > 0 Then
-                            frmProgresso.SetTextLabel1("0 de " & .RecordCount + 1)
+                            frmProgresso.SetTextLabel1("0 de " & .RecordCount)
                             frmProgresso.SetTextLabel2("-")
                             'Define o intervalo dos registros a serem executados startValue (valor do Do = 0) até 
                             'o último registro do recordset (.RecordCount)
-                            frmProgresso.SetProgressBarValues(0, .RecordCount + 1, 0)
+                            frmProgresso.SetProgressBarValues(0, .RecordCount, 0)
 
                             Do While Not .EOF
                                 lngQTD += 1
 
                                 'Configura o texto exibido.  O text1 exibe o número de registro atual / total de registros.  
                                 'Text2 exibe o número do registro atual.
-                                frmProgresso.SetTextLabel1(lngQTD & " de " & .RecordCount + 1)
+                                frmProgresso.SetTextLabel1(lngQTD & " de " & .RecordCount)
                                 frmProgresso.SetTextLabel2("" & Format(lngQTD, New String("0", 5)))
                                 frmProgresso.Refresh()
 
