@@ -59,7 +59,8 @@ Partial Public Class frmTestes
         Try
             rpt.Load(My.Application.Info.DirectoryPath & "\rel\rptAPR.rpt")
         Catch ex As Exception
-            ' A missing or unreadable report file ends the click silently, and no window opens.
+            ' A missing or unreadable report file shows the error, and no window opens.
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
         Dim novo As New Apoio.UI.frmRelatorio
