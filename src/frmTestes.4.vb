@@ -157,8 +157,12 @@ Partial Public Class frmTestes
         frmW.Close()
 
         ' With no rows, or when the query fails, this still writes an empty file.
-        System.IO.File.WriteAllText("C:\matricula.txt", strMatric)
-        MsgBox("Arquivo ""matricula.txt"" gravado em ""C:\""!", MsgBoxStyle.Information)
+        Try
+            System.IO.File.WriteAllText("C:\matricula.txt", strMatric)
+            MsgBox("Arquivo ""matricula.txt"" gravado em ""C:\""!", MsgBoxStyle.Information)
+        Catch ex As Exception
+            MsgBox("Não foi possível gravar o arquivo ""matricula.txt"" em ""C:\""!", MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
@@ -219,9 +223,9 @@ Partial Public Class frmTestes
             strSQL += "`protocolo`=" & SetDoubleMySql(protocolo) & ","
             strSQL += "`sub_protocolo`=" & SetDoubleMySql(sub_protocolo)
 
-            ' A failed insert is not reported. The next insert still runs.
+            ' A failed insert is reported. The next insert still runs.
             If Not classMySQL.Executar(strSQL) Then
-
+                MsgBox("Ocorreu um erro ao gravar a taxa de capital social de distribuição!", MsgBoxStyle.Critical)
             End If
         End If
 
@@ -242,7 +246,7 @@ Partial Public Class frmTestes
             strSQL += "`sub_protocolo`=" & SetDoubleMySql(sub_protocolo)
 
             If Not classMySQL.Executar(strSQL) Then
-
+                MsgBox("Ocorreu um erro ao gravar a taxa de capital social de geração!", MsgBoxStyle.Critical)
             End If
         End If
 
