@@ -41,6 +41,7 @@ Partial Public Class frmTestes
         ' Foreign key checks are switched off so the four tables can be truncated while they
         ' reference each other. They are switched back on only after the loop, at the end of this
         ' method.
+        Button19.Enabled = False
         Call Executar("SET FOREIGN_KEY_CHECKS = 0;", True, True, 0)
         Call Executar("TRUNCATE " & mySqlDataBase & ".logra_bairro;", True, True, 0)
         Call Executar("TRUNCATE " & mySqlDataBase & ".logra_distrito;", True, True, 0)
@@ -267,6 +268,7 @@ Partial Public Class frmTestes
 
 
         Call Executar("SET FOREIGN_KEY_CHECKS = 1;", True, True, 0)
+        Button19.Enabled = True
         MsgBox("Concluído!", vbInformation)
     End Sub
 
@@ -435,9 +437,9 @@ Partial Public Class frmTestes
         For lin As Integer = 2 To EF.Worksheets(0).Rows.Count
             strLC = EF.Worksheets(0).Cells("C" & lin).Value
             ' Column C holds livro and conta, while zona is always "001" and conta is padded to
-            ' six digits. For example, "12345" gives "001" + "12" + "000345" = "00112000345". An
-            ' empty or non-numeric conta part makes CDbl throw, which ends the loop before the
-            ' file is saved.
+            ' six digits. For example, "12345" gives "001" + "12" + "000345" = "00112000345". Rows
+            ' whose conta part is empty or non-numeric are skipped.
+            If Not IsNumeric(Mid(strLC, 3)) Then Continue For
             strZLC = "001" & Mid(strLC, 1, 2) & Format(CDbl(Mid(strLC, 3)), "000000")
             strSql = "select id_ramal, situacao,data_desligamento from uc where zlc='" & SetStringMySql(strZLC, False) & "'"
             If Consultar(strSql, rc, True, True) Then
