@@ -143,7 +143,7 @@ Partial Public Class frmTestes
     End Sub
 
     ''' <summary>
-    ''' Each row adds two images to the list: the raw foto bytes and the decoded Base64 column. Both
+    ''' Each row adds up to two images to the list: the raw foto bytes and the decoded Base64 column. Both
     ''' are scaled to 160x120.
     ''' </summary>
     Private Sub Btn_Teste_Img_Coletor_Click(sender As Object, e As EventArgs) Handles Btn_Teste_Img_Coletor.Click
@@ -171,9 +171,13 @@ Partial Public Class frmTestes
                             Dim foto As Byte() = IIf(IsDBNull(!foto.Value), Nothing, !foto.Value)
                             ' The stream stays open because an image from Image.FromStream needs
                             ' its stream for as long as the image lives.
-                            Dim stream As New MemoryStream(foto)
-                            imagelist1.Images.Add(Image.FromStream(stream))
-                            imagelist1.Images.Add(GetImageFromBLOBBase64(IIf(IsDBNull(!Base64.Value), Nothing, !Base64.Value)))
+                            If foto IsNot Nothing Then
+                                Dim stream As New MemoryStream(foto)
+                                imagelist1.Images.Add(Image.FromStream(stream))
+                            End If
+                            If Not IsDBNull(!Base64.Value) Then
+                                imagelist1.Images.Add(GetImageFromBLOBBase64(IIf(IsDBNull(!Base64.Value), Nothing, !Base64.Value)))
+                            End If
 
                             .MoveNext()
 
@@ -218,8 +222,10 @@ Partial Public Class frmTestes
     Private Sub dtpData_KeyUp(sender As Object, e As KeyEventArgs) Handles dtpData.KeyUp
 
 
-        ' Each released key sends a Right arrow, which moves the picker to its next date part.
-        SendKeys.Send("{Right}")
+        ' Each released key other than Right sends a Right arrow, which moves the picker to its next date part.
+        If e.KeyCode <> Keys.Right Then
+            SendKeys.Send("{Right}")
+        End If
 
 
     End Sub
