@@ -274,7 +274,7 @@ Partial Public Class frmTransfLigacao
         txtCepEntrega.Text = ""
         txtNumeroEntrega.Text = ""
         txtComplementoEntrega.Text = ""
-        txtRegImovel.Text = ""
+        txtCodPrincipalEndEntrega.Text = ""
     End Sub
 
     Sub LocalizarEndereco(pId As Integer)
@@ -307,7 +307,7 @@ Partial Public Class frmTransfLigacao
         F.p1FormOrigem = Me
         ' The result returns through the method named here as text; keep the string in step with
         ' the method name.
-        F.p2MetodoOrigem = "LocalizarEndereco"
+        F.p2MetodoOrigem = "LocalizarEnderecoEntrega"
         F.p3Tabela = "`logra_rua`"
         F.p4CriterioOpcional = ""
         F.p5OrdemListagem = ""
