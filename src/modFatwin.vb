@@ -82,6 +82,7 @@ Module modFatwin
         plsvFaturasPagas.Items.Clear()
         plsvFaturasReserva.Items.Clear()
         plsvFaturasAbertasOutrasUC.Items.Clear()
+        plsvFaturasRefaturadas.Items.Clear()
         '------------------------------------------------ATENÇÃO---------------------------------------------------------------------
         'A partir da revisão de 201502, no caso de serem identificadas aberto na NF por relação de competência 
         ' inverte-se o campo datast para guardar em datast a data de vencimento original e em datavenc, a data de vencimento da relação
@@ -386,10 +387,6 @@ Module modFatwin
                                 End With
                             End With
 
-                            If datVenc > datMaiorVencAberto Then
-                                datMaiorVencAberto = datVenc
-                            End If
-
                             ' Vai para a próxima fatura:
                             .MoveNext()
 
@@ -602,9 +599,9 @@ Module modFatwin
                         strLeituraP = BuscaValorItem(lstrSub, "0302040008")
                         strLeituraAnteriorP = BuscaValorItem(lstrSub, "0302040007")
 
-                        If Mid(strMesRef, 3, 2) = "A4" Then
+                        If strMesRef = "A4" Then
                             strConsumoP = CDbl(FormatNumber(BuscaValorItem(lstrSub, "0302010009"), 0,,,))
-                            strConsumoFp = ""
+                            strConsumoFp = 0
                             strDemandaP = CDbl(FormatNumber(BuscaValorItem(lstrSub, "0302010017") + BuscaValorItem(lstrSub, "0302010018"), 0,,,))
                             strDemandaFp = ""
                         Else
@@ -1019,6 +1016,7 @@ Module modFatwin
             End With
 
         End If
+        If numnf = 0 Then Exit Sub
         'Fazendo o update
         strSQL = "UPDATE " & classPrincipal.strBD_FatWin & ".`concorte` " & _
                         "SET " & _
