@@ -210,6 +210,7 @@ Partial Module modImpressaoFatD
         If aintSegVia > 0 Then
             strMesAnoAux = astrMesAno
         Else
+            strMesAnoAux = astrMesAno
         End If
 
         '' Bandeira Tarifária
@@ -600,8 +601,13 @@ Partial Module modImpressaoFatD
 
                         lngQtdDiasAberto = DateDiff("d", dtaDataLeitAnt, dtaDataLeit) ' menos as duas leituras
 
-                        sngQtdMediaDiaKWhTarifados = Arredondar(SngQtdMediaKWhTarifado / lngQtdDiasAberto, 2)
-                        sngVlrDecRem = Arredondar(sngVlrTE / lngQtdDiasAberto, 0)
+                        If lngQtdDiasAberto <> 0 Then
+                            sngQtdMediaDiaKWhTarifados = Arredondar(SngQtdMediaKWhTarifado / lngQtdDiasAberto, 2)
+                            sngVlrDecRem = Arredondar(sngVlrTE / lngQtdDiasAberto, 0)
+                        Else
+                            sngQtdMediaDiaKWhTarifados = 0
+                            sngVlrDecRem = 0
+                        End If
 
                         Call MaiorMenorMediaConsumos(lngUnidId, lngConsId, sngVlrTIFaturada, sngMaiorConsumo, sngMenorConsumo, csgMediaConsumo, strMaiorMesConsumo, strMenorMesConsumo)
 
@@ -868,9 +874,7 @@ Partial Module modImpressaoFatD
                          "  AND temp_fatura.zona = consumos.zona " & _
                          "  AND temp_fatura.livro = consumos.livro " & _
                          "  AND temp_fatura.conta = consumos.conta " & _
-                         "  AND temp_fatura.mesano = '" & EscapaLiteralSql(strMesAno) & "' " & _
-                         "  AND temp_fatura.mesanoref = '" & lngMesAnoRef & "' " & _
-                         "  AND temp_fatura.numnf = " & dblNumNf & " " & _
+                         "  AND TRIM(temp_fatura.nomemaquina) = '" & Trim(nomeMaquina) & "' " & _
                          "  AND temp_fatura.mesano <> consumos.mesano" & iCont & "; "
 
             Call classMySQL.Executar(strAcesso)
