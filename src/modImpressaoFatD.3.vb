@@ -56,10 +56,9 @@ Partial Module modImpressaoFatD
                         lintMult = 1
                     End If
                 Next
-                ' CInt rounds to the nearest whole number, so a sum of 16 leaves 5, while 17
-                ' leaves 17-22 = -5. The next test turns that negative result into 0, and it also
-                ' turns 10 into 0.
-                lintSoma = lintSoma - CInt(lintSoma / 11) * 11
+                ' Integer division keeps the remainder modulo 11, so a sum of 16 leaves 5 and 17
+                ' leaves 6. The next test turns 10 into 0.
+                lintSoma = lintSoma - (lintSoma \ 11) * 11
                 If lintSoma >= 10 Or lintSoma <= 0 Then
                     lintSoma = 0
                 End If
@@ -402,13 +401,13 @@ Partial Module modImpressaoFatD
 
                         'Vetor ...para gravar direto na QUERY
                         astrQuery = astrQuery & "`dias" & lintNumRef & "` = " & lintDias & ", "
-                        astrQuery = astrQuery & "`leit" & lintNumRef & "` = " & lfltLeitura & ", "
+                        astrQuery = astrQuery & "`leit" & lintNumRef & "` = " & classPrincipal.SetDoubleMySql(lfltLeitura) & ", "
                         astrQuery = astrQuery & "`mesano" & lintNumRef & "` = '" & lstrMesAnoRefer & "', "
                         astrQuery = astrQuery & "`consumo" & lintNumRef & "` = '" & lfltConsumo & "', "
                         astrQuery = astrQuery & "`datapag" & lintNumRef & "` = '" & lstrDatapag & "', "
                         astrQuery = astrQuery & "`valor" & lintNumRef & "` = " & classPrincipal.SetDoubleMySql(lfltValorTotal) & ", "
                         astrQuery = astrQuery & "`ocorrencia" & lintNumRef & "` = '" & CLng(Right(lstrOcorrencia, 2)) & "', "
-                        astrQuery = astrQuery & "`media" & lintNumRef & "` = '" & lfltValor & "', "
+                        astrQuery = astrQuery & "`media" & lintNumRef & "` = '" & classPrincipal.SetDoubleMySql(lfltValor) & "', "
 
                         .MoveNext()
                         lintNumRef = lintNumRef - 1
@@ -457,6 +456,7 @@ Partial Module modImpressaoFatD
             End If
         End With
 
+        If lrecBandeira.State = 1 Then lrecBandeira.Close()
         lrecBandeira = Nothing
     End Function
 
@@ -532,6 +532,7 @@ Partial Module modImpressaoFatD
                     cryRpt.Load(My.Application.Info.DirectoryPath & "\rel\FaturaBarras.rpt")
                 Catch
                     MsgBox("Não foi possível localizar o arquivo rpt!", MsgBoxStyle.Critical)
+                    If lrecRecordSet.State = 1 Then lrecRecordSet.Close()
                     Exit Sub
                 End Try
 
@@ -544,6 +545,8 @@ Partial Module modImpressaoFatD
                     .Show(pFormOrigem)
                 End With
 
+            Else
+                If lrecRecordSet.State = 1 Then lrecRecordSet.Close()
             End If
         End If
 
