@@ -31,6 +31,7 @@ Partial Module modImpressaoFatD
         Dim rptFatura As CRPEngine.ReportDocument = New CRPEngine.ReportDocument
         Dim nomeMaquina As String = Environment.MachineName
         Dim strCalculaRessarcimentoDECFEC As String
+        Dim blnRelatorioExibido As Boolean = False
 
         strCalculaRessarcimentoDECFEC = Trim(LeConfig("CALCULA_RESSARCIMENTO_DECFEC"))
 
@@ -283,7 +284,7 @@ Partial Module modImpressaoFatD
 
         strUpdateMaior = ""
         strUpdateMaior = strUpdateMaior & "UPDATE " & strBD_FatWin & ".temp_fatura, " & strBD_FatWin & ".temp_hist_fatura_b " & vbCrLf
-        strUpdateMaior = strUpdateMaior & "   SET temp_fatura.menorconsumo = GREATEST(temp_hist_fatura_b.pconsp2, " & vbCrLf
+        strUpdateMaior = strUpdateMaior & "   SET temp_fatura.menorconsumo = LEAST(temp_hist_fatura_b.pconsp2, " & vbCrLf
         strUpdateMaior = strUpdateMaior & "                                           temp_hist_fatura_b.pconsp3, " & vbCrLf
         strUpdateMaior = strUpdateMaior & "                                           temp_hist_fatura_b.pconsp4, " & vbCrLf
         strUpdateMaior = strUpdateMaior & "                                           temp_hist_fatura_b.pconsp5, " & vbCrLf
@@ -433,6 +434,8 @@ Partial Module modImpressaoFatD
 
                         Catch ex As Exception
                             MsgBox("Não foi possível localizar o arquivo rpt!", MsgBoxStyle.Critical)
+                            rptFatura.Close()
+                            rptFatura.Dispose()
                             Exit Sub
                         End Try
 
@@ -458,6 +461,7 @@ Partial Module modImpressaoFatD
                         frmFat.Text = "Impressão Fatura " & Format(numnf.Replace(".", ""), StrDup(numnf.Length, "0"))
                         frmFat.cryRpt = rptFatura
                         frmFat.Show(pFormOrigem)
+                        blnRelatorioExibido = True
 
                     End If
                 End If
@@ -466,6 +470,10 @@ Partial Module modImpressaoFatD
 
         End If
 
+        If Not blnRelatorioExibido Then
+            rptFatura.Close()
+            rptFatura.Dispose()
+        End If
 
     End Sub
 

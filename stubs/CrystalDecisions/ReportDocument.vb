@@ -60,6 +60,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
             dicParametros(name) = val
         End Sub
 
+        ''' <summary>
+        ''' Closes the report: drops its definition, rows and parameter values.
+        ''' </summary>
+        Public Sub Close()
+            strNome = ""
+            lstTabelas.Clear()
+            dicParametros.Clear()
+        End Sub
+
         Public ReadOnly Property Subreports As Subreports
             Get
                 Return objSubreports
