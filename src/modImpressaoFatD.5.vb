@@ -48,6 +48,7 @@ Partial Module modImpressaoFatD
         Else
             LeConfigFatD = "-1"
         End If
+        If RSRec.State = 1 Then RSRec.Close()
     End Function
 
     Public Sub ArrumaItensImp(adblNumNf As Double, _
@@ -196,8 +197,8 @@ Partial Module modImpressaoFatD
                     ' This runs only when itensimp was empty, and it marks the invoice as
                     ' prepared.
                     strSQL = ""
-                    strSQL &= "UPDATE " & astrTipoNf & " "
-                    strSQL &= "   SET " & classPrincipal.strBD_FatWin & ".itensImp = ""teste"""
+                    strSQL &= "UPDATE " & classPrincipal.strBD_FatWin & "." & astrTipoNf & " "
+                    strSQL &= "   SET itensImp = ""teste"""
                     strSQL &= " WHERE numnf = " & adblNumNf & " "
                     If gstrEmpresa_Modelo2 = "S" Then
                         strSQL &= "   AND mesano_ref = " & CLng(Microsoft.VisualBasic.Right(astrMesAno, 4) & Microsoft.VisualBasic.Left(astrMesAno, 2)) & " "
