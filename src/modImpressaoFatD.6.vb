@@ -34,7 +34,7 @@ Partial Module modImpressaoFatD
 
         '----seleciona a tabela
         tabela = "nf"
-        mesano_grupo = CLng(Right(mesano, 4) & Left(mesano, 2))
+        If mesano <> "" Then mesano_grupo = CLng(Right(mesano, 4) & Left(mesano, 2))
 
         '---se mes ano <> "" entao verificar se existe item_fatura da fatura e criar e inserir o resumo_consumo
         If mesano <> "" Then VerificaCriaTempItemFatura(numnf.Replace(".", ""), mesano, tabela)
@@ -342,8 +342,8 @@ Partial Module modImpressaoFatD
 
         strSql = strSql & " CONCAT( "
 
-        strSql = strSql & " IF(`faturas`.`nsu` > 0, CONCAT('NSU: ', RIGHT(CONCAT(LPAD(0, 10, 0), `faturas`.`nsu`, '"
-        strSql = strSql & vbCrLf & "'),10)),''), "
+        strSql = strSql & " IF(`faturas`.`nsu` > 0, CONCAT('NSU: ', RIGHT(CONCAT(LPAD(0, 10, 0), `faturas`.`nsu`),10), '"
+        strSql = strSql & vbCrLf & "'),''), "
         strSql = strSql & "'" & IIf(segvia = 1, "SEGUNDA VIA", IIf(segvia = 2, "DEMONSTRATIVO DA FATURA", mensagem)) & "'"
         strSql = strSql & ") " & vbCrLf
         strSql = strSql & ", faturas.codbarra, faturas.dvcodbarra " & vbCrLf
@@ -351,9 +351,9 @@ Partial Module modImpressaoFatD
         strSql = strSql & "   FROM " & classPrincipal.strBD_FatWin & "." & tabela & " AS `faturas` " & vbCrLf
 
         If gstrEmpresa_Modelo2 = "S" Then
-            strSql = strSql & "   LEFT JOIN " & classPrincipal.strBD_FatWin & ".`uc_faturamento` ON(`uc_faturamento`.`unid_id` =  `faturas`.`unid_id` AND `faturas`.`grupo` = 'A') " & vbCrLf & vbCrLf
+            strSql = strSql & "   LEFT JOIN " & classPrincipal.strBD_FatWin & ".`uc_faturamento` AS `unida` ON(`unida`.`unid_id` =  `faturas`.`unid_id` AND `faturas`.`grupo` = 'A') " & vbCrLf & vbCrLf
         Else
-            strSql = strSql & "   LEFT JOIN " & classPrincipal.strBD_FatWin & ".`uc_faturamento` ON( `uc_faturamento`.`unid_id` =  `faturas`.`unid_id` AND MID(`faturas`.`ta`,3,1) = 'A') " & vbCrLf & vbCrLf
+            strSql = strSql & "   LEFT JOIN " & classPrincipal.strBD_FatWin & ".`uc_faturamento` AS `unida` ON( `unida`.`unid_id` =  `faturas`.`unid_id` AND MID(`faturas`.`ta`,3,1) = 'A') " & vbCrLf & vbCrLf
         End If
         strSql = strSql & "   LEFT JOIN " & classPrincipal.strBD_FatWin & ".`consum` ON(`consum`.`consreg` =  `faturas`.`cons_id`) " & vbCrLf & vbCrLf
         strSql = strSql & "   LEFT JOIN " & classPrincipal.strBD_FatWin & ".`classe` ON(`classe`.`codigo` =  `faturas`.`codclas`) " & vbCrLf & vbCrLf
@@ -512,6 +512,9 @@ Partial Module modImpressaoFatD
                                                 rpt.Load(My.Application.Info.DirectoryPath & rptNomeRelatorio)
                                             Catch ex As Exception
                                                 MsgBox("Não foi possível localizar o arquivo '" & rptNomeRelatorio & "' !", MsgBoxStyle.Critical)
+                                                .Close()
+                                                rsHistorico.Close()
+                                                rs.Close()
                                                 Exit Sub
                                             End Try
                                             'subreport
@@ -525,9 +528,16 @@ Partial Module modImpressaoFatD
                                             frme.cryRpt = rpt
                                             frme.Show(pFormOrigem)
 
+                                        Else
+                                            .Close()
+                                            rsHistorico.Close()
+                                            rs.Close()
                                         End If
                                     End With
                                 End If
+                            Else
+                                .Close()
+                                rs.Close()
                             End If
                         End With
                     End If
