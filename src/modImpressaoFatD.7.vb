@@ -71,6 +71,7 @@ Partial Module modImpressaoFatD
                     Call atualizaHistoricoFatwin(codUc, Microsoft.VisualBasic.Mid(grupo, 1, 1), Historico)
                 End If
             End If
+            rec.Close()
         End If
 
 
@@ -200,7 +201,7 @@ Partial Module modImpressaoFatD
 
                 ' Orders whose uc_nova_ligacao passes ValidarCampo stop here, before any charge or
                 ' history entry.
-                valor = rec.Fields("uc_nova_ligacao") : If classPrincipal.ValidarCampo(valor) Then Exit Sub
+                valor = rec.Fields("uc_nova_ligacao") : If classPrincipal.ValidarCampo(valor) Then rec.Close() : Exit Sub
 
                 valor = rec.Fields("id_uc") : lngUCId = classPrincipal.ValidarCampo(valor)
 
@@ -242,7 +243,7 @@ Partial Module modImpressaoFatD
                 intIdxFase = 4
 
             Case "B"
-                Select Case strFase
+                Select Case strGrupoLeitura
                     Case "M"
                         intIdxFase = 1
                     Case "B"
@@ -293,7 +294,7 @@ Partial Module modImpressaoFatD
         strSql &= "LIMIT 1 "
         If classMySQL.Consultar(strSql, rec) Then
             If rec.RecordCount > 0 Then
-                dblValorDoc = rec.Fields("valor").Value
+                dblValorDoc = rec.Fields("valor").Value.ToString().Replace(".", ",")
                 strCodigo = rec.Fields("num").Value.ToString()
                 strSql = "INSERT INTO " & classPrincipal.strBD_FatWin & ".`taxas` SET "
                 strSql &= "`zona` = '" & EscaparTextoSql(strZona) & "', "
@@ -310,7 +311,7 @@ Partial Module modImpressaoFatD
                 If classMySQL.Executar(strSql) Then
 
                     sMsg = "TAXA DE " & sMsg & " COBRADA EM " & Format(classPrincipal.GetDataHoraMySQL(), "dd/MM/yyyy") & " " & Format(classPrincipal.GetDataHoraMySQL(), "HH:mm:ss")
-                    Call modPrincipal.atualizaHistoricoUnidade(alngUCIdFatwin, UCase(strGrupo), sMsg)
+                    Call modPrincipal.atualizaHistoricoUnidade(lngUCId, UCase(strGrupo), sMsg)
                     Call atualizaHistoricoFatwin(alngUCIdFatwin, Microsoft.VisualBasic.Mid(strGrupo, 1, 1), sMsg)
 
                 End If
