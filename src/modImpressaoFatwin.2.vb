@@ -182,6 +182,7 @@ Partial Module modImpressaoFatwin
         If aintSegVia > 0 Then
             strMesAnoFT = astrMesAno
         Else
+            strMesAnoFT = astrMesAno
         End If
 
         ' The tariff flag is looked up only for a single invoice. It uses the first day of the
@@ -585,8 +586,8 @@ Partial Module modImpressaoFatwin
                         ' consumption. With 30 days, a value of 150 gives 5 per day and 300 billed
                         ' gives 10 per day before rounding.
                         iTotalDiasMes = DateDiff("d", datDataLeitAnt, datDataLeit)
-                        dblvlrMedDias = Arredondar(curvlrConsumo / iTotalDiasMes, 2)
-                        dblLeiturasMedia = Arredondar(dblConsFaturado / iTotalDiasMes, 0)
+                        dblvlrMedDias = If(iTotalDiasMes <> 0, Arredondar(curvlrConsumo / iTotalDiasMes, 2), 0)
+                        dblLeiturasMedia = If(iTotalDiasMes <> 0, Arredondar(dblConsFaturado / iTotalDiasMes, 0), 0)
                         Call MaiorMenorMediaConsumos(lngUnidb_Id, lngClasseId, dblConsLido, dblMaiorConsumo, dblMenorConsumo, dblMedia3Meses, strMaiorConsumoMes, strMenorConsumoMes)
                         dblDEC_META = BuscaVlrItem(strItensServ, "0302030001")
                         dblFEC_META = BuscaVlrItem(strItensServ, "0302030002")
@@ -823,9 +824,7 @@ Partial Module modImpressaoFatwin
                   "AND temp_fatura.zona = consumos.zona   " &
                   "AND temp_fatura.livro = consumos.livro   " &
                   "AND temp_fatura.conta = consumos.conta   " &
-                  "AND temp_fatura.mesano = '" & TextoSql(strMesAno) & "'   " &
-                  "AND temp_fatura.mesanoref = '" & lngMesAnoRef & "'   " &
-                  "AND temp_fatura.numnf = " & dblNUMNF & "   " &
+                  "AND temp_fatura.nomemaquina = '" & TextoSql(strNomePC) & "'   " &
                   "AND temp_fatura.mesano <> consumos.mesano" & i & "; "
 
             Executar(strSQL, True, True, 0)
