@@ -50,7 +50,7 @@ Partial Module modImpressaoFatwin
                         intPeso = 1
                     End If
                 Next lngI
-                intSoma = intSoma - CInt(intSoma / 11) * 11
+                intSoma = intSoma - (intSoma \ 11) * 11
                 If intSoma >= 10 Or intSoma <= 0 Then
                     intSoma = 0
                 End If
@@ -208,10 +208,10 @@ Partial Module modImpressaoFatwin
                     If intC <= 3 Then dblTotCon += dblConsumo
                     .MoveNext()
                 End While
-                ' Only the three most recent bills are summed, but the divisor is always 3, so two
-                ' bills of 100 and 110 give 70. With no rows, adblMedia keeps the value the caller
+                ' Only the three most recent bills are summed and divided by how many were summed, so two
+                ' bills of 100 and 110 give 105. With no rows, adblMedia keeps the value the caller
                 ' passed in.
-                adblMedia = modImpressaoFatwin.Arredondar(dblTotCon / 3, 0)
+                adblMedia = modImpressaoFatwin.Arredondar(dblTotCon / Math.Min(intC, 3), 0)
             End If
             If rsMME.State = 1 Then
                 rsMME.Close()
@@ -376,7 +376,7 @@ Partial Module modImpressaoFatwin
                         strCmd = strCmd & "`valor" & intC & "` = " & SetDoubleMySql(dblValor) & ", "
                         ' strItemMedia is "0" when there is no average item, which gives 0.
                         strCmd = strCmd & "`ocorrencia" & intC & "` = '" & CLng(Right(strItemMedia, 2)) & "', "
-                        strCmd = strCmd & "`media" & intC & "` = '" & dblMedia & "', "
+                        strCmd = strCmd & "`media" & intC & "` = '" & SetDoubleMySql(dblMedia) & "', "
 
                         .MoveNext()
                         intC = intC - 1
@@ -411,6 +411,7 @@ Partial Module modImpressaoFatwin
                 If .RecordCount > 0 Then
                     BuscaBandeira = IIf(String.IsNullOrEmpty(rsBan.Fields("idtipo_bandeira").Value.ToString), 0, rsBan.Fields("idtipo_bandeira").Value.ToString)
                 End If
+                .Close()
             End If
         End With
         rsBan = Nothing
