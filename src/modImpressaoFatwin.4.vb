@@ -456,14 +456,18 @@ Partial Module modImpressaoFatwin
 
                         If aintBarras >= 0 Then
 
-                            Dim pConsId As Long = CLng(classPrincipal.GetValorCampoTabela("cons_id", classPrincipal.strBD_FatWin & ".nf", "mesano = '" & mesano.Replace("'", "''") & "' " & _
-                                                                              " AND numnf = " & CLng(numnf.Replace(".", "")) & " ", 0, True, ""))
-                            Dim pConjuge As String = CStr(classPrincipal.GetValorCampoTabela("conjuge", "consumidor", "consreg_fatwin=" & pConsId, "", True, ""))
-                            Dim idunidade As Long = CLng(classPrincipal.GetValorCampoTabela("unid_id", classPrincipal.strBD_FatWin & ".nf", "mesano = '" & mesano.Replace("'", "''") & "' " & _
-                                                                " AND numnf = " & CLng(numnf.Replace(".", "")) & " ", 0, True, ""))
-                            Dim pConjugeFatura As Integer = CInt(classPrincipal.GetValorCampoTabela("conjuge_fatura", "uc", "unid_id_fatwin =" & idunidade, "", True, ""))
+                            Dim pConjuge As String = ""
+                            Dim pConjugeFatura As Integer = 0
+                            If segvia >= 1 Then
+                                Dim pConsId As Long = CLng(classPrincipal.GetValorCampoTabela("cons_id", classPrincipal.strBD_FatWin & ".nf", "mesano = '" & mesano.Replace("'", "''") & "' " & _
+                                                                                  " AND numnf = " & CLng(numnf.Replace(".", "")) & " ", 0, True, ""))
+                                pConjuge = CStr(classPrincipal.GetValorCampoTabela("conjuge", "consumidor", "consreg_fatwin=" & pConsId, "", True, ""))
+                                Dim idunidade As Long = CLng(classPrincipal.GetValorCampoTabela("unid_id", classPrincipal.strBD_FatWin & ".nf", "mesano = '" & mesano.Replace("'", "''") & "' " & _
+                                                                    " AND numnf = " & CLng(numnf.Replace(".", "")) & " ", 0, True, ""))
+                                pConjugeFatura = CInt(classPrincipal.GetValorCampoTabela("conjuge_fatura", "uc", "unid_id_fatwin =" & idunidade, "", True, ""))
 
-                            If pConjugeFatura = 0 Then pConjuge = ""
+                                If pConjugeFatura = 0 Then pConjuge = ""
+                            End If
 
                             rptFatura.Subreports.Item("repHistorico").SetDataSource(rs_Hist)
                             rptFatura.SetParameterValue("pConjuge", pConjuge)
