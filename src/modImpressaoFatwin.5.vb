@@ -58,13 +58,14 @@ Partial Module modImpressaoFatwin
         ' whose stored value is "-1" cannot be told apart from these cases.
         If classMySQL.Consultar(strSql, rst) Then
             If rst.RecordCount = 1 Then
-                Return rst.Fields("valor").Value.ToString
+                LeConfig = rst.Fields("valor").Value.ToString
             Else
-                Return "-1"
+                LeConfig = "-1"
             End If
         Else
-            Return "-1"
+            LeConfig = "-1"
         End If
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
     End Function
     Public Sub ArrumaItensImp(ByVal adblNumNf As Double, ByVal astrMesAno As String, ByVal astrTipoNf As String, ByVal aintTipo As Integer, ByVal amfgAux As ListView)
         Dim strSQL As String = ""
@@ -105,6 +106,8 @@ Partial Module modImpressaoFatwin
                     With amfgAux
                         For i = 1 To Len(strItensserv)
                             BuscaCodItem(i, strItensserv)
+                            i = InStr(InStr(CInt(i), strItensserv, "?"), strItensserv, ";")
+                            If i = 0 Then Exit For
                             ' The prefixes tested in these separate Select blocks do not overlap,
                             ' so each code adds at most one row. The "NN - " prefix is the group
                             ' number. A code matching no prefix adds nothing.
