@@ -33,7 +33,7 @@ Partial Module modImpressaoFatwin
         If msg = "" Or msg = "-1" Then msg = ""
 
         refcrc = "nf"
-        ref = CLng(Microsoft.VisualBasic.Right(mesano, 4) & Microsoft.VisualBasic.Left(mesano, 2))
+        If mesano <> "" Then ref = CLng(Microsoft.VisualBasic.Right(mesano, 4) & Microsoft.VisualBasic.Left(mesano, 2))
 
         If mesano <> "" Then
             VerificaCriaTempItemFatura(numnf.Replace(".", ""), mesano, refcrc)
@@ -107,7 +107,7 @@ Partial Module modImpressaoFatwin
         sql = sql & " IFNULL(unida.cep_entrega,unida.cep) , " & vbNewLine
         sql = sql & " IFNULL(unida.dis_entrega,unida.distrito) , " & vbNewLine
         sql = sql & " IFNULL(unida.num_entrega,unida.numero) , " & vbNewLine
-        sql = sql & " IFNULL(unida.uf_entrega,unida.cep) , " & vbNewLine
+        sql = sql & " IFNULL(unida.uf_entrega,unida.uf) , " & vbNewLine
         sql = sql & " faturas.dataapr , " & vbNewLine
         sql = sql & " faturas.dataem , " & vbNewLine
         sql = sql & " faturas.dataproxleit , " & vbNewLine
@@ -326,7 +326,7 @@ Partial Module modImpressaoFatwin
 
         If Consultar(sql, rsImpFat, True, True) Then
             With rsImpFat
-                If .RecordCount > 0 Then
+                Do While Not .EOF
                     sql = ""
 
                     sql = sql & "CALL " & strBD_FatWin & ".CriaHistFaturaNF("
@@ -341,7 +341,8 @@ Partial Module modImpressaoFatwin
                         sql = sql & "'" & refcrc & "');"
                     End If
                     Call Executar(sql, True, True, 0)
-                End If
+                    .MoveNext()
+                Loop
 
                 .Close()
             End With
@@ -422,6 +423,9 @@ Partial Module modImpressaoFatwin
                                     objRpt.Load(My.Application.Info.DirectoryPath & strRPT)
                                 Catch ex As Exception
                                     MsgBox("Não foi possível localizar o arquivo '" & strRPT & "' !", MsgBoxStyle.Critical)
+                                    rsImpItem.Close()
+                                    rsImpHist.Close()
+                                    rsImpFat.Close()
                                     Exit Sub
                                 End Try
 
@@ -439,6 +443,12 @@ Partial Module modImpressaoFatwin
                     End If
                 End If
             End If
+        End If
+
+        If frmHist Is Nothing Then
+            If rsImpItem.State = ADODB.ObjectStateEnum.adStateOpen Then rsImpItem.Close()
+            If rsImpHist.State = ADODB.ObjectStateEnum.adStateOpen Then rsImpHist.Close()
+            If rsImpFat.State = ADODB.ObjectStateEnum.adStateOpen Then rsImpFat.Close()
         End If
     End Sub
 
