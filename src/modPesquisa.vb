@@ -374,10 +374,14 @@ Module modPesquisa
         vPesquisa.p1FormOrigem = pFormOrigem
         vPesquisa.p2MetodoOrigem = pMetodoOrigem
         vPesquisa.p3Tabela = "`" + pBaseVida + "`.`participacao_financeira`, consumidor"
-        ' The criterion here is always this join, tying participacao_financeira.consumidor to
+        ' The criterion here always includes this join, tying participacao_financeira.consumidor to
         ' consumidor.id. consumidor is unqualified, so it is read from the current database, while
         ' participacao_financeira comes from pBaseVida.
-        vPesquisa.p4CriterioOpcional = "`participacao_financeira`.`consumidor` = `consumidor`.`id`"
+        If pCriterioOpcional.Length > 0 Then
+            vPesquisa.p4CriterioOpcional = "(" + pCriterioOpcional + ") AND `participacao_financeira`.`consumidor` = `consumidor`.`id`"
+        Else
+            vPesquisa.p4CriterioOpcional = "`participacao_financeira`.`consumidor` = `consumidor`.`id`"
+        End If
         vPesquisa.p5OrdemListagem = ""
         vPesquisa.p6Colunas = p6_participcao
         vPesquisa.p7ColunasLista = p7_participcao
