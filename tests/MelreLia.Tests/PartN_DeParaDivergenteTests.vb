@@ -64,10 +64,11 @@ Public Class PartN_DeParaDivergenteTests
                                                                   End Sub))
             Assert.Equal("carga 1,eleicao_local 1,uc 1,consumidor 1|hist_cons 1,taxas 1,consum 1", Tabelas(frm.dgvTabelasDe) & "|" & Tabelas(frm.dgvFatWinDe))
             Assert.Equal("Transferido com sucesso.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
-            ' A carga (tabela com unidade) passa ao Para; o local de votação do De some, porque o Para já tem um.
-            Assert.Equal("2|LOCAL PARA|12501|0|12501|12501|0", Valor("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM `carga` WHERE `id_consumidor` = 12501), (SELECT GROUP_CONCAT(`local`) FROM `eleicao_local` WHERE `id_consumidor` IN (12500, 12501)), " &
+            ' A carga (tabela com unidade) passa ao Para; o local de votação do De some, porque o Para já tem um;
+            ' no FatWin, o histórico (hist_cons) do De some com o consumidor.
+            Assert.Equal("2|LOCAL PARA|12501|0|12501|0|0", Valor("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM `carga` WHERE `id_consumidor` = 12501), (SELECT GROUP_CONCAT(`local`) FROM `eleicao_local` WHERE `id_consumidor` IN (12500, 12501)), " &
                                                                  "(SELECT `id_consumidor` FROM `uc` WHERE `id` = 12500), (SELECT COUNT(*) FROM `consumidor` WHERE `id` = 12500), " &
-                                                                 "(SELECT `cons_id` FROM `fatwin`.`taxas` WHERE `unid_id` = 12500), (SELECT `cons_id` FROM `fatwin`.`hist_cons` WHERE `cons_id` IN (12500, 12501)), (SELECT COUNT(*) FROM `fatwin`.`consum` WHERE `consreg` = 12500))"))
+                                                                 "(SELECT `cons_id` FROM `fatwin`.`taxas` WHERE `unid_id` = 12500), (SELECT COUNT(*) FROM `fatwin`.`hist_cons` WHERE `cons_id` IN (12500, 12501)), (SELECT COUNT(*) FROM `fatwin`.`consum` WHERE `consreg` = 12500))"))
             frm.Close()
         Finally
             frmTeste.Close()
