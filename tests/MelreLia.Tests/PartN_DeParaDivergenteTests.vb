@@ -87,6 +87,10 @@ Public Class PartN_DeParaDivergenteTests
             Informar(frm.txtConsumidorDe, "12502A")
             Assert.Equal("|0", frm.txtConsRegDe.Text & "|" & frm.dgvTabelasDe.Rows.Count)
             Informar(frm.txtConsumidorDe, "12502")
+            ' O mesmo consumidor nos dois lados é recusado, sem apagar nada dele.
+            Informar(frm.txtConsumidorPara, "12502")
+            Assert.Equal("Informe consumidores válidos e diferentes.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
+            Assert.Equal("1|12502", Valor("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM `consumidor` WHERE `id` = 12502), (SELECT `id_consumidor` FROM `uc` WHERE `id` = 12502))"))
             Informar(frm.txtConsumidorPara, "12503")
             Assert.Equal("Transferido com sucesso.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
             ' Os dois têm o mesmo consumidor no FatWin: só as tabelas do programa mudam.
@@ -127,6 +131,9 @@ Public Class PartN_DeParaDivergenteTests
             ' Gravar de novo troca a linha do mesmo protocolo e unidade.
             PartN_FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick())
             PartN_FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            ' Um código digitado que não é número é recusado e a linha gravada fica.
+            frm.txtCodigoMedidor.Text = "12500A"
+            Assert.Equal("Deseja Salvar os dados atuais?|O código do medidor deve ser numérico.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
             Assert.Equal("20130815163134|2|4201|12500|Encontrado no local|1", Valor("SELECT CONCAT_WS('|', `protocolo`, `sub_protocolo`, `id_uc`, `id_medidor_encontrado`, `observacao`, COUNT(*)) FROM `medidor_divergente` WHERE `id_medidor_encontrado` = 12500"))
             frm.Close()
         Finally

@@ -114,11 +114,27 @@ Public Class PartN_FerramentasTests
             Assert.Contains("'PARTN ANTES'", strDump)
             Assert.Contains("CREATE TABLE `medidor`", IO.File.ReadAllText(IO.Directory.GetFiles(strPasta, "medicao_*.sql").Single))
 
+            ' Um banco que o mysqldump não consegue copiar é informado, não dado como copiado.
+            Dim strArquivamento As String = classPrincipal.strBD_ArquivamentoEletronico
+            classPrincipal.strBD_ArquivamentoEletronico = "partn_37400"
+            Try
+                frm = New frmMySqlBackUp
+                frm.Show(frmDono)
+                frm.txtCaminhoBackup.Text = strPasta
+                Assert.Equal("Falha ao realizar o backup de Arquivamento Eletrônico!|", ResponderMensagens(Sub() frm.btBackUp.PerformClick()))
+                frm.Close()
+            Finally
+                classPrincipal.strBD_ArquivamentoEletronico = strArquivamento
+            End Try
+
             ' A restauração passa o arquivo ao cliente mysql, no banco do programa.
             Dim strArquivo As String = IO.Path.Combine(strPasta, "restaurar.sql")
             IO.File.WriteAllText(strArquivo, "UPDATE `consumidor` SET `nome` = 'PARTN RESTAURADO' WHERE `id` = 12002;" & vbLf)
             Dim frmRestore As New frmMySqlRestore
             frmRestore.Show(frmDono)
+            IO.File.WriteAllText(strArquivo & ".erro", "UPDATE `partn_37400` SET `nome` = 'PARTN ERRO';" & vbLf)
+            frmRestore.txtArquivoSql.Text = strArquivo & ".erro"
+            Assert.Equal("Não foi possível restaurar o Back-Up.|", ResponderMensagens(Sub() frmRestore.btRestaurar.PerformClick()))
             frmRestore.txtArquivoSql.Text = strArquivo & ".nao"
             Assert.StartsWith("O arquivo selecionado não pode ser lido.", ResponderMensagens(Sub() frmRestore.btRestaurar.PerformClick()))
             Assert.Equal("PARTN ANTES", Valor("SELECT `nome` FROM `consumidor` WHERE `id` = 12002"))
@@ -167,10 +183,10 @@ Public Class PartN_FerramentasTests
 
             ' Renomear para um nome que já existe é recusado; a caixa fica aberta até ser cancelada.
             Dim strMensagem As String = ""
-            Using tmr As Timer = NomearPerfil("PARTN_12001", "")
+            Using tmr As Timer = NomearPerfil("PARTN_12001", " PARTN_12001 ", "")
                 strMensagem = ResponderMensagens(Sub() frm.btRenomear.PerformClick())
             End Using
-            Assert.Contains("Já existe um perfil com este nome!", strMensagem)
+            Assert.Contains("Já existe um perfil com este nome!|Já existe um perfil com este nome!", strMensagem)
 
             Using tmr As Timer = NomearPerfil("PARTN_12002")
                 frm.btRenomear.PerformClick()
@@ -248,6 +264,7 @@ Public Class PartN_FerramentasTests
             Assert.Contains("RCPT TO:<partn12001@localhost>", tskRecebido.Result)
             Assert.Contains("Subject: LC [" & Format(classPrincipal.usuario.id, "000") & "-", tskRecebido.Result)
             Assert.Contains("Mensagem da parte N", tskRecebido.Result)
+            Assert.Contains("Content-Type: text/plain", tskRecebido.Result)
             frm.Close()
         Finally
             frmTeste.Close()
