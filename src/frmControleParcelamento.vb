@@ -527,6 +527,8 @@ Public Class frmControleParcelamento
         'legenda parcelas quitadas
         e.Graphics.DrawImage(imglistStatus.Images.Item(2), intColuna3 + 10, intLinha3)
         e.Graphics.DrawString("Todas as Parcelas Pagas", fontNormal, Brushes.Black, intColuna3 + 25, intLinha3 + 2)
+        fontNegrito.Dispose()
+        fontNormal.Dispose()
 
     End Sub
 
