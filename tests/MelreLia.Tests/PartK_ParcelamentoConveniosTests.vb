@@ -194,12 +194,12 @@ Public Class PartK_ParcelamentoConveniosTests
 
     ''' <summary>Dois parcelamentos em fatura de totais iguais (ids 37701 e 37702), em aberto.</summary>
     Private Shared Sub PrepararParcelamentosIguais()
-        Executar("REPLACE INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `matricula`, `consreg_fatwin`, `telefone`, `data_cadastro`) VALUES (37701, 'PARTK37701 CONSUMIDOR', '111.111.111-11', 37701, 37701, '3333-3333', '2026-12-01')")
-        Executar("REPLACE INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `unid_id_fatwin`, `situacao`, `grupo`, `cidade`) VALUES (37701, 37701, 'PARTK37701 UNIDADE', '37701037701', 37701, 'L', 'B', 'Cidade K')")
+        Executar("REPLACE INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `matricula`, `consreg_fatwin`, `telefone`, `data_cadastro`) VALUES (37701, 'K37701 CONSUMIDOR', '111.111.111-11', 37701, 37701, '3333-3333', '2026-12-01')")
+        Executar("REPLACE INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `unid_id_fatwin`, `situacao`, `grupo`, `cidade`) VALUES (37701, 37701, 'K37701 UNIDADE', '37701037701', 37701, 'L', 'B', 'Cidade K')")
         Executar("DELETE FROM `os_parcela_det` WHERE `id_parcela` IN (37701, 37702)")
         Executar("DELETE FROM `" & classPrincipal.strBD_Faturamento & "`.`parcelamento` WHERE `id_parcela` IN ('37701', '37702')")
         Executar("REPLACE INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `status`, `data`) VALUES (37701, 1, 37701, '30.12.09', 'Concluída', '2026-11-10'), (37702, 1, 37701, '30.12.09', 'Concluída', '2026-11-10')")
-        Executar("REPLACE INTO `os_parcela` (`id`, `protocolo`, `sub_protocolo`, `id_uc`, `zlc`, `nome`, `tipo_parcela`, `quantidade_parcelas`, `valor_total_divida`, `valor_entrada`, `valor_parcelado`) VALUES (37701, 37701, 1, 37701, '37701037701', 'PARTK37701 UM', 'F', 2, 37777.77, 100, 200), (37702, 37702, 1, 37701, '37701037701', 'PARTK37702 DOIS', 'F', 2, 37777.77, 100, 200)")
+        Executar("REPLACE INTO `os_parcela` (`id`, `protocolo`, `sub_protocolo`, `id_uc`, `zlc`, `nome`, `tipo_parcela`, `quantidade_parcelas`, `valor_total_divida`, `valor_entrada`, `valor_parcelado`) VALUES (37701, 37701, 1, 37701, '37701037701', 'K37701 UM', 'F', 2, 37777.77, 100, 200), (37702, 37702, 1, 37701, '37701037701', 'K37702 DOIS', 'F', 2, 37777.77, 100, 200)")
         Executar("INSERT INTO `os_parcela_det` (`id_parcela`, `numero_parcela`, `valor`, `data_referencia_faturamento`) VALUES (37701, 1, 100, '2099-01-01'), (37701, 2, 100, '2099-02-01'), (37702, 1, 100, '2099-01-01')")
         Executar("INSERT INTO `" & classPrincipal.strBD_Faturamento & "`.`parcelamento` (`id_parcela`, `numero_parcela`, `zona`, `livro`, `conta`, `valor`) VALUES ('37701', 1, '377', '01', '037701', 100), ('37701', 2, '377', '01', '037701', 100), ('37702', 1, '377', '01', '037701', 100)")
     End Sub
@@ -210,7 +210,7 @@ Public Class PartK_ParcelamentoConveniosTests
         Dim frmControle As New frmControle_Parcelamentos
         frmControle.Show()
         Try
-            frmControle.txtFiltro_Pesquisa.Text = "PARTK37701|PARTK37702"
+            frmControle.txtFiltro_Pesquisa.Text = "K37701|K37702"
             Assert.Equal("", ResponderMensagens(Sub() frmControle.btn_Pesquisar.PerformClick()))
             Dim dgvParcelamentos As DataGridView = frmControle.Controls.Find("dgvParcelamentos", True).OfType(Of DataGridView).Single
             Assert.Equal(2, dgvParcelamentos.Rows.Count)
@@ -239,7 +239,7 @@ Public Class PartK_ParcelamentoConveniosTests
                 frmParc.GetType.GetMethod(strCaixa & "_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmParc, {Nothing, EventArgs.Empty})
             Next
             Assert.Equal("", frmParc.txtZona.Text & frmParc.txtLivro.Text & frmParc.txtConta.Text)
-            Assert.Contains("PARTK37702 DOIS", RelatorioMostrado(Sub() frmParc.btImprimir.PerformClick()))
+            Assert.Contains("K37702 DOIS", RelatorioMostrado(Sub() frmParc.btImprimir.PerformClick()))
             frmParc.Close()
         Finally
             frmPrincipalFalso.Close()
