@@ -217,6 +217,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         Dim rsMes As New ADODB.Recordset
 
         CriaCabecalhoCsvIASC()
+        If pCaminhoCsv = "" Then Exit Sub
 
         ' Data rows start at row 1. Row 0 is not written by this loop.
         pintLinha = 1
@@ -370,7 +371,10 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
             pNomeArquivo = "IASC-ANEXOIII_" & Format(classPrincipal.GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"
         End If
 
-        sfd.ShowDialog()
+        If sfd.ShowDialog() <> DialogResult.OK Then
+            pCaminhoCsv = ""
+            Exit Sub
+        End If
         pCaminhoCsv = sfd.SelectedPath
     End Sub
 
@@ -387,6 +391,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         If IsNumeric(lostrCodigo) Then lostrCodigo = Convert.ToInt64(lostrCodigo).ToString
 
         CriaCabecalhoCsvIASC()
+        If pCaminhoCsv = "" Then Exit Sub
         pintLinha = 1
 
         rsLinhas = classMySQL.ExecutarParametros("SELECT `ordem`, `quantidade`, `prazo_medio`, `quantidade_maior`, `valor` FROM `tmp_relatorio_atendimento` WHERE `id_modelo` = ? ORDER BY `ordem`", IIf(chkModAneel.Checked, 1, 414))
