@@ -1147,7 +1147,7 @@ Public Class frmRelatorioAnexo1Reclamacao
 
             If caminhoCsv <> "" Then sfd.SelectedPath = caminhoCsv
 
-            sfd.ShowDialog(Me)
+            If sfd.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
             strDirCsv = sfd.SelectedPath
             Call My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsv", strDirCsv)
 
@@ -1450,7 +1450,10 @@ Public Class frmRelatorioAnexo1Reclamacao
         End If
 
 
-        sfd.ShowDialog()
+        If sfd.ShowDialog() <> DialogResult.OK Then
+            pCaminhoCsv = ""
+            Exit Sub
+        End If
         pCaminhoCsv = sfd.SelectedPath
         Call My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvIASC", pCaminhoCsv)
 
@@ -1477,6 +1480,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim intLinha As Integer = 1
 
         CriaCabecalhoCsvIASC()
+        If pCaminhoCsv = "" Then Exit Sub
 
         ' DateDiff counts month boundaries, so adding 1 gives the number of months the loop
         ' visits. Example: 11/2024 to 02/2025 gives 3 + 1 = 4.
