@@ -119,6 +119,101 @@ Public Class PartL_IndicadoresTests
     End Sub
 
     <Fact>
+    Public Sub DrpDrcExclusaoRecusadaNaoImpedeNovaUCEEdicaoComMilharGravaOValor()
+        Dim oPrincipal As New frmPrincipal
+        Dim strAbertas As String = Valor("SELECT IFNULL(GROUP_CONCAT(`id`), '') FROM `fechamento_competencia` WHERE IFNULL(`fechado`, 0) = 0")
+        ' Every question is answered No; other messages are closed.
+        Dim tmrNao As New Timer With {.Interval = 50}
+        AddHandler tmrNao.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
+                                        Dim btNao As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "No" Or b.Text = "Não")
+                                        If btNao IsNot Nothing Then btNao.PerformClick() Else f.Close()
+                                    Next
+                                End Sub
+        Try
+            If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 1 WHERE `id` IN (" & strAbertas & ")")
+            classMySQL.Executar("INSERT INTO `fechamento_competencia` (`ano_mes`, `mes`, `ano`, `fechado`) VALUES (209810, '10', 2098, 0)")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `id_antigo`, `zona`, `livro`, `conta`, `nome`) VALUES (37500, 37500, '375', '00', '037500', 'UC 37500'), (37501, 37501, '375', '01', '037501', 'UC 37501')")
+            tmrNao.Start()
+            Dim acaoCadastro As Action = Sub()
+                                                Dim oCadastro = PartO_CadastroTests.Abrir(Of frmCadastroUC_DRP_DRC)(oPrincipal, oPrincipal.menuCadastroDrpDrcToolStripMenuItem1)
+                                                oCadastro.txtCodigoUC.Text = "37500"
+                                                oCadastro.txtValorDRP.Text = "1234,5"
+                                                oCadastro.txtValorDRC.Text = "1"
+                                                oCadastro.btSalvar.PerformClick()
+                                                ' Deleting the row is refused: the next save is still a new unit.
+                                                oCadastro.dgvApuracao.CurrentCell = oCadastro.dgvApuracao.Rows(0).Cells(2)
+                                                oCadastro.btExcluir.PerformClick()
+                                                oCadastro.txtCodigoUC.Text = "37501"
+                                                oCadastro.txtValorDRP.Text = "2"
+                                                oCadastro.txtValorDRC.Text = "3"
+                                                oCadastro.btSalvar.PerformClick()
+                                                Assert.Equal("2.00|3.00", Valor("SELECT CONCAT(`drp_indicador`, '|', `drc_indicador`) FROM `drp_drc` WHERE `ano_mes` = 209810 AND `codigo_uc` = '37501'"))
+                                                ' Editing a value shown with a thousands separator keeps it.
+                                                oCadastro.dgvApuracao.CurrentCell = oCadastro.dgvApuracao.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(2).Value.ToString = "37500").Cells(2)
+                                                oCadastro.btEditar.PerformClick()
+                                                oCadastro.txtValorDRC.Text = "4"
+                                                oCadastro.btSalvar.PerformClick()
+                                                Assert.Equal("1234.50|4.00", Valor("SELECT CONCAT(`drp_indicador`, '|', `drc_indicador`) FROM `drp_drc` WHERE `ano_mes` = 209810 AND `codigo_uc` = '37500'"))
+                                                oCadastro.Close()
+                                            End Sub
+            acaoCadastro()
+        Finally
+            tmrNao.Dispose()
+            classMySQL.Executar("DELETE FROM `drp_drc` WHERE `ano_mes` = 209810")
+            classMySQL.Executar("DELETE FROM `fechamento_competencia` WHERE `ano_mes` = 209810")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` IN (37500, 37501)")
+            If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 0 WHERE `id` IN (" & strAbertas & ")")
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DrpDrcXmlComONomePropostoEIndicadorNuloGeraS01ES02()
+        Dim oPrincipal As New frmPrincipal
+        Dim strAbertas As String = Valor("SELECT IFNULL(GROUP_CONCAT(`id`), '') FROM `fechamento_competencia` WHERE IFNULL(`fechado`, 0) = 0")
+        Dim strPasta As String = IO.Path.Combine(IO.Path.GetTempPath, "partl_37510")
+        Dim strNome As String = "APLTIQ" & classPrincipal.GetConfig("aneel.codigo_distribuidora", "", "", "").PadLeft(5, "0"c) & "INDICADORES_" & Format(Date.Now, "ddMMyyyy") & "_S0"
+        Dim tmrArquivo As New Timer With {.Interval = 100}
+        AddHandler tmrArquivo.Tick, Sub()
+                                        Dim oDialogo As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "DialogForm" AndAlso f.Visible)
+                                        If oDialogo Is Nothing Then Exit Sub
+                                        Dim flgCampo As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                        Dim oSalvar As Object = oDialogo.GetType.GetField("owner", flgCampo).GetValue(oDialogo)
+                                        CType(GetType(FileDialog).GetField("fileNameComboBox", flgCampo).GetValue(oSalvar), ComboBox).Text = IO.Path.Combine(strPasta, strNome & "1.xml")
+                                        CType(GetType(FileDialog).GetField("openSaveButton", flgCampo).GetValue(oSalvar), Button).PerformClick()
+                                    End Sub
+        Try
+            IO.Directory.CreateDirectory(strPasta)
+            If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 1 WHERE `id` IN (" & strAbertas & ")")
+            classMySQL.Executar("INSERT INTO `fechamento_competencia` (`ano_mes`, `mes`, `ano`, `fechado`) VALUES (209810, '10', 2098, 0)")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `id_antigo`, `zona`, `livro`, `conta`, `nome`) VALUES (37510, 37510, '375', '10', '037510', 'UC 37510')")
+            classMySQL.Executar("INSERT INTO `uc` (`id`, `unid_id_fatwin`, `sorteio_aneel`) VALUES (37510, 37510, '1')")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`conjunto` (`id`, `codigo`, `nome`) VALUES (37510, '37510', 'Conjunto 37510')")
+            classMySQL.Executar("INSERT INTO `drp_drc` (`ano_mes`, `codigo_uc`, `drp_indicador`, `drc_indicador`, `mes_ano_formatado`) VALUES (209810, '37510', NULL, 0.5, '10/2098')")
+            tmrArquivo.Start()
+            PartO_CadastroTests.ComDialogos(Sub()
+                                                Dim oCalculo = PartO_CadastroTests.Abrir(Of FrmCalculoDRP_DRC)(oPrincipal, oPrincipal.menuCalculoDrpDrcToolStripMenuItem1)
+                                                oCalculo.btAtualizar.PerformClick()
+                                                oCalculo.btXml.PerformClick()
+                                                oCalculo.Close()
+                                            End Sub)
+            Assert.Equal({strNome & "1.xml", strNome & "2.xml"}, IO.Directory.GetFiles(strPasta).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f).ToArray)
+            Assert.Contains("<valor_indicador>0</valor_indicador>", IO.File.ReadAllText(IO.Path.Combine(strPasta, strNome & "1.xml")))
+        Finally
+            tmrArquivo.Dispose()
+            If IO.Directory.Exists(strPasta) Then IO.Directory.Delete(strPasta, True)
+            classMySQL.Executar("DELETE FROM `drp_drc` WHERE `ano_mes` = 209810")
+            classMySQL.Executar("DELETE FROM `fechamento_competencia` WHERE `ano_mes` IN (209810, 209811)")
+            classMySQL.Executar("DELETE FROM `uc` WHERE `id` = 37510")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`conjunto` WHERE `id` = 37510")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` WHERE `id` = 37510")
+            If strAbertas <> "" Then classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = 0 WHERE `id` IN (" & strAbertas & ")")
+            oPrincipal.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnexoIIIProcessaOMesRessarceEMesComXmlNaoEProcessado()
         Dim oPrincipal As New frmPrincipal
         Try
