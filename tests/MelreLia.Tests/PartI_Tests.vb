@@ -286,6 +286,47 @@ Public Class PartI_Tests
     End Sub
 
     <Fact>
+    Public Sub LaudoTensaoFornecimento_LinhaIncluidaPodeSerRemovida()
+        Dim tmrSim As New Timer With {.Interval = 50}
+        AddHandler tmrSim.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
+                                        Dim btSim As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes" Or b.Text = "Sim")
+                                        If btSim IsNot Nothing Then btSim.PerformClick() Else f.Close()
+                                    Next
+                                End Sub
+        Try
+            Executar("INSERT INTO `os` (`id`, `id_sub`, `id_consumidor`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `nome`, `status`, `data`) VALUES (37500, 1, 6001, 6001, '20.02', 'Tensão', 'PARTI UNIDADE', 'Aberta', NOW())")
+            Executar("INSERT INTO `" & classPrincipal.strBD_Veiculos & "`.`colaborador` (`id`, `nome`) VALUES (37500, 'PARTI MEDIDOR')")
+            Dim frmOrigem As New Form
+            frmOrigem.Show()
+            Dim frm As New frmReclamacaoTensaoFornecLaudo(37500, 1)
+            frm.Show(frmOrigem)
+            frm.txtLeituras.Text = "1008"
+            frm.txtIntervalo.Text = "10"
+            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("37500 - ")
+            frm.btSalvar.PerformClick()
+            frm.txtTipoTensao.Text = "PARTI 37500"
+            frm.txtLeituraTensao.Text = "7"
+            frm.btAdd.PerformClick()
+            Assert.Equal("1", Valor("SELECT COUNT(*) FROM `laudo_tensao_det` WHERE `descricao` = 'PARTI 37500'"))
+            tmrMensagens.Stop()
+            tmrSim.Start()
+            frm.ltTensao.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "PARTI 37500").Selected = True
+            frm.btRemove.PerformClick()
+            Assert.Equal("0", Valor("SELECT COUNT(*) FROM `laudo_tensao_det` WHERE `descricao` = 'PARTI 37500'"))
+            Assert.Equal(5, frm.ltTensao.Items.Count)
+        Finally
+            tmrSim.Dispose()
+            tmrMensagens.Start()
+            Executar("DELETE FROM `laudo_tensao_det` WHERE `id_laudo` IN (SELECT `id` FROM `laudo_tensao` WHERE `protocolo` = 37500)")
+            Executar("DELETE FROM `laudo_tensao` WHERE `protocolo` = 37500")
+            Executar("DELETE FROM `os_historico` WHERE `id_atendimento` = 37500")
+            Executar("DELETE FROM `os` WHERE `id` = 37500")
+            Executar("DELETE FROM `" & classPrincipal.strBD_Veiculos & "`.`colaborador` WHERE `id` = 37500")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RelatorioRessarcimento_SoProcedentesDoPeriodoEPendentes()
         CriarReclamacao()
         Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `data`) VALUES (6000002, 2, 6001, '20.08', NOW()), (6000002, 3, 6001, '20.08', NOW())")
