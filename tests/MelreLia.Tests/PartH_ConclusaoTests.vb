@@ -242,6 +242,7 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("D", Valor("SELECT `situacao` FROM " & strMedicao & ".`ramal` WHERE `id` = 5001"))
         Assert.Equal("I|0|", Valor("SELECT CONCAT(`situacao`, '|', `id_ramal`, '|', IFNULL(`id_medidor`, '')) FROM `uc` WHERE `id` = 5001"))
         Assert.Equal("V", Valor("SELECT `situacao` FROM " & strMedicao & ".`medidor` WHERE `id` = 5001"))
+        Assert.Equal("V", Valor("SELECT `situacao` FROM " & strMedicao & ".`medidor_auditoria` WHERE `protocolo` = 5001 AND `sub_protocolo` = 9 AND `tipo_auditoria` = 'U'"))
     End Sub
 
     <Fact>
@@ -303,6 +304,7 @@ Public Class PartH_ConclusaoTests
     Public Sub VistoriaReprovadaGravaOsMotivosMarcados()
         Sql("INSERT INTO `motivo_reprovacao` (`id`, `descricao`) VALUES (5001, 'PADRAO FORA DA NORMA PARTH')")
         CriarOs(13, "30.01.01")
+        Sql("UPDATE `os` SET `data` = NOW() - INTERVAL 10 DAY WHERE `id` = 5001 AND `id_sub` = 13")
         Dim frm = Abrir(New frmOrdemServicoConclusaoVistoria(PROTOCOLO, 13))
         frm.dtpConclusao.Value = Now
         frm.btReprovar.PerformClick()
@@ -318,6 +320,32 @@ Public Class PartH_ConclusaoTests
         Assert.Equal("Concluída/Reprovada", SituacaoOs(13))
         Assert.Equal("5001", Valor("SELECT `id_motivo` FROM `os_reprovacao_motivo` WHERE `protocolo` = 5001 AND `sub_protocolo` = 13"))
         Assert.Equal("VER MOTIVOS", Valor("SELECT `motivo` FROM `os_reprovacao` WHERE `protocolo` = 5001 AND `sub_protocolo` = 13"))
+        Assert.Contains(lstMensagens, Function(m) m.Contains("reprovação ultrapassa o prazo"))
+    End Sub
+
+    <Fact>
+    Public Sub ReprovacaoDeVistoriaNaConclusaoGeralPedeOsMotivos()
+        Sql("INSERT INTO `motivo_reprovacao` (`id`, `descricao`) VALUES (37801, 'PARTH MOTIVO 37801')")
+        classMySQL.ExecutarParametros("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `status`, `data`) VALUES (37801, 1, 5001, '30.01.01', 'Incluída', NOW() - INTERVAL 1 DAY)")
+        Dim hndMotivo As EventHandler = Sub(s, e)
+                                            Dim frmMotivo = Application.OpenForms.OfType(Of frmOrdemServicoConclusaoMotivoReprovacao)().FirstOrDefault(Function(f) f.Visible)
+                                            If frmMotivo Is Nothing Then Exit Sub
+                                            frmMotivo.ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "37801").Checked = True
+                                            frmMotivo.btConcluir.PerformClick()
+                                        End Sub
+        AddHandler tmrRespostas.Tick, hndMotivo
+        Try
+            Dim frm = Abrir(New frmOrdemServicoConclusao(37801, 1, ""))
+            frm.dtpConclusao.Value = Now
+            frm.txtOBS.Text = "VER MOTIVOS"
+            frm.btReprovar.PerformClick()
+            Assert.Equal("Concluída/Reprovada|37801", Valor("SELECT CONCAT(`status`, '/', `status_sub`, '|', (SELECT `id_motivo` FROM `os_reprovacao_motivo` WHERE `protocolo` = 37801)) FROM `os` WHERE `id` = 37801"))
+        Finally
+            RemoveHandler tmrRespostas.Tick, hndMotivo
+            For Each strTabela As String In {"`os` WHERE `id`", "`os_conclusao` WHERE `id`", "`os_historico` WHERE `id_atendimento`", "`os_reprovacao` WHERE `protocolo`", "`os_reprovacao_motivo` WHERE `protocolo`", "`motivo_reprovacao` WHERE `id`"}
+                Sql("DELETE FROM " & strTabela & " = 37801")
+            Next
+        End Try
     End Sub
 
     <Fact>
@@ -401,6 +429,31 @@ Public Class PartH_ConclusaoTests
             frm.Close()
         Finally
             If blnMesCriado Then Sql("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`configuracoes` WHERE `nome` = 'mes.ano.faturamento'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParcelamentoNoCartaoSemAFaturaNoFaturamentoMantemOCartao()
+        Dim blnMesCriado As Boolean = classPrincipal.GetValorCampoTabela("COUNT(*)", "`" & classPrincipal.strBD_FatWin & "`.`configuracoes`", "`nome` = 'mes.ano.faturamento'", 0) = 0
+        Sql("INSERT IGNORE INTO `" & classPrincipal.strBD_FatWin & "`.`configuracoes` (`nome`, `valor`) VALUES ('mes.ano.faturamento', '02/2026')")
+        Try
+            Sql("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `status`, `data`) VALUES (37800, 1, 5001, '30.12.09', 'Incluída', NOW() - INTERVAL 1 DAY)")
+            Sql("INSERT INTO `os_parcela` (`id`, `protocolo`, `sub_protocolo`, `id_uc`, `tipo_parcela`, `quantidade_parcelas`, `numero_cartao`, `titular_cartao`) VALUES (37800, 37800, 1, 5001, 'C', 1, '4111222233334444', 'PARTH TITULAR')")
+            Sql("INSERT INTO `os_parcela_det` (`id`, `id_parcela`, `numero_parcela`, `valor`) VALUES (37800, 37800, 1, 100)")
+            Sql("INSERT INTO `os_parcela_nf` (`id_parcela`, `id_uc`, `numero_nf`, `mesano`, `valor`) VALUES (37800, 5001, 37800, '10/2026', 100)")
+            Dim frm = Abrir(New frmOrdemServicoConclusaoParcelamento(37800, 1))
+            Assert.Equal(1, frm.lvAberto.Items.Count)
+            frm.txtCodigoBanco.Text = "341"
+            frm.dtpConclusao.Value = Now
+            frm.btConcluir.PerformClick()
+            Assert.Equal("Concluída|C|4111222233334444|PARTH TITULAR", Valor("SELECT CONCAT_WS('|', (SELECT `status` FROM `os` WHERE `id` = 37800), `tipo_parcela`, `numero_cartao`, `titular_cartao`) FROM `os_parcela` WHERE `id` = 37800"))
+            Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last.Close()
+            frm.Close()
+        Finally
+            If blnMesCriado Then Sql("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`configuracoes` WHERE `nome` = 'mes.ano.faturamento'")
+            For Each strTabela As String In {"`os` WHERE `id`", "`os_parcela` WHERE `id`", "`os_parcela_det` WHERE `id_parcela`", "`os_parcela_nf` WHERE `id_parcela`"}
+                Sql("DELETE FROM " & strTabela & " = 37800")
+            Next
         End Try
     End Sub
 
