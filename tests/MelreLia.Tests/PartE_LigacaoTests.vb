@@ -102,7 +102,7 @@ Public Class PartE_LigacaoTests
             "DELETE FROM `carga_det` WHERE `id` IN (SELECT `id` FROM `carga` WHERE `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009 OR `id` BETWEEN 2001 AND 2009)",
             "DELETE FROM `carga` WHERE `id_uc` BETWEEN 2001 AND 2009 OR `id_consumidor` BETWEEN 2001 AND 2009 OR `id` BETWEEN 2001 AND 2009",
             "DELETE FROM `carga_equipamento` WHERE `id` >= 2001", "DELETE FROM `eleicao_local` WHERE `id_consumidor` BETWEEN 2001 AND 2009",
-            "DELETE FROM `logra_rua` WHERE `id` = 2001", "DELETE FROM `cnae` WHERE `id` = 2001", "DELETE FROM `dia_vencimento` WHERE `id` = 2001",
+            "DELETE FROM `logra_rua` WHERE `id` IN (2001, 37800)", "DELETE FROM `cnae` WHERE `id` = 2001", "DELETE FROM `dia_vencimento` WHERE `id` = 2001",
             "DELETE FROM `carga_motivo` WHERE `id` = 2001", "DELETE FROM `medidor_motivo` WHERE `id` = 2001",
             "DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`classe` WHERE `id` IN (2001, 2002)", "DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `id` BETWEEN 2001 AND 2009")
     End Sub
@@ -216,6 +216,7 @@ Public Class PartE_LigacaoTests
     <Fact>
     Public Sub TransfLigacao_PassaAUnidadeAoNovoTitularComLocalDeVotacaoEImprime()
         CriarUnidade()
+        Sql("INSERT INTO `logra_rua` (`id`, `descricao`, `descricao_municipio`) VALUES (37800, 'RUA ENTREGA PARTE E', 'CIDADE E')")
         Sql("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`id`, `unid_id`, `cons_id`, `flgst`, `datavenc`, `datapag`, `valortot`) VALUES " &
             "(2001, 2002, 2002, '', CURDATE() - INTERVAL 40 DAY, NULL, 30), (2002, 2002, 2002, 'R', CURDATE() - INTERVAL 70 DAY, CURDATE(), 20), (2003, 2002, 2002, 'P', CURDATE() - INTERVAL 10 DAY, CURDATE(), 70)")
         Dim strTela As String = ""
@@ -235,6 +236,13 @@ Public Class PartE_LigacaoTests
                          frm.cmbGrupo.SelectedIndex = 1
                          frm.cmbClasse.SelectedIndex = frm.cmbClasse.FindString("2002 - ")
                          frm.txtMotivo.Text = "VENDA DO IMOVEL"
+                         frm.tabunid.SelectedTab = frm.TabDados
+                         frm.chkEntrega.Checked = False
+                         frm.btLocalizaEnderecoEntrega.PerformClick()
+                         Dim frmPesquisa As Apoio.UI.frmPesquisaSimples = frm.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples).Single
+                         frmPesquisa.txtCriterios.Text = "rua entrega parte e"
+                         frmPesquisa.btPesquisar.PerformClick()
+                         frmPesquisa.RetornarResultado()
                          frm.btSalvar.PerformClick()
                          strTela &= "|" & frm.txtClasseTarifaria.Text & "|" & Mensagens.Find(Function(m) m.StartsWith("Transf"))
                          ' The two documents are shown, or (where the test host puts the program
@@ -244,7 +252,7 @@ Public Class PartE_LigacaoTests
                      End Sub)
             Assert.Equal("PARTE TITULAR ANTIGO|1|50,00|1|200,00|Selecione o dia de vencimento da fatura!|02002 / COMERCIAL PARTE E|Transferência de titularidade salva!", strTela)
             Assert.Matches("^(Autorização de Transferência|RelAutorizacaoTransferencia.rpt),(Transferência de Titularidade|RelTransferenciaTitularidade.rpt)$", strRelatorios)
-            Assert.Equal("2003|PARTE TITULAR NOVO|10|2002", Valor("SELECT CONCAT_WS('|', `id_consumidor`, `nome`, `dia_vencimento`, `id_classe`) FROM `uc` WHERE `id` = 2002"))
+            Assert.Equal("2003|PARTE TITULAR NOVO|10|2002|RUA PARTE E|37800|RUA ENTREGA PARTE E", Valor("SELECT CONCAT_WS('|', `id_consumidor`, `nome`, `dia_vencimento`, `id_classe`, `endereco`, `id_endereco_entrega`, `endereco_entrega`) FROM `uc` WHERE `id` = 2002"))
             Assert.Equal("Concluída|2|1|ESCOLA PARTE E", Valor("SELECT CONCAT_WS('|', `status`, (SELECT COUNT(*) FROM `uc_auditoria` WHERE `id` = 2002), (SELECT COUNT(*) FROM `uc_transf` WHERE `id_uc` = 2002 AND `id_consumidor` = 2003), " &
                                                              "(SELECT `local` FROM `eleicao_local` WHERE `id_consumidor` = 2003)) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.12.01'"))
         Finally
@@ -277,10 +285,14 @@ Public Class PartE_LigacaoTests
                          itm.Selected = True
                          Tecla(frm.lvEquip, Keys.D3)
                          strTela &= "|" & frm.txtTotalW.Text
+                         frm.txtResponsavel.Clear()
+                         frm.btSalvar.PerformClick()
+                         strTela &= "|" & frm.IsDisposed
+                         frm.txtResponsavel.Text = "PARTE E"
                          frm.btSalvar.PerformClick()
                          strTela &= "|" & frm.IsDisposed
                      End Sub)
-            Assert.Equal("PARTE TITULAR ANTIGO|200|Informe os campos obrigatórios:|4700|True", strTela)
+            Assert.Equal("PARTE TITULAR ANTIGO|200|Informe os campos obrigatórios:|4700|False|True", strTela)
             Assert.Equal("0|2:200.00,3:4500.00", Valor("SELECT CONCAT((SELECT `empresa` FROM `carga_equipamento` WHERE `descricao` = 'PARTE E FORNO'), '|', GROUP_CONCAT(`quantidade`, ':', `potencia_total` ORDER BY `potencia_total`)) FROM `carga_det` WHERE `id` = 2002"))
         Finally
             Limpar()
