@@ -8,6 +8,7 @@ Public Class frmOrdemServicoConclusaoSuspensaoInadimplemcia
     Private sub_protocolo As Integer = 0
     Private concluir_sem_colaboradores As Boolean = False
     Public concluiu As Boolean = False
+    Private possuiUc As Boolean = False
 
     Public Sub New(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer)
 
@@ -236,6 +237,7 @@ Public Class frmOrdemServicoConclusaoSuspensaoInadimplemcia
 
                             If Not IsDBNull(.Fields("id_uc").Value) Then
 
+                                possuiUc = True
                                 lblVar.Text = "Código UC:"
                                 txtCodigoVar.Text = IIf(IsDBNull(.Fields("id_uc").Value), 0, .Fields("id_uc").Value)
 
@@ -577,6 +579,13 @@ Public Class frmOrdemServicoConclusaoSuspensaoInadimplemcia
                 Exit Sub
 
             End If
+
+        End If
+
+        If aprovada And Not possuiUc Then
+
+            MsgBox("Esta OS não possui unidade consumidora e não pode ser concluída.", MsgBoxStyle.Exclamation, "Atenção")
+            Exit Sub
 
         End If
 
