@@ -48,8 +48,8 @@ Public Class frmPacLigReligDeslig
         ' codes under 30.01 stay in.
         Sql = Sql & "WHERE LEFT(TRIM(os.id_class_comercial),5) IN ('30.01','30.02','30.03') AND os.id_class_comercial NOT IN('30.01.01') "
         ' Start and end times are literal text in the format patterns, so the pickers' time of day
-        ' is ignored and the range runs from 00:00:01 on the start day to 23:59:59 on the end day.
-        Sql = Sql & "and os.data  between '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' and '" & Format(Convert.ToDateTime(dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
+        ' is ignored and the range runs from 00:00:00 on the start day to 23:59:59 on the end day.
+        Sql = Sql & "and os.data  between '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' and '" & Format(Convert.ToDateTime(dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
         Sql = Sql & "AND os.status = 'Concluída' "
         Sql = Sql & "AND os.status_sub = 'Aprovada' "
         ' Rows come grouped by service class, then region, then completion time.
