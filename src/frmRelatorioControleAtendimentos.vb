@@ -374,15 +374,15 @@ Public Class frmRelatorioControleAtendimentos
         Dim ldblValorFer As Double = 0
 
         If Me.rbtPeriodoReferencia.Checked Then
-            ' A reference month runs from day 1 at 00:00:01 to the last day at 23:59:59.
+            ' A reference month runs from day 1 at 00:00:00 to the last day at 23:59:59.
             ' DateSerial with day 0 of the next month yields the last day: February 2024 gives
             ' 2024-02-29, and month 12 gives 31 December.
-            lteIni = New Date(Me.dtpMesAno.Value.Year, Me.dtpMesAno.Value.Month, 1, 0, 0, 1)
+            lteIni = New Date(Me.dtpMesAno.Value.Year, Me.dtpMesAno.Value.Month, 1, 0, 0, 0)
             lteFim = Convert.ToDateTime(Format(DateSerial(Me.dtpMesAno.Value.Year, Me.dtpMesAno.Value.Month + 1, 0), "yyyy-MM-dd") & " 23:59:59")
         ElseIf Me.rbtPeriodoPeriodoFaixa.Checked Then
             ' Range mode keeps only the picked dates. The times shown in the pickers are replaced
-            ' by 00:00:01 and 23:59:59.
-            lteIni = New Date(Me.dtpIni.Value.Year, Me.dtpIni.Value.Month, Me.dtpIni.Value.Day, 0, 0, 1)
+            ' by 00:00:00 and 23:59:59.
+            lteIni = New Date(Me.dtpIni.Value.Year, Me.dtpIni.Value.Month, Me.dtpIni.Value.Day, 0, 0, 0)
             lteFim = New Date(Me.dtpFim.Value.Year, Me.dtpFim.Value.Month, Me.dtpFim.Value.Day, 23, 59, 59)
         End If
 
