@@ -490,12 +490,12 @@ Public Class frmRelatorioControleAtendimentos
                                                 ldblValorDer = 0
                                             End If
                                         End If
-                                        ' By position, this call stores the last item's hours in
+                                        ' By position, this call stores the mean hours in
                                         ' prazo_med_proced, the hours total in valor_der and the
                                         ' per-thousand ratio in valor_fer. The concluded count is
                                         ' passed as the in-deadline quantity, so the statistics
                                         ' row for this block totals only the concluded items.
-                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdTotal, llngQtdConcluidaD, 0, 0, llngQtdConsumidores, ldblPrazoMedioProcedente, ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdConcluidaD, 0, 0)
+                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdTotal, llngQtdConcluidaD, 0, 0, llngQtdConsumidores, modImpressaoFatwin.Arredondar(If(llngQtdConcluidaD > 0, ldblValorFer / llngQtdConcluidaD, 0), 2), ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdConcluidaD, 0, 0)
                                         'Zera variaveis
                                         llngQtdTotal = 0
                                         llngQtdConcluidaD = 0
@@ -806,9 +806,10 @@ Public Class frmRelatorioControleAtendimentos
                                             ldblPrazoMedioProcedenteTotal02 = 0
                                             ldblValorDer = 0
                                         End If
-                                        ' Same positional mapping: the hours total goes to
-                                        ' valor_der and the per-thousand ratio to valor_fer.
-                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, ldblPrazoMedioProcedente, ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
+                                        ' Same positional mapping: the mean hours of the procedente items go to
+                                        ' prazo_med_proced, the hours total to valor_der and the per-thousand
+                                        ' ratio to valor_fer.
+                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, modImpressaoFatwin.Arredondar(If(llngQtdConcluidaP > 0, ldblPrazoMedioProcedenteTotal / llngQtdConcluidaP, 0), 2), ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
                                         'Zera variaveis
                                         llngQtdConcluidaP = 0
                                         llngQtdConcluidaD = 0
