@@ -5,7 +5,7 @@ Imports Modulos
 
 ''' <summary>
 ''' The reports and searches of the main menu, opened from their menu items as a user does. Rows use
-''' ids, codes and names in 11xxx (part M's range) and are deleted by the tests.
+''' ids, codes and names in 11xxx and 373xx (part M's ranges) and are deleted by the tests.
 ''' </summary>
 Public Class PartM_RelatoriosTests
 
@@ -15,8 +15,8 @@ Public Class PartM_RelatoriosTests
     Private Shared Sub Limpar()
         classMySQL.Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` IN (SELECT `id` FROM `os` WHERE `id_uc` BETWEEN 11000 AND 11999) OR `protocolo` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `os` WHERE `id_uc` BETWEEN 11000 AND 11999 OR `id` BETWEEN 11000 AND 11999")
-        classMySQL.Executar("DELETE FROM `os_conclusao` WHERE `id` BETWEEN 11000 AND 11999")
-        classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` LIKE '%.11___'")
+        classMySQL.Executar("DELETE FROM `os_conclusao` WHERE `id` BETWEEN 11000 AND 11999 OR `id` BETWEEN 37300 AND 37399")
+        classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` LIKE '%.11___' OR `id` LIKE '%.373__'")
         classMySQL.Executar("DELETE FROM `uc_auditoria` WHERE `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `uc` WHERE `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `consumidor` WHERE `id` BETWEEN 11000 AND 11999")
@@ -103,10 +103,10 @@ Public Class PartM_RelatoriosTests
     <Fact>
     Public Sub OrdensDoPeriodoEMedidoresSaemComOResumoPorClassificacao()
         Cadastros()
-        classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`) VALUES ('20.11001', 'Recl 11001'), ('20.11002', 'Recl 11002')")
+        classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`) VALUES ('20.11001', 'Recl 11001'), ('20.11002', 'Recl 11002'), ('20.37301', 'Recl 37301')")
         classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `data`, `data_conclusao`, `data_cancelamento`) VALUES " &
                             "(11001, 1, 11001, '20.11001', 'Recl 11001', '2001-03-05 10:00:00', '2001-03-06 10:00:00', NULL), (11002, 1, 11003, '20.11001', 'Recl 11001', '2001-03-07 10:00:00', NULL, NULL), " &
-                            "(11003, 1, 11002, '20.11002', 'Recl 11002', '2001-03-08 10:00:00', NULL, '2001-03-09 10:00:00')")
+                            "(11003, 1, 11002, '20.11002', 'Recl 11002', '2001-03-08 10:00:00', NULL, '2001-03-09 10:00:00'), (37301, 1, 11001, '20.37301', 'Recl 37301', '2001-03-01 00:00:00', NULL, NULL)")
         classMySQL.Executar("INSERT INTO " & strMedicao & "`medidor` (`numero`, `id_almox`) VALUES ('MED11001', 11001)")
         classMySQL.Executar("INSERT INTO `rel_medidores` (`id`, `id_sub`, `id_medidor`, `id_uc`, `quantidade`, `data`) SELECT 11001, 1, `id`, 0, 1, '2001-03-05 11:00:00' FROM " & strMedicao & "`medidor` WHERE `numero` = 'MED11001'")
         ComPrincipal(Sub(oPrincipal)
@@ -120,6 +120,8 @@ Public Class PartM_RelatoriosTests
                          Assert.Contains("110.11.011003", strTexto)
                          Assert.DoesNotContain("110.11.011002", strTexto)
                          Assert.Equal("2|1|0|1|50|50", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', `total`, `concluida`, `cancelada`, `aberta`, `perc_concluida`, `perc_aberta`) FROM `tmp_rel_os_det` WHERE `id_class_comercial` = '20.11001'"))
+                         ' Opened at midnight of the first day of the period.
+                         Assert.Equal("1", PartO_CadastroTests.Valor("SELECT `total` FROM `tmp_rel_os_det` WHERE `id_class_comercial` = '20.37301'"))
                          oOS.dtpDataInicial.Value = #3/1/2000#
                          oOS.dtpDataFinal.Value = #3/31/2000#
                          oOS.btImprimir.PerformClick()
@@ -198,6 +200,10 @@ Public Class PartM_RelatoriosTests
                          PartO_CadastroTests.intMensagens = 0
                          oFicha.LocalizarConsumidor(11002, True)
                          Assert.Equal("1|", PartO_CadastroTests.intMensagens & "|" & oFicha.txtNome.Text)
+                         ' Enter on a number that is no number looks nothing up and raises no error.
+                         oFicha.txtMatricula.Text = "abc"
+                         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oFicha.txtMatricula, {New KeyPressEventArgs(ChrW(13))})
+                         Assert.Equal("1|", PartO_CadastroTests.intMensagens & "|" & oFicha.txtNome.Text)
                          oFicha.Close()
 
                          Dim oMatricula = PartO_CadastroTests.Abrir(Of frmRelFichaMatricula)(oPrincipal, oPrincipal.MenuRelatoriosFichaMatriculaSocio)
@@ -208,6 +214,8 @@ Public Class PartM_RelatoriosTests
                          oMatricula.LocalizarConsumidorReclamante(11001, True)
                          oMatricula.btImprimir.PerformClick()
                          Assert.Contains("Socio 11001", Relatorio("Ficha de Matrícula - 1ª via"))
+                         oMatricula.LocalizarConsumidorReclamante(37399, True)
+                         Assert.Equal("|", oMatricula.txtCodigo.Text & "|" & oMatricula.txtNome.Text)
                          oMatricula.Close()
 
                          Dim oSocios = PartO_CadastroTests.Abrir(Of frmPesquisaSocio)(oPrincipal, oPrincipal.PesquisaSóciosToolStripMenuItem)
@@ -349,10 +357,12 @@ Public Class PartM_RelatoriosTests
     <Fact>
     Public Sub ControleDeAtendimentosContaAsReclamacoesDoPeriodoEImprime()
         Cadastros()
-        classMySQL.Executar("INSERT IGNORE INTO `classificacao_comercial` (`id`, `descricao`, `anexoi`, `prazo_urbano`) VALUES ('20.11001', 'Recl 11001', 1, 15)")
+        classMySQL.Executar("INSERT IGNORE INTO `classificacao_comercial` (`id`, `descricao`, `anexoi`, `prazo_urbano`) VALUES ('20.11001', 'Recl 11001', 1, 15), ('20.37301', 'Recl 37301', 1, 2), ('20.37302', 'Recl 37302', 1, 15)")
         classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `data`, `data_conclusao`, `ti`) VALUES " &
-                            "(11001, 1, 11001, '20.11001', 'Recl 11001', '2001-03-05 10:00:00', '2001-03-06 10:00:00', 'U'), (11002, 1, 11003, '20.11001', 'Recl 11001', '2001-03-07 10:00:00', NULL, 'U')")
-        classMySQL.Executar("INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (11001, 1, '1')")
+                            "(11001, 1, 11001, '20.11001', 'Recl 11001', '2001-03-05 10:00:00', '2001-03-06 10:00:00', 'U'), (11002, 1, 11003, '20.11001', 'Recl 11001', '2001-03-07 10:00:00', NULL, 'U'), " &
+                            "(37301, 1, 11001, '20.37301', 'Recl 37301', '2001-03-05 10:00:00', '2001-03-06 10:00:00', 'U'), (37302, 1, 11001, '20.37301', 'Recl 37301', '2001-03-05 10:00:00', '2001-03-20 10:00:00', 'U'), " &
+                            "(37303, 1, 11003, '20.37302', 'Recl 37302', '2001-03-01 00:00:00', '2001-03-02 00:00:00', 'U')")
+        classMySQL.Executar("INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (11001, 1, '1'), (37301, 1, '1'), (37302, 1, '1'), (37303, 1, '0')")
         ComPrincipal(Sub(oPrincipal)
                          Dim oControle = PartO_CadastroTests.Abrir(Of frmRelatorioControleAtendimentos)(oPrincipal, oPrincipal.RelatorioControleAtendimentosToolStripMenuItem)
                          Assert.True(oControle.rbtFiltroOuvidoria.Checked)
@@ -364,6 +374,16 @@ Public Class PartM_RelatoriosTests
                          Dim dtgResultado As DataGridView = oControle.Controls.Find("dtgResultado", True)(0)
                          Dim dgrLinha As DataGridViewRow = dtgResultado.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Descrição").Value.ToString = "Recl 11001")
                          Assert.Equal("2|1|1|0", String.Join("|", dgrLinha.Cells("Recebidas").Value, dgrLinha.Cells("Concluídas").Value, dgrLinha.Cells("Procedente").Value, dgrLinha.Cells("Improcedente").Value))
+                         ' Each group counts its own items; 37302 took 12 business days against a deadline of 2, and 37303 came in at midnight of the first day.
+                         Dim Grupo = Function(pGrade As String, pDescricao As String, pColunas As String()) As String
+                                         Dim dtgGrade As DataGridView = oControle.Controls.Find(pGrade, True)(0)
+                                         Dim dgrGrupo = dtgGrade.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Descrição").Value.ToString = pDescricao)
+                                         Return String.Join("|", pColunas.Select(Function(c) CDbl(dgrGrupo.Cells(c).Value)))
+                                     End Function
+                         Dim strColunas As String() = {"Recebidas", "Concluídas", "Procedente", "Improcedente", "Média"}
+                         Assert.Equal("2|2|2|0|192", Grupo("dtgResultado", "Recl 37301", strColunas))
+                         Assert.Equal("1|1|0|1|0", Grupo("dtgResultado", "Recl 37302", strColunas))
+                         Assert.Equal("1|1", Grupo("dtgEstatistica", "Recl 37301", {"Dentro Prazo", "Fora Prazo"}))
                          oControle.tsbImprimir.PerformClick()
                          Assert.Contains("Recl 11001 | 2 | 1", Relatorio("Relatório de Relatório de Reclamações  - Período: 01/03/2001 até 31/03/2001"))
                          oControle.Close()
