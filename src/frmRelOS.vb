@@ -204,6 +204,7 @@ Public Class frmRelOS
                     rDoc.Load(My.Application.Info.DirectoryPath & "\rel\RelOSReclamacao.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `RelOSReclamacao.rpt`!", MsgBoxStyle.Critical)
+                    rDoc.Dispose()
                     ' The form must be re-enabled and the wait window closed before leaving, or
                     ' the form stays locked.
                     Me.Enabled = True
@@ -228,9 +229,11 @@ Public Class frmRelOS
 
             Else
                 MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
+                rDoc.Dispose()
             End If
         Else
             MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            rDoc.Dispose()
         End If
         rec.Close()
 
