@@ -108,6 +108,7 @@ Public Class frmRelatorioUnidadeConsumidora
                     oRelatorio.Load(My.Application.Info.DirectoryPath + "\rel\UnidadeConsumidora.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `UnidadeConsumidora.rpt`!", MsgBoxStyle.Critical)
+                    oRelatorio.Dispose()
                     Me.Enabled = True
                     oFrmAux.Close()
                     Exit Sub
@@ -125,9 +126,11 @@ Public Class frmRelatorioUnidadeConsumidora
                 oFrm.Show(Me)
             Else
                 MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
+                oRelatorio.Dispose()
             End If
         Else
             MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            oRelatorio.Dispose()
         End If
 
         Me.Enabled = True
