@@ -1465,6 +1465,7 @@ Public Class frmRelatorioControleAtendimentos
         End If
 
         lrecDados = Nothing
+        If Not lblnExibeRel Then lrepDados.Dispose()
         lrepDados = Nothing
         lfrmVisualiza = Nothing
 
