@@ -107,6 +107,7 @@ Public Class frmPACReclamacoes
                 planilha.Worksheets(0).Cells(rs.AbsolutePosition.ToString, 8).Value = rs.Fields(8).Value
                 rs.MoveNext()
             End While
+            rs.Close()
 
             Dim ws As GemBox.Spreadsheet.ExcelWorksheet = planilha.Worksheets(0)
             Dim maxUsedCols As Integer = ws.CalculateMaxUsedColumns()
