@@ -16,6 +16,7 @@ Public Class PartM_RelatoriosTests
         classMySQL.Executar("DELETE FROM `atendimento_comercial` WHERE `protocolo` IN (SELECT `id` FROM `os` WHERE `id_uc` BETWEEN 11000 AND 11999) OR `protocolo` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `os` WHERE `id_uc` BETWEEN 11000 AND 11999 OR `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `os_conclusao` WHERE `id` BETWEEN 11000 AND 11999 OR `id` BETWEEN 37300 AND 37399")
+        classMySQL.Executar("DELETE FROM `ouvidoria` WHERE `id` BETWEEN 37300 AND 37399")
         classMySQL.Executar("DELETE FROM `classificacao_comercial` WHERE `id` LIKE '%.11___' OR `id` LIKE '%.373__'")
         classMySQL.Executar("DELETE FROM `uc_auditoria` WHERE `id` BETWEEN 11000 AND 11999")
         classMySQL.Executar("DELETE FROM `uc` WHERE `id` BETWEEN 11000 AND 11999")
@@ -363,6 +364,10 @@ Public Class PartM_RelatoriosTests
                             "(37301, 1, 11001, '20.37301', 'Recl 37301', '2001-03-05 10:00:00', '2001-03-06 10:00:00', 'U'), (37302, 1, 11001, '20.37301', 'Recl 37301', '2001-03-05 10:00:00', '2001-03-20 10:00:00', 'U'), " &
                             "(37303, 1, 11003, '20.37302', 'Recl 37302', '2001-03-01 00:00:00', '2001-03-02 00:00:00', 'U')")
         classMySQL.Executar("INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (11001, 1, '1'), (37301, 1, '1'), (37302, 1, '1'), (37303, 1, '0')")
+        classMySQL.Executar("INSERT INTO `classificacao_comercial` (`id`, `descricao`, `ouvidoria`) VALUES ('60.37301', 'Ouv 37301', 1), ('60.37302', 'Ouv 37302', 1)")
+        classMySQL.Executar("INSERT INTO `ouvidoria` (`id`, `id_classificacao_comercial`, `descricao_classificacao_comercial`, `procedente`, `data_inclusao`, `data_prazo`, `data_conclusao`) VALUES " &
+                            "(37301, '60.37301', 'Ouv 37301', '1', '2001-03-05 10:00:00', '2001-03-10', '2001-03-06 10:00:00'), (37302, '60.37301', 'Ouv 37301', '1', '2001-03-05 10:00:00', '2001-03-10', '2001-03-08 10:00:00'), " &
+                            "(37303, '60.37302', 'Ouv 37302', '0', '2001-03-07 10:00:00', '2001-03-07 12:00:00', '2001-03-09 10:00:00')")
         ComPrincipal(Sub(oPrincipal)
                          Dim oControle = PartO_CadastroTests.Abrir(Of frmRelatorioControleAtendimentos)(oPrincipal, oPrincipal.RelatorioControleAtendimentosToolStripMenuItem)
                          Assert.True(oControle.rbtFiltroOuvidoria.Checked)
@@ -386,6 +391,11 @@ Public Class PartM_RelatoriosTests
                          Assert.Equal("1|1", Grupo("dtgEstatistica", "Recl 37301", {"Dentro Prazo", "Fora Prazo"}))
                          oControle.tsbImprimir.PerformClick()
                          Assert.Contains("Recl 11001 | 2 | 1", Relatorio("Relatório de Relatório de Reclamações  - Período: 01/03/2001 até 31/03/2001"))
+                         oControle.rbtFiltroOuvidoria.Checked = True
+                         oControle.tsbProcessar.PerformClick()
+                         Assert.Equal("2|2|2|0|48", Grupo("dtgResultado", "Ouv 37301", strColunas))
+                         Assert.Equal("1|1|0|1|0", Grupo("dtgResultado", "Ouv 37302", strColunas))
+                         Assert.Equal("0|0", Grupo("dtgEstatistica", "Ouv 37302", {"Dentro Prazo", "P.D.P."}))
                          oControle.Close()
                          Assert.True(oPrincipal.Enabled)
                      End Sub)
