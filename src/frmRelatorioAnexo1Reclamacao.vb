@@ -401,9 +401,9 @@ Public Class frmRelatorioAnexo1Reclamacao
                      "  LEFT JOIN " & strBD_MelreLia & ".`uc` ON (`os`.`id_uc` = `uc`.`id`) " & _
                      " WHERE `cc`.`id` = `os`.`id_class_comercial` AND `cc`.`anexoi` = 1 " & _
                      "  AND ( " & _
-                     "       (`os`.`data` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:01") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
+                     "       (`os`.`data` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:00") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
                      " OR " & _
-                     "        (`os`.`data_conclusao` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:01") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
+                     "        (`os`.`data_conclusao` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:00") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
                      "       ) " & _
                      "ORDER BY `os`.`id_class_comercial` "
             If Consultar(strSQL, rst) Then
