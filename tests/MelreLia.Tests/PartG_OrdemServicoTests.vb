@@ -41,6 +41,17 @@ Public Class PartG_OrdemServicoTests
             "DELETE FROM `feriado` WHERE `data` = '2030-01-08' AND `descricao` = 'PARTG'",
             "DELETE FROM `configuracoes` WHERE `nome` = 'cod.class.falta.energ' AND `valor` = '20.4101'",
             "DELETE FROM `setor_clas_comercial` WHERE `id` = 1 AND `descricao` = 'PARTG FALTA ENERGIA'")
+        ' The rows 37200-37299 of the later cases.
+        Sql("DELETE FROM `" & strAlmox & "`.`orcamento_proj_obs` WHERE `id_projeto` IN (SELECT `id` FROM `" & strAlmox & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 37200 AND 37299)",
+            "DELETE FROM `" & strAlmox & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 37200 AND 37299",
+            "DELETE FROM `os_agenda` WHERE `protocolo` BETWEEN 37200 AND 37299",
+            "DELETE FROM `os_reprovacao` WHERE `protocolo` BETWEEN 37200 AND 37299",
+            "DELETE FROM `os_reprovacao_motivo` WHERE `protocolo` BETWEEN 37200 AND 37299",
+            "DELETE FROM `os_conclusao` WHERE `id` BETWEEN 37200 AND 37299",
+            "DELETE FROM `os_historico` WHERE `id_atendimento` BETWEEN 37200 AND 37299",
+            "DELETE FROM `os` WHERE `id` BETWEEN 37200 AND 37299",
+            "DELETE FROM `carga_det` WHERE `id` = 37201", "DELETE FROM `carga` WHERE `id` = 37201",
+            "DELETE FROM `classificacao_comercial` WHERE `id` = '30.02' AND `descricao` = 'PARTG37200'")
     End Sub
 
     ''' <summary>Two open orders (4001 on uc 4001, 4002 on reclamante) and one cancelled (4003).</summary>
@@ -70,6 +81,31 @@ Public Class PartG_OrdemServicoTests
         frm.txtCriterios.Text = "partg dois"
         frm.Pesquisar()
         Assert.Equal(1, dtg.RowCount)
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The status filters: "Concluídas" clicked while "Todas" is on stays on and lists the concluded
+    ''' order; back on "Em Aberta", concluding an order of class 30.02 (no third segment) opens nothing
+    ''' and does not fail.
+    ''' </summary>
+    <Fact>
+    Public Sub Filtros_ConcluidasAposTodasEConclusaoDe30_02()
+        CriarOrdens()
+        Sql("DELETE FROM `os` WHERE `id` BETWEEN 37200 AND 37299", "INSERT IGNORE INTO `classificacao_comercial` (`id`, `descricao`) VALUES ('30.02', 'PARTG37200')",
+            "INSERT INTO `os` (`id`, `id_sub`, `id_class_comercial`, `nome`, `status`, `data`, `data_conclusao`, `id_tipo_conclusao_os`) VALUES " &
+            "(37203, 1, '30.4001', 'PARTG37200 CONCLUIDA', 'Concluída', NOW(), NOW(), 0), (37204, 1, '30.02', 'PARTG37200 LEITURA', 'Incluída', NOW(), NULL, 1)")
+        Dim frm As New frmOrdemServico
+        frm.Show()
+        frm.txtCriterios.Text = "PARTG37200"
+        Dim dtg As DataGridView = CType(frm.Controls.Find("dtgResultado", True).Single, DataGridView)
+        frm.Tsp_Filtros_Tsb_Todas.PerformClick()
+        frm.Tsp_Filtros_Tsb_Concluidas.PerformClick()
+        Assert.True(frm.Tsp_Filtros_Tsb_Concluidas.Checked)
+        Assert.Equal(37203L, CLng(dtg.Rows.Cast(Of DataGridViewRow).Single.Cells("Protocolo").Value))
+        frm.Tsp_Filtros_Tsb_Em_Aberta.PerformClick()
+        dtg.CurrentCell = dtg.Rows(Linha(dtg, 37204)).Cells("Protocolo")
+        Assert.Null(Record.Exception(Sub() frm.ChamaConclusaoOS_30()))
         frm.Close()
     End Sub
 
@@ -142,7 +178,11 @@ Public Class PartG_OrdemServicoTests
         Assert.Equal("SOL", frm.txtSolicitanteCancelamento.Text)
         Assert.Contains(ComMensagens(Sub() frm.btSalvar.PerformClick()), Function(m) m.Contains("- Motivo"))
         frm.txtMotivoCancelamento.Text = "PARTG DESISTIU"
+        ' The hour the user types stays when the field is left.
+        frm.txtHora.Text = "08:15"
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtHora, {EventArgs.Empty})
         frm.btSalvar.PerformClick()
+        Assert.Equal(New TimeSpan(8, 15, 0), CDate(Valor("SELECT `data_hora` FROM `os_cancelamento` WHERE `protocolo` = 4001")).TimeOfDay)
         Assert.Equal("Cancelamento PARTG DESISTIU", Valor("SELECT CONCAT(`os`.`status`, ' ', `c`.`motivo`) FROM `os` JOIN `os_cancelamento` `c` ON `c`.`protocolo` = `os`.`id` WHERE `os`.`id` = 4001 AND `os`.`data_cancelamento` IS NOT NULL"))
         Assert.Equal(1, frmPai.Pesquisas)
         frmPai.Close()
@@ -166,6 +206,17 @@ Public Class PartG_OrdemServicoTests
         Assert.Equal(New Date(2030, 2, 1, 9, 30, 0), Valor("SELECT `data_agendamento` FROM `os` WHERE `id` = 4001"))
         Assert.Equal("PARTG NOTA", Valor("SELECT `n`.`descricao` FROM `os_agenda` `a` JOIN `os_agenda_notas` `n` ON `n`.`id_os_agenda` = `a`.`id` WHERE `a`.`protocolo` = 4001"))
         Assert.Equal(1, frm.lvNotasServico.Items.Count)
+        ' Saving again with the same date logs no change.
+        ComMensagens(Sub() frm.btSalvar.PerformClick())
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM `os_historico` WHERE `id_atendimento` = 4001")))
+        ' The scheduling of another order, found by the search, is saved on that order.
+        Sql("REPLACE INTO `os` (`id`, `id_sub`, `id_class_comercial`, `nome`, `status`, `data`) VALUES (37205, 1, '30.4001', 'PARTG AGENDA', 'Incluída', NOW())",
+            "DELETE FROM `os_agenda` WHERE `protocolo` = 37205", "INSERT INTO `os_agenda` (`protocolo`, `sub_protocolo`, `data_hora`, `tempo`) VALUES (37205, 1, '2030-03-01 10:00:00', 1)")
+        frm.LocalizarAgendamento(CInt(Valor("SELECT `id` FROM `os_agenda` WHERE `protocolo` = 37205")))
+        frm.dtpData.Value = New Date(2030, 3, 2, 10, 0, 0)
+        ComMensagens(Sub() frm.btSalvar.PerformClick())
+        Assert.Equal("2030-02-01 09:30:00 2030-03-02 10:00:00", Valor("SELECT GROUP_CONCAT(`data_agendamento` ORDER BY `id` SEPARATOR ' ') FROM `os` WHERE `id` IN (4001, 37205)"))
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM `os_historico` WHERE `id_atendimento` = 37205 AND `historico` LIKE 'AGENDAMENTO DO SERVIÇO ALTERADO%'")))
         frm.Close()
         frmDono.Close()
     End Sub
@@ -290,6 +341,15 @@ Public Class PartG_OrdemServicoTests
         frm.txtJustificativa.Text = "PARTG JUSTIFICA"
         frm.btSalvar.PerformClick()
         Assert.Equal("JUSTIFICATIVA: PARTG JUSTIFICA", frm.lvHistorico.Items(0).SubItems(2).Text)
+        ' The TOI lists the load survey of the order's unit.
+        Sql("DELETE FROM `carga_det` WHERE `id` = 37201", "DELETE FROM `carga` WHERE `id` = 37201",
+            "INSERT INTO `carga` (`id`, `id_uc`) VALUES (37201, 4001)", "INSERT INTO `carga_det` (`id`, `descricao`, `quantidade`) VALUES (37201, 'PARTG CHUVEIRO', 2)")
+        ComMensagens(Sub() frm.btImpTOI.PerformClick())
+        Dim frmRel As Apoio.UI.frmRelatorio = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last
+        Dim strArquivo As String = IO.Path.GetTempFileName()
+        frmRel.cryRpt.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.Text, strArquivo)
+        Assert.Contains("PARTG CHUVEIRO | 2", IO.File.ReadAllText(strArquivo))
+        frmRel.Close()
         frm.Close()
         frmDono.Close()
     End Sub
@@ -358,6 +418,8 @@ Public Class PartG_OrdemServicoTests
         frmEnviar.btSalvar.PerformClick()
         Dim strSql As String = "SELECT CONCAT(`p`.`status`, `os`.`status`) FROM `os` JOIN `" & strBD & "`.`orcamento_projeto` `p` ON `p`.`protocolo` = `os`.`id` WHERE `os`.`id` = 4001"
         Assert.Equal("PEEm Projeto", Valor(strSql))
+        ' With no open inspection under the order, no rejection is written.
+        Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM `os_reprovacao_motivo` WHERE `protocolo` = 4001")))
         For Each strSituacao As String In {"EE", "PF"}
             Dim frm As New frmOrdemServicoProjetoLiberar(4001, 1, "PE", "Em Projeto", Nothing)
             frm.Show()
@@ -366,6 +428,36 @@ Public Class PartG_OrdemServicoTests
             frm.btSalvar.PerformClick()
             Assert.Equal(strSituacao & IIf(strSituacao = "PF", "Incluída", "Em Projeto"), Valor(strSql))
         Next
+        frmDono.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Project control: two checked situations list the projects in either; a project without dates
+    ''' ends 120 days after its order and is "ending" in the last two days, also when it is judged
+    ''' after a concluded one.
+    ''' </summary>
+    <Fact>
+    Public Sub ControleProjeto_SituacoesMarcadasEPrazoTerminando()
+        Dim strBD As String = classPrincipal.strBD_Almox
+        Sql("DELETE FROM `os` WHERE `id` BETWEEN 37200 AND 37299", "DELETE FROM `" & strBD & "`.`orcamento_projeto` WHERE `protocolo` BETWEEN 37200 AND 37299",
+            "INSERT INTO `os` (`id`, `id_sub`, `id_class_comercial`, `nome`, `status`, `data`) VALUES " &
+            "(37201, 1, '30.4001', 'PARTG37200 CONCLUIDO', 'Em Projeto', NOW() - INTERVAL 119 DAY), (37202, 1, '30.4001', 'PARTG37200 TERMINANDO', 'Em Projeto', NOW() - INTERVAL 119 DAY)",
+            "INSERT INTO `" & strBD & "`.`orcamento_projeto` (`protocolo`, `protocolo_sub`, `status`, `data_conclusao`) VALUES (37201, 1, 'AP', '2000-01-01'), (37202, 1, 'PE', NULL)")
+        Dim frmDono As New Form
+        frmDono.Show()
+        Dim frm As New frmControleProjeto
+        frm.Show(frmDono)
+        frm.txtCriterios.Text = "PARTG37200"
+        For Each i As ListViewItem In frm.lvFiltro.Items
+            i.Checked = (i.Text = "Aprovados" Or i.Text = "Pendentes")
+        Next
+        frm.Pesquisar()
+        Dim dtg As DataGridView = CType(frm.Controls.Find("dtgResultado", True).Single, DataGridView)
+        ' Painted, as the user sees them.
+        dtg.Refresh()
+        GetType(frmControleProjeto).GetMethod("PintaPrazos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, Nothing)
+        Assert.Equal("37201 Dentro do prazo|37202 Terminando o prazo", String.Join("|", dtg.Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CLng(r.Cells("Protocolo").Value)).Select(Function(r) r.Cells("Protocolo").Value & " " & r.Cells("P").ToolTipText)))
+        frm.Close()
         frmDono.Close()
     End Sub
 
