@@ -248,7 +248,7 @@ Partial Module modImpressaoFatwin
         sql = sql & "     0 comp_encargos_setoriais, " & vbNewLine
         sql = sql & " (SELECT conjunto.nome FROM " & strBD_FatWin & ".conjunto WHERE conjunto.id_conjunto = unida.circuito) as conjunto, " & vbNewLine
         sql = sql & " CONCAT( "
-        sql = sql & " IF(`faturas`.`nsu` > 0, CONCAT('NSU: ', RIGHT(CONCAT(LPAD(0, 10, 0), `faturas`.`nsu`, '" & vbNewLine & "'),10)),''), "
+        sql = sql & " IF(`faturas`.`nsu` > 0, CONCAT('NSU: ', RIGHT(CONCAT(LPAD(0, 10, 0), `faturas`.`nsu`),10), '" & vbNewLine & "'),''), "
 
         sql = sql & "'" & IIf(segvia = 1, "SEGUNDA VIA", IIf(segvia = 2, "DEMONSTRATIVO DA FATURA", msg)) & "'"
         sql = sql & ") " & vbNewLine
