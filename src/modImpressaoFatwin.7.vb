@@ -47,7 +47,7 @@ Partial Module modImpressaoFatwin
         sql = sql & "LIMIT 1 "
         If classMySQL.Consultar(sql, Tabela, True, True) Then
             If Tabela.RecordCount > 0 Then
-                Taxa_VALOR = Tabela.Fields("valor").Value
+                Taxa_VALOR = Tabela.Fields("valor").Value.ToString().Replace(".", ",")
                 Taxa_NUM = Tabela.Fields("num").Value.ToString
 
                 sql = "INSERT INTO " & strBD_FatWin & ".`taxas` SET "
@@ -276,13 +276,13 @@ Partial Module modImpressaoFatwin
 
         taxa_CODIGO = Left(fase, 1)
 
-        ' faseId stays 0 when the group is neither A nor B, or the phase is not M, B or T. In that
+        ' faseId stays 0 when the group is neither A nor B, or the phase starts with none of M, B, T. In that
         ' case the fee code ends in 0.
         If grupo = "A" Then : faseId = 4 : End If
         If grupo = "B" Then
-            If fase = "M" Then : faseId = 1 : End If
-            If fase = "B" Then : faseId = 2 : End If
-            If fase = "T" Then : faseId = 3 : End If
+            If taxa_CODIGO = "M" Then : faseId = 1 : End If
+            If taxa_CODIGO = "B" Then : faseId = 2 : End If
+            If taxa_CODIGO = "T" Then : faseId = 3 : End If
         End If
 
         'Localiza o tipo de cobrança
