@@ -68,7 +68,7 @@ Partial Module modImpressaoFatD
                     ' The unit history gets the whole group in upper case, while the Fatwin
                     ' history gets only its first letter.
                     Call modPrincipal.atualizaHistoricoUnidade(codUc, UCase(grupo), Historico)
-                    Call atualizaHistoricoFatwin(codUc, Microsoft.VisualBasic.Mid(grupo, 1, 1), Historico)
+                    Call atualizaHistoricoFatwin(unid_id_fatwin, Microsoft.VisualBasic.Mid(grupo, 1, 1), Historico)
                 End If
             End If
             rec.Close()
