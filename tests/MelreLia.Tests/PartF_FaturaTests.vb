@@ -367,11 +367,79 @@ Public Class PartF_FaturaTests
             ' Its history, newest first, and the items it prints (the fee among them).
             Assert.Matches("Relatório: repHistorico\r\n.*\r\n.*\| 01/2026 \| 5000 \| 0 \| 80 \|.*\r\n.*\| 12/2025 \| 4800 \|", strRel)
             Assert.Matches("Relatório: repItem\r\n.*\r\n.*\| 0302020008 \|.*\| 1500,5 \|.*\r\n.*\| 9040000061 \|", strRel)
+            ' With a transaction number (NSU), all its ten digits head the message, a line break after them.
+            Executar("UPDATE " & strFat & "`nf` SET `nsu` = '1234567890' WHERE `id` = 3010")
+            Responder(Sub() oFrm.btDemonstrativo.PerformClick(), Function(f) False)
+            Assert.Contains("NSU: 1234567890" & vbNewLine & "DEMONSTRATIVO DA FATURA", UltimoRelatorio())
             oFrm.Close()
         Finally
             classPrincipal.intIdEmpresa = intEmpresa
             oDono.Close()
             Executar("DELETE FROM " & strFat & "`temp_item_fatura` WHERE `numnf` BETWEEN 30000 AND 39999")
+            ApagarFaturas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PesquisarDeNovoRefazOsTotaisSemRepetirAsRefaturadas()
+        CriarFaturas()
+        Executar("UPDATE " & strFat & "`nf` SET `flgmedfat` = 'S' WHERE `id` = 3003")
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As frmAtendimentoFatura = AbrirFaturas(oDono)
+            Assert.Equal(1, oFrm.lvRefaturadas.Items.Count)
+            ' Invoice 30002 is paid meanwhile: the totals of the new search leave it out.
+            Executar("UPDATE " & strFat & "`nf` SET `flgst` = 'P', `datapag` = '2026-03-01' WHERE `id` = 3002")
+            CType(oFrm.tabUltimosConsumos.Parent, TabControl).SelectedTab = oFrm.tabUltimosConsumos
+            oFrm.btPesquisar.PerformClick()
+            Assert.Equal(1, oFrm.lvRefaturadas.Items.Count)
+            Assert.Equal("100,50", oFrm.txtTotalAberto.Text)
+            Assert.Equal("3", oFrm.txtQuantFatAbertoOutrasReserva.Text)
+            Assert.Equal("190,50", oFrm.txtTotalAbertoReserva.Text)
+            oFrm.Close()
+        Finally
+            oDono.Close()
+            ApagarFaturas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConsumosDaUnidadeA4TrazemOConsumoDaTarifaConvencional()
+        CriarFaturas()
+        Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `tipo_fase`, `unid_id_fatwin`) VALUES (37101, 3001, 'PARTF UC A4', '30001037101', 'A', 'T', 37101)")
+        Executar("INSERT INTO " & strFat & "`nf` (`id`, `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `grupo`, `ta`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `dataleit`, `dias`, `valortot`, `valorliq`, `flgst`, `itensserv`) VALUES " &
+                 "(37101, 37101, 3001, '300', '01', '037101', 'A', '01A41011', 37101, '01/2026', '202601', '202601', '2026-02-10', '2026-01-15', 31, 900, 900, '', '0302010009?4200;0302010010?9999;0302010017?60;0302010021?88;')")
+        Dim oDono As New Form
+        oDono.Show()
+        Try
+            Dim oFrm As New frmAtendimentoFatura("3001", "10.07", "300.01.037101", 3001, "PARTF CONSUMIDOR", 37101, "PARTF UC A4")
+            oFrm.Show(oDono)
+            Dim oConsumo As ListViewItem = oFrm.lvConsumos.Items.Cast(Of ListViewItem).Single
+            Assert.Equal("01/2026|4200|0|60", String.Join("|", {0, 1, 2, 3}.Select(Function(i) oConsumo.SubItems(i).Text)))
+            oFrm.Close()
+        Finally
+            oDono.Close()
+            Executar("DELETE FROM " & strFat & "`nf` WHERE `id` = 37101")
+            Executar("DELETE FROM `uc` WHERE `id` = 37101")
+            ApagarFaturas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TaxaDaVistoriaConcluidaVaiAoFaturamentoPelaFaseDaUnidade()
+        CriarFaturas()
+        ' A unit registered from the screens: its phase is stored in full.
+        Executar("UPDATE `uc` SET `tipo_fase` = 'Monofásico' WHERE `id` = 3001")
+        Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`) VALUES (37101, 1, 3001, '30.01.01')")
+        Executar("INSERT INTO " & strFat & "`codigos` (`num`, `descri`, `valor`, `datanova`) VALUES ('9040000011', 'PARTF VISTORIA', '25,00', '2026-01-01')")
+        Try
+            modImpressaoFatwin.CobraServico("37101", "1")
+            Dim rstTaxa As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `codigo`, `valor` FROM " & strFat & "`taxas` WHERE `unid_id` = 3101")
+            Assert.Equal("9040000011|25", rstTaxa.Fields("codigo").Value & "|" & CDbl(rstTaxa.Fields("valor").Value))
+        Finally
+            Executar("DELETE FROM `os` WHERE `id` = 37101")
+            Executar("DELETE FROM " & strFat & "`codigos` WHERE `num` = '9040000011' AND `descri` = 'PARTF VISTORIA'")
             ApagarFaturas()
         End Try
     End Sub
