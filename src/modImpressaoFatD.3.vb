@@ -214,14 +214,14 @@ Partial Module modImpressaoFatD
                     If adblConsumo > adblMaior Then adblMaior = adblConsumo
                     If adblConsumo < adblMenor Then adblMenor = adblConsumo
                     alngReferencia = alngReferencia + 1
-                    ' The average is always divided by 3, even with fewer bills, so 10 and 20 give
-                    ' 10. With no bills, adblMedia keeps whatever the caller passed in.
+                    ' The average is divided by how many bills were summed (at most 3), so 10 and 20
+                    ' give 15. With no bills, adblMedia keeps whatever the caller passed in.
                     If alngReferencia <= 3 Then
                         adblTotal = adblTotal + adblConsumo
                     End If
                     .MoveNext()
                 Loop
-                adblMedia = Arredondar(adblTotal / 3, 0)
+                adblMedia = Arredondar(adblTotal / Math.Min(alngReferencia, 3), 0)
             End If
         End With
         If lrecConsumosNf.State = 1 Then lrecConsumosNf.Close()
