@@ -417,7 +417,7 @@ Partial Module modImpressaoFatD
         strSql = strSql & "   AND TRIM(temp_fatura_a.nomemaquina) = """ & Trim(nomeMaquina) & """ "
         If classMySQL.Consultar(strSql, rs, True, True) Then
             With rs
-                If .RecordCount > 0 Then
+                Do While Not .EOF
 
                     strSql = ""
                     strSql = strSql & "CALL " & classPrincipal.strBD_FatWin & ".CriaHistFaturaNF("
@@ -433,8 +433,8 @@ Partial Module modImpressaoFatD
                     End If
 
                     classMySQL.Executar(strSql, True, True, 0)
-
-                End If
+                    .MoveNext()
+                Loop
                 .Close()
             End With
         End If
