@@ -237,11 +237,11 @@ Partial Public Class frmAtendimentoFatura
     End Sub
 
     Private Sub SegundaVia_Click(sender As Object, e As EventArgs) Handles MenuSegundaVia.Click
+        Dim form As New Apoio.UI.frmAguarde
         Try
             If lvFaturasAberto.CheckedItems.Count > 0 Then
                 If txtSolicitante.Text.Length > 0 Then
                     Dim descricao As String = ""
-                    Dim form As New Apoio.UI.frmAguarde
                     Dim fatura_reserva As Boolean = False
                     If lvFaturasAberto.CheckedItems.Count > 0 Then
                         Dim fatura As String = lvFaturasAberto.CheckedItems(0).SubItems(Me.colAbertoFatura.Index).Text
@@ -293,6 +293,7 @@ Partial Public Class frmAtendimentoFatura
             End If
 
         Catch ex As Exception
+            If form.Visible Then form.Close()
             MsgBox(ex.Message, vbExclamation, strTituloMensagem)
         End Try
 
