@@ -5,6 +5,7 @@ Partial Public Class frmAtendimentoFatura
     Inherits Form
 
     Private Sub SegundaViaOutras_Click(sender As Object, e As EventArgs) Handles MenuSegundaViaOutras.Click
+        Dim FormAguarde As New Apoio.UI.frmAguarde
         Try
             If Me.lvFaturasAbertoOutrasUC.CheckedItems.Count > 0 Then
                 'Checando preenchimento de solicitante
@@ -15,7 +16,6 @@ Partial Public Class frmAtendimentoFatura
                 End If
 
                 Dim strHistorico As String = ""
-                Dim FormAguarde As New Apoio.UI.frmAguarde
                 Dim reservaJudice As Boolean = False
                 If Me.lvFaturasAbertoOutrasUC.CheckedItems.Count > 0 Then
                     ' Only the first checked invoice is printed. Any other checked rows are
@@ -57,6 +57,7 @@ Partial Public Class frmAtendimentoFatura
                 MsgBox("Por favor, selecione uma fatura para emitir a segunda via", 48, "Mensagem do Sistema")
             End If
         Catch ex As Exception
+            If FormAguarde.Visible Then FormAguarde.Close()
             MsgBox(ex.Message, 48, strTituloMensagem)
         End Try
 
@@ -373,6 +374,7 @@ Partial Public Class frmAtendimentoFatura
     End Sub
 
     Private Sub ReservaJudice_Click(sender As Object, e As EventArgs) Handles MenuReservaJudice.Click
+        Dim FormAguarde As New Apoio.UI.frmAguarde
         Try
             If Me.lvFaturasReserva.SelectedItems.Count > 0 Then
                 'Checando preenchimento de solicitante
@@ -383,7 +385,6 @@ Partial Public Class frmAtendimentoFatura
                 End If
 
                 Dim strHistorico As String = ""
-                Dim FormAguarde As New Apoio.UI.frmAguarde
                 Dim reservaJudice As Boolean = False
                 If Me.lvFaturasReserva.SelectedItems.Count > 0 Then
                     ' The reserve list is read with the open-list column indexes (colAbertoFatura,
@@ -438,6 +439,7 @@ Partial Public Class frmAtendimentoFatura
                 MsgBox("Por favor, selecione uma fatura para emitir a segunda via", 48, "Mensagem do Sistema")
             End If
         Catch ex As Exception
+            If FormAguarde.Visible Then FormAguarde.Close()
             MsgBox(ex.Message, 48, strTituloMensagem)
         End Try
     End Sub
