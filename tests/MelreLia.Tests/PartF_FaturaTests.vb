@@ -203,6 +203,10 @@ Public Class PartF_FaturaTests
             Dim rstOS As ADODB.Recordset = classMySQL.ExecutarParametros("SELECT `status`, `historico` FROM `os` WHERE `id` = 3001 AND `id_class_comercial` = '30.05'")
             Assert.Equal("Concluída", CStr(rstOS.Fields("status").Value))
             Assert.StartsWith("GERADA 2ª VIA DA FATURA 30.001 - 01/2026", CStr(rstOS.Fields("historico").Value))
+            ' A fee written with a decimal point is charged as it reads, not a hundred times over.
+            Executar("UPDATE " & strFat & "`codigos` SET `valor` = '3.50' WHERE `num` = '9040000061' AND `descri` = 'PARTF SEGUNDA VIA'")
+            Responder(Sub() oFrm.btSegundaVia.PerformClick(), Function(f) False)
+            Assert.Equal(3.5, CDbl(classMySQL.ExecutarParametros("SELECT MAX(`valor`) AS v FROM " & strFat & "`taxas` WHERE `unid_id` = 3101").Fields("v").Value))
             oFrm.Close()
         Finally
             oDono.Close()
