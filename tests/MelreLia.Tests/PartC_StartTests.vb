@@ -75,7 +75,7 @@ Public Class PartC_StartTests
         classMySQL.Executar("INSERT IGNORE INTO `usuarios` (`nome`, `login`, `senha`, `perfil_menus`) VALUES ('Perfil', 'teste_perfil', SHA2('teste', 256), 9001)")
         classMySQL.Executar("DELETE FROM `permissao_menu_det` WHERE `id_permissao` = 9001")
         classMySQL.Executar("INSERT INTO `permissao_menu_det` (`id_permissao`, `id_sistema`, `name`, `habilitado`) VALUES " &
-                            "(9001, 7, 'MenuCadastrosBanco', 0), (9001, 7, 'MenuRelatorios', 0), (9001, 7, 'MenuCadastrosRota', 1), (9001, 8, 'MenuAjuda', 0)")
+                            "(9001, 7, 'MenuCadastrosBanco', 0), (9001, 7, 'MenuRelatorios', 0), (9001, 7, 'MenuCadastrosRota', 1), (9001, 8, 'MenuAjuda', 0), (9001, 7, 'OrdensDeServiçoToolStripMenuItem', 0)")
         Try
             Executar(Sub(oLogin, intLogin)
                          Entrar(oLogin, "teste_perfil", "teste")
@@ -83,13 +83,17 @@ Public Class PartC_StartTests
                          For Each oItem As ToolStripItem In {oPrincipal.MenuCadastrosBanco, oPrincipal.MenuRelatorios, oPrincipal.MenuCadastrosRota, oPrincipal.MenuAjuda, oPrincipal.MenuCadastrosColaborador}
                              strItens &= oItem.Name & "=" & oItem.Available & ";"
                          Next
+                         ' The toolbar button of a denied menu item opens nothing either.
+                         oPrincipal.btOrdemServico.PerformClick()
+                         strItens &= Application.OpenForms.OfType(Of frmOrdemServico).Count
+                         Application.OpenForms.OfType(Of frmOrdemServico).ToList.ForEach(Sub(f) f.Close())
                          oPrincipal.Close()
                      End Sub)
         Finally
             classMySQL.Executar("DELETE FROM `permissao_menu_det` WHERE `id_permissao` = 9001")
             classMySQL.Executar("DELETE FROM `usuarios` WHERE `login` = 'teste_perfil'")
         End Try
-        Assert.Equal("MenuCadastrosBanco=False;MenuRelatorios=False;MenuCadastrosRota=True;MenuAjuda=True;MenuCadastrosColaborador=True;", strItens)
+        Assert.Equal("MenuCadastrosBanco=False;MenuRelatorios=False;MenuCadastrosRota=True;MenuAjuda=True;MenuCadastrosColaborador=True;0", strItens)
     End Sub
 
 End Class
