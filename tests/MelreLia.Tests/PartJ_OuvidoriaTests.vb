@@ -153,14 +153,7 @@ Public Class PartJ_OuvidoriaTests
                      strLinha = oControle.dtgResultado.Rows(oControle.dtgResultado.RowCount - 1).Cells("Consumidor").Value & "|" & oControle.dtgResultado.Rows(oControle.dtgResultado.RowCount - 1).Cells("Enc.").Value
 
                      ' The main window's timer shows the forwarded user the notification.
-                     oPrincipal.TimerNotificacaoOuvidoria.Interval = 50
-                     Dim oNotificacao As classNotificacaoOuvidoria = Nothing
-                     Dim dtmFim As Date = Now.AddSeconds(10)
-                     Do While oNotificacao Is Nothing AndAlso Now < dtmFim
-                         Application.DoEvents()
-                         oNotificacao = Application.OpenForms.OfType(Of classNotificacaoOuvidoria).FirstOrDefault
-                     Loop
-                     oPrincipal.TimerNotificacaoOuvidoria.Enabled = False
+                     Dim oNotificacao As classNotificacaoOuvidoria = EsperarNotificacao(oPrincipal)
                      strAviso = oNotificacao.Controls(0).Text
                      oNotificacao.Close()
 
@@ -179,6 +172,40 @@ Public Class PartJ_OuvidoriaTests
                                                                                        "`ouvidoria_encaminhamento` `e`, `ouvidoria_controle` `c`", "`c`.`id` = `e`.`id_ouvidoria_controle` AND `e`.`id_ouvidoria_controle_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
         Assert.Equal("ANÁLISE|Resposta J", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `descricao_ouvidoria_controle_tipos`, `motivo`)", "`ouvidoria_controle`", "`id_ouvidoria_controle_tipos` = 6 AND `id_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
         Assert.Equal({"O registro da Ouvidoria foi gravado com sucesso!", "Informe o setor e o usuário do encaminhamento!", "O encaminhamento da Ouvidoria foi gravado com sucesso!", "O encaminhamento da Ouvidoria foi gravado com sucesso!"}, lstMensagens.ToArray)
+    End Sub
+
+    ''' <summary>
+    ''' Lets the main window's timer open the notification and stops the timer; returns the notification.
+    ''' </summary>
+    Private Shared Function EsperarNotificacao(ByVal pPrincipal As frmPrincipal) As classNotificacaoOuvidoria
+        pPrincipal.TimerNotificacaoOuvidoria.Interval = 50
+        Dim oNotificacao As classNotificacaoOuvidoria = Nothing
+        Dim dtmFim As Date = Now.AddSeconds(10)
+        Do While oNotificacao Is Nothing AndAlso Now < dtmFim
+            Application.DoEvents()
+            oNotificacao = Application.OpenForms.OfType(Of classNotificacaoOuvidoria).FirstOrDefault
+        Loop
+        pPrincipal.TimerNotificacaoOuvidoria.Enabled = False
+        Return oNotificacao
+    End Function
+
+    <Fact>
+    Public Sub FecharANotificacaoAdiaSoOsEncaminhamentosListados()
+        ' A complaint of origin 7000, pending, forwarded to the test user and sector.
+        Dim Encaminhar As Action = Sub()
+                                       Dim lngId As Long = CriarReclamacao()
+                                       classMySQL.Executar("UPDATE `ouvidoria` SET `status_enc` = 'PE' WHERE `id` = " & lngId, False, False)
+                                       classMySQL.Executar("INSERT INTO `ouvidoria_encaminhamento` (`id_ouvidoria_controle`, `id_ouvidoria_controle_ouvidoria`, `id_ouvidoria_setor`, `id_ouvidoria_usuario`) " &
+                                                           "SELECT `id`, `id_ouvidoria`, 7000, 7000 FROM `ouvidoria_controle` WHERE `id_ouvidoria` = " & lngId, False, False)
+                                   End Sub
+        Encaminhar()
+        Executar(Sub(oPrincipal)
+                     Dim oNotificacao As classNotificacaoOuvidoria = EsperarNotificacao(oPrincipal)
+                     ' A forwarding made while the notification is open is not in it.
+                     Encaminhar()
+                     oNotificacao.Close()
+                 End Sub)
+        Assert.Equal("1|0", CStr(classPrincipal.GetValorCampoTabela("GROUP_CONCAT(`quantidade_notificacao` ORDER BY `id` SEPARATOR '|')", "`ouvidoria_encaminhamento`", "`id_ouvidoria_controle_ouvidoria` IN " & SQL_RECLAMACOES, "", False, "")))
     End Sub
 
     <Fact>
