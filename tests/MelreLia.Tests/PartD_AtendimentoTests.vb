@@ -148,7 +148,14 @@ Public Class PartD_AtendimentoTests
         Dim strProtocolo As String = frmAtend.txtProtocolo.Text
 
         frmAtend.mnuReclamacao2001.PerformClick()
-        Assert.Single(frmAtend.OwnedForms.OfType(Of frmReclamacaoEdit))
+        ' A requester name longer than its column fails the save, and the transaction it opened is rolled back.
+        Dim frmEdit As frmReclamacaoEdit = frmAtend.OwnedForms.OfType(Of frmReclamacaoEdit).Single
+        frmEdit.txtReclamacao.Text = "RELATO PARTE D"
+        frmEdit.txtMediacao.Text = "MEDIACAO PARTE D"
+        frmEdit.txtComunicacaoAcao.Text = "ACAO PARTE D"
+        frmEdit.txtSolicitante.Text = New String("S"c, 200)
+        frmEdit.btSalvar.PerformClick()
+        Assert.Equal("0", Valor("SELECT @@in_transaction"))
         frmAtend.mnuUrgenciaEmergencia20002.PerformClick()
         Assert.Equal("1:20.01:1001,2:200.02:1001", Valor("SELECT GROUP_CONCAT(`id_sub`, ':', `id_class_comercial`, ':', `id_uc` ORDER BY `id_sub`) FROM `os` WHERE `id` = " & strProtocolo))
         Assert.Equal("Fio Partido", Valor("SELECT `historico` FROM `os_historico` WHERE `id_atendimento` = " & strProtocolo & " AND `id_sub` = 2"))
