@@ -215,6 +215,9 @@ Public Class PartJ_OuvidoriaTests
         classMySQL.Executar("INSERT INTO `ouvidoria_encaminhamento` (`id_ouvidoria_controle`, `id_ouvidoria_controle_ouvidoria`, `descricao_ouvidoria_setor`, `descricao_ouvidoria_usuario`, `observacao`) " &
                             "SELECT `id`, `id_ouvidoria`, 'Setor J', 'Usuario Ouvidoria', 'Obs J' FROM `ouvidoria_controle` WHERE `id_ouvidoria` = " & lngId, False, False)
         classMySQL.Executar("INSERT INTO `ouvidoria_controle` (`id_ouvidoria`, `id_ouvidoria_controle_tipos`, `descricao_ouvidoria_controle_tipos`, `motivo`) VALUES (" & lngId & ", 6, 'ANÁLISE', 'Resposta J')", False, False)
+        ' The answer is forwarded again, and that forwarding has no answer yet.
+        classMySQL.Executar("INSERT INTO `ouvidoria_encaminhamento` (`id_ouvidoria_controle`, `id_ouvidoria_controle_ouvidoria`, `descricao_ouvidoria_setor`) " &
+                            "SELECT `id`, `id_ouvidoria`, 'Setor J' FROM `ouvidoria_controle` WHERE `id_ouvidoria_controle_tipos` = 6 AND `id_ouvidoria` = " & lngId, False, False)
         Executar(Sub(oPrincipal)
                      Dim oControle As frmControleOuvidoria = AbrirControle(oPrincipal, lngId)
                      oControle.btConcluir.PerformClick()
@@ -226,8 +229,9 @@ Public Class PartJ_OuvidoriaTests
                      oConclusao.tsbConcluir.PerformClick()
                      Assert.False(oConclusao.tsbConcluir.Enabled)
                  End Sub)
-        Assert.Contains("Setor: Setor J. Usuário: Usuario Ouvidoria." & vbCrLf & "Observação: Obs J|", strTextos)
+        Assert.Contains("Setor: Setor J. Usuário: Usuario Ouvidoria." & vbCrLf & "Observação: Obs J" & vbCrLf & "=============", strTextos)
         Assert.Contains("Tipo: ANÁLISE." & vbCrLf & "Texto: Resposta J", strTextos)
+        Assert.EndsWith("Tipo: ." & vbCrLf & "Texto: ", strTextos)
         Assert.Matches("(?s)^Concluído\|EC\|EC\|1\|\{\\rtf.*Prezado consumidor J", Valor("CONCAT_WS('|', `status`, `status_sub`, `status_enc`, `procedente`, `conclusao`)"))
         Assert.Contains("Prezado consumidor J", CStr(classPrincipal.GetValorCampoTabela("`conclusao`", "`ouvidoria_conclusao`", "`id_ouvidoria` = " & lngId, "", False, "")))
         Assert.Equal("CONCLUSÃO|TÉRMINO DO PROCESSO DE OUVIDORIA", CStr(classPrincipal.GetValorCampoTabela("CONCAT_WS('|', `descricao_ouvidoria_controle_tipos`, `motivo`)", "`ouvidoria_controle`", "`id_ouvidoria_controle_tipos` = 2 AND `id_ouvidoria` = " & lngId, "", False, "")))
