@@ -390,17 +390,17 @@ Partial Public Class frmAtendimentoNovaLigacao
         nova_uc = True
         txtCodigoUC.Text = id_uc
 
-        ' The service order, tied to the requested unit by uc_nova_ligacao.
+        ' The service order: id_uc holds the requested unit, and uc_nova_ligacao = 1 marks it as a new connection.
         strDescricao = classPrincipal.GetValorCampoTabela("descricao", "classificacao_comercial", "id='" & codigoClassificacaoComercial.Replace("'", "''") & "'", "", True, "").ToString
         classPrincipal.InserirRegistro(protocolo, codigoClassificacaoComercial, "F", id_uc, id_consumidor, txtNomeConsumidor.Text, 0, "", id_reclamante, IIf(tipo_registro = "R", txtNomeSolicitante.Text, ""), "")
-        sub_protocolo = classPrincipal.AbrirOS(protocolo, id_consumidor, codigoClassificacaoComercial, txtNomeSolicitante.Text, txtHistorico.Text, 0, IIf(cbRegiao.Text = "Rural", "R", "U"), dblCarga / 1000, cbFase.Text, 0, "", 0, 0, classPrincipal.usuario.id_posto_atendimento, classPrincipal.usuario.ds_posto_atendimento, id_uc)
-        classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & codigoClassificacaoComercial & "-" & strDescricao & ": INCLUÍDA.", 0, id_consumidor, id_reclamante, protocolo, sub_protocolo, id_uc)
+        sub_protocolo = classPrincipal.AbrirOS(protocolo, id_consumidor, codigoClassificacaoComercial, txtNomeSolicitante.Text, txtHistorico.Text, id_uc, IIf(cbRegiao.Text = "Rural", "R", "U"), dblCarga / 1000, cbFase.Text, 0, "", 0, 0, classPrincipal.usuario.id_posto_atendimento, classPrincipal.usuario.ds_posto_atendimento, 1)
+        classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & codigoClassificacaoComercial & "-" & strDescricao & ": INCLUÍDA.", id_uc, id_consumidor, id_reclamante, protocolo, sub_protocolo, 1)
 
         ' The inspection of the new connection, when its date is scheduled.
         If dtpDataAgendamentoVistoria.Checked Then
-            subVistoria = classPrincipal.AbrirOS(protocolo, id_consumidor, "30.01.01", txtNomeSolicitante.Text, txtHistorico.Text, 0, IIf(cbRegiao.Text = "Rural", "R", "U"), dblCarga / 1000, cbFase.Text, 0, "", sub_protocolo, 0, classPrincipal.usuario.id_posto_atendimento, classPrincipal.usuario.ds_posto_atendimento, id_uc)
+            subVistoria = classPrincipal.AbrirOS(protocolo, id_consumidor, "30.01.01", txtNomeSolicitante.Text, txtHistorico.Text, id_uc, IIf(cbRegiao.Text = "Rural", "R", "U"), dblCarga / 1000, cbFase.Text, 0, "", sub_protocolo, 0, classPrincipal.usuario.id_posto_atendimento, classPrincipal.usuario.ds_posto_atendimento, 1)
             classMySQL.ExecutarParametros("UPDATE `os` SET `data_agendamento` = ? WHERE `id` = ? AND `id_sub` = ?", Format(dtpDataAgendamentoVistoria.Value, "yyyy-MM-dd HH:mm:ss"), protocolo, subVistoria)
-            classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & codigoClassificacaoComercial & "-" & strDescricao & ": 30.01.01-VISTORIA - PROTOCOLO: " & protocolo & "-" & subVistoria & " AGENDADA PARA " & Format(dtpDataAgendamentoVistoria.Value, "dd/MM/yyyy HH:mm") & ".", 0, id_consumidor, id_reclamante, protocolo, sub_protocolo, id_uc)
+            classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & codigoClassificacaoComercial & "-" & strDescricao & ": 30.01.01-VISTORIA - PROTOCOLO: " & protocolo & "-" & subVistoria & " AGENDADA PARA " & Format(dtpDataAgendamentoVistoria.Value, "dd/MM/yyyy HH:mm") & ".", id_uc, id_consumidor, id_reclamante, protocolo, sub_protocolo, 1)
         End If
 
         btSalvar.Enabled = False

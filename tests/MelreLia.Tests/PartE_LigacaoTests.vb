@@ -152,13 +152,13 @@ Public Class PartE_LigacaoTests
                          strAntes &= "|" & frm.txtTotalCarga.Text
                          frm.btSalvar.PerformClick()
                      End Sub)
-            Dim rs = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`endereco`, `u`.`numero_entrega`, `u`.`id_classe`, `c`.`nome`, GROUP_CONCAT(`os`.`id_class_comercial`, '/', `os`.`uc_nova_ligacao`, '/', `os`.`id_sub_parent`, '/', `os`.`carga` ORDER BY `os`.`id_sub`) AS `os` " &
+            Dim rs = classMySQL.ExecutarParametros("SELECT `u`.`id`, `u`.`endereco`, `u`.`numero_entrega`, `u`.`id_classe`, `c`.`nome`, GROUP_CONCAT(`os`.`id_class_comercial`, '/', `os`.`id_uc`, '/', `os`.`uc_nova_ligacao`, '/', `os`.`id_sub_parent`, '/', `os`.`carga` ORDER BY `os`.`id_sub`) AS `os` " &
                                                    "FROM `uc_nova_ligacao` `u` INNER JOIN `consumidor` `c` ON `c`.`id` = `u`.`id_consumidor` INNER JOIN `os` ON `os`.`id` = `u`.`protocolo` WHERE `u`.`protocolo` = 2001 GROUP BY `u`.`id`")
             Assert.StartsWith("Informe os campos obrigatórios:", strAntes)
             Assert.EndsWith("|0|400,00", strAntes)
             Dim strUc As String = rs.Fields("id").Value.ToString
             Assert.Equal(strUc, frm.txtCodigoUC.Text)
-            Assert.Equal("PARTE RECLAMANTE|RUA PARTE E|15|2001|30.01/" & strUc & "/0/0.4,30.01.01/" & strUc & "/1/0.4",
+            Assert.Equal("PARTE RECLAMANTE|RUA PARTE E|15|2001|30.01/" & strUc & "/1/0/0.4,30.01.01/" & strUc & "/1/1/0.4",
                          String.Join("|", rs.Fields("nome").Value, rs.Fields("endereco").Value, rs.Fields("numero_entrega").Value, rs.Fields("id_classe").Value, rs.Fields("os").Value))
         Finally
             Limpar()
