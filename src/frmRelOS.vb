@@ -115,7 +115,7 @@ Public Class frmRelOS
             where &= "data_conclusao"
         End If
 
-        where &= " between '" & Format(Convert.ToDateTime(dtpDataInicial.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' and '" & Format(Convert.ToDateTime(dtpDataFinal.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
+        where &= " between '" & Format(Convert.ToDateTime(dtpDataInicial.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' and '" & Format(Convert.ToDateTime(dtpDataFinal.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
 
         'where: Filtra pelo Tipo de Atendimento
 
@@ -204,6 +204,7 @@ Public Class frmRelOS
                     rDoc.Load(My.Application.Info.DirectoryPath & "\rel\RelOSReclamacao.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `RelOSReclamacao.rpt`!", MsgBoxStyle.Critical)
+                    rDoc.Dispose()
                     ' The form must be re-enabled and the wait window closed before leaving, or
                     ' the form stays locked.
                     Me.Enabled = True
@@ -228,9 +229,11 @@ Public Class frmRelOS
 
             Else
                 MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
+                rDoc.Dispose()
             End If
         Else
             MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            rDoc.Dispose()
         End If
         rec.Close()
 

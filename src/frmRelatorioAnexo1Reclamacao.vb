@@ -117,9 +117,9 @@ Public Class frmRelatorioAnexo1Reclamacao
     Private Sub tsbExportarXml_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbExportarXml.Click
         Dim enviado As Integer
 
-        ' This test has no ano_mes filter. The confirmation therefore appears only while no month
-        ' has ever been exported; after that, z_Gera_Xml runs straight away.
-        enviado = IIf(VerificaRegistroTabela("xml_gerado", strBD_MelreLia & ".`anexoi_os`", "`xml_gerado`= 1"), 1, 0)
+        ' This test is filtered by ano_mes. The confirmation therefore appears while the selected
+        ' month has not been exported; after that, z_Gera_Xml runs straight away.
+        enviado = IIf(VerificaRegistroTabela("xml_gerado", strBD_MelreLia & ".`anexoi_os`", "`xml_gerado`= 1 AND `ano_mes` = " & Format(dtpMesAno.Value, "yyyyMM")), 1, 0)
 
         If enviado = 0 Then
             If MessageBox.Show("Você está preste a gerar o arquivo XML." & vbNewLine & vbNewLine & _
@@ -401,9 +401,9 @@ Public Class frmRelatorioAnexo1Reclamacao
                      "  LEFT JOIN " & strBD_MelreLia & ".`uc` ON (`os`.`id_uc` = `uc`.`id`) " & _
                      " WHERE `cc`.`id` = `os`.`id_class_comercial` AND `cc`.`anexoi` = 1 " & _
                      "  AND ( " & _
-                     "       (`os`.`data` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:01") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
+                     "       (`os`.`data` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:00") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
                      " OR " & _
-                     "        (`os`.`data_conclusao` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:01") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
+                     "        (`os`.`data_conclusao` BETWEEN '" & Format(dtaInicio, "yyyy-MM-dd 00:00:00") & "' AND '" & Format(dtaTermino, "yyyy-MM-dd 23:59:59") & "')" & _
                      "       ) " & _
                      "ORDER BY `os`.`id_class_comercial` "
             If Consultar(strSQL, rst) Then
@@ -1139,7 +1139,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim dblPrazo As Double = 0
         Dim xls As New ExcelFile
         Dim caminhoCsv As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsv", "")
-        Dim strNomeCsv As String = "Reclamacao_" & Format(GetDataHoraMySQL(), "yyyyMMddhhmmss") & ".csv"
+        Dim strNomeCsv As String = "Reclamacao_" & Format(GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"
         Dim strDirCsv As String = ""
         Dim intLinha As Integer = 0
 
@@ -1147,7 +1147,7 @@ Public Class frmRelatorioAnexo1Reclamacao
 
             If caminhoCsv <> "" Then sfd.SelectedPath = caminhoCsv
 
-            sfd.ShowDialog(Me)
+            If sfd.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
             strDirCsv = sfd.SelectedPath
             Call My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsv", strDirCsv)
 
@@ -1450,7 +1450,10 @@ Public Class frmRelatorioAnexo1Reclamacao
         End If
 
 
-        sfd.ShowDialog()
+        If sfd.ShowDialog() <> DialogResult.OK Then
+            pCaminhoCsv = ""
+            Exit Sub
+        End If
         pCaminhoCsv = sfd.SelectedPath
         Call My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvIASC", pCaminhoCsv)
 
@@ -1477,6 +1480,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim intLinha As Integer = 1
 
         CriaCabecalhoCsvIASC()
+        If pCaminhoCsv = "" Then Exit Sub
 
         ' DateDiff counts month boundaries, so adding 1 gives the number of months the loop
         ' visits. Example: 11/2024 to 02/2025 gives 3 + 1 = 4.

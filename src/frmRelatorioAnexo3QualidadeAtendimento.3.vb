@@ -51,9 +51,11 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                     End If
                 End With
             End If
-            frm.Close()
         Catch ex As Exception
             MessageBox.Show("Erro: " & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frm.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Sub
 
@@ -78,6 +80,10 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                 If .State = 1 Then
                     If .RecordCount > 0 Then
                         Call CriaCabecalhoCsv()
+                        If pCaminhoCsv = "" Then
+                            .Close()
+                            Exit Sub
+                        End If
 
                         Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, objReg.RecordCount)
                         While Not .EOF

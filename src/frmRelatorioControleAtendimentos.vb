@@ -98,8 +98,7 @@ Public Class frmRelatorioControleAtendimentos
 
     ''' <summary>
     ''' Fills the list with top-level classifications (ids without a dot) for the chosen origin.
-    ''' GetFiltroLista maps item positions back to prefixes, so the list must hold them in the order
-    ''' 10, 20, ... 200.
+    ''' GetFiltroLista maps each item's icon index back to its prefix.
     ''' </summary>
     Private Sub CarregaListaTiposAtendimento()
 
@@ -283,7 +282,7 @@ Public Class frmRelatorioControleAtendimentos
     End Sub
 
     ''' <summary>
-    ''' Returns the id prefix for the selected list item, chosen by its position, or an empty string
+    ''' Returns the id prefix for the selected list item, chosen by its icon index, or an empty string
     ''' when nothing is selected. '200' has no trailing dot because it already has three characters.
     ''' </summary>
     Private Function GetFiltroLista() As String
@@ -293,7 +292,7 @@ Public Class frmRelatorioControleAtendimentos
         With Me.lsvTiposAnexoI
             For i As Integer = 0 To .Items.Count - 1
                 If .Items(i).Selected Then
-                    Select Case i
+                    Select Case .Items(i).ImageIndex
                         Case 0
                             lstrFiltro = "10."
                         Case 1
@@ -375,15 +374,15 @@ Public Class frmRelatorioControleAtendimentos
         Dim ldblValorFer As Double = 0
 
         If Me.rbtPeriodoReferencia.Checked Then
-            ' A reference month runs from day 1 at 00:00:01 to the last day at 23:59:59.
+            ' A reference month runs from day 1 at 00:00:00 to the last day at 23:59:59.
             ' DateSerial with day 0 of the next month yields the last day: February 2024 gives
             ' 2024-02-29, and month 12 gives 31 December.
-            lteIni = New Date(Me.dtpMesAno.Value.Year, Me.dtpMesAno.Value.Month, 1, 0, 0, 1)
+            lteIni = New Date(Me.dtpMesAno.Value.Year, Me.dtpMesAno.Value.Month, 1, 0, 0, 0)
             lteFim = Convert.ToDateTime(Format(DateSerial(Me.dtpMesAno.Value.Year, Me.dtpMesAno.Value.Month + 1, 0), "yyyy-MM-dd") & " 23:59:59")
         ElseIf Me.rbtPeriodoPeriodoFaixa.Checked Then
             ' Range mode keeps only the picked dates. The times shown in the pickers are replaced
-            ' by 00:00:01 and 23:59:59.
-            lteIni = New Date(Me.dtpIni.Value.Year, Me.dtpIni.Value.Month, Me.dtpIni.Value.Day, 0, 0, 1)
+            ' by 00:00:00 and 23:59:59.
+            lteIni = New Date(Me.dtpIni.Value.Year, Me.dtpIni.Value.Month, Me.dtpIni.Value.Day, 0, 0, 0)
             lteFim = New Date(Me.dtpFim.Value.Year, Me.dtpFim.Value.Month, Me.dtpFim.Value.Day, 23, 59, 59)
         End If
 
@@ -462,8 +461,7 @@ Public Class frmRelatorioControleAtendimentos
                                             llngQtdConcluidaD += 1
                                             ' These are the hours from opening to conclusion,
                                             ' rounded to 2 places: 5400 s gives 1.5. ldblValorFer
-                                            ' is not cleared at a group break, so it keeps summing
-                                            ' across classifications for the whole run.
+                                            ' is cleared at each group break.
                                             ldblPrazoMedioProcedente = modImpressaoFatwin.Arredondar(DateDiff("S", ldteDataRecebimento, ldteDataConclusao) / 3600, 2)
                                             ldblValorFer += ldblPrazoMedioProcedente
                                         End If
@@ -492,18 +490,19 @@ Public Class frmRelatorioControleAtendimentos
                                                 ldblValorDer = 0
                                             End If
                                         End If
-                                        ' By position, this call stores the last item's hours in
+                                        ' By position, this call stores the mean hours in
                                         ' prazo_med_proced, the hours total in valor_der and the
                                         ' per-thousand ratio in valor_fer. The concluded count is
                                         ' passed as the in-deadline quantity, so the statistics
                                         ' row for this block totals only the concluded items.
-                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdTotal, llngQtdConcluidaD, 0, 0, llngQtdConsumidores, ldblPrazoMedioProcedente, ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdConcluidaD, 0, 0)
+                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdTotal, llngQtdConcluidaD, 0, 0, llngQtdConsumidores, modImpressaoFatwin.Arredondar(If(llngQtdConcluidaD > 0, ldblValorFer / llngQtdConcluidaD, 0), 2), ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdConcluidaD, 0, 0)
                                         'Zera variaveis
                                         llngQtdTotal = 0
                                         llngQtdConcluidaD = 0
                                         ldblPrazoMedioProcedenteTotal02 = 0
                                         ldblValorDer = 0
                                         ldblPrazoMedioProcedente = 0
+                                        ldblValorFer = 0
                                     End If
                                 Loop
                             End If
@@ -649,7 +648,8 @@ Public Class frmRelatorioControleAtendimentos
                                             End If
 
                                             ldteDatas = ldteDataRecebimento.Date
-                                            Do While Not ldteDatas > ldteDataConclusaoAux
+                                            llngQtdDiasUteis = 0
+                                            Do While Not ldteDatas > ldteDataConclusao.Date
                                                 ' With Sunday as the first day, Weekday returns 1
                                                 ' for Sunday and 7 for Saturday, so only weekdays
                                                 ' that are not holidays add to the count.
@@ -695,12 +695,15 @@ Public Class frmRelatorioControleAtendimentos
                                             ldblValorDer = 0
                                         End If
                                         ' Same positional mapping as in the block above:
-                                        ' prazo_med_proced gets the hours of the last procedente
-                                        ' item, valor_der the hours total and valor_fer the count
+                                        ' prazo_med_proced gets the mean hours of the procedente
+                                        ' items, valor_der the hours total and valor_fer the count
                                         ' per thousand consumers.
-                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, ldblPrazoMedioProcedente, ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
+                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, modImpressaoFatwin.Arredondar(If(llngQtdConcluidaP > 0, ldblPrazoMedioProcedenteTotal / llngQtdConcluidaP, 0), 2), ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
                                         'Zera variaveis
                                         llngQtdConcluidaP = 0
+                                        llngQtdConcluidaD = 0
+                                        llngQtdConcluidaI = 0
+                                        ldblPrazoMedioProcedente = 0
                                         llngQtdRecebidaD = 0
                                         ldblPrazoMedioProcedenteTotal = 0
                                         llngQtdDiasUteis = 0
@@ -803,11 +806,14 @@ Public Class frmRelatorioControleAtendimentos
                                             ldblPrazoMedioProcedenteTotal02 = 0
                                             ldblValorDer = 0
                                         End If
-                                        ' Same positional mapping: the hours total goes to
-                                        ' valor_der and the per-thousand ratio to valor_fer.
-                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, ldblPrazoMedioProcedente, ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
+                                        ' Same positional mapping: the mean hours of the procedente items go to
+                                        ' prazo_med_proced, the hours total to valor_der and the per-thousand
+                                        ' ratio to valor_fer.
+                                        lbolRetorno = InsereDados(lstrIdClasComercialPrin, lstrDsClasComercial, llngQtdRecebidaD, llngQtdConcluidaD, llngQtdConcluidaP, llngQtdConcluidaI, llngQtdConsumidores, modImpressaoFatwin.Arredondar(If(llngQtdConcluidaP > 0, ldblPrazoMedioProcedenteTotal / llngQtdConcluidaP, 0), 2), ldblPrazoMedioProcedenteTotal02, ldblValorDer, llngQtdEmDia, llngQtdForaDia, llngQtdAbertas)
                                         'Zera variaveis
                                         llngQtdConcluidaP = 0
+                                        llngQtdConcluidaD = 0
+                                        llngQtdConcluidaI = 0
                                         llngQtdRecebidaD = 0
                                         ldblPrazoMedioProcedenteTotal = 0
                                         llngQtdDiasUteis = 0
@@ -936,7 +942,7 @@ Public Class frmRelatorioControleAtendimentos
             Segundo = Mid(astrIdClasComercial, pos1 + 1, 2)
             Terceiro = Mid(astrIdClasComercial, pos2 + 1, 2)
         Else
-            Segundo = Microsoft.VisualBasic.Right(astrIdClasComercial, pos1 + 1)
+            Segundo = If(pos1 > 0, Mid(astrIdClasComercial, pos1 + 1, 2), "0")
             Terceiro = 0
         End If
 
@@ -1037,6 +1043,8 @@ Public Class frmRelatorioControleAtendimentos
                                 lintIdE = CLng(IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value))
                                 llngQtdDentroPrazoE = CLng(IIf(IsDBNull(.Fields("qtde_dentro_prazo").Value), 0, .Fields("qtde_dentro_prazo").Value))
                                 llngQtdForaPrazoE = CLng(IIf(IsDBNull(.Fields("qtde_forado_prazo").Value), 0, .Fields("qtde_forado_prazo").Value))
+                                ldblPercDentroPrazoE = 0.0
+                                ldblPercForaPrazoE = 0.0
                                 If (llngQtdDentroPrazoE > 0) Then
                                     ldblPercDentroPrazoE = modImpressaoFatwin.Arredondar(CDbl(llngQtdDentroPrazoE) / CDbl(llngQtdTotal) * 100, 2)
                                 End If
@@ -1457,6 +1465,7 @@ Public Class frmRelatorioControleAtendimentos
         End If
 
         lrecDados = Nothing
+        If Not lblnExibeRel Then lrepDados.Dispose()
         lrepDados = Nothing
         lfrmVisualiza = Nothing
 
