@@ -4,10 +4,10 @@ Imports MelreLia
 Imports Modulos
 
 ''' <summary>
-''' Part E: connection requests and changes, run from the program's start (Main, login admin) on
+''' Connection requests and changes, run from the program's start (Main, login admin) on
 ''' rows with ids 2000-2999. Message boxes are answered Yes (or OK) and their texts kept in Mensagens.
 ''' </summary>
-Public Class PartE_LigacaoTests
+Public Class LigacaoTests
 
     Private Mensagens As New List(Of String)
 

@@ -4,10 +4,10 @@ Imports MelreLia
 Imports Modulos
 
 ''' <summary>
-''' Part I: electrical damage claims (request, view, steps, letters) and supply-voltage reports, on
+''' Electrical damage claims (request, view, steps, letters) and supply-voltage reports, on
 ''' rows with ids and protocols 6000-6999 (protocols 6000001...). Needs db/load.sh.
 ''' </summary>
-Public Class PartI_Tests
+Public Class DanoEletricoTensaoTests
     Implements IDisposable
 
     Private ReadOnly lstMensagens As New List(Of String)

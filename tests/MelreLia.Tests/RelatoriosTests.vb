@@ -5,9 +5,9 @@ Imports Modulos
 
 ''' <summary>
 ''' The reports and searches of the main menu, opened from their menu items as a user does. Rows use
-''' ids, codes and names in 11xxx and 373xx (part M's ranges) and are deleted by the tests.
+''' ids, codes and names in 11xxx and 373xx (this file's ranges) and are deleted by the tests.
 ''' </summary>
-Public Class PartM_RelatoriosTests
+Public Class RelatoriosTests
 
     Private Shared ReadOnly strFatWin As String = "`" & classPrincipal.strBD_FatWin & "`."
     Private Shared ReadOnly strMedicao As String = "`" & classPrincipal.strBD_Medicao & "`."
@@ -68,7 +68,7 @@ Public Class PartM_RelatoriosTests
         Relatorios()
         Dim oPrincipal As New frmPrincipal
         Try
-            PartO_CadastroTests.ComDialogos(Sub() pAcao(oPrincipal))
+            CadastroTests.ComDialogos(Sub() pAcao(oPrincipal))
         Finally
             Limpar()
             oPrincipal.Dispose()
@@ -80,12 +80,12 @@ Public Class PartM_RelatoriosTests
         Cadastros()
         classMySQL.Executar("INSERT INTO `banco` (`id`, `descricao`, `codigo_febraban`) VALUES (11001, 'Banco 11001', '110')")
         ComPrincipal(Sub(oPrincipal)
-                         Dim oBancos = PartO_CadastroTests.Abrir(Of frmRelatorioBanco)(oPrincipal, oPrincipal.BancosToolStripMenuItem)
+                         Dim oBancos = CadastroTests.Abrir(Of frmRelatorioBanco)(oPrincipal, oPrincipal.BancosToolStripMenuItem)
                          oBancos.btImprimir.PerformClick()
                          Assert.Contains("11001 | Banco 11001 | 110", Relatorio("Relatório de Bancos"))
                          oBancos.Close()
 
-                         Dim oUnidades = PartO_CadastroTests.Abrir(Of frmRelatorioUnidadeConsumidora)(oPrincipal, oPrincipal.UnidadeConsumidoraToolStripMenuItem1)
+                         Dim oUnidades = CadastroTests.Abrir(Of frmRelatorioUnidadeConsumidora)(oPrincipal, oPrincipal.UnidadeConsumidoraToolStripMenuItem1)
                          oUnidades.LocalizarUC(11999)
                          Assert.Equal("<Não especificado>", oUnidades.txtNomeUC.Text)
                          oUnidades.cbxRota.SelectedItem = "1101"
@@ -111,7 +111,7 @@ Public Class PartM_RelatoriosTests
         classMySQL.Executar("INSERT INTO " & strMedicao & "`medidor` (`numero`, `id_almox`) VALUES ('MED11001', 11001)")
         classMySQL.Executar("INSERT INTO `rel_medidores` (`id`, `id_sub`, `id_medidor`, `id_uc`, `quantidade`, `data`) SELECT 11001, 1, `id`, 0, 1, '2001-03-05 11:00:00' FROM " & strMedicao & "`medidor` WHERE `numero` = 'MED11001'")
         ComPrincipal(Sub(oPrincipal)
-                         Dim oOS = PartO_CadastroTests.Abrir(Of frmRelOS)(oPrincipal, oPrincipal.OrdeDeServiçoReclamaçãoToolStripMenuItem)
+                         Dim oOS = CadastroTests.Abrir(Of frmRelOS)(oPrincipal, oPrincipal.OrdeDeServiçoReclamaçãoToolStripMenuItem)
                          oOS.dtpDataInicial.Value = #3/1/2001#
                          oOS.dtpDataFinal.Value = #3/31/2001#
                          oOS.lvAtend.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "20.11002").Checked = False
@@ -120,16 +120,16 @@ Public Class PartM_RelatoriosTests
                          Assert.Contains("110.11.011001", strTexto)
                          Assert.Contains("110.11.011003", strTexto)
                          Assert.DoesNotContain("110.11.011002", strTexto)
-                         Assert.Equal("2|1|0|1|50|50", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', `total`, `concluida`, `cancelada`, `aberta`, `perc_concluida`, `perc_aberta`) FROM `tmp_rel_os_det` WHERE `id_class_comercial` = '20.11001'"))
+                         Assert.Equal("2|1|0|1|50|50", CadastroTests.Valor("SELECT CONCAT_WS('|', `total`, `concluida`, `cancelada`, `aberta`, `perc_concluida`, `perc_aberta`) FROM `tmp_rel_os_det` WHERE `id_class_comercial` = '20.11001'"))
                          ' Opened at midnight of the first day of the period.
-                         Assert.Equal("1", PartO_CadastroTests.Valor("SELECT `total` FROM `tmp_rel_os_det` WHERE `id_class_comercial` = '20.37301'"))
+                         Assert.Equal("1", CadastroTests.Valor("SELECT `total` FROM `tmp_rel_os_det` WHERE `id_class_comercial` = '20.37301'"))
                          oOS.dtpDataInicial.Value = #3/1/2000#
                          oOS.dtpDataFinal.Value = #3/31/2000#
                          oOS.btImprimir.PerformClick()
                          Assert.Equal(0, Relatorios(0))
                          oOS.Close()
 
-                         Dim oMedidores = PartO_CadastroTests.Abrir(Of frmRelMedidores)(oPrincipal, oPrincipal.MedidoresInstaladosERetiradosToolStripMenuItem)
+                         Dim oMedidores = CadastroTests.Abrir(Of frmRelMedidores)(oPrincipal, oPrincipal.MedidoresInstaladosERetiradosToolStripMenuItem)
                          oMedidores.dtpDataInicial.Value = #3/1/2001#
                          oMedidores.dtpDataFinal.Value = #3/31/2001#
                          oMedidores.btImprimir.PerformClick()
@@ -146,33 +146,33 @@ Public Class PartM_RelatoriosTests
         classMySQL.Executar("INSERT INTO " & strFatWin & "`concorte` (`zona`, `livro`, `conta`, `mesano`, `numnf`, `valor`) VALUES ('110', '11', '011001', '01/2001', 11001, 10), ('110', '11', '011001', '02/2001', 11002, 20)")
         classMySQL.Executar("INSERT INTO `rel_medidores` (`id`, `id_uc`, `quantidade`, `data`) VALUES (11002, 11001, -1, NOW())")
         ComPrincipal(Sub(oPrincipal)
-                         Dim oCorte = PartO_CadastroTests.Abrir(Of frmRegistraCorte)(oPrincipal, oPrincipal.MenuAtendimentoComercialSuspendeFornecimento)
-                         PartO_CadastroTests.intMensagens = 0
+                         Dim oCorte = CadastroTests.Abrir(Of frmRegistraCorte)(oPrincipal, oPrincipal.MenuAtendimentoComercialSuspendeFornecimento)
+                         CadastroTests.intMensagens = 0
                          oCorte.tsbRegistrar.PerformClick()
                          oCorte.LocalizarUC(11001)
                          Assert.Equal(2, oCorte.dwgFaturas.RowCount)
                          oCorte.tsbRegistrar.PerformClick()
-                         Assert.Equal(2, PartO_CadastroTests.intMensagens)
-                         Assert.Equal("2", PartO_CadastroTests.Valor("SELECT COUNT(*) FROM " & strFatWin & "`concorte` WHERE `zona` = '110' AND `datacorte` IS NULL"))
+                         Assert.Equal(2, CadastroTests.intMensagens)
+                         Assert.Equal("2", CadastroTests.Valor("SELECT COUNT(*) FROM " & strFatWin & "`concorte` WHERE `zona` = '110' AND `datacorte` IS NULL"))
                          oCorte.txtLeitura.Text = "1234,5"
-                         PartO_CadastroTests.bolConfirmar = True
+                         CadastroTests.bolConfirmar = True
                          oCorte.tsbRegistrar.PerformClick()
-                         Assert.Equal("2|1234.5|UC 11001", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', COUNT(*), MAX(`leitura`), MAX(`nome`)) FROM " & strFatWin & "`concorte` WHERE `zona` = '110' AND DATE(`datacorte`) = CURDATE()"))
-                         Assert.Equal("C", PartO_CadastroTests.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 11001"))
+                         Assert.Equal("2|1234.5|UC 11001", CadastroTests.Valor("SELECT CONCAT_WS('|', COUNT(*), MAX(`leitura`), MAX(`nome`)) FROM " & strFatWin & "`concorte` WHERE `zona` = '110' AND DATE(`datacorte`) = CURDATE()"))
+                         Assert.Equal("C", CadastroTests.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 11001"))
                          Assert.Equal(0, oCorte.dwgFaturas.RowCount)
 
                          oCorte.tsbConsultar.PerformClick()
                          Dim oConsulta = Application.OpenForms.OfType(Of frmRegistraCorteConsulta).Single
                          oConsulta.tsbPesquisar.PerformClick()
                          Assert.Equal(2, oConsulta.dwgReavisos.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells("Z.L.C.").Value.ToString = "110.11.011001"))
-                         PartO_CadastroTests.intMensagens = 0
+                         CadastroTests.intMensagens = 0
                          oConsulta.dtpIni.Value = Today.AddDays(1)
                          oConsulta.tsbPesquisar.PerformClick()
-                         Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                         Assert.Equal(1, CadastroTests.intMensagens)
                          oConsulta.Close()
                          oCorte.Close()
 
-                         Dim oCortadas = PartO_CadastroTests.Abrir(Of frmRelUCsCortadas)(oPrincipal, oPrincipal.UCsCortadasToolStripMenuItem)
+                         Dim oCortadas = CadastroTests.Abrir(Of frmRelUCsCortadas)(oPrincipal, oPrincipal.UCsCortadasToolStripMenuItem)
                          oCortadas.txtZona.Text = "110"
                          oCortadas.btImprimir.PerformClick()
                          Dim strTexto As String = Relatorio("UCs Cortadas")
@@ -188,7 +188,7 @@ Public Class PartM_RelatoriosTests
         classMySQL.Executar("INSERT INTO " & strFatWin & "`nf` (`zona`, `livro`, `conta`, `flgst`, `anomes_fat`, `numnf`, `datavenc`, `valortot`) VALUES " &
                             "('110', '11', '011001', '', '" & (Now.Year - 1) & "11', 11001, NOW(), 10), ('110', '11', '011001', '', '" & (Now.Year - 1) & "12', 11002, NOW(), 20)")
         ComPrincipal(Sub(oPrincipal)
-                         Dim oFicha = PartO_CadastroTests.Abrir(Of frmRelFichaSocio)(oPrincipal, oPrincipal.FichaToolStripMenuItem)
+                         Dim oFicha = CadastroTests.Abrir(Of frmRelFichaSocio)(oPrincipal, oPrincipal.FichaToolStripMenuItem)
                          oFicha.btPesquisar.PerformClick()
                          Dim oPesquisa = oFicha.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples)().Single()
                          oPesquisa.txtCriterios.Text = "11001"
@@ -198,19 +198,19 @@ Public Class PartM_RelatoriosTests
                          Assert.Equal("11001|Socio 11001", oFicha.txtMatricula.Text & "|" & oFicha.txtNome.Text)
                          oFicha.btImprimir.PerformClick()
                          Assert.Contains("Socio 11001", Relatorio("Ficha de Sócio"))
-                         PartO_CadastroTests.intMensagens = 0
+                         CadastroTests.intMensagens = 0
                          oFicha.LocalizarConsumidor(11002, True)
-                         Assert.Equal("1|", PartO_CadastroTests.intMensagens & "|" & oFicha.txtNome.Text)
+                         Assert.Equal("1|", CadastroTests.intMensagens & "|" & oFicha.txtNome.Text)
                          ' Enter on a number that is no number looks nothing up and raises no error.
                          oFicha.txtMatricula.Text = "abc"
                          GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oFicha.txtMatricula, {New KeyPressEventArgs(ChrW(13))})
-                         Assert.Equal("1|", PartO_CadastroTests.intMensagens & "|" & oFicha.txtNome.Text)
+                         Assert.Equal("1|", CadastroTests.intMensagens & "|" & oFicha.txtNome.Text)
                          oFicha.Close()
 
-                         Dim oMatricula = PartO_CadastroTests.Abrir(Of frmRelFichaMatricula)(oPrincipal, oPrincipal.MenuRelatoriosFichaMatriculaSocio)
-                         PartO_CadastroTests.intMensagens = 0
+                         Dim oMatricula = CadastroTests.Abrir(Of frmRelFichaMatricula)(oPrincipal, oPrincipal.MenuRelatoriosFichaMatriculaSocio)
+                         CadastroTests.intMensagens = 0
                          oMatricula.btImprimir.PerformClick()
-                         Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                         Assert.Equal(1, CadastroTests.intMensagens)
                          Assert.Equal(0, Relatorios(0))
                          oMatricula.LocalizarConsumidorReclamante(11001, True)
                          oMatricula.btImprimir.PerformClick()
@@ -219,7 +219,7 @@ Public Class PartM_RelatoriosTests
                          Assert.Equal("|", oMatricula.txtCodigo.Text & "|" & oMatricula.txtNome.Text)
                          oMatricula.Close()
 
-                         Dim oSocios = PartO_CadastroTests.Abrir(Of frmPesquisaSocio)(oPrincipal, oPrincipal.PesquisaSóciosToolStripMenuItem)
+                         Dim oSocios = CadastroTests.Abrir(Of frmPesquisaSocio)(oPrincipal, oPrincipal.PesquisaSóciosToolStripMenuItem)
                          ' The open-invoice count picks the image; blank placeholders get a colour each here.
                          oSocios.ImageList1.Images.Clear()
                          For Each corImagem In {Drawing.Color.Red, Drawing.Color.Lime, Drawing.Color.Blue}
@@ -247,7 +247,7 @@ Public Class PartM_RelatoriosTests
                          Assert.Equal("ff0000ff|True|True|True|True", Faturas(dtgSocios.Rows(0)))
                          oSocios.Close()
 
-                         Dim oVotacao = PartO_CadastroTests.Abrir(Of frmRelSocioVotacao)(oPrincipal, oPrincipal.FolhaDeVotaçãoToolStripMenuItem)
+                         Dim oVotacao = CadastroTests.Abrir(Of frmRelSocioVotacao)(oPrincipal, oPrincipal.FolhaDeVotaçãoToolStripMenuItem)
                          oVotacao.chkListarRestrito.Checked = True
                          oVotacao.btImprimir.PerformClick()
                          Assert.Contains("Socio 11001", Relatorio("Lista de Presença"))
@@ -258,7 +258,7 @@ Public Class PartM_RelatoriosTests
                          Assert.Contains("Ex socio 11002", strEmDia)
                          oVotacao.Close()
 
-                         Dim oAssociados = PartO_CadastroTests.Abrir(Of frmAssociados)(oPrincipal, oPrincipal.AssociadosToolStripMenuItem)
+                         Dim oAssociados = CadastroTests.Abrir(Of frmAssociados)(oPrincipal, oPrincipal.AssociadosToolStripMenuItem)
                          oAssociados.txtCriterios.Text = "11002"
                          oAssociados.btPesquisar.PerformClick()
                          Assert.Equal("11002|Ex socio 11002|Desassociado", String.Join("|", oAssociados.dtgResultado.Rows(0).Cells("Matrícula").Value, oAssociados.dtgResultado.Rows(0).Cells("Nome").Value, oAssociados.dtgResultado.Rows(0).Cells("Situação").Value))
@@ -299,7 +299,7 @@ Public Class PartM_RelatoriosTests
         classMySQL.Executar("INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `nome_uc`, `observacao`, `data_hora`, `id_usuario`) VALUES (11001, 1, '20.11001', 'UC 11001', 'Obs 11001', NOW(), 1)")
         classPrincipal.SalvarAuditoria("uc", "11001", "O", 11001, 1, "20.11001")
         ComPrincipal(Sub(oPrincipal)
-                         Dim oProtocolos = PartO_CadastroTests.Abrir(Of frmRelOSAtendimentoComercial)(oPrincipal, oPrincipal.OSAtendimentoComercialProtocoloToolStripMenuItem)
+                         Dim oProtocolos = CadastroTests.Abrir(Of frmRelOSAtendimentoComercial)(oPrincipal, oPrincipal.OSAtendimentoComercialProtocoloToolStripMenuItem)
                          Dim dtgProtocolos As DataGridView = oProtocolos.Controls.Find("dtgResultado", True)(0)
                          oProtocolos.txtCriterios.Text = "Obs 11001"
                          oProtocolos.btPesquisa.PerformClick()
@@ -312,14 +312,14 @@ Public Class PartM_RelatoriosTests
                          Assert.Contains("Recl 11001", strTexto)
                          oProtocolos.Close()
 
-                         Dim oAuditoria = PartO_CadastroTests.Abrir(Of frmPesquisaAuditoria)(oPrincipal, oPrincipal.PesquisaDeAlteraçõesEAuditoriaToolStripMenuItem)
+                         Dim oAuditoria = CadastroTests.Abrir(Of frmPesquisaAuditoria)(oPrincipal, oPrincipal.PesquisaDeAlteraçõesEAuditoriaToolStripMenuItem)
                          oAuditoria.cmbTabela.SelectedItem = "uc_auditoria"
                          oAuditoria.btPesquisar.PerformClick()
                          Assert.Equal(1, CType(oAuditoria.Controls.Find("dtgResultado", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells("id").Value.ToString = "11001"))
                          oAuditoria.Close()
 
                          Dim strPasta As String = IO.Path.GetTempPath
-                         Dim oPAC = PartO_CadastroTests.Abrir(Of frmPACReclamacoes)(oPrincipal, oPrincipal.ReclamaçõesToolStripMenuItem)
+                         Dim oPAC = CadastroTests.Abrir(Of frmPACReclamacoes)(oPrincipal, oPrincipal.ReclamaçõesToolStripMenuItem)
                          oPAC.dtpInicio.Value = #3/1/2001#
                          oPAC.dtpFim.Value = #3/31/2001#
                          Exportar(oPAC, strPasta)
@@ -328,7 +328,7 @@ Public Class PartM_RelatoriosTests
                          Assert.DoesNotContain("2001-03-07", strTexto)
                          oPAC.Close()
 
-                         Dim oLigacoes = PartO_CadastroTests.Abrir(Of frmPacLigReligDeslig)(oPrincipal, oPrincipal.LigaçõesReligaçõesEDesligamentosToolStripMenuItem)
+                         Dim oLigacoes = CadastroTests.Abrir(Of frmPacLigReligDeslig)(oPrincipal, oPrincipal.LigaçõesReligaçõesEDesligamentosToolStripMenuItem)
                          oLigacoes.dtpInicio.Value = #3/1/2001#
                          oLigacoes.dtpFim.Value = #3/31/2001#
                          Exportar(oLigacoes, strPasta)
@@ -338,7 +338,7 @@ Public Class PartM_RelatoriosTests
                          Assert.DoesNotContain("Recl 11001", strTexto)
                          oLigacoes.Close()
 
-                         Dim oRamais = PartO_CadastroTests.Abrir(Of frmRelUCDesligadaRamal)(oPrincipal, oPrincipal.UCsDesligadasComRamalToolStripMenuItem)
+                         Dim oRamais = CadastroTests.Abrir(Of frmRelUCDesligadaRamal)(oPrincipal, oPrincipal.UCsDesligadasComRamalToolStripMenuItem)
                          oRamais.txtDias.Text = "30"
                          oRamais.btPesquisar.PerformClick()
                          For Each oItem As ListViewItem In oRamais.lvResultado.Items
@@ -346,9 +346,9 @@ Public Class PartM_RelatoriosTests
                          Next
                          Assert.Equal(1, oRamais.lvResultado.CheckedItems.Count)
                          Assert.DoesNotContain("11001", oRamais.lvResultado.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                         PartO_CadastroTests.bolConfirmar = True
+                         CadastroTests.bolConfirmar = True
                          oRamais.btGerarOS.PerformClick()
-                         Assert.Equal("30.12.04|11002", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `id_uc`) FROM `os` WHERE `id_uc` = 11002"))
+                         Assert.Equal("30.12.04|11002", CadastroTests.Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `id_uc`) FROM `os` WHERE `id_uc` = 11002"))
                          oRamais.btPesquisar.PerformClick()
                          Assert.False(oRamais.lvResultado.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "11002").Checked)
                          oRamais.Close()
@@ -369,7 +369,7 @@ Public Class PartM_RelatoriosTests
                             "(37301, '60.37301', 'Ouv 37301', '1', '2001-03-05 10:00:00', '2001-03-10', '2001-03-06 10:00:00'), (37302, '60.37301', 'Ouv 37301', '1', '2001-03-05 10:00:00', '2001-03-10', '2001-03-08 10:00:00'), " &
                             "(37303, '60.37302', 'Ouv 37302', '0', '2001-03-07 10:00:00', '2001-03-07 12:00:00', '2001-03-09 10:00:00')")
         ComPrincipal(Sub(oPrincipal)
-                         Dim oControle = PartO_CadastroTests.Abrir(Of frmRelatorioControleAtendimentos)(oPrincipal, oPrincipal.RelatorioControleAtendimentosToolStripMenuItem)
+                         Dim oControle = CadastroTests.Abrir(Of frmRelatorioControleAtendimentos)(oPrincipal, oPrincipal.RelatorioControleAtendimentosToolStripMenuItem)
                          Assert.True(oControle.rbtFiltroOuvidoria.Checked)
                          oControle.rbtFiltroAnexoI.Checked = True
                          oControle.rbtPeriodoPeriodoFaixa.Checked = True

@@ -4,10 +4,10 @@ Imports MelreLia
 Imports Modulos
 
 ''' <summary>
-''' The service-order screens on rows of part G's range (protocols and ids 4000-4999; classes
+''' The service-order screens on rows of this file's range (protocols and ids 4000-4999; classes
 ''' 30.4001, 20.4001 and 20.4101), deleted after each test. Needs db/load.sh.
 ''' </summary>
-Public Class PartG_OrdemServicoTests
+Public Class OrdemServicoTests
     Implements IDisposable
 
     Private Shared Sub Sql(ByVal ParamArray pComandos() As String)
@@ -16,7 +16,7 @@ Public Class PartG_OrdemServicoTests
         Next
     End Sub
 
-    ''' <summary>After each test: the rows of part G's range, in every table the tests and the screens wrote.</summary>
+    ''' <summary>After each test: the rows of this file's range, in every table the tests and the screens wrote.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Dim strAlmox As String = classPrincipal.strBD_Almox
         Dim strVeiculos As String = classPrincipal.strBD_Veiculos

@@ -7,7 +7,7 @@ Imports Modulos
 ''' Parcelamentos, convênios, taxas e participação financeira (parte K), abertos como o menu e o
 ''' atendimento os abrem, sobre linhas com ids 9000-9999. Needs db/load.sh.
 ''' </summary>
-Public Class PartK_ParcelamentoConveniosTests
+Public Class ParcelamentoConveniosTests
 
     ''' <summary>
     ''' Responde as caixas de mensagem que aparecerem enquanto pAcao roda (o primeiro botão: OK ou

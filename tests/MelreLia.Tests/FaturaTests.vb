@@ -8,7 +8,7 @@ Imports Modulos
 ''' protocol, the 10.07 class, the unit's zone/book/account, the consumer and the unit) and the
 ''' billing screens of the main menu, on rows 3000-3999 of the billing database.
 ''' </summary>
-Public Class PartF_FaturaTests
+Public Class FaturaTests
     Implements IDisposable
 
     Private ReadOnly objCultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture

@@ -6,9 +6,9 @@ Imports MelreLia.Relatorio.UI
 
 ''' <summary>
 ''' The print functions of Relatorio.UI.modImpressao, called the way their screens call them. Rows use
-''' ids and protocols in 13xxx (part Q's range) and are deleted by the tests.
+''' ids and protocols in 13xxx (this file's range) and are deleted by the tests.
 ''' </summary>
-Public Class PartQ_ImpressaoTests
+Public Class ImpressaoTests
 
     Private Shared ReadOnly lstMensagens As New List(Of String)
 

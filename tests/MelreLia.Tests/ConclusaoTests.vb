@@ -8,7 +8,7 @@ Imports Modulos
 ''' sobre linhas feitas aqui (ids 5000-5999). As caixas de mensagem são respondidas por um timer:
 ''' Sim (ou OK) em todas, guardando o texto de cada uma.
 ''' </summary>
-Public Class PartH_ConclusaoTests
+Public Class ConclusaoTests
     Implements IDisposable
 
     Private Const UC As Integer = 5001

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-Public Class PartC_UpdateTests
+Public Class AtualizacaoTests
 
     Private Function Verifica() As String
         AutoUpdate.modUpdate.strAtualizacaoDisponivel = ""

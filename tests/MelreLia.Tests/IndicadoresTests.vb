@@ -6,12 +6,12 @@ Imports System.Data
 
 ''' <summary>
 ''' DRP/DRC indicators, management indicators and the annex reports, opened from the main menu.
-''' Rows carry codes 10001-10999 (part L's range), competence 11/2099, and are deleted by the tests.
+''' Rows carry codes 10001-10999 (this file's range), competence 11/2099, and are deleted by the tests.
 ''' </summary>
-Public Class PartL_IndicadoresTests
+Public Class IndicadoresTests
 
     Private Shared Function Valor(ByVal pSQL As String) As String
-        Return PartO_CadastroTests.Valor(pSQL)
+        Return CadastroTests.Valor(pSQL)
     End Function
 
     <Fact>
@@ -44,10 +44,10 @@ Public Class PartL_IndicadoresTests
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`conjunto` (`id`, `codigo`, `nome`) VALUES (10001, '10001', 'Conjunto 10001')")
             tmrCompetencia.Start()
             tmrArquivo.Start()
-            PartO_CadastroTests.bolConfirmar = True
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                PartO_CadastroTests.bolConfirmar = True
-                                                Dim oCadastro = PartO_CadastroTests.Abrir(Of frmCadastroUC_DRP_DRC)(oPrincipal, oPrincipal.menuCadastroDrpDrcToolStripMenuItem1)
+            CadastroTests.bolConfirmar = True
+            CadastroTests.ComDialogos(Sub()
+                                                CadastroTests.bolConfirmar = True
+                                                Dim oCadastro = CadastroTests.Abrir(Of frmCadastroUC_DRP_DRC)(oPrincipal, oPrincipal.menuCadastroDrpDrcToolStripMenuItem1)
                                                 Assert.Equal("112099", oCadastro.txtMesAno.Text)
                                                 Assert.Equal("0", Valor("SELECT IFNULL(`fechado`, 0) FROM `fechamento_competencia` WHERE `ano_mes` = 209911"))
 
@@ -60,38 +60,38 @@ Public Class PartL_IndicadoresTests
                                                 Assert.Equal("209911|1.50|0.50|11/2099", Valor("SELECT CONCAT(`ano_mes`, '|', `drp_indicador`, '|', `drc_indicador`, '|', `mes_ano_formatado`) FROM `drp_drc` WHERE `codigo_uc` = '10001'"))
                                                 oCadastro.Close()
 
-                                                Dim oMetas = PartO_CadastroTests.Abrir(Of frmCadastroMetas_DRP_DRC)(oPrincipal, oPrincipal.menuMetasDrpDrcToolStripMenuItem1)
+                                                Dim oMetas = CadastroTests.Abrir(Of frmCadastroMetas_DRP_DRC)(oPrincipal, oPrincipal.menuMetasDrpDrcToolStripMenuItem1)
                                                 oMetas.txtDataCadastro.Value = New Date(2099, 11, 30)
                                                 oMetas.txtValorDRP.Text = "1"
                                                 oMetas.txtValorDRC.Text = "1"
                                                 oMetas.btSalvar.PerformClick()
                                                 oMetas.Close()
 
-                                                Dim oCalculo = PartO_CadastroTests.Abrir(Of FrmCalculoDRP_DRC)(oPrincipal, oPrincipal.menuCalculoDrpDrcToolStripMenuItem1)
-                                                PartO_CadastroTests.intMensagens = 0
+                                                Dim oCalculo = CadastroTests.Abrir(Of FrmCalculoDRP_DRC)(oPrincipal, oPrincipal.menuCalculoDrpDrcToolStripMenuItem1)
+                                                CadastroTests.intMensagens = 0
                                                 oCalculo.btAtualizar.PerformClick()
-                                                Assert.Equal(0, PartO_CadastroTests.intMensagens)
+                                                Assert.Equal(0, CadastroTests.intMensagens)
                                                 Assert.Equal("10001|50,00|3|0|0,75", String.Join("|", {0, 16, 21, 22, 26}.Select(Function(c) oCalculo.dgvDRP_DRC.Rows(0).Cells(c).Value.ToString)))
                                                 oCalculo.btImprimir.PerformClick()
                                                 Assert.Equal("0,75", Valor("SELECT `ressarcir` FROM `drp_drc_impressao` WHERE `ano_mes` = 209911 AND `uc` = '10001'"))
                                                 For Each oRelatorio In Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).ToList
                                                     oRelatorio.Close()
                                                 Next
-                                                PartO_CadastroTests.intMensagens = 0
+                                                CadastroTests.intMensagens = 0
                                                 oCalculo.btXml.PerformClick()
-                                                Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                                                Assert.Equal(1, CadastroTests.intMensagens)
                                                 Assert.Contains("<codigo_conjunto>10001</codigo_conjunto>", IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetTempPath, "partl_10001_S02.xml")))
                                                 Assert.Equal("0,75", Valor("SELECT `valor` FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001"))
                                                 oCalculo.Close()
 
-                                                Dim oConsulta = PartO_CadastroTests.Abrir(Of FrmConsultaDRP_DRC)(oPrincipal, oPrincipal.ConsultaToolStripMenuItem)
+                                                Dim oConsulta = CadastroTests.Abrir(Of FrmConsultaDRP_DRC)(oPrincipal, oPrincipal.ConsultaToolStripMenuItem)
                                                 oConsulta.txtMesAno.Text = "112099"
                                                 oConsulta.btBuscar.PerformClick()
                                                 Assert.Equal("10001|0,75", oConsulta.dgvDRP_DRC.Rows(0).Cells(0).Value.ToString & "|" & oConsulta.dgvDRP_DRC.Rows(0).Cells(26).Value.ToString)
                                                 oConsulta.Close()
 
-                                                PartO_CadastroTests.bolConfirmar = True
-                                                Dim oFechamento = PartO_CadastroTests.Abrir(Of FrmFechamentoDrpDrc)(oPrincipal, oPrincipal.menuFechamentoDrpDrcToolStripMenuItem1)
+                                                CadastroTests.bolConfirmar = True
+                                                Dim oFechamento = CadastroTests.Abrir(Of FrmFechamentoDrpDrc)(oPrincipal, oPrincipal.menuFechamentoDrpDrcToolStripMenuItem1)
                                                 Dim oLinha As DataGridViewRow = oFechamento.dgvCompetencias.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = "209912")
                                                 oFechamento.dgvCompetencias.CurrentCell = oLinha.Cells(0)
                                                 oFechamento.btFecharCompetencia.PerformClick()
@@ -136,7 +136,7 @@ Public Class PartL_IndicadoresTests
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`uc_faturamento` (`id`, `id_antigo`, `zona`, `livro`, `conta`, `nome`) VALUES (37500, 37500, '375', '00', '037500', 'UC 37500'), (37501, 37501, '375', '01', '037501', 'UC 37501')")
             tmrNao.Start()
             Dim acaoCadastro As Action = Sub()
-                                                Dim oCadastro = PartO_CadastroTests.Abrir(Of frmCadastroUC_DRP_DRC)(oPrincipal, oPrincipal.menuCadastroDrpDrcToolStripMenuItem1)
+                                                Dim oCadastro = CadastroTests.Abrir(Of frmCadastroUC_DRP_DRC)(oPrincipal, oPrincipal.menuCadastroDrpDrcToolStripMenuItem1)
                                                 oCadastro.txtCodigoUC.Text = "37500"
                                                 oCadastro.txtValorDRP.Text = "1234,5"
                                                 oCadastro.txtValorDRC.Text = "1"
@@ -192,8 +192,8 @@ Public Class PartL_IndicadoresTests
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`conjunto` (`id`, `codigo`, `nome`) VALUES (37510, '37510', 'Conjunto 37510')")
             classMySQL.Executar("INSERT INTO `drp_drc` (`ano_mes`, `codigo_uc`, `drp_indicador`, `drc_indicador`, `mes_ano_formatado`) VALUES (209810, '37510', NULL, 0.5, '10/2098')")
             tmrArquivo.Start()
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oCalculo = PartO_CadastroTests.Abrir(Of FrmCalculoDRP_DRC)(oPrincipal, oPrincipal.menuCalculoDrpDrcToolStripMenuItem1)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oCalculo = CadastroTests.Abrir(Of FrmCalculoDRP_DRC)(oPrincipal, oPrincipal.menuCalculoDrpDrcToolStripMenuItem1)
                                                 oCalculo.btAtualizar.PerformClick()
                                                 oCalculo.btXml.PerformClick()
                                                 oCalculo.Close()
@@ -221,12 +221,12 @@ Public Class PartL_IndicadoresTests
                                 "(10001, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10001', '2099-10-01 08:00:00', '2099-11-15 08:00:00', NULL), " &
                                 "(10002, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10002', '2099-11-01 08:00:00', '2099-11-11 08:00:00', NULL), " &
                                 "(10003, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10003', '2099-11-01 08:00:00', '2099-11-05 08:00:00', '2099-11-02 08:00:00')")
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oAnexo = PartO_CadastroTests.Abrir(Of frmRelatorioAnexo3QualidadeAtendimento)(oPrincipal, oPrincipal.AtendimentoComercialToolStripMenuItem)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oAnexo = CadastroTests.Abrir(Of frmRelatorioAnexo3QualidadeAtendimento)(oPrincipal, oPrincipal.AtendimentoComercialToolStripMenuItem)
                                                 oAnexo.dtpMesAno.Value = New Date(2099, 11, 1)
-                                                PartO_CadastroTests.intMensagens = 0
+                                                CadastroTests.intMensagens = 0
                                                 oAnexo.tsbProcessar.PerformClick()
-                                                Assert.Equal(0, PartO_CadastroTests.intMensagens)
+                                                Assert.Equal(0, CadastroTests.intMensagens)
                                                 Assert.Equal("10001:45|10002:10", Valor("SELECT GROUP_CONCAT(CONCAT(`protocolo`, ':', `pv`) ORDER BY `protocolo` SEPARATOR '|') FROM `anexoiii_os` WHERE `ano_mes` = 209911 AND `ordem_a` = 16 AND `ordem_b` = 11"))
                                                 Dim oLinha As DataRow = CType(oAnexo.dwgResultado.DataSource, DataTable).Select("ordem = 16")(0)
                                                 Assert.Equal("2|27,5", oLinha("quantidade").ToString & "|" & oLinha("prazo_medio").ToString)
@@ -235,7 +235,7 @@ Public Class PartL_IndicadoresTests
                                                                     "VALUES (209911, 10001, 10001, 10001, 10001, '100', '01', '010001', 9070000041, 12.34, '11/2099', 10001, 1, 0)")
                                                 oAnexo.tsbPesquisar.PerformClick()
                                                 Assert.True(oAnexo.tsbRessarcir.Enabled)
-                                                PartO_CadastroTests.bolConfirmar = True
+                                                CadastroTests.bolConfirmar = True
                                                 oAnexo.tsbRessarcir.PerformClick()
                                                 Assert.Equal("1", Valor("SELECT `enviado` FROM `anexoiii_ressarcimento` WHERE `anomes` = 209911 AND `id_consumidor` = 10001"))
                                                 Assert.Equal("9070000041|12.34|2099-12-01|2099-12-31|NOVO", Valor("SELECT CONCAT(`convenio`, '|', `valor`, '|', `dt_ini`, '|', `dt_fim`, '|', `sit`) FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001"))
@@ -269,8 +269,8 @@ Public Class PartL_IndicadoresTests
                                 "(10011, 1, '30.02.02', 'Teste 10011', 'U', '2099-11-01 08:00:00', '2099-11-01 14:00:00', NULL), " &
                                 "(10012, 1, '30.02.02', 'Teste 10012', 'U', '2099-11-02 08:00:00', '2099-11-02 10:00:00', NULL), " &
                                 "(10013, 1, '30.02.02', 'Teste 10013', 'U', '2099-11-03 08:00:00', '2099-11-03 20:00:00', '2099-11-03 09:00:00')")
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oIndicador = PartO_CadastroTests.Abrir(Of frmRelatorioIndicadores3001e300202)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresReligacoesUrgencia)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oIndicador = CadastroTests.Abrir(Of frmRelatorioIndicadores3001e300202)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresReligacoesUrgencia)
                                                 oIndicador.dtpDataInicial.Value = New Date(2099, 11, 1)
                                                 oIndicador.dtpDataFinal.Value = New Date(2099, 11, 30)
                                                 oIndicador.btImprimir.PerformClick()
@@ -301,8 +301,8 @@ Public Class PartL_IndicadoresTests
             If IO.Directory.Exists(strPasta) Then IO.Directory.Delete(strPasta, True)
             classMySQL.Executar("INSERT INTO `atendimento_comercial` (`id`, `protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`, `nome_consumidor`, `id_uc`, `data_hora`) VALUES " &
                                 "(10021, 10021, 1, '10.01', 'I', 'Teste 10021', 10021, '2099-11-05 09:30:00'), (10022, 10022, 1, '10.01', 'F', 'Teste 10022', 10022, '2099-11-05 10:00:00'), (10023, 10023, 1, '10.01', 'I', 'Teste 10023', 10023, '2099-12-01 00:00:00')")
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oExporta = PartO_CadastroTests.Abrir(Of frmAneelGerarAtendimentos)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresAneelExportaAntendimentos)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oExporta = CadastroTests.Abrir(Of frmAneelGerarAtendimentos)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresAneelExportaAntendimentos)
                                                 oExporta.dtpMesAno.Value = New Date(2099, 11, 1)
                                                 oExporta.txtPasta.Text = strPasta
                                                 oExporta.btGerar.PerformClick()
@@ -332,8 +332,8 @@ Public Class PartL_IndicadoresTests
                                  "<Quantidade_procedentes>3</Quantidade_procedentes><Quantidade_improcedentes>2</Quantidade_improcedentes><Prazo_tratamento_procedentes>4.5</Prazo_tratamento_procedentes>" &
                                  "<Prazo_tratamento_improcedentes>2</Prazo_tratamento_improcedentes></Tipologia><Tipologia CODIGO_TIPOLOGIA=""20.02"" CODIGO_FORMA_CONTATO=""2""><Quantidade_recebidas>1</Quantidade_recebidas>" &
                                  "<Quantidade_procedentes>1</Quantidade_procedentes><Quantidade_improcedentes>0</Quantidade_improcedentes></Tipologia></Municipio></SAC></servicoSCR>")
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oSAC = PartO_CadastroTests.Abrir(Of frmGeraIndGer_SAC)(oPrincipal, oPrincipal.IndgerToolStripMenuItem1)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oSAC = CadastroTests.Abrir(Of frmGeraIndGer_SAC)(oPrincipal, oPrincipal.IndgerToolStripMenuItem1)
                                                 oSAC.txtArquivo.Text = strArquivo
                                                 oSAC.btImportar.PerformClick()
                                                 Assert.Equal("Agente 10031 - 11/2099", oSAC.lblReferencia.Text)
@@ -342,9 +342,9 @@ Public Class PartL_IndicadoresTests
                                                 Assert.Equal(2, oSAC.dgvIndicadores.Rows.Count)
 
                                                 IO.File.WriteAllText(strArquivo, "<outro/>")
-                                                PartO_CadastroTests.intMensagens = 0
+                                                CadastroTests.intMensagens = 0
                                                 oSAC.btImportar.PerformClick()
-                                                Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                                                Assert.Equal(1, CadastroTests.intMensagens)
                                                 Assert.Equal(2, oSAC.dgvIndicadores.Rows.Count)
                                                 oSAC.Close()
                                             End Sub)
@@ -362,15 +362,15 @@ Public Class PartL_IndicadoresTests
             classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `prazo`, `ti`, `data`, `data_conclusao`) VALUES " &
                                 "(10041, 1, 10041, '30.07', 'Aferição', 2, 'U', '2099-11-01 08:00:00', '2099-11-04 08:00:00'), (10042, 1, 10041, '30.07', 'Aferição', 2, 'U', '2099-11-10 08:00:00', '2099-11-11 08:00:00'), " &
                                 "(10043, 1, 10041, '30.07', 'Aferição', 2, 'R', '2099-11-10 08:00:00', '2099-11-11 08:00:00'), (10044, 1, 0, '30.07', 'Aferição', 2, 'U', '2099-11-10 08:00:00', '2099-11-11 08:00:00')")
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oIndicadores = PartO_CadastroTests.Abrir(Of frmGeraIndicadoresGerenciais)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresGerenciais)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oIndicadores = CadastroTests.Abrir(Of frmGeraIndicadoresGerenciais)(oPrincipal, oPrincipal.MenuRelatoriosIndicadoresGerenciais)
                                                 oIndicadores.cmbMunicipio.SelectedItem = "Cidade 10041"
                                                 oIndicadores.cmbTDist.SelectedItem = "Urbana"
                                                 oIndicadores.dtpDataInicial.Value = New Date(2099, 12, 1)
                                                 oIndicadores.dtpDataFinal.Value = New Date(2099, 11, 1)
-                                                PartO_CadastroTests.intMensagens = 0
+                                                CadastroTests.intMensagens = 0
                                                 oIndicadores.tsbProcessar.PerformClick()
-                                                Assert.Equal(1, PartO_CadastroTests.intMensagens)
+                                                Assert.Equal(1, CadastroTests.intMensagens)
                                                 Assert.False(oIndicadores.tsbSalvar.Visible)
 
                                                 oIndicadores.dtpDataInicial.Value = New Date(2099, 11, 1)
@@ -396,12 +396,12 @@ Public Class PartL_IndicadoresTests
             classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_class_comercial`, `descr_class_comercial`, `nome`, `data`, `data_conclusao`) VALUES " &
                                 "(10051, 1, '20.10010', 'Reclamação 10010', 'Teste 10051', '2099-11-02 08:00:00', '2099-11-03 08:00:00'), (10052, 1, '20.10010', 'Reclamação 10010', 'Teste 10052', '2099-11-05 08:00:00', NULL)")
             classMySQL.Executar("INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (10051, 1, '1')")
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oAnexo = PartO_CadastroTests.Abrir(Of frmRelatorioAnexo1Reclamacao)(oPrincipal, oPrincipal.ReclamaçãoToolStripMenuItem)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oAnexo = CadastroTests.Abrir(Of frmRelatorioAnexo1Reclamacao)(oPrincipal, oPrincipal.ReclamaçãoToolStripMenuItem)
                                                 oAnexo.dtpMesAno.Value = New Date(2099, 11, 1)
-                                                PartO_CadastroTests.intMensagens = 0
+                                                CadastroTests.intMensagens = 0
                                                 oAnexo.tsbProcessar.PerformClick()
-                                                Assert.Equal(0, PartO_CadastroTests.intMensagens)
+                                                Assert.Equal(0, CadastroTests.intMensagens)
                                                 Assert.Equal("2|1|0|24", Valor("SELECT CONCAT(`recebida`, '|', `procedente`, '|', `improcedente`, '|', ROUND(`prazo_medio`)) FROM `anexoi_total` WHERE `ano_mes` = 209911 AND `id_classificacao_comercial` = '20.10010'"))
                                                 oAnexo.Close()
                                             End Sub)

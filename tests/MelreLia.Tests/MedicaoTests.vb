@@ -5,9 +5,9 @@ Imports Modulos
 
 ''' <summary>
 ''' The metering screens of the main menu, opened from their menu items as a user does. Rows use
-''' ids and names in 81xx (part P's range) and are deleted by the tests.
+''' ids and names in 81xx (this file's range) and are deleted by the tests.
 ''' </summary>
-Public Class PartP_MedicaoTests
+Public Class MedicaoTests
 
     Private Shared ReadOnly strMedicao As String = "`" & classPrincipal.strBD_Medicao & "`."
 
@@ -45,22 +45,22 @@ Public Class PartP_MedicaoTests
         Cadastros()
         Dim oPrincipal As New frmPrincipal
         Try
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oTela = PartO_CadastroTests.Abrir(Of Medicao.UI.frmCadastroMedidor)(oPrincipal, oPrincipal.MedidorToolStripMenuItem)
-                                                PartO_CadastroTests.Preencher(oTela, "numero", "MED8101")
-                                                PartO_CadastroTests.Preencher(oTela, "id_tipo_medidor", "Tipo 8101")
-                                                PartO_CadastroTests.Preencher(oTela, "situacao", "Vago 8101")
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oTela = CadastroTests.Abrir(Of Medicao.UI.frmCadastroMedidor)(oPrincipal, oPrincipal.MedidorToolStripMenuItem)
+                                                CadastroTests.Preencher(oTela, "numero", "MED8101")
+                                                CadastroTests.Preencher(oTela, "id_tipo_medidor", "Tipo 8101")
+                                                CadastroTests.Preencher(oTela, "situacao", "Vago 8101")
                                                 oTela.btSalvar.PerformClick()
-                                                Assert.Equal("0", PartO_CadastroTests.Valor("SELECT COUNT(*) FROM " & strMedicao & "`medidor` WHERE `numero` = 'MED8101'"))
-                                                PartO_CadastroTests.Preencher(oTela, "id_fabricante", "Fabricante 8101")
+                                                Assert.Equal("0", CadastroTests.Valor("SELECT COUNT(*) FROM " & strMedicao & "`medidor` WHERE `numero` = 'MED8101'"))
+                                                CadastroTests.Preencher(oTela, "id_fabricante", "Fabricante 8101")
                                                 oTela.btSalvar.PerformClick()
-                                                PartO_CadastroTests.Preencher(oTela, "modelo", "M8101")
+                                                CadastroTests.Preencher(oTela, "modelo", "M8101")
                                                 oTela.btSalvar.PerformClick()
                                                 oTela.Close()
                                             End Sub)
-            Dim strId As String = PartO_CadastroTests.Valor("SELECT `id` FROM " & strMedicao & "`medidor` WHERE `numero` = 'MED8101'")
-            Assert.Equal("Fabricante 8101|Tipo 8101|V|M8101", PartO_CadastroTests.Valor("SELECT CONCAT_WS('|', `descricao_fabricante`, `descricao_tipo_medidor`, `situacao`, `modelo`) FROM " & strMedicao & "`medidor` WHERE `id` = " & strId))
-            Assert.Equal("UOU", PartO_CadastroTests.Valor("SELECT GROUP_CONCAT(`tipo_auditoria` ORDER BY `id_auditoria` SEPARATOR '') FROM " & strMedicao & "`medidor_auditoria` WHERE `id` = " & strId))
+            Dim strId As String = CadastroTests.Valor("SELECT `id` FROM " & strMedicao & "`medidor` WHERE `numero` = 'MED8101'")
+            Assert.Equal("Fabricante 8101|Tipo 8101|V|M8101", CadastroTests.Valor("SELECT CONCAT_WS('|', `descricao_fabricante`, `descricao_tipo_medidor`, `situacao`, `modelo`) FROM " & strMedicao & "`medidor` WHERE `id` = " & strId))
+            Assert.Equal("UOU", CadastroTests.Valor("SELECT GROUP_CONCAT(`tipo_auditoria` ORDER BY `id_auditoria` SEPARATOR '') FROM " & strMedicao & "`medidor_auditoria` WHERE `id` = " & strId))
 
             Dim oOrigem As New FormOrigem
             oOrigem.Show()
@@ -86,31 +86,31 @@ Public Class PartP_MedicaoTests
         Dim strPares As String = IO.Path.GetTempFileName
         Dim oPrincipal As New frmPrincipal
         Try
-            PartO_CadastroTests.ComDialogos(Sub()
+            CadastroTests.ComDialogos(Sub()
                                                 IO.File.WriteAllText(strRamais, "id;descricao;senha" & vbLf & "8101;Ramal 8101;x" & vbLf)
-                                                Dim oImporta = PartO_CadastroTests.Abrir(Of Medicao.UI.frmImportaRamalSGD)(oPrincipal, oPrincipal.MenuFerramentasRamalImportacaoGIS)
+                                                Dim oImporta = CadastroTests.Abrir(Of Medicao.UI.frmImportaRamalSGD)(oPrincipal, oPrincipal.MenuFerramentasRamalImportacaoGIS)
                                                 oImporta.txtArquivo.Text = strRamais
                                                 oImporta.btImportar.PerformClick()
-                                                Assert.Equal("0", PartO_CadastroTests.Valor("SELECT COUNT(*) FROM " & strMedicao & "`ramal` WHERE `id` = 8101"))
+                                                Assert.Equal("0", CadastroTests.Valor("SELECT COUNT(*) FROM " & strMedicao & "`ramal` WHERE `id` = 8101"))
                                                 IO.File.WriteAllText(strRamais, "id;descricao;tipo_ligacao;fase_a;fase_n" & vbLf & "8101;Ramal 8101;A;1;1" & vbLf & "8102;Ramal 8102;S;1;" & vbLf)
                                                 oImporta.btImportar.PerformClick()
                                                 oImporta.Close()
 
                                                 IO.File.WriteAllText(strPares, "id_uc;id_ramal" & vbLf & "8101;8101" & vbLf & "8199;8101" & vbLf)
-                                                Dim oSGD = PartO_CadastroTests.Abrir(Of Medicao.UI.frmRelacionamentoSGD)(oPrincipal, oPrincipal.MenuFerramentasRamalRelacionamentoGIS)
+                                                Dim oSGD = CadastroTests.Abrir(Of Medicao.UI.frmRelacionamentoSGD)(oPrincipal, oPrincipal.MenuFerramentasRamalRelacionamentoGIS)
                                                 oSGD.txtArquivo.Text = strPares
                                                 oSGD.btRelacionar.PerformClick()
                                                 oSGD.Close()
 
-                                                Dim oRegistros = PartO_CadastroTests.Abrir(Of Medicao.UI.frmRelacionamentoRegistros)(oPrincipal, oPrincipal.MenuFerramentasRamalRelacionamentoRegistros)
+                                                Dim oRegistros = CadastroTests.Abrir(Of Medicao.UI.frmRelacionamentoRegistros)(oPrincipal, oPrincipal.MenuFerramentasRamalRelacionamentoRegistros)
                                                 oRegistros.dgvRegistros.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("id").Value.ToString = "8102").Selected = True
-                                                PartO_CadastroTests.Preencher(oRegistros, "id_ramal", "Ramal 8102")
+                                                CadastroTests.Preencher(oRegistros, "id_ramal", "Ramal 8102")
                                                 oRegistros.btSalvar.PerformClick()
                                                 oRegistros.Close()
                                             End Sub)
-            Assert.Equal("1|1|A;1|0|S", PartO_CadastroTests.Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `fase_a`, IFNULL(`fase_n`, 0), `tipo_ligacao`) ORDER BY `id` SEPARATOR ';') FROM " & strMedicao & "`ramal` WHERE `id` IN (8101, 8102)"))
-            Assert.Equal("8101|8102", PartO_CadastroTests.Valor("SELECT GROUP_CONCAT(`id_ramal` ORDER BY `id` SEPARATOR '|') FROM `uc` WHERE `id` IN (8101, 8102)"))
-            Assert.Equal("OU", PartO_CadastroTests.Valor("SELECT GROUP_CONCAT(`tipo_auditoria` ORDER BY `id_auditoria` SEPARATOR '') FROM `uc_auditoria` WHERE `id` = 8101"))
+            Assert.Equal("1|1|A;1|0|S", CadastroTests.Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `fase_a`, IFNULL(`fase_n`, 0), `tipo_ligacao`) ORDER BY `id` SEPARATOR ';') FROM " & strMedicao & "`ramal` WHERE `id` IN (8101, 8102)"))
+            Assert.Equal("8101|8102", CadastroTests.Valor("SELECT GROUP_CONCAT(`id_ramal` ORDER BY `id` SEPARATOR '|') FROM `uc` WHERE `id` IN (8101, 8102)"))
+            Assert.Equal("OU", CadastroTests.Valor("SELECT GROUP_CONCAT(`tipo_auditoria` ORDER BY `id_auditoria` SEPARATOR '') FROM `uc_auditoria` WHERE `id` = 8101"))
         Finally
             IO.File.Delete(strRamais)
             IO.File.Delete(strPares)
@@ -128,8 +128,8 @@ Public Class PartP_MedicaoTests
                             "(8101, 0, 1, 'Tipo 8102', NOW()), (8102, 0, -1, 'Tipo 8102', NOW()), (8103, 0, -1, 'Tipo 8102', '2000-01-01')")
         Dim oPrincipal As New frmPrincipal
         Try
-            PartO_CadastroTests.ComDialogos(Sub()
-                                                Dim oSaldo = PartO_CadastroTests.Abrir(Of Medicao.UI.frmRelSaldoMedidor)(oPrincipal, oPrincipal.SaldoDeMedidoresToolStripMenuItem)
+            CadastroTests.ComDialogos(Sub()
+                                                Dim oSaldo = CadastroTests.Abrir(Of Medicao.UI.frmRelSaldoMedidor)(oPrincipal, oPrincipal.SaldoDeMedidoresToolStripMenuItem)
                                                 oSaldo.cmbTipoMedidor.SelectedIndex = oSaldo.cmbTipoMedidor.FindStringExact("Tipo 8102")
                                                 oSaldo.btPesquisar.PerformClick()
                                                 Assert.Equal("Tipo 8102|2|1|0|3", String.Join("|", oSaldo.dgvRegistros.Rows.Cast(Of DataGridViewRow).Single.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value.ToString)))
@@ -139,7 +139,7 @@ Public Class PartP_MedicaoTests
                                                 oRelatorio.Close()
                                                 oSaldo.Close()
 
-                                                Dim oMovimentos = PartO_CadastroTests.Abrir(Of Medicao.UI.frmRelMedidoresInstaladosRetirados)(oPrincipal, oPrincipal.MedidoresLidadosDesligadosToolStripMenuItem)
+                                                Dim oMovimentos = CadastroTests.Abrir(Of Medicao.UI.frmRelMedidoresInstaladosRetirados)(oPrincipal, oPrincipal.MedidoresLidadosDesligadosToolStripMenuItem)
                                                 oMovimentos.cmbMovimento.SelectedIndex = 2
                                                 oMovimentos.btPesquisar.PerformClick()
                                                 Assert.Equal("8102", String.Join("|", oMovimentos.dgvRegistros.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Protocolo").Value.ToString).Where(Function(p) p.StartsWith("81"))))
@@ -154,7 +154,7 @@ Public Class PartP_MedicaoTests
     ''' <summary>Every metering screen of the menu opens and lists its table with no error logged.</summary>
     <Fact>
     Public Sub CadaCadastroDeMedicaoAbreEListaSuaTabela()
-        Assert.Equal("", PartO_CadastroTests.TelasQueNaoListam(Function(p) {p.CorrenteToolStripMenuItem, p.DisjuntorToolStripMenuItem, p.FabricanteToolStripMenuItem,
+        Assert.Equal("", CadastroTests.TelasQueNaoListam(Function(p) {p.CorrenteToolStripMenuItem, p.DisjuntorToolStripMenuItem, p.FabricanteToolStripMenuItem,
                                                                              p.FormaçãoToolStripMenuItem, p.GrandezaDeMedidaToolStripMenuItem, p.IsolaçãoToolStripMenuItem,
                                                                              p.LocalDeInstalaçãoToolStripMenuItem, p.MaterialDeRamalToolStripMenuItem, p.PotênciaToolStripMenuItem,
                                                                              p.ProprietárioToolStripMenuItem, p.SituaçãoToolStripMenuItem, p.TensãoToolStripMenuItem,

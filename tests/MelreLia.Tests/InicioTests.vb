@@ -7,7 +7,7 @@ Imports Modulos
 ''' Runs the program from its start (Main) and answers its screens as a user does, from timers on
 ''' the program's own message loop. Needs db/load.sh.
 ''' </summary>
-Public Class PartC_StartTests
+Public Class InicioTests
 
     ''' <summary>
     ''' Starts the program; each time the login shows, pPasso gets it with the number of logins so far.

@@ -3,7 +3,7 @@ Imports System.Threading
 Imports Xunit
 Imports Modulos
 
-Public Class PartB_ModulosTests
+Public Class ModulosTests
 
     <Fact>
     Public Sub ValoresVaoAoSqlEscapadosComPontoDecimalEDataDoMySql()

@@ -7,7 +7,7 @@ Imports Modulos
 ''' The customer service screen on MariaDB, on rows 1001-1002: consumer 1001 with units 1001 (vital,
 ''' in debt through the billing invoice 1001) and 1002; consumer 1002 without a unit.
 ''' </summary>
-Public Class PartD_AtendimentoTests
+Public Class AtendimentoTests
     Implements IDisposable
 
     Private ReadOnly tmrMensagens As New Timer With {.Interval = 50}

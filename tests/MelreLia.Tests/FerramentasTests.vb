@@ -7,7 +7,7 @@ Imports Modulos
 ''' As ferramentas do menu principal (parte N), abertas como o menu as abre, sobre linhas com ids
 ''' 12000-12999. Needs db/load.sh.
 ''' </summary>
-Public Class PartN_FerramentasTests
+Public Class FerramentasTests
 
     ''' <summary>
     ''' Responde as caixas de mensagem que aparecerem enquanto pAcao roda com o botão de índice
@@ -549,7 +549,7 @@ Public Class PartN_FerramentasTests
     Public Sub TelaDeTestes_ImprimePesquisaEAbreAsTelasDosSeusBotoes()
         LinhasTelaDeTestes(True)
         Dim oPrincipal As New frmPrincipal
-        Dim frm As frmTestes = PartO_CadastroTests.Abrir(Of frmTestes)(oPrincipal, oPrincipal.TestesToolStripMenuItem)
+        Dim frm As frmTestes = CadastroTests.Abrir(Of frmTestes)(oPrincipal, oPrincipal.TestesToolStripMenuItem)
         Try
             Assert.Equal("|", frm.tsslblPerc.Text & "|" & frm.tsslblInfo.Text)
             Assert.InRange(CDbl(ResponderMensagens(Sub() frm.Button25.PerformClick()).TrimEnd("|"c)), DateAndTime.Timer - 60, DateAndTime.Timer)

@@ -7,14 +7,14 @@ Imports Modulos
 ''' Os botões "Arruma Matricula" (frmConsumidorDePara) e "medidores vs uc" (frmMedidorDivergente) da
 ''' tela de testes, sobre linhas com ids 12500-12999. Needs db/load.sh.
 ''' </summary>
-Public Class PartN_DeParaDivergenteTests
+Public Class DeParaDivergenteTests
 
     Private Shared Sub Executar(ByVal pSQL As String)
-        PartN_FerramentasTests.Executar(pSQL)
+        FerramentasTests.Executar(pSQL)
     End Sub
 
     Private Shared Function Valor(ByVal pSQL As String) As Object
-        Return PartN_FerramentasTests.Valor(pSQL)
+        Return FerramentasTests.Valor(pSQL)
     End Function
 
     Private Shared Sub ApagarConsumidores()
@@ -58,12 +58,12 @@ Public Class PartN_DeParaDivergenteTests
             frmTeste.btnArrumaMatricula.PerformClick()
             Dim frm As frmConsumidorDePara = Application.OpenForms.OfType(Of frmConsumidorDePara).Single
             Assert.Equal("12500,12501", String.Join(",", frm.dgvHomonimos.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("nome").Value = "PARTN2 HOMONIMO 12500").Select(Function(r) r.Cells("id").Value)))
-            Assert.Equal("", PartN_FerramentasTests.ResponderMensagens(Sub()
+            Assert.Equal("", FerramentasTests.ResponderMensagens(Sub()
                                                                       Informar(frm.txtConsumidorDe, "12500")
                                                                       Informar(frm.txtConsumidorPara, "12501")
                                                                   End Sub))
             Assert.Equal("carga 1,eleicao_local 1,uc 1,consumidor 1|hist_cons 1,taxas 1,consum 1", Tabelas(frm.dgvTabelasDe) & "|" & Tabelas(frm.dgvFatWinDe))
-            Assert.Equal("Transferido com sucesso.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
+            Assert.Equal("Transferido com sucesso.|", FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
             ' A carga (tabela com unidade) passa ao Para; o local de votação do De some, porque o Para já tem um;
             ' no FatWin, o histórico (hist_cons) do De some com o consumidor.
             Assert.Equal("2|LOCAL PARA|12501|0|12501|0|0", Valor("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM `carga` WHERE `id_consumidor` = 12501), (SELECT GROUP_CONCAT(`local`) FROM `eleicao_local` WHERE `id_consumidor` IN (12500, 12501)), " &
@@ -89,10 +89,10 @@ Public Class PartN_DeParaDivergenteTests
             Informar(frm.txtConsumidorDe, "12502")
             ' O mesmo consumidor nos dois lados é recusado, sem apagar nada dele.
             Informar(frm.txtConsumidorPara, "12502")
-            Assert.Equal("Informe consumidores válidos e diferentes.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
+            Assert.Equal("Informe consumidores válidos e diferentes.|", FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
             Assert.Equal("1|12502", Valor("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM `consumidor` WHERE `id` = 12502), (SELECT `id_consumidor` FROM `uc` WHERE `id` = 12502))"))
             Informar(frm.txtConsumidorPara, "12503")
-            Assert.Equal("Transferido com sucesso.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
+            Assert.Equal("Transferido com sucesso.|", FerramentasTests.ResponderMensagens(Sub() frm.btnConsumidorDePara.PerformClick()))
             ' Os dois têm o mesmo consumidor no FatWin: só as tabelas do programa mudam.
             Assert.Equal("12503|12502|12502|1", Valor("SELECT CONCAT_WS('|', (SELECT `id_consumidor` FROM `uc` WHERE `id` = 12502), (SELECT `cons_id` FROM `fatwin`.`taxas` WHERE `unid_id` = 12502), " &
                                                    "(SELECT `cons_id` FROM `fatwin`.`hist_cons` WHERE `cons_id` IN (12502, 12503)), (SELECT COUNT(*) FROM `fatwin`.`consum` WHERE `consreg` = 12502))"))
@@ -117,23 +117,23 @@ Public Class PartN_DeParaDivergenteTests
         Try
             frmTeste.btnMedidoresUnidadesConsumidoras.PerformClick()
             Dim frm As frmMedidorDivergente = Application.OpenForms.OfType(Of frmMedidorDivergente).Single
-            Assert.Equal("Deseja Salvar os dados atuais?|Informe os campos obrigatórios:" & vbNewLine & "- txtCodigoMedidor|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
+            Assert.Equal("Deseja Salvar os dados atuais?|Informe os campos obrigatórios:" & vbNewLine & "- txtCodigoMedidor|", FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
             ' O botão de pesquisa abre a lista de medidores; a linha escolhida chega por LocalizarMedidor.
             frm.btPesqMedidor.PerformClick()
             frm.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples).Single.Close()
-            Assert.Equal("O medidor '12999' não foi localizado!|O medidor '12501' não foi localizado!|", PartN_FerramentasTests.ResponderMensagens(Sub()
+            Assert.Equal("O medidor '12999' não foi localizado!|O medidor '12501' não foi localizado!|", FerramentasTests.ResponderMensagens(Sub()
                                                                                                                                               frm.LocalizarMedidor(12999)
                                                                                                                                               frm.LocalizarMedidor(12501)
                                                                                                                                           End Sub))
-            Assert.Equal("", PartN_FerramentasTests.ResponderMensagens(Sub() frm.LocalizarMedidor(12500)))
+            Assert.Equal("", FerramentasTests.ResponderMensagens(Sub() frm.LocalizarMedidor(12500)))
             Assert.Equal("12500|PN2-12500|MODELO N2", frm.txtCodigoMedidor.Text & "|" & frm.txtNrMedidor.Text & "|" & frm.txtModelo.Text)
             frm.txtObs.Text = "Encontrado no local"
             ' Gravar de novo troca a linha do mesmo protocolo e unidade.
-            PartN_FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick())
-            PartN_FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick())
             ' Um código digitado que não é número é recusado e a linha gravada fica.
             frm.txtCodigoMedidor.Text = "12500A"
-            Assert.Equal("Deseja Salvar os dados atuais?|O código do medidor deve ser numérico.|", PartN_FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
+            Assert.Equal("Deseja Salvar os dados atuais?|O código do medidor deve ser numérico.|", FerramentasTests.ResponderMensagens(Sub() frm.btSalvar.PerformClick()))
             Assert.Equal("20130815163134|2|4201|12500|Encontrado no local|1", Valor("SELECT CONCAT_WS('|', `protocolo`, `sub_protocolo`, `id_uc`, `id_medidor_encontrado`, `observacao`, COUNT(*)) FROM `medidor_divergente` WHERE `id_medidor_encontrado` = 12500"))
             frm.Close()
         Finally

@@ -1,6 +1,6 @@
 Imports Xunit
 
-Public Class PartB_PesquisaTests
+Public Class PesquisaTests
 
     ''' <summary>Formulário de origem: recebe, pelo nome, a linha escolhida na pesquisa.</summary>
     Public Class FormOrigem

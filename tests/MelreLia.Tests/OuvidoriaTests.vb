@@ -10,7 +10,7 @@ Imports Modulos
 ''' The ombudsman jobs from the program's start: the test user 7000 logs in and opens "Controle de
 ''' Ouvidoria" from the main menu. Rows use ids 7000-7999; the complaints are those of origin 7000.
 ''' </summary>
-Public Class PartJ_OuvidoriaTests
+Public Class OuvidoriaTests
     Implements IDisposable
 
     Private ReadOnly lstMensagens As New List(Of String)

@@ -5,9 +5,9 @@ Imports Modulos
 
 ''' <summary>
 ''' The registration screens of the main menu, opened from their menu items as a user does. Rows
-''' carry 8xxx in their names (part O's range) and are deleted by the tests.
+''' carry 8xxx in their names (this file's range) and are deleted by the tests.
 ''' </summary>
-Public Class PartO_CadastroTests
+Public Class CadastroTests
 
     ''' <summary>While True, a question box is answered Yes; any other message box is closed.</summary>
     Friend Shared bolConfirmar As Boolean = False
