@@ -184,7 +184,7 @@ Public Class frmOrdemServicoConclusaoVistoria
                     Exit Sub
                 End If
 
-                ' Counts Saturdays (Weekday 1), Sundays (Weekday 7) and holidays from the day
+                ' Counts Sundays (Weekday 1), Saturdays (Weekday 7) and holidays from the day
                 ' after the opening date through the conclusion date, inclusive. It subtracts them
                 ' from the days in that span, with a floor of 0. Example: opened on a Friday and
                 ' concluded the next Wednesday, 5 days with 2 weekend days, giving 3.
