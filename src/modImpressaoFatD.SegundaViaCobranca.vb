@@ -281,8 +281,8 @@ Partial Module modImpressaoFatD
                 sMsg = "RELIGAÇÃO PROGRAMADA"
         End Select
 
-        ' intIdxFase stays 0 when the group is neither A nor B, or when a group B phase is not
-        ' exactly M, B or T. An unmapped description leaves strCodigoDoc empty, so the code
+        ' intIdxFase stays 0 when the group is neither A nor B, or when a group B phase does not
+        ' start with M, B or T. An unmapped description leaves strCodigoDoc empty, so the code
         ' becomes just that digit. If no `codigos` row has that num, nothing is charged and no
         ' history is written.
         strCodigoDoc &= intIdxFase
