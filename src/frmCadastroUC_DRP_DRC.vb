@@ -427,7 +427,7 @@ Public Class frmCadastroUC_DRP_DRC
         strArquivo = ofd.FileName
         Dim frm As New Apoio.UI.frmAguarde
         frm.Show(Me)
-        ' The form stays disabled while rows are written and is re-enabled on both ending paths.
+        ' The form stays disabled while rows are written and is re-enabled on every ending path.
         Me.Enabled = False
 
         If System.IO.File.Exists(strArquivo) = True Then
