@@ -266,8 +266,8 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         End If
 
         Try
-            ' Quantity, average and value are zeroed first, so indicators with no orders in the
-            ' chosen month or city do not keep totals from an earlier search.
+            ' Every total is zeroed first, so indicators with no orders in the chosen month or
+            ' city do not keep totals from an earlier search.
             dbConnection.Execute("UPDATE `tmp_relatorio_atendimento` SET `quantidade`=0,`prazo_medio` =0,`quantidade_maior` =0,`valor` = 0")
 
             If classMySQL.Consultar(strSQL1, clnRst, True) Then
