@@ -456,7 +456,7 @@ Partial Module modImpressaoFatD
             End If
         End With
 
-        If lrecBandeira.State = 1 Then lrecBandeira.Close()
+        If lrecBandeira.State = ADODB.ObjectStateEnum.adStateOpen Then lrecBandeira.Close()
         lrecBandeira = Nothing
     End Function
 
@@ -532,7 +532,7 @@ Partial Module modImpressaoFatD
                     cryRpt.Load(My.Application.Info.DirectoryPath & "\rel\FaturaBarras.rpt")
                 Catch
                     MsgBox("Não foi possível localizar o arquivo rpt!", MsgBoxStyle.Critical)
-                    If lrecRecordSet.State = 1 Then lrecRecordSet.Close()
+                    If lrecRecordSet.State = ADODB.ObjectStateEnum.adStateOpen Then lrecRecordSet.Close()
                     Exit Sub
                 End Try
 
@@ -546,7 +546,7 @@ Partial Module modImpressaoFatD
                 End With
 
             Else
-                If lrecRecordSet.State = 1 Then lrecRecordSet.Close()
+                If lrecRecordSet.State = ADODB.ObjectStateEnum.adStateOpen Then lrecRecordSet.Close()
             End If
         End If
 

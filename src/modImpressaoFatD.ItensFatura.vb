@@ -48,7 +48,7 @@ Partial Module modImpressaoFatD
         Else
             LeConfigFatD = "-1"
         End If
-        If RSRec.State = 1 Then RSRec.Close()
+        If RSRec.State = ADODB.ObjectStateEnum.adStateOpen Then RSRec.Close()
     End Function
 
     Public Sub ArrumaItensImp(adblNumNf As Double, _
