@@ -430,7 +430,7 @@ Public Class frmBaixaParcelamento
 
             If classMySQL.Consultar(lstrSQL, lrst_Lista, True, True) = True Then
                 Dim lbln_Em_Arrecadacao As Boolean = lrst_Lista.RecordCount > 0
-                If lrst_Lista.State = 1 Then lrst_Lista.Close()
+                If lrst_Lista.State = ADODB.ObjectStateEnum.adStateOpen Then lrst_Lista.Close()
                 Return lbln_Em_Arrecadacao
             End If
             ' A failed query also returns True, so reversal is blocked whenever the check cannot

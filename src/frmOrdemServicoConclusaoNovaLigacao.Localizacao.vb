@@ -40,7 +40,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
 
         End If
 
-        If rst.State = 1 Then
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then
             rst.Close()
         End If
 
