@@ -494,14 +494,14 @@ Public Class FrmCalculoDRP_DRC
                 t.codigo_UC = IIf(IsDBNull(rs1!codigo_uc), 0, rs1!codigo_uc)
                 t.sigla_indice = "DRP"
                 ' A decimal comma is turned into a point, e.g. "1,25" becomes "1.25".
-                t.valor_indicador = If(IsDBNull(rs1!drp_indicador.Value), CObj(0), Replace(rs1!drp_indicador.Value, ",", "."))
+                t.valor_indicador = If(IsDBNull(rs1!drp_indicador.Value), 0, Replace(rs1!drp_indicador.Value, ",", "."))
                 ' ano_mes is yyyymm, so "202403" gives period "03" and year "2024".
                 t.periodo_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 5, 2))
                 t.ano_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 1, 4))
                 t2.codigo_conjunto = " "
                 t2.codigo_UC = IIf(IsDBNull(rs1!codigo_uc), 0, rs1!codigo_uc)
                 t2.sigla_indice = "DRC"
-                t2.valor_indicador = If(IsDBNull(rs1!drc_indicador.Value), CObj(0), Replace(rs1!drc_indicador.Value, ",", "."))
+                t2.valor_indicador = If(IsDBNull(rs1!drc_indicador.Value), 0, Replace(rs1!drc_indicador.Value, ",", "."))
                 t2.periodo_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 5, 2))
                 t2.ano_competencia = IIf(IsDBNull(rs1!ano_mes), 0, Mid(rs1!ano_mes, 1, 4))
                 listaIndicadores.Add(t)
