@@ -176,7 +176,7 @@ Partial Public Class frmTestes
                                 imagelist1.Images.Add(Image.FromStream(stream))
                             End If
                             If Not IsDBNull(!Base64.Value) Then
-                                imagelist1.Images.Add(GetImageFromBLOBBase64(IIf(IsDBNull(!Base64.Value), Nothing, !Base64.Value)))
+                                imagelist1.Images.Add(GetImageFromBLOBBase64(!Base64.Value))
                             End If
 
                             .MoveNext()
