@@ -46,7 +46,7 @@ Partial Public Class frmAtendimentoFatura
         sql = "SELECT `nome`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin` FROM `uc` WHERE `id` = " & pIdUC
         If classMySQL.Consultar(sql, objConsumidorAux, True, True) = True Then
             With objConsumidorAux
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         grupo = classPrincipal.ValidarCampo(.Fields("grupo"), "")
                         sub_classe = classPrincipal.ValidarCampo(.Fields("descricao_classe"), "")
@@ -64,7 +64,7 @@ Partial Public Class frmAtendimentoFatura
         sql = "SELECT `consreg_fatwin` FROM `consumidor` WHERE `id` = " & id_consumidor
         If classMySQL.Consultar(sql, objConsumidorAux, True, True) = True Then
             With objConsumidorAux
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         cons_id = Val(.Fields("consreg_fatwin").Value.ToString)
                     End If

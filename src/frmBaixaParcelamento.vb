@@ -111,7 +111,7 @@ Public Class frmBaixaParcelamento
 
             If classMySQL.Consultar(lstrSql, lrst_Lista, True, True) Then
                 With lrst_Lista
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             txt_OS_Protocolo.Text = IIf(IsDBNull(.Fields("protocolo").Value), 0, .Fields("protocolo").Value)
                             txt_OS_Sub_Protocolo.Text = IIf(IsDBNull(.Fields("sub_protocolo").Value), 0, .Fields("sub_protocolo").Value)

@@ -29,7 +29,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             'Consulta
             If classMySQL.Consultar(SQL, rsRamal, True, True) = True Then
                 With rsRamal
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             'Dados
@@ -67,7 +67,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             'Consulta
             If classMySQL.Consultar(SQL, rsRamal, True, True) = True Then
                 With rsRamal
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While .EOF = False
                                 Me.lvRamalAgrupado.Items.Add(IIf(IsDBNull(.Fields("id").Value) = True, 0, .Fields("id").Value))
@@ -160,7 +160,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
             If classMySQL.Consultar(strSQL, rsOS, True, True) Then
                 With rsOS
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If Aberta = True Then
                             If .RecordCount > 0 Then
                                 retorno = True

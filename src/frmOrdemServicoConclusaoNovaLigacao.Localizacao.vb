@@ -114,7 +114,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
 
                 ' 1 is ADODB adStateOpen. The recordset is closed only when it was actually
                 ' opened.
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                     If .RecordCount > 0 Then
 

@@ -183,7 +183,7 @@ Partial Public Class frmPrincipal
             ' a MySQL datetime literal in 24-hour form, so 2:05 PM becomes "14:05:00".
             sqlNotificar += "   AND (`ouvidoria_encaminhamento`.`data_notificacao` IS NULL OR `ouvidoria_encaminhamento`.`data_notificacao` <= '" & Format(dataHora, "yyyy-MM-dd HH:mm:ss") & "') "
             If classMySQL.Consultar(sqlNotificar, rsNotificar, True, True) Then
-                If rsNotificar.State = 1 Then 'adStateOpen
+                If rsNotificar.State = ADODB.ObjectStateEnum.adStateOpen Then
                     ' A RecordCount of -1, which ADO returns when the cursor cannot report a
                     ' count, also counts as nothing pending.
                     If rsNotificar.RecordCount > 0 Then

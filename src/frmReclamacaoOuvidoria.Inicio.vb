@@ -100,7 +100,7 @@ Partial Public Class frmReclamacaoOuvidoria
         If Consultar(strSQL, objRecordSet, True, True) Then
             With objRecordSet
                 ' A State of 1 is an open recordset; it is closed only when it was opened.
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         While Not .EOF
                             strId = IIf(IsDBNull(.Fields("id").Value), "", .Fields("id").Value)
@@ -148,7 +148,7 @@ Partial Public Class frmReclamacaoOuvidoria
         strSQL = strSQL & " WHERE `id` = " & pId
         If Consultar(strSQL, objRecordSet, True, True) Then
             With objRecordSet
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' A null protocol is shown as 0.
                         Me.txtProtocolo.Text = IIf(IsDBNull(.Fields("protocolo").Value), 0, .Fields("protocolo").Value)
@@ -185,7 +185,7 @@ Partial Public Class frmReclamacaoOuvidoria
             strSQL = strSQL & " WHERE `id_ouvidoria` = " & pId
             If Consultar(strSQL, objRecordSet, True, True) Then
                 With objRecordSet
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' Only the first ouvidoria_os row is read, and a null sequence is
                             ' shown as 0.

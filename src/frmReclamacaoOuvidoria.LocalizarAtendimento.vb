@@ -20,7 +20,7 @@ Partial Public Class frmReclamacaoOuvidoria
         strSQL += " WHERE `sequencia_os` = " & pId
         If (classMySQL.Consultar(strSQL, rst, True, True)) Then
             With rst
-                If (.State = 1) Then
+                If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                     If (.RecordCount > 0) Then
                         Me.txtOSSequencia.Text = IIf(IsDBNull(.Fields("sequencia_os").Value), 0, .Fields("sequencia_os").Value)
                         Me.txtOSProtocolo.Text = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
@@ -97,7 +97,7 @@ Partial Public Class frmReclamacaoOuvidoria
             strSQL += "ORDER BY `id` DESC "
             If (classMySQL.Consultar(strSQL, rst, True, True)) Then
                 With rst
-                    If (.State = 1) Then
+                    If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                         If (.RecordCount > 0) Then
                             ' A null "procedente" shows a blank status. The value 1 shows
                             ' PROCEDENTE, and any other value shows IMPROCEDENTE.
@@ -126,7 +126,7 @@ Partial Public Class frmReclamacaoOuvidoria
             strSQL += "ORDER BY `id` DESC "
             If (classMySQL.Consultar(strSQL, rst, True, True)) Then
                 With rst
-                    If (.State = 1) Then
+                    If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                         If (.RecordCount > 0) Then
                             Me.txtOSMotivoCanceladoReprovado.Text = IIf(IsDBNull(.Fields("motivo").Value), "", .Fields("motivo").Value)
                             Me.txtOSUsuarioCanceladoReprovado.Text = "Usuário: " & classPrincipal.GetNomeCompletoUsuario(IIf(IsDBNull(.Fields("id_usuario").Value), 0, .Fields("id_usuario").Value))
@@ -144,7 +144,7 @@ Partial Public Class frmReclamacaoOuvidoria
             strSQL += "ORDER BY `id` DESC "
             If (classMySQL.Consultar(strSQL, rst, True, True)) Then
                 With rst
-                    If (.State = 1) Then
+                    If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                         If (.RecordCount > 0) Then
                             Me.txtOSMotivoCanceladoReprovado.Text = IIf(IsDBNull(.Fields("motivo").Value), "", .Fields("motivo").Value)
                             Me.txtOSUsuarioCanceladoReprovado.Text = "Usuário: " & classPrincipal.GetNomeCompletoUsuario(IIf(IsDBNull(.Fields("id_usuario").Value), 0, .Fields("id_usuario").Value))

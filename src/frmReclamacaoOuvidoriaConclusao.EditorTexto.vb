@@ -263,7 +263,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
             With rst
                 ' State 1 is adStateOpen; the recordset is only read and closed when the query
                 ' actually opened it.
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' The template replaces the whole text rather than being inserted at the
                         ' cursor. A NULL template gives an empty document.

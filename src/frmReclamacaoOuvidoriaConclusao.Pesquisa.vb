@@ -35,7 +35,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
         lstrSQL = lstrSQL & " WHERE `id` = " & ilngIdOuvidoria & " "
         If Modulos.classMySQL.Consultar(lstrSQL, lrecPesquisa, True, True) = True Then
             With lrecPesquisa
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' A null verdict counts as 0 and checks Improcedente. Values other than 0,
                         ' 1 or 2 leave every option unchecked.
@@ -86,7 +86,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
         lstrSQL = lstrSQL & " WHERE `id_ouvidoria` = " & ilngIdOuvidoria
         If Modulos.classMySQL.Consultar(lstrSQL, lrecPesquisa, True, True) = True Then
             With lrecPesquisa
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' A null sequence becomes "0", so LocalizarOS is then called with 0
                         ' instead of being skipped.
@@ -109,7 +109,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
         lstrSQL = lstrSQL & " ORDER BY `id` ASC "
         If Modulos.classMySQL.Consultar(lstrSQL, lrecPesquisa, True, True) = True Then
             With lrecPesquisa
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
 
@@ -124,7 +124,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
                             lstrSQL = lstrSQL & " ORDER BY `id` ASC "
                             If Modulos.classMySQL.Consultar(lstrSQL, lrecPesquisaApoio, True, True) = True Then
                                 With lrecPesquisaApoio
-                                    If .State = 1 Then
+                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                         If .RecordCount > 0 Then
                                             ' Only the first forwarding (lowest id) of each
                                             ' control row is read. Any later ones are ignored.

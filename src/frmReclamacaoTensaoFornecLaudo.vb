@@ -217,7 +217,7 @@ Public Class frmReclamacaoTensaoFornecLaudo
             'Consultar Laudo de Tensão
             If classMySQL.Consultar("SELECT * FROM `laudo_tensao` WHERE `id` = " & id, rst, True, True) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             txtCodigoLaudo.Text = id
                             txtCodigo.Text = IIf(IsDBNull(.Fields("protocolo").Value), 0, .Fields("protocolo").Value)
@@ -260,7 +260,7 @@ Public Class frmReclamacaoTensaoFornecLaudo
             'Consultar Laudo de Tensão - Detalhe
             If classMySQL.Consultar("SELECT * FROM `laudo_tensao_det` WHERE `id_laudo` = " & id, rst, True, True) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 item = ltTensao.Items.Add(IIf(IsDBNull(.Fields("descricao").Value), "", .Fields("descricao").Value))

@@ -408,7 +408,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                      "ORDER BY `os`.`id_class_comercial` "
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             Do While Not .EOF
@@ -560,7 +560,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Try
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 dteDataEncaminhamento = CDate(IIf(IsDBNull(.Fields("data_encaminhamento").Value), pSolicitacao, .Fields("data_encaminhamento").Value))
@@ -634,7 +634,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                      " GROUP BY `id_classificacao_aneel` "
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             dblMaiorValorDER = 0
                             dblMaiorValorFER = 0
@@ -761,7 +761,7 @@ Public Class frmRelatorioAnexo1Reclamacao
 
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             lngOSRecebida(0) = 0
@@ -867,7 +867,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                      " ORDER BY `ac`.`data_hora` DESC LIMIT 0, 1"
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             dteRetorno = Convert.ToDateTime(IIf(IsDBNull(.Fields("data_hora").Value), adtePadrao, .Fields("data_hora").Value))
                         End If
@@ -916,7 +916,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                      "WHERE `ano_mes` = " & Format(dtpMesAno.Value, "yyyyMM")
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' Clears any rows left in the table before refilling. This NewRow is
                             ' used only to reach the table.
@@ -1087,7 +1087,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                      " WHERE `ano_mes` = " & Format(dtpMesAno.Value, "yyyyMM")
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         ' With no totals for the month, no report is shown and no message appears.
                         If .RecordCount > 0 Then
 
@@ -1179,7 +1179,7 @@ Public Class frmRelatorioAnexo1Reclamacao
             strSQL = "SELECT * FROM " & strBD_MelreLia & ".`anexoi_os` WHERE `ano_mes` = " & Format(dtpMesAno.Value, "yyyyMM")
             If Consultar(strSQL, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             intLinha = 2
                             Do While Not .EOF
@@ -1279,7 +1279,7 @@ Public Class frmRelatorioAnexo1Reclamacao
             If Consultar(strSQL, rst) Then
                 With rst
 
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' Writes one block per measure. Each block walks every anexoi_xml row,
                             ' and MoveFirst rewinds the recordset for the next measure.
@@ -1391,7 +1391,7 @@ Public Class frmRelatorioAnexo1Reclamacao
 
             If Consultar(strSql, rst) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             retorno = CLng(IIf(IsDBNull(.Fields("qtd").Value), 1, .Fields("qtd").Value))
                         End If
@@ -1493,7 +1493,7 @@ Public Class frmRelatorioAnexo1Reclamacao
             strSql = "SELECT * FROM `iasc_tabela_1` ORDER BY `id` ASC "
             If Consultar(strSql, rst_aux_1) Then
                 With rst_aux_1
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             pCodigoDistribuidora = GetConfig("aneel.codigo_distribuidora", "0000")
                             ' Numeric codes lose their leading zeros here, e.g. '00123' becomes
@@ -1536,7 +1536,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                                     If Not chk_Ouvidoria.Checked Then
                                         If Consultar(strSql, rst_aux_2) Then
                                             With rst_aux_2
-                                                If .State = 1 Then
+                                                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                                     If .RecordCount > 0 Then
                                                         pRecebida = CLng(IIf(IsDBNull(.Fields("recebida").Value), 0, .Fields("recebida").Value))
                                                         pProcedente = CLng(IIf(IsDBNull(.Fields("procedente").Value), 0, .Fields("procedente").Value))

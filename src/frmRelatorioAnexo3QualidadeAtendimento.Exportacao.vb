@@ -77,7 +77,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         pintLinha = 1
         If Consultar(strSQL, objReg, True, True) Then
             With objReg
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Call CriaCabecalhoCsv()
                         If pCaminhoCsv = "" Then

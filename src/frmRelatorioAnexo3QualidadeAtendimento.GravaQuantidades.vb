@@ -272,7 +272,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
                             If Consultar(strSQL, rst_consumidor, True, True) Then
                                 With rst_consumidor
-                                    If .State = 1 Then
+                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                         If .RecordCount > 0 Then
                                             Dim strMesAno As String = Format(ValidarCampo(rst.Fields("data_conclusao"), ""), "MMyyyy")
                                             ' zlc is split into 3 characters of region, 2 of book
@@ -335,7 +335,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
                             If Consultar(strSQL, rst_consumidor, True, True) Then
                                 With rst_consumidor
-                                    If .State = 1 Then
+                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                         If .RecordCount = 0 Then
                                             ' Only amounts that are still positive after rounding
                                             ' to two decimals are recorded.

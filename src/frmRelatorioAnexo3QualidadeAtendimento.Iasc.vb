@@ -52,7 +52,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
             If classMySQL.Consultar(strSQL, rsTabela1, True, True) Then
                 With rsTabela1
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' The progress maximum is the number of indicator rows. It advances
                             ' once per row after that row's mappings are written.
@@ -83,7 +83,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
                                 If classMySQL.Consultar(strSQL, rsTabela2, True, True) Then
                                     With rsTabela2
-                                        If .State = 1 Then
+                                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                             If .RecordCount > 0 Then
                                                 Do While .EOF = False
                                                     lostrSiglaColuna = IIf(IsDBNull(.Fields("id_sigla").Value) = True, "", .Fields("id_sigla").Value)
@@ -237,7 +237,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
             dtStype = "SELECT * FROM `iasc_tabela_2` ORDER BY `id` ASC "
             If classMySQL.Consultar(dtStype, rsAno, True, True) Then
                 With rsAno
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             lostrCodigo = classPrincipal.GetConfig("aneel.codigo_distribuidora", "0000", "", "")
@@ -268,7 +268,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
                                     If classMySQL.Consultar(dtStype, rsMes, True, True) Then
                                         With rsMes
-                                            If .State = 1 Then
+                                            If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                                 If .RecordCount > 0 Then
                                                     Do While .EOF = False
                                                         loOrdemRealizada = IIf(IsDBNull(.Fields("pp").Value) = True, 0, .Fields("pp").Value)

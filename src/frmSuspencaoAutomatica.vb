@@ -169,7 +169,7 @@ Public Class frmSuspencaoAutomatica
 
             If classMySQL.Consultar(strComplemento, rst, True, True) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             dblTotalOS = 0
@@ -528,7 +528,7 @@ Public Class frmSuspencaoAutomatica
 
             If classMySQL.Consultar(strSQL, rst, True, True) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             frmProgresso.SetTextLabel1("0 de " & .RecordCount)
                             frmProgresso.SetTextLabel2("-")

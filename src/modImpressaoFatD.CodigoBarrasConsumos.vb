@@ -224,7 +224,7 @@ Partial Module modImpressaoFatD
                 adblMedia = Arredondar(adblTotal / Math.Min(alngReferencia, 3), 0)
             End If
         End With
-        If lrecConsumosNf.State = 1 Then lrecConsumosNf.Close()
+        If lrecConsumosNf.State = ADODB.ObjectStateEnum.adStateOpen Then lrecConsumosNf.Close()
         lrecConsumosNf = Nothing
 
     End Sub
@@ -348,7 +348,7 @@ Partial Module modImpressaoFatD
 
         classMySQL.Consultar(astrQuery, lrecNfs, True, True)
         With lrecNfs
-            If .State = 1 Then
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then
                 If .RecordCount > 0 Then
 
                     'Inicia a montagem da QUERY
@@ -449,7 +449,7 @@ Partial Module modImpressaoFatD
 
         classMySQL.Consultar(lstrQuery, lrecBandeira, True, True)
         With lrecBandeira
-            If .State = 1 Then
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then
                 If .RecordCount > 0 Then
                     BuscaBandeira = IIf(String.IsNullOrEmpty(.Fields("idtipo_bandeira").Value.ToString), 0, .Fields("idtipo_bandeira").Value.ToString)
                 End If

@@ -215,7 +215,7 @@ Partial Module modImpressaoFatD
 
         End If
 
-        If RSRec.State = 1 Then
+        If RSRec.State = ADODB.ObjectStateEnum.adStateOpen Then
             RSRec.Close()
         End If
 
@@ -321,7 +321,7 @@ Partial Module modImpressaoFatD
 
         End If
         ' The recordset is only closed while it is still open, since State 1 means open.
-        If RSRec.State = 1 Then RSRec.Close()
+        If RSRec.State = ADODB.ObjectStateEnum.adStateOpen Then RSRec.Close()
         RSRec = Nothing
 
     End Sub

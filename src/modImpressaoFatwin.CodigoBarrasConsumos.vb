@@ -213,7 +213,7 @@ Partial Module modImpressaoFatwin
                 ' passed in.
                 adblMedia = modImpressaoFatwin.Arredondar(dblTotCon / Math.Min(intC, 3), 0)
             End If
-            If rsMME.State = 1 Then
+            If rsMME.State = ADODB.ObjectStateEnum.adStateOpen Then
                 rsMME.Close()
             End If
         End With
@@ -322,7 +322,7 @@ Partial Module modImpressaoFatwin
         Call Consultar(strCmd, rsNFC, True, True)
 
         With rsNFC
-            If .State = 1 Then
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then
                 If .RecordCount > 0 Then
 
                     strCmd = "INSERT INTO " & strBD_FatWin & ".`consumos` SET "
@@ -407,7 +407,7 @@ Partial Module modImpressaoFatwin
         Call Consultar(strCmd, rsBan, True, True)
 
         With rsBan
-            If .State = 1 Then
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then
                 If .RecordCount > 0 Then
                     BuscaBandeira = IIf(String.IsNullOrEmpty(rsBan.Fields("idtipo_bandeira").Value.ToString), 0, rsBan.Fields("idtipo_bandeira").Value.ToString)
                 End If

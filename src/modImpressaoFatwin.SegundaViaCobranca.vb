@@ -154,7 +154,7 @@ Partial Module modImpressaoFatwin
             sql = sql & " LIMIT 0, 1 "
             If classMySQL.Consultar(sql, tabela, True, True) Then
                 With tabela
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' A null registration becomes 0, which callers treat as an
                             ' unregistered consumer.
@@ -188,7 +188,7 @@ Partial Module modImpressaoFatwin
             sql = sql & " LIMIT 0, 1 "
             If classMySQL.Consultar(sql, tabela, True, True) Then
                 With tabela
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             consregfatwin = IIf(IsDBNull(.Fields("cons_id").Value), 0, .Fields("cons_id").Value)
                         End If

@@ -347,7 +347,7 @@ Module modPrincipal
                 strSql = "SELECT COUNT(*) qtde FROM `" & strBD_FatWin & "`.`parcelamento` WHERE `flg` NOT IN ('P', 'X') AND `cons_id` = " & pIdConsumidor
                 If classMySQL.Consultar(strSql, cmdDados, True, True) Then
                     With cmdDados
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 lngContQtde = IIf(IsDBNull(cmdDados.Fields("qtde").Value), 0, cmdDados.Fields("qtde").Value)
                             End If
@@ -478,7 +478,7 @@ Module modPrincipal
 
             If classMySQL.Consultar(strSqlFaturas, recFaturas, True, True) Then
 
-                If recFaturas.State = 1 Then
+                If recFaturas.State = ADODB.ObjectStateEnum.adStateOpen Then
                     If recFaturas.RecordCount > 0 Then
                         Do While Not recFaturas.EOF
 
@@ -567,7 +567,7 @@ Module modPrincipal
                         strSqlLeituras = strSqlLeituras & " ORDER BY STR_TO_DATE(`datanova`,'%d/%m/%Y') DESC, `num` ASC "
 
                         If classMySQL.Consultar(strSqlLeituras, recFaturas, True, True) Then
-                            If recFaturas.State = 1 Then
+                            If recFaturas.State = ADODB.ObjectStateEnum.adStateOpen Then
                                 If recFaturas.RecordCount > 0 Then
                                     Do While Not recFaturas.EOF
                                         If curConsumoUtilizado > 0 Then
@@ -672,7 +672,7 @@ Module modPrincipal
 
         If classMySQL.Consultar(strSql, recDados, True, True) Then
             With recDados
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         dblValorTarifaAtual = IIf(IsDBNull(.Fields("valor").Value), 0, .Fields("valor").Value)
                         dteDataAplicacaoTarifaAtual = IIf(IsDBNull(.Fields("datanova").Value), "1951-01-01", .Fields("datanova").Value)
@@ -777,7 +777,7 @@ Module modPrincipal
 
             If classMySQL.Consultar(strSql, recDados, True, True) Then
                 With recDados
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             lngRetorno = True
                         Else
@@ -1095,7 +1095,7 @@ Module modPrincipal
                     strSqlLeituras = strSqlLeituras & " ORDER BY referencia DESC, `num` ASC "
 
                     If classMySQL.Consultar(strSqlLeituras, recFaturas, True, True) Then
-                        If recFaturas.State = 1 Then
+                        If recFaturas.State = ADODB.ObjectStateEnum.adStateOpen Then
                             If recFaturas.RecordCount > 0 Then
                                 Do While Not recFaturas.EOF
                                     If curConsumoUtilizado > 0 Then
