@@ -330,7 +330,7 @@ Module modPesquisa
         vPesquisa.p0TituloJanelaPesquisa = "Pesquisar Unidade Consumidora"
         vPesquisa.p1FormOrigem = pFormOrigem
         vPesquisa.p2MetodoOrigem = pMetodoOrigem
-        vPesquisa.p3Tabela = "`uc`, `" + classPrincipal.strBD_Medicao + "`.`medidor`, `logra_rua` "
+        vPesquisa.p3Tabela = "`uc` LEFT JOIN `logra_rua` ON `uc`.`id_endereco` = `logra_rua`.`id`, `" + classPrincipal.strBD_Medicao + "`.`medidor` "
         ' pCriterioOpcional must not be Nothing, since Length is read directly; the default ""
         ' takes the Else branch. The caller's text is joined with AND without parentheses, so a
         ' criterion such as "a OR b" binds as "a OR (b AND join)". Wrap criteria containing OR in

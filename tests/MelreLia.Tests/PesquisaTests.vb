@@ -33,4 +33,20 @@ Public Class PesquisaTests
         frmOrigem.Close()
     End Sub
 
+    <Fact>
+    Public Sub PesquisarUCcomMedidor_ListaCadaUnidadeUmaVez()
+        Assert.True(Modulos.classMySQL.Executar("REPLACE INTO `uc` (`id`, `nome`, `id_medidor`, `id_endereco`) VALUES (39500, 'PARTB UC', 39500, 39500)", False, False))
+        Assert.True(Modulos.classMySQL.Executar("REPLACE INTO `" & Modulos.classPrincipal.strBD_Medicao & "`.`medidor` (`id`, `numero`) VALUES (39500, '395001')", False, False))
+        Assert.True(Modulos.classMySQL.Executar("REPLACE INTO `logra_rua` (`id`, `descricao`) VALUES (39500, 'PARTB RUA A'), (39501, 'PARTB RUA B')", False, False))
+        Dim frmOrigem As New FormOrigem
+        frmOrigem.Show()
+        MelreLia.modPesquisa.PesquisarUCcomMedidor(frmOrigem, "LocalizarVeiculo", "`uc`.`id` = 39500")
+        Dim frmPesquisa = frmOrigem.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples)().Single()
+
+        frmPesquisa.txtCriterios.Text = "395001"
+        frmPesquisa.btPesquisar.PerformClick()
+        Assert.Equal(1, frmPesquisa.dtgResultado.RowCount)
+        frmOrigem.Close()
+    End Sub
+
 End Class
