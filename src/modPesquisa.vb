@@ -134,8 +134,8 @@ Module modPesquisa
     Public p8_os() As String = {"id", "id_sub", "data", "`id_uc`", "nome", "id_class_comercial", "descr_class_comercial", "solicitante"}
 
     Public p6_participcao(,) As String = {{"Número Protocolo", "D"}, {"Número Orcamento", "D"}, {"Número Projeto", "C"}, {"Nome", "D"}, {"Valor Orçado", "C"}, {"Valor Participação", "C"}}
-    Public p7_participcao() As String = {"num_protocolo", "num_orcamento", "num_projeto", "Consumidor.Nome", "valor_total_orcado", "valor_total_participacao"}
-    Public p8_participcao() As String = {"num_protocolo", "num_orcamento", "num_projeto", "Consumidor.Nome", "valor_total_orcado", "valor_total_participacao"}
+    Public p7_participcao() As String = {"num_protocolo", "num_orcamento", "num_projeto", "consumidor.nome", "valor_total_orcado", "valor_total_participacao"}
+    Public p8_participcao() As String = {"num_protocolo", "num_orcamento", "num_projeto", "consumidor.nome", "valor_total_orcado", "valor_total_participacao"}
 
     Public Sub PesquisarSaidaAlmox(pFormOrigem As Form, pMetodoOrigem As String, Optional pCriterioOpcional As String = "")
         Dim vPesquisa As New Apoio.UI.frmPesquisaSimples

@@ -49,4 +49,19 @@ Public Class PesquisaTests
         frmOrigem.Close()
     End Sub
 
+    <Fact>
+    Public Sub PesquisarParticipacao_ListaONomeDoConsumidor()
+        Assert.True(Modulos.classMySQL.Executar("REPLACE INTO `consumidor` (`id`, `nome`) VALUES (39500, 'PARTB CONSUMIDOR')", False, False))
+        Assert.True(Modulos.classMySQL.Executar("REPLACE INTO `" & Modulos.classPrincipal.strBD_Vida & "`.`participacao_financeira` (`id`, `num_protocolo`, `consumidor`) VALUES (39500, '395001', 39500)", False, False))
+        Dim frmOrigem As New FormOrigem
+        frmOrigem.Show()
+        MelreLia.modPesquisa.PesquisarParticipacao(frmOrigem, "LocalizarVeiculo", Modulos.classPrincipal.strBD_Vida)
+        Dim frmPesquisa = frmOrigem.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples)().Single()
+
+        frmPesquisa.txtCriterios.Text = "395001"
+        CadastroTests.ComDialogos(Sub() frmPesquisa.btPesquisar.PerformClick())
+        Assert.Equal("PARTB CONSUMIDOR", frmPesquisa.dtgResultado.Rows(0).Cells(3).Value)
+        frmOrigem.Close()
+    End Sub
+
 End Class
