@@ -127,7 +127,7 @@ Partial Public Class frmOrdemServico
         If (Me.dtgResultado.SelectedRows.Count = 1) Then
             Dim protocolo As Long = Me.dtgResultado.Item("Protocolo", Me.dtgResultado.CurrentRow.Index).Value()
             Dim sub_protocolo As Long = Me.dtgResultado.Item("S", Me.dtgResultado.CurrentRow.Index).Value()
-            Dim cod_uc As Integer = Me.dtgResultado.Item("Cód UC", Me.dtgResultado.CurrentRow.Index).Value()
+            Dim cod_uc As Integer = IIf(String.IsNullOrEmpty(Me.dtgResultado.Item("Cód UC", Me.dtgResultado.CurrentRow.Index).Value.ToString), 0, Me.dtgResultado.Item("Cód UC", Me.dtgResultado.CurrentRow.Index).Value.ToString)
             Dim frmDadosTecnico As New frmCadastroInspecaoTecnica(protocolo, sub_protocolo, cod_uc)
 
             frmDadosTecnico.Show(Me)
