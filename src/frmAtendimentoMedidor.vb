@@ -316,11 +316,14 @@ Public Class frmAtendimentoMedidor
 
         If classMySQL.Consultar(strSQL, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                hist = lvHistorico.Items.Add(Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm:ss"))
-                hist.SubItems.Add(rs.Fields("id_atendimento").Value)
-                hist.SubItems.Add(rs.Fields("historico").Value.ToString)
-                hist.SubItems.Add(rs.Fields("nome_usuario").Value.ToString)
-                hist.SubItems.Add(Format(rs.Fields("data_hora_usuario").Value, "dd/MM/yyyy HH:mm:ss"))
+                Do While Not rs.EOF
+                    hist = lvHistorico.Items.Add(Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm:ss"))
+                    hist.SubItems.Add(rs.Fields("id_atendimento").Value)
+                    hist.SubItems.Add(rs.Fields("historico").Value.ToString)
+                    hist.SubItems.Add(rs.Fields("nome_usuario").Value.ToString)
+                    hist.SubItems.Add(Format(rs.Fields("data_hora_usuario").Value, "dd/MM/yyyy HH:mm:ss"))
+                    rs.MoveNext()
+                Loop
             End If
         End If
     End Sub

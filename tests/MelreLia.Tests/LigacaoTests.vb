@@ -361,10 +361,16 @@ Public Class LigacaoTests
                          frm.btSalvar.PerformClick()
                          strTela = frm.Text & "|" & Mensagens.Last
                          frm.cmbMotivo.SelectedIndex = frm.cmbMotivo.FindString("2001 - ")
+                         frm.txtObs.Text = "PARTE E OBS"
                          frm.btSalvar.PerformClick()
                          strTela &= "|" & frm.IsDisposed
+                         ' The protocol's two history lines (inclusion and note) are both listed on the next service.
+                         frmAtend.mnuSolicitacaoServicos3010.PerformClick()
+                         frm = frmAtend.OwnedForms.OfType(Of frmAtendimentoMedidor).Single
+                         strTela &= "|" & frm.lvHistorico.Items.Count
+                         frm.btCancelar.PerformClick()
                      End Sub)
-            Assert.Equal("30.07 - Aferição de Medidor|Selecione o Motivo!|True", strTela)
+            Assert.Equal("30.07 - Aferição de Medidor|Selecione o Motivo!|True|2", strTela)
             Assert.Equal("30.07|PARTE TITULAR ANTIGO|Incluída", Valor("SELECT CONCAT_WS('|', `id_class_comercial`, `solicitante`, `status`) FROM `os` WHERE `id_uc` = 2002 AND `id_class_comercial` = '30.07'"))
         Finally
             Limpar()
