@@ -591,6 +591,7 @@ Module modPrincipal
                                                 curConsumoUtilizado = curConsumoUtilizado - curTotalConsumo
                                             End If
 
+                                            curConsumoAcumulado1 = curConsumoAcumulado1 + curConsumoFaixa1
                                             curTotValorCalculadoCM = curTotValorCalculadoCM + curValorCalculado
 
                                         End If

@@ -220,7 +220,14 @@ Public Class IndicadoresTests
             classMySQL.Executar("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_consumidor`, `id_class_comercial`, `descr_class_comercial`, `nome`, `data`, `data_conclusao`, `data_cancelamento`) VALUES " &
                                 "(10001, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10001', '2099-10-01 08:00:00', '2099-11-15 08:00:00', NULL), " &
                                 "(10002, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10002', '2099-11-01 08:00:00', '2099-11-11 08:00:00', NULL), " &
-                                "(10003, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10003', '2099-11-01 08:00:00', '2099-11-05 08:00:00', '2099-11-02 08:00:00')")
+                                "(10003, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10003', '2099-11-01 08:00:00', '2099-11-05 08:00:00', '2099-11-02 08:00:00'), " &
+                                "(10004, 1, 10004, 10004, '30.10', 'Troca de medidor', 'Teste 10004', '2099-11-02 08:00:00', '2099-11-10 08:00:00', NULL)")
+            ' A group B unit that consumed 150 kWh: bands up to 30, 100 and 220 kWh at 100, 200 and 300 per MWh.
+            classMySQL.Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `zlc`, `grupo`, `unid_id_fatwin`) VALUES (10004, 10004, '100.01.010004', 'B', 10004)")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`unid_id`, `grupo`, `codclas`, `itensserv`, `numnf`, `anomes_fat`, `mesano_ref`, `flgst`, `fatura_final`, `dataleit`, `dataleitant`) " &
+                                "VALUES (10004, 'B', '1000', '030201009001?150;', 10004, '209911', '209911', '', '0', '2099-11-20', '2099-10-20')")
+            classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`tarifa` (`num`, `limitkwh`, `valor`, `datanova`, `referencia`) VALUES " &
+                                "('01B3101201', 30, 100, '01/01/2099', '2099-01-01'), ('01B3101202', 100, 200, '01/01/2099', '2099-01-01'), ('01B3101203', 220, 300, '01/01/2099', '2099-01-01')")
             CadastroTests.ComDialogos(Sub()
                                                 Dim oAnexo = CadastroTests.Abrir(Of frmRelatorioAnexo3QualidadeAtendimento)(oPrincipal, oPrincipal.AtendimentoComercialToolStripMenuItem)
                                                 oAnexo.dtpMesAno.Value = New Date(2099, 11, 1)
@@ -230,6 +237,8 @@ Public Class IndicadoresTests
                                                 Assert.Equal("10001:45|10002:10", Valor("SELECT GROUP_CONCAT(CONCAT(`protocolo`, ':', `pv`) ORDER BY `protocolo` SEPARATOR '|') FROM `anexoiii_os` WHERE `ano_mes` = 209911 AND `ordem_a` = 16 AND `ordem_b` = 11"))
                                                 Dim oLinha As DataRow = CType(oAnexo.dwgResultado.DataSource, DataTable).Select("ordem = 16")(0)
                                                 Assert.Equal("2|27,5", oLinha("quantidade").ToString & "|" & oLinha("prazo_medio").ToString)
+                                                ' 30 kWh in the first band, 70 in the second and 50 in the third: 3 + 14 + 15.
+                                                Assert.Equal("32", Valor("SELECT `eusd` FROM `anexoiii_os` WHERE `ano_mes` = 209911 AND `protocolo` = 10004"))
 
                                                 classMySQL.Executar("INSERT INTO `anexoiii_ressarcimento` (`anomes`, `id_consumidor`, `id_uc`, `sequencia_os`, `unid_id`, `zona`, `livro`, `conta`, `id_codigo`, `valor`, `referencia`, `protocolo`, `sub_protocolo`, `enviado`) " &
                                                                     "VALUES (209911, 10001, 10001, 10001, 10001, '100', '01', '010001', 9070000041, 12.34, '11/2099', 10001, 1, 0)")
@@ -243,14 +252,17 @@ Public Class IndicadoresTests
                                                 classMySQL.Executar("UPDATE `anexoiii_os` SET `xml_gerado` = 1 WHERE `ano_mes` = 209911")
                                                 classMySQL.Executar("DELETE FROM `os` WHERE `id` = 10002")
                                                 oAnexo.tsbProcessar.PerformClick()
-                                                Assert.Equal("2", Valor("SELECT COUNT(*) FROM `anexoiii_os` WHERE `ano_mes` = 209911"))
+                                                Assert.Equal("3", Valor("SELECT COUNT(*) FROM `anexoiii_os` WHERE `ano_mes` = 209911"))
 
                                                 oAnexo.chk_IASC.Checked = True
                                                 Assert.True(oAnexo.dtp_IASC_MesAno_Ini.Enabled And oAnexo.dtp_IASC_MesAno_Fim.Enabled)
                                                 oAnexo.Close()
                                             End Sub)
         Finally
-            classMySQL.Executar("DELETE FROM `os` WHERE `id` BETWEEN 10001 AND 10003")
+            classMySQL.Executar("DELETE FROM `os` WHERE `id` BETWEEN 10001 AND 10004")
+            classMySQL.Executar("DELETE FROM `uc` WHERE `id` = 10004")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`nf` WHERE `unid_id` = 10004")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`tarifa` WHERE `referencia` = '2099-01-01'")
             classMySQL.Executar("DELETE FROM `anexoiii_os` WHERE `ano_mes` = 209911")
             classMySQL.Executar("DELETE FROM `anexoiii_ressarcimento` WHERE `anomes` = 209911")
             classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001")
