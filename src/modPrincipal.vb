@@ -1105,6 +1105,9 @@ Module modPrincipal
                                         intLimiteFaixa01 = Convert.ToDouble(IIf(IsDBNull(recFaturas.Fields("limitkwh").Value), 0, recFaturas.Fields("limitkwh").Value))
                                         curKwhTarifa1 = TarifaProporcional(dteDataLeitAnt, dteDataLeit, strCodTarifa) / 1000
 
+                                        curTotalConsumo = intLimiteFaixa01 - curConsumoAcumulado1
+                                        curConsumoUtilizado = curConsumoUtilizado - curTotalConsumo
+                                        curConsumoAcumulado1 = curConsumoAcumulado1 + curTotalConsumo
                                     End If
 
                                     recFaturas.MoveNext()
