@@ -87,7 +87,7 @@ Module modPrincipal
             End While
 
             '' ''Saves File
-            Dim FileStream As FileStream = New FileStream(pArquivoDestino, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim FileStream As FileStream = New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
             FileStream.Write(buffer, 0, ReadBytes)
 
             'Ecerra o arquivo
