@@ -40,8 +40,17 @@ Module modPrincipal
             Dim RespStr As Stream = httpRes.GetResponseStream()
             RespStr.ReadTimeout = 10000
 
+            '' ''Without a content length (chunked transfer), takes the whole response first
+            If httpRes.ContentLength < 0 Then
+                Dim RespMem As New MemoryStream()
+                RespStr.CopyTo(RespMem)
+                RespStr.Close()
+                RespMem.Position = 0
+                RespStr = RespMem
+            End If
+
             '' ''Prepares the `buffer` to retrieve Data 
-            Dim buffer(httpRes.ContentLength) As Byte
+            Dim buffer(If(httpRes.ContentLength < 0, RespStr.Length, httpRes.ContentLength)) As Byte
 
             '' ''Gets total `buffer` size
             Dim TotalBufferSize As Integer = buffer.Length
