@@ -105,7 +105,7 @@ Public Class IndicadoresTests
             For Each strSufixo In {"_S01.xml", "_S02.xml"}
                 IO.File.Delete(IO.Path.Combine(IO.Path.GetTempPath, "partl_10001" & strSufixo))
             Next
-            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` IN (10001, 10004)")
             classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`conjunto` WHERE `id` = 10001")
             classMySQL.Executar("DELETE FROM `drp_drc` WHERE `codigo_uc` = '10001'")
             classMySQL.Executar("DELETE FROM `drp_drc_impressao` WHERE `ano_mes` = 209911")
@@ -221,8 +221,9 @@ Public Class IndicadoresTests
                                 "(10001, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10001', '2099-10-01 08:00:00', '2099-11-15 08:00:00', NULL), " &
                                 "(10002, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10002', '2099-11-01 08:00:00', '2099-11-11 08:00:00', NULL), " &
                                 "(10003, 1, 10001, 10001, '30.07', 'Aferição', 'Teste 10003', '2099-11-01 08:00:00', '2099-11-05 08:00:00', '2099-11-02 08:00:00'), " &
-                                "(10004, 1, 10004, 10004, '30.10', 'Troca de medidor', 'Teste 10004', '2099-11-02 08:00:00', '2099-11-10 08:00:00', NULL)")
-            ' A group B unit that consumed 150 kWh: bands up to 30, 100 and 220 kWh at 100, 200 and 300 per MWh.
+                                "(10004, 1, 10004, 10004, '30.10', 'Troca de medidor', 'Teste 10004', '2099-10-01 08:00:00', '2099-11-10 08:00:00', NULL)")
+            ' A group B unit that consumed 150 kWh: bands up to 30, 100 and 220 kWh at 100, 200 and 300 per MWh;
+            ' its order is late, so it is compensated with its code's description, with no error.
             classMySQL.Executar("INSERT INTO `uc` (`id`, `id_consumidor`, `zlc`, `grupo`, `unid_id_fatwin`) VALUES (10004, 10004, '100.01.010004', 'B', 10004)")
             classMySQL.Executar("INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`nf` (`unid_id`, `grupo`, `codclas`, `itensserv`, `numnf`, `anomes_fat`, `mesano_ref`, `flgst`, `fatura_final`, `dataleit`, `dataleitant`) " &
                                 "VALUES (10004, 'B', '1000', '030201009001?150;', 10004, '209911', '209911', '', '0', '2099-11-20', '2099-10-20')")
@@ -265,7 +266,7 @@ Public Class IndicadoresTests
             classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`tarifa` WHERE `referencia` = '2099-01-01'")
             classMySQL.Executar("DELETE FROM `anexoiii_os` WHERE `ano_mes` = 209911")
             classMySQL.Executar("DELETE FROM `anexoiii_ressarcimento` WHERE `anomes` = 209911")
-            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` = 10001")
+            classMySQL.Executar("DELETE FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` WHERE `unid_id` IN (10001, 10004)")
             oPrincipal.Dispose()
         End Try
     End Sub
