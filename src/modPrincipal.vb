@@ -40,8 +40,17 @@ Module modPrincipal
             Dim RespStr As Stream = httpRes.GetResponseStream()
             RespStr.ReadTimeout = 10000
 
+            '' ''Without a content length (chunked transfer), takes the whole response first
+            If httpRes.ContentLength < 0 Then
+                Dim RespMem As New MemoryStream()
+                RespStr.CopyTo(RespMem)
+                RespStr.Close()
+                RespMem.Position = 0
+                RespStr = RespMem
+            End If
+
             '' ''Prepares the `buffer` to retrieve Data 
-            Dim buffer(httpRes.ContentLength) As Byte
+            Dim buffer(If(httpRes.ContentLength < 0, RespStr.Length, httpRes.ContentLength)) As Byte
 
             '' ''Gets total `buffer` size
             Dim TotalBufferSize As Integer = buffer.Length
@@ -87,7 +96,7 @@ Module modPrincipal
             End While
 
             '' ''Saves File
-            Dim FileStream As FileStream = New FileStream(pArquivoDestino, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim FileStream As FileStream = New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
             FileStream.Write(buffer, 0, ReadBytes)
 
             'Ecerra o arquivo
@@ -591,6 +600,7 @@ Module modPrincipal
                                                 curConsumoUtilizado = curConsumoUtilizado - curTotalConsumo
                                             End If
 
+                                            curConsumoAcumulado1 = curConsumoAcumulado1 + curConsumoFaixa1
                                             curTotValorCalculadoCM = curTotValorCalculadoCM + curValorCalculado
 
                                         End If
@@ -1104,6 +1114,9 @@ Module modPrincipal
                                         intLimiteFaixa01 = Convert.ToDouble(IIf(IsDBNull(recFaturas.Fields("limitkwh").Value), 0, recFaturas.Fields("limitkwh").Value))
                                         curKwhTarifa1 = TarifaProporcional(dteDataLeitAnt, dteDataLeit, strCodTarifa) / 1000
 
+                                        curTotalConsumo = intLimiteFaixa01 - curConsumoAcumulado1
+                                        curConsumoUtilizado = curConsumoUtilizado - curTotalConsumo
+                                        curConsumoAcumulado1 = curConsumoAcumulado1 + curTotalConsumo
                                     End If
 
                                     recFaturas.MoveNext()
