@@ -147,7 +147,7 @@ Partial Module modImpressaoFatwin
         sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010010') consmedidop,    " & vbNewLine
         sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010011') consmedidofp,   " & vbNewLine
         sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010009') consfaturadop,    " & vbNewLine
-        sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010009') consfaturadofp,   " & vbNewLine
+        sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010011') consfaturadofp,   " & vbNewLine
         sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010019') demmedidap,   " & vbNewLine
         sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010023') demmedidafp,    " & vbNewLine
         sql = sql & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010021') demfaturp,    " & vbNewLine
