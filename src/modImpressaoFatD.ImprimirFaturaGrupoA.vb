@@ -233,7 +233,7 @@ Partial Module modImpressaoFatD
         strSql = strSql & "     " & classPrincipal.strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010011') consmedidofp,   " & vbCrLf
 
         strSql = strSql & "     " & classPrincipal.strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010009') consfaturadop,    " & vbCrLf
-        strSql = strSql & "     " & classPrincipal.strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010009') consfaturadofp,   " & vbCrLf
+        strSql = strSql & "     " & classPrincipal.strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010011') consfaturadofp,   " & vbCrLf
 
         ' vlr kw
         strSql = strSql & "     " & classPrincipal.strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010019') demmedidap,   " & vbCrLf

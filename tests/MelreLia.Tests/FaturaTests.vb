@@ -375,9 +375,11 @@ Public Class FaturaTests
             Executar("UPDATE " & strFat & "`nf` SET `nsu` = '1234567890' WHERE `id` = 3010")
             Responder(Sub() oFrm.btDemonstrativo.PerformClick(), Function(f) False)
             Assert.Contains("NSU: 1234567890" & vbNewLine & "DEMONSTRATIVO DA FATURA", UltimoRelatorio())
-            ' Consumption measured and billed, in and out of peak: the off-peak billed is its own item.
+            ' Consumption measured and billed, in and out of peak: the off-peak billed is its own item, in both print modules.
             Executar("UPDATE " & strFat & "`nf` SET `itensserv` = CONCAT(`itensserv`, '0302010009?12000;0302010011?7000;') WHERE `id` = 3010")
             Responder(Sub() oFrm.btDemonstrativo.PerformClick(), Function(f) False)
+            Assert.Contains("| 5000 | 7000 | 12000 | 7000 |", UltimoRelatorio())
+            modImpressaoFatD.ImprimirFaturaGrupoA(2, "30010", "01/2026", "AS", oDono)
             Assert.Contains("| 5000 | 7000 | 12000 | 7000 |", UltimoRelatorio())
             oFrm.Close()
         Finally
